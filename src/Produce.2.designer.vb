@@ -1,0 +1,4 @@
+Partial Class Produce
+    Inherits System.Windows.Forms.Form
+
+End Class

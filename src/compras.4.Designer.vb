@@ -1,0 +1,50 @@
+Partial Class compras
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents ArchivoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SalirToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents pb1 As System.Windows.Forms.ToolStripProgressBar
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents txtrifprov As System.Windows.Forms.TextBox
+    Friend WithEvents Button10 As System.Windows.Forms.Button
+    Friend WithEvents txtidprov As System.Windows.Forms.TextBox
+    Friend WithEvents txtprov As System.Windows.Forms.TextBox
+    Friend WithEvents rbcre As System.Windows.Forms.RadioButton
+    Friend WithEvents Rbcont As System.Windows.Forms.RadioButton
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents txtcontrol As System.Windows.Forms.TextBox
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents txtnumfac As System.Windows.Forms.TextBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents txtdesc1 As System.Windows.Forms.TextBox
+    Friend WithEvents txtdesc2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents txtdesc3 As System.Windows.Forms.TextBox
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents txtrec As System.Windows.Forms.TextBox
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents btnfinpaso1 As System.Windows.Forms.Button
+    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents txtdeposito3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtdeposito2 As System.Windows.Forms.TextBox
+    Friend WithEvents txtdeposito1 As System.Windows.Forms.TextBox
+    Friend WithEvents txtexistencia As System.Windows.Forms.TextBox
+    Friend WithEvents btnagregaprod As System.Windows.Forms.Button
+    Friend WithEvents txtdescproducto As System.Windows.Forms.TextBox
+    Friend WithEvents txtpr2 As System.Windows.Forms.TextBox
+    Friend WithEvents txtpr1 As System.Windows.Forms.TextBox
+    Friend WithEvents txtprecio2 As System.Windows.Forms.TextBox
+    Friend WithEvents txtprecio1 As System.Windows.Forms.TextBox
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents txtsearch As System.Windows.Forms.TextBox
+End Class

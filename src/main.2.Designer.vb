@@ -1,0 +1,60 @@
+Partial Class main
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents lblempresa As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents lblusuario As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents lblremoto As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel1 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents lblelmensaje As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents vPORT As System.IO.Ports.SerialPort
+    Public WithEvents MainMenu1 As System.Windows.Forms.MenuStrip
+    Public WithEvents mnucaja As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuabrir As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnucerrar As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuline21 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents mnuoperador As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuinfo As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnucerraroperador As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuline31 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents mnuopenbox As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuline33 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents mnusalir As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuventas As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuvender As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents mnucotiza As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuline6 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents mnudevolverventa As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnubuscarT As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnusearch As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BuscarClientesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuavanced As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FichaDeClientesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnucomprasTodas As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuprodtc As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnugastos As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OrdenDeCompraToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnufiscal As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents mnuinventarios As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TrasladosYAjustesDeInventariosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents mnuprovee As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnucomisiones As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuline As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents LibroResumenDeIvaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+
+    Public WithEvents mnuparametros As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents UsuariosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuline4 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents mnuutilidades As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnusavedcopy As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DatosDelServidorToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnureportes As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnufacturado As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnudetalles As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnumisce As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnucheqdep As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnusendcorreo As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,57 @@
+Partial Class orden
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents ArchivoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AgregarClienteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AbrirPedidoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GuardarPedidoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ImprimirToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents EnviarToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents SalirToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OpcionesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BuscarToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents db1 As System.Windows.Forms.DataGridView
+    Friend WithEvents txtprov As System.Windows.Forms.TextBox
+    Friend WithEvents txtidprov As System.Windows.Forms.TextBox
+    Friend WithEvents Button10 As System.Windows.Forms.Button
+    Friend WithEvents txtrifprov As System.Windows.Forms.TextBox
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents lbliva As System.Windows.Forms.Label
+    Friend WithEvents LBLSUBtotal As System.Windows.Forms.Label
+    Friend WithEvents lblimpuestos As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents lbltotalventa As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents ExportarToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lblruta As System.Windows.Forms.Label
+    Friend WithEvents txtcant As System.Windows.Forms.TextBox
+    Friend WithEvents txtprecio As System.Windows.Forms.TextBox
+    Friend WithEvents txtconcepto As System.Windows.Forms.TextBox
+    Friend WithEvents txtmail As System.Windows.Forms.TextBox
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton2 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton3 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton4 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton5 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton6 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents txtref As System.Windows.Forms.TextBox
+    Friend WithEvents txtdetails As System.Windows.Forms.TextBox
+    Friend WithEvents Btnadd As System.Windows.Forms.Button
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents lbltotalarticulos As System.Windows.Forms.Label
+    Friend WithEvents lbli3 As System.Windows.Forms.Label
+    Friend WithEvents lbli2 As System.Windows.Forms.Label
+    Friend WithEvents lbli1 As System.Windows.Forms.Label
+    Friend WithEvents lblex As System.Windows.Forms.Label
+    Friend WithEvents lblb3 As System.Windows.Forms.Label
+    Friend WithEvents lblb2 As System.Windows.Forms.Label
+    Friend WithEvents lblb1 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+End Class

@@ -264,7 +264,7 @@ Partial Public Class Bixolon
                 ' Chr$(32) is the same space code used for exempt items. The service charge is
                 ' registered as one exempt item of quantity 1, so it must be sent before the "3"
                 ' subtotal command.
-                lexresp = Impr_thfka.SendCmd(Chr$(32) & Replace(totgen, ",", "") & Replace(iva1, ",", "") & "SERVICIO (" & MsgRecargo & " %)")
+                lexresp = Impr_thfka.SendCmd(Chr(32) & Replace(totgen, ",", "") & Replace(iva1, ",", "") & "SERVICIO (" & MsgRecargo & " %)")
                 Thread.Sleep(50)
             End If
             'Impresion Resumen Desc.-Rec.-Iva-Total Tax

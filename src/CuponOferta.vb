@@ -412,7 +412,7 @@ Public Class CuponOferta
                 End If
 
                 If iA = True Then
-                    dbpromoting.Rows.Add(myData.Rows(i)("ppid").ToString, myData.Rows(i)("ppromo").ToString, myData.Rows(i)("ppcod").ToString, Reemplazardecimales(Math.Round(myData.Rows(i)("ppmount").ToString, 3)), myData.Rows(i)("ppaclance").ToString, myData.Rows(i)("pdateini").ToString, myData.Rows(i)("pdateend").ToString, fdate, Reemplazardecimales(Math.Round(myData.Rows(i)("ppindice").ToString, 3)))
+                    dbpromoting.Rows.Add(myData.Rows(i)("ppid").ToString, myData.Rows(i)("ppromo").ToString, myData.Rows(i)("ppcod").ToString, Reemplazardecimales(Math.Round(0.0 + myData.Rows(i)("ppmount").ToString, 3)), myData.Rows(i)("ppaclance").ToString, myData.Rows(i)("pdateini").ToString, myData.Rows(i)("pdateend").ToString, fdate, Reemplazardecimales(Math.Round(0.0 + myData.Rows(i)("ppindice").ToString, 3)))
                 End If
             Next
             CN_Close(CoN)
@@ -470,8 +470,8 @@ Public Class CuponOferta
                 ' ppclass holds the state of rbmultiple as it was saved.
                 rbmultiple.Checked = CBool(myData.Rows(0)("ppclass").ToString)
                 lblalcance.Text = Val(myData.Rows(0)("ppaclance").ToString)
-                txtvaldesc.Text = Reemplazardecimales(Math.Round(myData.Rows(0)("ppmount").ToString, 3))
-                lblenbs.Text = Reemplazardecimales(Math.Round(myData.Rows(0)("ppindice").ToString, 3))
+                txtvaldesc.Text = Reemplazardecimales(Math.Round(0.0 + myData.Rows(0)("ppmount").ToString, 3))
+                lblenbs.Text = Reemplazardecimales(Math.Round(0.0 + myData.Rows(0)("ppindice").ToString, 3))
                 lblaplica.Text = GetAplica(date1.Value, date2.Value)
                 sSI = True
                 If My.Computer.FileSystem.FileExists(RGlobaL & Empfolder & "Clientes\" & lblidpro.Text & ".jpg") Then

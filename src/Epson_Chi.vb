@@ -63,9 +63,9 @@ Partial Public Class Epson_Chi
         Dim ldat4 As String
         Dim lret As Boolean = True
         If lcmd = 3 Then
-            ldat1 = Chr$(14) & Chr$(&H6S)
+            ldat1 = Chr(14) & Chr(&H6S)
             If lret = True Then lret = main.ComEPA.AddDataField(ldat1)
-            ldat2 = Chr$(0) & Chr$(1)
+            ldat2 = Chr(0) & Chr(1)
             If lret = True Then lret = main.ComEPA.AddDataField(ldat2)
             If lret = True Then lret = main.ComEPA.AddDataField("")
             If lret = True Then lret = main.ComEPA.AddDataField("")
@@ -81,9 +81,9 @@ Partial Public Class Epson_Chi
                 Return False
             End If
         ElseIf lcmd = 4 Then
-            ldat3 = Chr$(8) & Chr$(34)
+            ldat3 = Chr(8) & Chr(34)
             If lret = True Then lret = main.ComEPA.AddDataField(ldat3)
-            ldat4 = Chr$(0) & Chr$(0)
+            ldat4 = Chr(0) & Chr(0)
             If lret = True Then lret = main.ComEPA.AddDataField(ldat4)
             If lret = True Then lret = main.ComEPA.SendCommand()
             DelayMax()
@@ -96,9 +96,9 @@ Partial Public Class Epson_Chi
             Dim lcord As Integer
             Dim lf As String
             Dim lestatus As String
-            ldat1 = Chr$(10) & Chr$(10)
+            ldat1 = Chr(10) & Chr(10)
             If lret = True Then lret = main.ComEPA.AddDataField(ldat1)
-            ldat2 = Chr$(0) & Chr$(0)
+            ldat2 = Chr(0) & Chr(0)
             If lret = True Then lret = main.ComEPA.AddDataField(ldat2)
             If lret = True Then lret = main.ComEPA.SendCommand()
             DelayMax()
@@ -339,9 +339,9 @@ Partial Public Class Epson_Chi
         Dim ldat1 As String
         Dim ldat2 As String
         Dim lret As Boolean = True
-        ldat1 = Chr$(14) & Chr$(2)
+        ldat1 = Chr(14) & Chr(2)
         If lret = True Then lret = main.ComEPA.AddDataField(ldat1)
-        ldat2 = Chr$(0) & Chr$(0)
+        ldat2 = Chr(0) & Chr(0)
         If lret = True Then lret = main.ComEPA.AddDataField(ldat2)
         If lret = True Then lret = main.ComEPA.AddDataField(espaci & textt)
         If lret = True Then lret = main.ComEPA.SendCommand()
@@ -692,9 +692,9 @@ Partial Public Class Epson_Chi
         Dim ldat1 As String
         Dim ldat2 As String
         Dim pret As Boolean = True
-        ldat1 = Chr$(8) & Chr$(5)
+        ldat1 = Chr(8) & Chr(5)
         If pret = True Then pret = main.ComEPA.AddDataField(ldat1)
-        ldat2 = Chr$(0) & Chr$(0)
+        ldat2 = Chr(0) & Chr(0)
         If pret = True Then pret = main.ComEPA.AddDataField(ldat2)
         If pret = True Then pret = main.ComEPA.SendCommand()
         DelayMax()
@@ -712,9 +712,9 @@ Partial Public Class Epson_Chi
         Dim ldat1 As String
         Dim ldat2 As String
         Dim pret As Boolean = True
-        ldat1 = Chr$(8) & Chr$(1)
+        ldat1 = Chr(8) & Chr(1)
         If pret = True Then pret = main.ComEPA.AddDataField(ldat1)
-        ldat2 = Chr$(0) & Chr$(0)
+        ldat2 = Chr(0) & Chr(0)
         If pret = True Then pret = main.ComEPA.AddDataField(ldat2)
         If pret = True Then pret = main.ComEPA.SendCommand()
         DelayMax()
@@ -774,19 +774,19 @@ Partial Public Class Epson_Chi
             Lfecha1 = Trim(Replace(Lfecha1, "/", ""))
             Lfecha2 = Trim(Replace(Lfecha2, "/", ""))
             If CmdOrden = 0 Then ''cierre x
-                ldat1 = Chr$(8) & Chr$(3)
+                ldat1 = Chr(8) & Chr(3)
                 If pret = True Then pret = main.ComEPA.AddDataField(ldat1)
-                ldat2 = Chr$(1) & Chr$(16)
+                ldat2 = Chr(1) & Chr(16)
                 If pret = True Then pret = main.ComEPA.AddDataField(ldat2)
             ElseIf CmdOrden = 1 Then ''cierre z
-                ldat1 = Chr$(8) & Chr$(3)
+                ldat1 = Chr(8) & Chr(3)
                 If pret = True Then pret = main.ComEPA.AddDataField(ldat1)
-                ldat2 = Chr$(1) & Chr$(1)
+                ldat2 = Chr(1) & Chr(1)
                 If pret = True Then pret = main.ComEPA.AddDataField(ldat2)
             ElseIf CmdOrden = 2 Then ''auditoria completa
-                ldat1 = Chr$(8) & Chr$(16)
+                ldat1 = Chr(8) & Chr(16)
                 If pret = True Then pret = main.ComEPA.AddDataField(ldat1)
-                ldat2 = Chr$(1) & Chr$(0)
+                ldat2 = Chr(1) & Chr(0)
                 If pret = True Then pret = main.ComEPA.AddDataField(ldat2)
             End If
             If pret = True Then pret = main.ComEPA.AddDataField(Lfecha1)
@@ -805,7 +805,7 @@ Partial Public Class Epson_Chi
                 Return Nothing
             End If
             If Not CmdOrden = 2 And pexito1 = True Then Return True
-            ldat1 = Chr$(8) & Chr$(32)
+            ldat1 = Chr(8) & Chr(32)
             If pret = True Then pret = main.ComEPA.AddDataField(ldat1)
             If pret = True Then pret = main.ComEPA.SendCommand()
             DelayMax()
@@ -815,7 +815,7 @@ Partial Public Class Epson_Chi
             Else
                 pexito1 = True
             End If
-            ldat1 = Chr$(8) & Chr$(33)
+            ldat1 = Chr(8) & Chr(33)
             If pret = True Then pret = main.ComEPA.AddDataField(ldat1)
             If pret = True Then pret = main.ComEPA.SendCommand()
             DelayMax()
@@ -854,19 +854,19 @@ Partial Public Class Epson_Chi
             zeta1 = Format(Val(zeta1), "0000")
             zeta2 = Format(Val(zeta2), "0000")
             If cmdoRDEN = 0 Then ''x
-                ldat1 = Chr$(8) & Chr$(4)
+                ldat1 = Chr(8) & Chr(4)
                 If pret = True Then pret = main.ComEPA.AddDataField(ldat1)
-                ldat2 = Chr$(0) & Chr$(1)
+                ldat2 = Chr(0) & Chr(1)
                 If pret = True Then pret = main.ComEPA.AddDataField(ldat2)
             ElseIf cmdoRDEN = 1 Then ''xz
-                ldat1 = Chr$(8) & Chr$(4)
+                ldat1 = Chr(8) & Chr(4)
                 If pret = True Then pret = main.ComEPA.AddDataField(ldat1)
-                ldat2 = Chr$(0) & Chr$(1)
+                ldat2 = Chr(0) & Chr(1)
                 If pret = True Then pret = main.ComEPA.AddDataField(ldat2)
             ElseIf cmdoRDEN = 2 Then
-                ldat1 = Chr$(8) & Chr$(4)
+                ldat1 = Chr(8) & Chr(4)
                 If pret = True Then pret = main.ComEPA.AddDataField(ldat1)
-                ldat2 = Chr$(1) & Chr$(1)
+                ldat2 = Chr(1) & Chr(1)
                 If pret = True Then pret = main.ComEPA.AddDataField(ldat2)
             End If
             If pret = True Then pret = main.ComEPA.AddDataField(zeta1)
@@ -885,9 +885,9 @@ Partial Public Class Epson_Chi
             End If
 repline:
 
-            ldat1 = Chr$(8) & Chr$(32)
+            ldat1 = Chr(8) & Chr(32)
             If pret = True Then pret = main.ComEPA.AddDataField(ldat1)
-            ldat2 = Chr$(0) & Chr$(0)
+            ldat2 = Chr(0) & Chr(0)
             If pret = True Then pret = main.ComEPA.AddDataField(ldat2)
             If pret = True Then pret = main.ComEPA.SendCommand()
             DelayMax()
@@ -903,7 +903,7 @@ repline:
             Else
                 pexito1 = True
             End If
-            ldat1 = Chr$(8) & Chr$(33)
+            ldat1 = Chr(8) & Chr(33)
             If pret = True Then pret = main.ComEPA.AddDataField(ldat1)
             If pret = True Then pret = main.ComEPA.SendCommand()
             DelayMax()
@@ -925,9 +925,9 @@ repline:
     Private Function EPA_CANCELREPORTE_AUTO(ByVal enumer As String) As Boolean
         Dim pret As Boolean
         If enumer = 0 Then
-            main.ComEPA.AddDataField(Chr$(8) & Chr$(34))
+            main.ComEPA.AddDataField(Chr(8) & Chr(34))
         ElseIf enumer = 1 Then
-            main.ComEPA.AddDataField(Chr$(8) & Chr$(34))
+            main.ComEPA.AddDataField(Chr(8) & Chr(34))
         End If
         pret = main.ComEPA.SendCommand()
         DelayMax()
@@ -940,8 +940,8 @@ repline:
 
     End Function
     Friend Function EPA_GavetaRJ11() As Boolean
-        main.ComEPA.AddDataField(Chr$(7) & Chr$(7))
-        main.ComEPA.AddDataField(Chr$(0) & Chr$(0))
+        main.ComEPA.AddDataField(Chr(7) & Chr(7))
+        main.ComEPA.AddDataField(Chr(0) & Chr(0))
         Dim mprint As Boolean = main.ComEPA.SendCommand()
         DelayMax()
         If mprint = False Then
@@ -995,9 +995,9 @@ repline:
                     FI_CancelDoc(0)
                     Return Nothing
             End Select
-            ldat1 = Chr$(10) & Chr$(1)
+            ldat1 = Chr(10) & Chr(1)
             If elmisgt = True Then elmisgt = main.ComEPA.AddDataField(ldat1)
-            ldat2 = Chr$(0) & Chr$(0)
+            ldat2 = Chr(0) & Chr(0)
             If elmisgt = True Then elmisgt = main.ComEPA.AddDataField(ldat2)
             If elmisgt = True Then elmisgt = main.ComEPA.AddDataField("")
             If elmisgt = True Then elmisgt = main.ComEPA.AddDataField("")
@@ -1035,9 +1035,9 @@ repline:
                     preclis = Format((sprecio), "0.0000")
                     descrip = Format(CDbl(dgv(0, I).Value), "0.0000")
 
-                    ldat1 = Chr$(10) & Chr$(2)
+                    ldat1 = Chr(10) & Chr(2)
                     If elmisgt = True Then elmisgt = main.ComEPA.AddDataField(ldat1)
-                    ldat2 = Chr$(0) & Chr$(0)
+                    ldat2 = Chr(0) & Chr(0)
                     If elmisgt = True Then elmisgt = main.ComEPA.AddDataField(ldat2)
                     ' The description is cut into 40-character pieces. Characters 41-80 and 81-120
                     ' are sent first, and characters 1-40 in the later field.
@@ -1058,9 +1058,9 @@ repline:
                         Return Nothing
                     End If
                 Next
-                ldat1 = Chr$(10) & Chr$(3)
+                ldat1 = Chr(10) & Chr(3)
                 If elmisgt = True Then elmisgt = main.ComEPA.AddDataField(ldat1)
-                ldat2 = Chr$(0) & Chr$(0)
+                ldat2 = Chr(0) & Chr(0)
                 If elmisgt = True Then elmisgt = main.ComEPA.AddDataField(ldat2)
                 If elmisgt = True Then elmisgt = main.ComEPA.SendCommand()
                 DelayMax()
@@ -1073,9 +1073,9 @@ repline:
                 ' The discount command is sent only for a positive Tot_Desc. The amount is the
                 ' culture-formatted number with its commas removed.
                 If Tot_Desc > 0 Then
-                    ldat1 = Chr$(10) & Chr$(4)
+                    ldat1 = Chr(10) & Chr(4)
                     If elmisgt = True Then elmisgt = main.ComEPA.AddDataField(ldat1)
-                    ldat2 = Chr$(0) & Chr$(0)
+                    ldat2 = Chr(0) & Chr(0)
                     If elmisgt = True Then elmisgt = main.ComEPA.AddDataField(ldat2)
                     If elmisgt = True Then elmisgt = main.ComEPA.AddDataField("Descuento " & prdes & " % ")
                     If elmisgt = True Then elmisgt = main.ComEPA.AddDataField(Replace(Tot_Desc, ",", ""))
@@ -1090,9 +1090,9 @@ repline:
                 ' The service charge uses the same command as the discount, with a different
                 ' second field, and is sent only when positive.
                 If Tot_Recargo > 0 Then
-                    ldat1 = Chr$(10) & Chr$(4)
+                    ldat1 = Chr(10) & Chr(4)
                     If elmisgt = True Then elmisgt = main.ComEPA.AddDataField(ldat1)
-                    ldat2 = Chr$(0) & Chr$(1)
+                    ldat2 = Chr(0) & Chr(1)
                     If elmisgt = True Then elmisgt = main.ComEPA.AddDataField(ldat2)
                     If elmisgt = True Then elmisgt = main.ComEPA.AddDataField("SERVICIO (" & prRec & " % )")
                     If elmisgt = True Then elmisgt = main.ComEPA.AddDataField(Replace(Tot_Recargo, ",", ""))
@@ -1117,9 +1117,9 @@ repline:
                 ' MyPagos(0) is the payment code and MyPagos(1) the amount, in the order FI_Pagos
                 ' joins them.
                 MyPagos = Split(pierats, "|")
-                ldat1 = Chr$(10) & Chr$(5)
+                ldat1 = Chr(10) & Chr(5)
                 If elmisgt = True Then elmisgt = main.ComEPA.AddDataField(ldat1)
-                ldat2 = Chr$(0) & Chr$(0)
+                ldat2 = Chr(0) & Chr(0)
                 If elmisgt = True Then elmisgt = main.ComEPA.AddDataField(ldat2)
                 If elmisgt = True Then elmisgt = main.ComEPA.AddDataField(MyPagos(0))
                 If elmisgt = True Then elmisgt = main.ComEPA.AddDataField(MyPagos(1))
@@ -1130,18 +1130,18 @@ repline:
                     PFNerror = True
                     Return Nothing
                 End If
-                ldat1 = Chr$(10) & Chr$(10)
+                ldat1 = Chr(10) & Chr(10)
                 If elmisgt = True Then elmisgt = main.ComEPA.AddDataField(ldat1)
-                ldat2 = Chr$(0) & Chr$(0)
+                ldat2 = Chr(0) & Chr(0)
                 If elmisgt = True Then elmisgt = main.ComEPA.AddDataField(ldat2)
                 If elmisgt = True Then elmisgt = main.ComEPA.SendCommand()
                 DelayMax()
                 ' Field 1 is read here before the close and again after it. The invoice counts as
                 ' printed only when both reads give the same number.
                 dois4 = Val(main.ComEPA.GetExtraField(1))
-                ldat1 = Chr$(10) & Chr$(6)
+                ldat1 = Chr(10) & Chr(6)
                 If elmisgt = True Then elmisgt = main.ComEPA.AddDataField(ldat1)
-                ldat2 = Chr$(0) & Chr$(1)
+                ldat2 = Chr(0) & Chr(1)
                 If elmisgt = True Then elmisgt = main.ComEPA.AddDataField(ldat2)
                 If elmisgt = True Then elmisgt = main.ComEPA.AddDataField("")
                 If elmisgt = True Then elmisgt = main.ComEPA.AddDataField("")
@@ -1213,9 +1213,9 @@ repline:
                     FI_CancelDoc(1)
                     Return Nothing
             End Select
-            ldat1 = Chr$(13) & Chr$(1)
+            ldat1 = Chr(13) & Chr(1)
             If elmisgt = True Then elmisgt = main.ComEPA.AddDataField(ldat1)
-            ldat2 = Chr$(0) & Chr$(0)
+            ldat2 = Chr(0) & Chr(0)
             If elmisgt = True Then elmisgt = main.ComEPA.AddDataField(ldat2)
             If elmisgt = True Then elmisgt = main.ComEPA.AddDataField("")
             If elmisgt = True Then elmisgt = main.ComEPA.AddDataField("")
@@ -1234,9 +1234,9 @@ repline:
                 Return Nothing
             End If
             Try
-                ldat1 = Chr$(13) & Chr$(2)
+                ldat1 = Chr(13) & Chr(2)
                 If elmisgt = True Then elmisgt = main.ComEPA.AddDataField(ldat1)
-                ldat2 = Chr$(0) & Chr$(0)
+                ldat2 = Chr(0) & Chr(0)
                 If elmisgt = True Then elmisgt = main.ComEPA.AddDataField(ldat2)
                 If elmisgt = True Then elmisgt = main.ComEPA.AddDataField("2")
                 If elmisgt = True Then elmisgt = main.ComEPA.AddDataField(Left("Documento afectadto " & nota1 & " del " & nota2, 41))
@@ -1247,9 +1247,9 @@ repline:
                     Return Nothing
                 End If
 
-                ldat1 = Chr$(13) & Chr$(6)
+                ldat1 = Chr(13) & Chr(6)
                 If elmisgt = True Then elmisgt = main.ComEPA.AddDataField(ldat1)
-                ldat2 = Chr$(0) & Chr$(1)
+                ldat2 = Chr(0) & Chr(1)
                 If elmisgt = True Then elmisgt = main.ComEPA.AddDataField(ldat2)
                 If elmisgt = True Then elmisgt = main.ComEPA.SendCommand()
                 DelayMax()
@@ -1293,9 +1293,9 @@ repline:
                 Dim ldat2 As String
                 Dim mystafis As String
                 Dim dia As Integer
-                ldat1 = Chr$(14) & Chr$(1)
+                ldat1 = Chr(14) & Chr(1)
                 If ky1 = True Then ky1 = main.ComEPA.AddDataField(ldat1)
-                ldat2 = Chr$(0) & Chr$(0)
+                ldat2 = Chr(0) & Chr(0)
                 If ky1 = True Then ky1 = main.ComEPA.AddDataField(ldat2)
                 If ky1 = True Then ky1 = main.ComEPA.SendCommand()
                 DelayMax()
@@ -1336,9 +1336,9 @@ repline:
                 ' returns False.
                 If Not FI_ItemDNF(0, IDpais.ToString & " " & StrDup(40 - IDpais.Length - 3, "_")) = True Then dia += 1
                 If Not FI_ItemDNF(0, "  ") = True Then dia += 1
-                ldat1 = Chr$(14) & Chr$(6)
+                ldat1 = Chr(14) & Chr(6)
                 If ky1 = True Then ky1 = main.ComEPA.AddDataField(ldat1)
-                ldat2 = Chr$(0) & Chr$(1)
+                ldat2 = Chr(0) & Chr(1)
                 If ky1 = True Then ky1 = main.ComEPA.AddDataField(ldat2)
                 If ky1 = True Then ky1 = main.ComEPA.AddDataField("")
                 If ky1 = True Then ky1 = main.ComEPA.AddDataField("")
@@ -1380,9 +1380,9 @@ repline:
                 Dim I As Integer
                 Dim ldat1 As String
                 Dim ldat2 As String
-                ldat1 = Chr$(14) & Chr$(1)
+                ldat1 = Chr(14) & Chr(1)
                 If ky1 = True Then ky1 = main.ComEPA.AddDataField(ldat1)
-                ldat2 = Chr$(0) & Chr$(0)
+                ldat2 = Chr(0) & Chr(0)
                 If ky1 = True Then ky1 = main.ComEPA.AddDataField(ldat2)
                 If ky1 = True Then ky1 = main.ComEPA.SendCommand()
                 DelayMax()
@@ -1448,9 +1448,9 @@ repline:
 
                 If ky1 = True Then ky1 = FI_ItemDNF(0, "  ")
                 If Not FI_ItemDNF(0, "  ") = True Then I += 1
-                ldat1 = Chr$(14) & Chr$(6)
+                ldat1 = Chr(14) & Chr(6)
                 If ky1 = True Then ky1 = main.ComEPA.AddDataField(ldat1)
-                ldat2 = Chr$(0) & Chr$(1)
+                ldat2 = Chr(0) & Chr(1)
                 If ky1 = True Then ky1 = main.ComEPA.AddDataField(ldat2)
                 If ky1 = True Then ky1 = main.ComEPA.AddDataField("")
                 If ky1 = True Then ky1 = main.ComEPA.AddDataField("")
@@ -1488,9 +1488,9 @@ repline:
                 Dim mystafis As String
                 Dim ldat1 As String
                 Dim ldat2 As String
-                ldat1 = Chr$(14) & Chr$(1)
+                ldat1 = Chr(14) & Chr(1)
                 If ky1 = True Then ky1 = main.ComEPA.AddDataField(ldat1)
-                ldat2 = Chr$(0) & Chr$(0)
+                ldat2 = Chr(0) & Chr(0)
                 If ky1 = True Then ky1 = main.ComEPA.AddDataField(ldat2)
                 If ky1 = True Then ky1 = main.ComEPA.SendCommand()
                 DelayMax()
@@ -1508,9 +1508,9 @@ repline:
                 If ky1 = True Then ky1 = FI_ItemDNF(0, Left("Total Propina " & Mone.ToString & " " & Totalpropina, isizes))
                 If ky1 = True Then ky1 = FI_ItemDNF(0, Left("Por documento # " & ndoc, isizes))
                 If ky1 = True Then ky1 = FI_ItemDNF(0, "  ")
-                ldat1 = Chr$(14) & Chr$(6)
+                ldat1 = Chr(14) & Chr(6)
                 If ky1 = True Then ky1 = main.ComEPA.AddDataField(ldat1)
-                ldat2 = Chr$(0) & Chr$(1)
+                ldat2 = Chr(0) & Chr(1)
                 If ky1 = True Then ky1 = main.ComEPA.AddDataField(ldat2)
                 If ky1 = True Then ky1 = main.ComEPA.AddDataField("")
                 If ky1 = True Then ky1 = main.ComEPA.AddDataField("")
@@ -1553,9 +1553,9 @@ repline:
                 Dim ccorreo As Integer
                 Dim ingpar As Double
                 Dim ingpar2 As Double
-                ldat1 = Chr$(14) & Chr$(1)
+                ldat1 = Chr(14) & Chr(1)
                 If ky2 = True Then ky2 = main.ComEPA.AddDataField(ldat1)
-                ldat2 = Chr$(0) & Chr$(0)
+                ldat2 = Chr(0) & Chr(0)
                 If ky2 = True Then ky2 = main.ComEPA.AddDataField(ldat2)
                 If ky2 = True Then ky2 = main.ComEPA.SendCommand()
                 DelayMax()
@@ -1598,9 +1598,9 @@ repline:
 
 
                 If Not FI_ItemDNF(0, "********************************************************") = True Then ccorreo += 1
-                ldat1 = Chr$(14) & Chr$(6)
+                ldat1 = Chr(14) & Chr(6)
                 If ky2 = True Then ky2 = main.ComEPA.AddDataField(ldat1)
-                ldat2 = Chr$(0) & Chr$(1)
+                ldat2 = Chr(0) & Chr(1)
                 If ky2 = True Then ky2 = main.ComEPA.AddDataField(ldat2)
                 If ky2 = True Then ky2 = main.ComEPA.AddDataField("")
                 If ky2 = True Then ky2 = main.ComEPA.AddDataField("")
@@ -1638,9 +1638,9 @@ repline:
                 Dim ldat2 As String
                 Dim ccorreo As Integer
                 Dim mystafis As String
-                ldat1 = Chr$(14) & Chr$(1)
+                ldat1 = Chr(14) & Chr(1)
                 If ky2 = True Then ky2 = main.ComEPA.AddDataField(ldat1)
-                ldat2 = Chr$(0) & Chr$(0)
+                ldat2 = Chr(0) & Chr(0)
                 If ky2 = True Then ky2 = main.ComEPA.AddDataField(ldat2)
                 If ky2 = True Then ky2 = main.ComEPA.SendCommand()
                 DelayMax()
@@ -1660,9 +1660,9 @@ repline:
                 If Not FI_ItemDNF(4, "Descrip...                                 Precio " & Mone.ToString) = True Then ccorreo += 1
                 If Not FI_ItemDNF(0, "********************************************************") = True Then ccorreo += 1
                 If Not FI_ItemDNF(2, "Tot            " & Right(StrDup(13, " ") & n1, 13)) = True Then ccorreo += 1
-                ldat1 = Chr$(14) & Chr$(6)
+                ldat1 = Chr(14) & Chr(6)
                 If ky2 = True Then ky2 = main.ComEPA.AddDataField(ldat1)
-                ldat2 = Chr$(0) & Chr$(1)
+                ldat2 = Chr(0) & Chr(1)
                 If ky2 = True Then ky2 = main.ComEPA.AddDataField(ldat2)
                 If ky2 = True Then ky2 = main.ComEPA.AddDataField("")
                 If ky2 = True Then ky2 = main.ComEPA.AddDataField("")
@@ -1702,9 +1702,9 @@ repline:
                 Dim ldat2 As String
                 Dim ccorreo As Integer
                 Dim mystafis As String
-                ldat1 = Chr$(14) & Chr$(1)
+                ldat1 = Chr(14) & Chr(1)
                 If ky2 = True Then ky2 = main.ComEPA.AddDataField(ldat1)
-                ldat2 = Chr$(0) & Chr$(0)
+                ldat2 = Chr(0) & Chr(0)
                 If ky2 = True Then ky2 = main.ComEPA.AddDataField(ldat2)
                 If ky2 = True Then ky2 = main.ComEPA.SendCommand()
                 DelayMax()
@@ -1732,9 +1732,9 @@ repline:
                 If Not FI_ItemDNF(2, "Tot            " & Right(StrDup(13, " ") & info.lbltotalventa.Text, 13)) = True Then ccorreo += 1
                 If Not FI_ItemDNF(2, "Tot en Caja    " & Right(StrDup(13, " ") & info.txtcaja.Text, 13)) = True Then ccorreo += 1
 
-                ldat1 = Chr$(14) & Chr$(6)
+                ldat1 = Chr(14) & Chr(6)
                 If ky2 = True Then ky2 = main.ComEPA.AddDataField(ldat1)
-                ldat2 = Chr$(0) & Chr$(1)
+                ldat2 = Chr(0) & Chr(1)
                 If ky2 = True Then ky2 = main.ComEPA.AddDataField(ldat2)
                 If ky2 = True Then ky2 = main.ComEPA.AddDataField("")
                 If ky2 = True Then ky2 = main.ComEPA.AddDataField("")
@@ -1786,9 +1786,9 @@ repline:
             Dim ldat1 As String
             Dim ldat2 As String
 
-            ldat1 = Chr$(14) & Chr$(1)
+            ldat1 = Chr(14) & Chr(1)
             If ky1 = True Then ky1 = main.ComEPA.AddDataField(ldat1)
-            ldat2 = Chr$(0) & Chr$(0)
+            ldat2 = Chr(0) & Chr(0)
             If ky1 = True Then ky1 = main.ComEPA.AddDataField(ldat2)
             If ky1 = True Then ky1 = main.ComEPA.SendCommand()
             DelayMax()
@@ -1967,9 +1967,9 @@ repline:
                     Else
                         FI_ItemDNF(0, det_Pago)
                     End If
-                    ldat1 = Chr$(14) & Chr$(6)
+                    ldat1 = Chr(14) & Chr(6)
                     If ky1 = True Then ky1 = main.ComEPA.AddDataField(ldat1)
-                    ldat2 = Chr$(0) & Chr$(1)
+                    ldat2 = Chr(0) & Chr(1)
                     If ky1 = True Then ky1 = main.ComEPA.AddDataField(ldat2)
                     If ky1 = True Then ky1 = main.ComEPA.AddDataField("")
                     If ky1 = True Then ky1 = main.ComEPA.AddDataField("")

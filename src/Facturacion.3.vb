@@ -10,7 +10,7 @@ Imports System.Net.Mail
 
 Partial Public Class Facturacion
 
-    Dim eTipoDoc As Short = 1 '01 factura, 06 nota de credito 05 nota de debito 00 Presupuesto
+    'Dim eTipoDoc As Short = 1 '01 factura, 06 nota de credito 05 nota de debito 00 Presupuesto
 
     ''' <summary>
     ''' Returns True once the document is printed or saved. When nrft is 0 a new number is taken

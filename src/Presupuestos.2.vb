@@ -119,9 +119,9 @@ Partial Public Class Presupuestos
                 End If
 
                 If Val(lblubica.Text) = 1 Then
-                    pxexist.Text = Reemplazardecimales(Math.Round(myData.Rows(0).Item("pdeposito1").ToString, 3)) 'BUSCAR EN EL SERVIDOR EL DEPOSITO 1
+                    pxexist.Text = Reemplazardecimales(Math.Round(0.0 + myData.Rows(0).Item("pdeposito1").ToString, 3)) 'BUSCAR EN EL SERVIDOR EL DEPOSITO 1
                 Else
-                    pxexist.Text = Reemplazardecimales(Math.Round(myData.Rows(0).Item("pexiste").ToString, 3)) 'EN pUNT DE VENTAs
+                    pxexist.Text = Reemplazardecimales(Math.Round(0.0 + myData.Rows(0).Item("pexiste").ToString, 3)) 'EN pUNT DE VENTAs
                 End If
 
                 lblelcosto.Text = Reemplazardecimales(myData.Rows(0).Item("pcosto").ToString)

@@ -136,7 +136,7 @@ Partial Public Class Presupuestos
         ' Shows the total in the quote's own currency when it differs from the default one.
         If lblmoneda.Text <> Mone.ToString() Then
             lblhidemone.Visible = True
-            lblhidemone.Text = lblmoneda.Text & " " & Math.Round(lbltotalventa.Text, decTot)
+            lblhidemone.Text = lblmoneda.Text & " " & Math.Round(0.0 + lbltotalventa.Text, decTot)
         Else
             lblhidemone.Visible = False
         End If
@@ -249,7 +249,7 @@ Partial Public Class Presupuestos
         Dim sbrutu As Double = 0, vtot As Double = 0
         Dim ivaResul As Double = 0
         Dim VetaR As Double = 0
-        ivaResul = Math.Round(txtprecio.Text, decRen)
+        ivaResul = Math.Round(0.0 + txtprecio.Text, decRen)
         ' With yesIva the typed price includes tax, so it is divided by one plus the rate,
         ' built the same way. At 16, "1.16.00" reads as 1.16 and a price of 116 becomes 100.
         ' The stored unit price is therefore net.

@@ -70,7 +70,7 @@ Partial Public Class Presupuestos
     Private Sub LinkLabel1_MouseHover(sender As Object, e As System.EventArgs) Handles LinkLabel1.MouseHover
         Dim str As New StringBuilder
         If Val(lbltotalarticulos.Text) > 0 Then
-            str.Append("Total Articulos en documento " & Math.Round(lbltotalarticulos.Text, decTot) & vbCrLf)
+            str.Append("Total Articulos en documento " & Math.Round(0.0 + lbltotalarticulos.Text, decTot) & vbCrLf)
         End If
         If Val(lbltotalarticulos.Text) > 0 Then
             str.Append("Total Renglones " & lblrenglon.Text & vbCrLf)
@@ -79,35 +79,35 @@ Partial Public Class Presupuestos
 
         ' LBLSUBtotal and every base or tax label shown below must hold numeric text, since it is
         ' converted to a number for rounding.
-        str.Append("Sub Total " & Mone.ToString & " " & Math.Round(LBLSUBtotal.Text, decTot) & vbCrLf)
+        str.Append("Sub Total " & Mone.ToString & " " & Math.Round(0.0 + LBLSUBtotal.Text, decTot) & vbCrLf)
 
         If Val(lblb1.Text) > 0 Then
             ' Format with "00" pads the rate to two digits, so 8 becomes "08" and 16 stays "16".
-            str.Append("Base imp. a " & Format(Iva1, "00") & " % " & Mone.ToString & " " & Math.Round(lblb1.Text, decTot) & vbCrLf)
+            str.Append("Base imp. a " & Format(Iva1, "00") & " % " & Mone.ToString & " " & Math.Round(0.0 + lblb1.Text, decTot) & vbCrLf)
         End If
         ' A rate's tax line appears only when that rate's base is positive, so base and tax always
         ' show together.
         If Val(lblb1.Text) > 0 Then
-            str.Append(IVApais.ToString & "  " & Format(Iva1, "00") & " % " & Mone.ToString & " " & Math.Round(lbli1.Text, decTot) & vbCrLf)
+            str.Append(IVApais.ToString & "  " & Format(Iva1, "00") & " % " & Mone.ToString & " " & Math.Round(0.0 + lbli1.Text, decTot) & vbCrLf)
         End If
 
         If Val(lblb2.Text) > 0 Then
-            str.Append("Base imp. a " & Format(Iva2, "00") & " % " & Mone.ToString & " " & Math.Round(lblb2.Text, decTot) & vbCrLf)
+            str.Append("Base imp. a " & Format(Iva2, "00") & " % " & Mone.ToString & " " & Math.Round(0.0 + lblb2.Text, decTot) & vbCrLf)
         End If
         If Val(lblb2.Text) > 0 Then
-            str.Append(IVApais.ToString & "  " & Format(Iva2, "00") & " % " & Mone.ToString & " " & Math.Round(lbli2.Text, decTot) & vbCrLf)
+            str.Append(IVApais.ToString & "  " & Format(Iva2, "00") & " % " & Mone.ToString & " " & Math.Round(0.0 + lbli2.Text, decTot) & vbCrLf)
         End If
 
         If Val(lblb3.Text) > 0 Then
-            str.Append("Base imp. a " & Format(Iva3, "00") & " % " & Mone.ToString & " " & Math.Round(lblb3.Text, decTot) & vbCrLf)
+            str.Append("Base imp. a " & Format(Iva3, "00") & " % " & Mone.ToString & " " & Math.Round(0.0 + lblb3.Text, decTot) & vbCrLf)
         End If
         If Val(lblb3.Text) > 0 Then
-            str.Append(IVApais.ToString & "  " & Format(Iva3, "00") & " % " & Mone.ToString & " " & Math.Round(lbli3.Text, decTot) & vbCrLf)
+            str.Append(IVApais.ToString & "  " & Format(Iva3, "00") & " % " & Mone.ToString & " " & Math.Round(0.0 + lbli3.Text, decTot) & vbCrLf)
         End If
 
 
         If Val(lblb4.Text) > 0 Then
-            str.Append("Exento      " & Mone.ToString & " " & Math.Round(lblb4.Text, decTot) & vbCrLf)
+            str.Append("Exento      " & Mone.ToString & " " & Math.Round(0.0 + lblb4.Text, decTot) & vbCrLf)
         End If
 
         ' The main-currency total is shown as the label already holds it, without further

@@ -65,7 +65,7 @@ Partial Public Class Produce
             End If
             totAc = Math.Round(costoAc + ot1 + ot2, decTot)
             'Aqui guardamos el historial y movimiento del producto terminado
-            If CrearVarios("UPDATE productos SET " & Busqueda & "+" & Replace(CDbl(lblproduceqtyfinal.Text), ",", ".") & ",pentradasx=pentradasx+" & Replace(CDbl(lblproduceqtyfinal.Text), ",", ".") & ",ptotalentradas=ptotalentradas+" & Replace(Math.Round(lblcostosactuales.Text, decTot), ",", ".") & ",pinproduce=pinproduce+" & Replace(Math.Round(lblproduceqtyfinal.Text, decTot), ",", ".") & ",ptotinproduce=ptotinproduce+" & Replace(Math.Round(lblcostosactuales.Text, decTot), ",", ".") & ",pcostoreal=" & Replace(costoAc, ",", ".") & _
+            If CrearVarios("UPDATE productos SET " & Busqueda & "+" & Replace(CDbl(lblproduceqtyfinal.Text), ",", ".") & ",pentradasx=pentradasx+" & Replace(CDbl(lblproduceqtyfinal.Text), ",", ".") & ",ptotalentradas=ptotalentradas+" & Replace(Math.Round(0.0 + lblcostosactuales.Text, decTot), ",", ".") & ",pinproduce=pinproduce+" & Replace(Math.Round(0.0 + lblproduceqtyfinal.Text, decTot), ",", ".") & ",ptotinproduce=ptotinproduce+" & Replace(Math.Round(0.0 + lblcostosactuales.Text, decTot), ",", ".") & ",pcostoreal=" & Replace(costoAc, ",", ".") & _
                             ",pcosto=" & Replace(totAc, ",", ".") & " WHERE pcode='" & Replace(Replace(lblcodprodfinal.Text, "\", "\\"), "'", "''") & "';") Then
                 'Actualizo los tags
                 If Not IsNumeric(lblmedidas.Tag) Then lblmedidas.Tag = 0
@@ -76,9 +76,9 @@ Partial Public Class Produce
                 If CrearVarios("Update produce_list set plfinalqty=" & Replace(CDbl(lblproduceqtyfinal.Text), ",", ".") & ",plstatus=4,pldatefin='" & main.lblfecaja.Text & "',plcostoinicia=" & Replace(CDbl(lblcostosactuales.Text), ",", ".") & ",pltotqtyused=" & Replace(CDbl(lblmedidas.Tag), ",", ".") & " where plid=" & Val(lblidproduce.Text) & ";") Then
                     'Guardamos el historial de compra
                     Hist_comprasSave(main.lblfecaja.Text, "", "Ingreso por Producción Nro. " & lblidproduce.Text & " Lote # " & txtlote.Text,
-                                     CDbl(lblproduceqtyfinal.Text), Math.Round(lblcostosactuales.Text, decTot), 0, 0, lblcodprodfinal.Text)
+                                     CDbl(lblproduceqtyfinal.Text), Math.Round(0.0 + lblcostosactuales.Text, decTot), 0, 0, lblcodprodfinal.Text)
                     Modifica_inventarioTodos(main.lblfecaja.Text, 0,
-                                             lblcodprodfinal.Text, lbldescribefinal.Text, CDbl(lblproduceqtyfinal.Text), 0, Math.Round(lblcostosactuales.Text, decTot),
+                                             lblcodprodfinal.Text, lbldescribefinal.Text, CDbl(lblproduceqtyfinal.Text), 0, Math.Round(0.0 + lblcostosactuales.Text, decTot),
                                              main.lblfecaja.Text, main.lblhora.Text, "Ingreso por Producción Nro. " & lblidproduce.Text & " Lote # " & txtlote.Text, UserOnline, YoSoy, False)
 
 

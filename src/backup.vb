@@ -212,7 +212,7 @@ Public Class backup
             ' quotes or apostrophes, plus day, month and year without zero padding. A second copy
             ' on the same day reuses this folder and overwrites its files.
             bkpData.Append(tx2.Text & "Respaldo (" & Mid(("Sistemas DordaBex - Restaurant ").ToUpper, 17, 5) & ".." & ") " & Replace(Replace(Microsoft.VisualBasic.Left(NombreEmpresa.ToString, 15), Chr(34), ""), "'", "") & " " & _
-                Day(Today) & "-" & Month(Today) & "-" & Year(Today))
+                Today.Day & "-" & Month(Today) & "-" & Year(Today))
             If Not My.Computer.FileSystem.DirectoryExists(bkpData.ToString) Then
                 My.Computer.FileSystem.CreateDirectory(bkpData.ToString)
             End If

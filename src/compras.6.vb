@@ -301,7 +301,7 @@ Partial Public Class compras
         End If
         '@calculo de monedas====
         If cmbmoneda.Text = Mone.ToString Then
-            comf1 = Math.Round(txtcosto.Text, decRen)
+            comf1 = Math.Round(0.0 + txtcosto.Text, decRen)
         ElseIf cmbmoneda.Text = Mone1.ToString Then
             Dim ffm As Double = 1 * vmone1
             comf1 = Math.Round((txtcosto.Text * ffm), decRen)

@@ -52,12 +52,12 @@ Partial Public Class invent
 
             ' The text goes through implicit conversion to Double and is rounded to 3 decimals, so
             ' 12.34567 shows as 12.346. An empty or non-numeric column value throws here.
-            txtexistencia.Text = Reemplazardecimales(Math.Round(myData.Rows(0)("pexiste").ToString, 3))
-            txtdeposito1.Text = Reemplazardecimales(Math.Round(myData.Rows(0)("pdeposito1").ToString, 3))
-            txtdeposito2.Text = Reemplazardecimales(Math.Round(myData.Rows(0)("pdeposito2").ToString, 3))
-            txtdeposito3.Text = Reemplazardecimales(Math.Round(myData.Rows(0)("pdeposito3").ToString, 3))
-            txtcomprometido.Text = Reemplazardecimales(Math.Round(myData.Rows(0)("pcomprometido").ToString, 3))
-            txtproduce.Text = Reemplazardecimales(Math.Round(myData.Rows(0)("pproduce").ToString, 3))
+            txtexistencia.Text = Reemplazardecimales(Math.Round(0.0 + myData.Rows(0)("pexiste").ToString, 3))
+            txtdeposito1.Text = Reemplazardecimales(Math.Round(0.0 + myData.Rows(0)("pdeposito1").ToString, 3))
+            txtdeposito2.Text = Reemplazardecimales(Math.Round(0.0 + myData.Rows(0)("pdeposito2").ToString, 3))
+            txtdeposito3.Text = Reemplazardecimales(Math.Round(0.0 + myData.Rows(0)("pdeposito3").ToString, 3))
+            txtcomprometido.Text = Reemplazardecimales(Math.Round(0.0 + myData.Rows(0)("pcomprometido").ToString, 3))
+            txtproduce.Text = Reemplazardecimales(Math.Round(0.0 + myData.Rows(0)("pproduce").ToString, 3))
             txtagotado.Text = Reemplazardecimales(myData.Rows(0)("pagotado").ToString)
 
             ' CDbl requires the converted text to parse as a number before My_Formati formats it
@@ -65,25 +65,25 @@ Partial Public Class invent
             lblcostocopy.Text = My_Formati(CDbl(Reemplazardecimales(myData.Rows(0)("pcostoxuniini").ToString)), decTot, 1)
             lblcostoponderado.Text = My_Formati(CDbl(Reemplazardecimales(myData.Rows(0)("pcostosalen").ToString)), decTot, 1)
 
-            lblinventinicial.Text = Reemplazardecimales(Math.Round(myData.Rows(0)("pinventarioinicial").ToString, 3))
+            lblinventinicial.Text = Reemplazardecimales(Math.Round(0.0 + myData.Rows(0)("pinventarioinicial").ToString, 3))
             lblcostoinicial.Text = My_Formati(CDbl(Reemplazardecimales(myData.Rows(0)("pcostoinventi").ToString)), decTot, 1)
 
-            lblentradas.Text = Reemplazardecimales(Math.Round(myData.Rows(0)("pentradasx").ToString, 3))
+            lblentradas.Text = Reemplazardecimales(Math.Round(0.0 + myData.Rows(0)("pentradasx").ToString, 3))
             lblcostoentradas.Text = My_Formati(CDbl(Reemplazardecimales(CDbl(myData.Rows(0)("ptotalentradas").ToString))), decTot, 1)
 
-            lblsalidas.Text = Reemplazardecimales(Math.Round(myData.Rows(0)("psalidasx").ToString, 3))
+            lblsalidas.Text = Reemplazardecimales(Math.Round(0.0 + myData.Rows(0)("psalidasx").ToString, 3))
             lblcostosalidas.Text = My_Formati(CDbl(Reemplazardecimales(CDbl(myData.Rows(0)("ptotalsalidas").ToString))), decTot, 1)
 
-            lblajustado.Text = Reemplazardecimales(Math.Round(myData.Rows(0)("pajustadox").ToString, 3))
+            lblajustado.Text = Reemplazardecimales(Math.Round(0.0 + myData.Rows(0)("pajustadox").ToString, 3))
             lblcostoajustado.Text = My_Formati(CDbl(Reemplazardecimales(CDbl(myData.Rows(0)("ptotalajustado").ToString))), decTot, 1)
 
-            lblcantproduce.Text = Reemplazardecimales(Math.Round(myData.Rows(0)("pproducido").ToString, 3))
+            lblcantproduce.Text = Reemplazardecimales(Math.Round(0.0 + myData.Rows(0)("pproducido").ToString, 3))
             lblcostoproduce.Text = My_Formati(CDbl(Reemplazardecimales(CDbl(myData.Rows(0)("ptotalproducido").ToString))), decTot, 1)
 
-            lblcantingproduce.Text = Reemplazardecimales(Math.Round(myData.Rows(0)("pinproduce").ToString, 3))
+            lblcantingproduce.Text = Reemplazardecimales(Math.Round(0.0 + myData.Rows(0)("pinproduce").ToString, 3))
             lblcostoingproduce.Text = My_Formati(CDbl(Reemplazardecimales(CDbl(myData.Rows(0)("ptotinproduce").ToString))), decTot, 1)
 
-            lbltrasladose.Text = Reemplazardecimales(Math.Round(myData.Rows(0)("ptrasladoenviado").ToString, 3))
+            lbltrasladose.Text = Reemplazardecimales(Math.Round(0.0 + myData.Rows(0)("ptrasladoenviado").ToString, 3))
             ' The received transfer, like the daily amounts below, is shown without rounding to 3
             ' decimals.
             lbltrasladosR.Text = Reemplazardecimales(myData.Rows(0)("ptrasladorecibido").ToString)

@@ -177,7 +177,7 @@ Public Class listasimple
             If enviarcorreo.txtrecip.Text = "" Then
                 enviarcorreo.txtrecip.Text = db1.Item(0, slrow1).Value
             Else
-                If Right(Trim(enviarcorreo.txtrecip.Text), 1) = "," Or Right(Trim(enviarcorreo.txtrecip.Text), 1) = ";" Then
+                If Strings.Right(Trim(enviarcorreo.txtrecip.Text), 1) = "," Or Strings.Right(Trim(enviarcorreo.txtrecip.Text), 1) = ";" Then
                     enviarcorreo.txtrecip.Text += db1.Item(0, slrow1).Value
                 Else
                     enviarcorreo.txtrecip.Text += ";" & db1.Item(0, slrow1).Value

@@ -87,7 +87,7 @@ Partial Public Class main
         End If
         ' Only a path ending exactly in "\MySQL\" gets a server bin folder appended. A path
         ' already pointing deeper is left as it is.
-        If Right(RserverDBmysql, 7) = "\MySQL\" Then
+        If Strings.Right(RserverDBmysql, 7) = "\MySQL\" Then
             If My.Computer.FileSystem.FileExists(RserverDBmysql + "MySql Server 5.0\bin\mysqldump.exe") Then
                 RserverDBmysql += "MySql Server 5.0\bin\"
             Else
@@ -99,7 +99,7 @@ Partial Public Class main
         tmrtime.Enabled = True
         ' Pfiscal turns True only here, and only when ImpFact starts with "Impresora Fiscal". The
         ' exit code uses it to decide whether ports must be closed.
-        If Left(ImpFact.ToString(), 16) = "Impresora Fiscal" Then Dim xX As New fiscales : xX.Set_IniciaPF(ImpFact.ToString()) : Pfiscal = True
+        If Strings.Left(ImpFact.ToString(), 16) = "Impresora Fiscal" Then Dim xX As New fiscales : xX.Set_IniciaPF(ImpFact.ToString()) : Pfiscal = True
         If SucurRed = True Then SucursalesToolStripMenuItem.Visible = True Else SucursalesToolStripMenuItem.Visible = False
         mnuivarec.Text = "Retenciones de " + IVApais.ToString() + " recibidas por ventas"
         ' This is an exact, accent-sensitive match. For any other country the retention menus keep
@@ -135,7 +135,7 @@ Partial Public Class main
     Friend Sub INVOCALISTA()
         TMRENVOCA.Tag = 150
         ' Names longer than 80 characters are cut to 80, and shorter ones pass unchanged.
-        lblconfiguration.Text = "Empresa Actual: " + Left(fantasia.ToString(), 80)
+        lblconfiguration.Text = "Empresa Actual: " + Strings.Left(fantasia.ToString(), 80)
         TMRENVOCA.Interval = 100
         TMRENVOCA.Enabled = True
     End Sub

@@ -77,10 +77,10 @@ Partial Module modMaster
                     ' rounded again. The rate goes through a two-decimal string, so it is cut to
                     ' two decimals first. Example: total 250.456, decTot 2, rate 16: 250.46 *
                     ' 16.00 / 100 = 40.0736, written as 40.07.
-                    devol = Math.Round(Math.Round(Reemplazardecimales(myData.Rows.Item(i).Item("stotalhoy").ToString), decTot) * Format(ivavenden, "00.00") / 100, decTot)
+                    devol = Math.Round(Math.Round(0.0 + Reemplazardecimales(myData.Rows.Item(i).Item("stotalhoy").ToString), decTot) * Format(ivavenden, "00.00") / 100, decTot)
                     ' Quantities are rounded to 3 decimals and money to decTot. The cost column is
                     ' quantity times unit cost, rounded after the product.
-                    DisplayOut.Append(Math.Round(Reemplazardecimales(myData.Rows.Item(i).Item("shoy").ToString), 3) & Chr(9) & Math.Round(Reemplazardecimales(myData.Rows.Item(i).Item("stotalhoy").ToString), decTot) & Chr(9) & Math.Round(Reemplazardecimales(myData.Rows.Item(i).Item("shoy").ToString) * Reemplazardecimales(myData.Rows.Item(i).Item("scosto").ToString), decTot) & Chr(9) & 0 & Chr(9) & 0 & Chr(9) & Chr(9) & Chr(9) & Chr(9) & Chr(9) & Chr(9) & Math.Round(devol, decTot))
+                    DisplayOut.Append(Math.Round(0.0 + Reemplazardecimales(myData.Rows.Item(i).Item("shoy").ToString), 3) & Chr(9) & Math.Round(0.0 + Reemplazardecimales(myData.Rows.Item(i).Item("stotalhoy").ToString), decTot) & Chr(9) & Math.Round(Reemplazardecimales(myData.Rows.Item(i).Item("shoy").ToString) * Reemplazardecimales(myData.Rows.Item(i).Item("scosto").ToString), decTot) & Chr(9) & 0 & Chr(9) & 0 & Chr(9) & Chr(9) & Chr(9) & Chr(9) & Chr(9) & Chr(9) & Math.Round(devol, decTot))
                     PrintLine(1, DisplayOut.ToString)
                 Next
                 CN_Close(CoN)
@@ -145,13 +145,13 @@ Partial Module modMaster
 
                     End If
                     ' Same rule as the services report, applied to the returned total petotalhoy.
-                    devol = Math.Round(Math.Round(Reemplazardecimales(myData.Rows.Item(i).Item("petotalhoy").ToString), decTot) * Format(ivavenden, "00.00") / 100, decTot)
+                    devol = Math.Round(Math.Round(0.0 + Reemplazardecimales(myData.Rows.Item(i).Item("petotalhoy").ToString), decTot) * Format(ivavenden, "00.00") / 100, decTot)
                     ' The unit cost is read once and multiplied by the returned quantity pehoy for
                     ' the cost column.
                     costo = Reemplazardecimales(myData.Rows.Item(i).Item("pcosto").ToString)
                     ' The stock column adds pexiste and the three deposits only. pcomprometido and
                     ' pproduce are left out, unlike the sum in IniciarInventario.
-                    DisplayOut.Append(Math.Round(Reemplazardecimales(myData.Rows.Item(i).Item("pehoy").ToString), 3) & Chr(9) & Math.Round(Reemplazardecimales(myData.Rows.Item(i).Item("petotalhoy").ToString), decTot) & Chr(9) & Math.Round(Reemplazardecimales(myData.Rows.Item(i).Item("pehoy").ToString) * costo, decTot) & Chr(9) & myData.Rows.Item(i).Item("pden").ToString & Chr(9) & Math.Round(Reemplazardecimales(myData.Rows.Item(i).Item("pexiste").ToString) + Reemplazardecimales(myData.Rows.Item(i).Item("pdeposito1").ToString) + Reemplazardecimales(myData.Rows.Item(i).Item("pdeposito2").ToString) + Reemplazardecimales(myData.Rows.Item(i).Item("pdeposito3").ToString), 3) & Chr(9) & Math.Round(devol, decTot))
+                    DisplayOut.Append(Math.Round(0.0 + Reemplazardecimales(myData.Rows.Item(i).Item("pehoy").ToString), 3) & Chr(9) & Math.Round(0.0 + Reemplazardecimales(myData.Rows.Item(i).Item("petotalhoy").ToString), decTot) & Chr(9) & Math.Round(Reemplazardecimales(myData.Rows.Item(i).Item("pehoy").ToString) * costo, decTot) & Chr(9) & myData.Rows.Item(i).Item("pden").ToString & Chr(9) & Math.Round(0.0 + Reemplazardecimales(myData.Rows.Item(i).Item("pexiste").ToString) + Reemplazardecimales(myData.Rows.Item(i).Item("pdeposito1").ToString) + Reemplazardecimales(myData.Rows.Item(i).Item("pdeposito2").ToString) + Reemplazardecimales(myData.Rows.Item(i).Item("pdeposito3").ToString), 3) & Chr(9) & Math.Round(devol, decTot))
                     PrintLine(1, DisplayOut.ToString)
                 Next
                 CN_Close(CoN)
@@ -212,8 +212,8 @@ Partial Module modMaster
                         End If
 
                     End If
-                    devol = Math.Round(Math.Round(Reemplazardecimales(myData.Rows.Item(i).Item("setotalhoy").ToString), decTot) * Format(ivavenden, "00.00") / 100, decTot)
-                    DisplayOut.Append(Math.Round(Reemplazardecimales(myData.Rows.Item(i).Item("sehoy").ToString), 3) & Chr(9) & Math.Round(Reemplazardecimales(myData.Rows.Item(i).Item("setotalhoy").ToString), decTot) & Chr(9) & Math.Round(Reemplazardecimales(myData.Rows.Item(i).Item("sehoy").ToString) * Reemplazardecimales(myData.Rows.Item(i).Item("scosto").ToString), decTot) & Chr(9) & 0 & Chr(9) & 0 & Chr(9) & Chr(9) & Chr(9) & Chr(9) & Chr(9) & Chr(9) & Math.Round(devol, decTot))
+                    devol = Math.Round(Math.Round(0.0 + Reemplazardecimales(myData.Rows.Item(i).Item("setotalhoy").ToString), decTot) * Format(ivavenden, "00.00") / 100, decTot)
+                    DisplayOut.Append(Math.Round(0.0 + Reemplazardecimales(myData.Rows.Item(i).Item("sehoy").ToString), 3) & Chr(9) & Math.Round(0.0 + Reemplazardecimales(myData.Rows.Item(i).Item("setotalhoy").ToString), decTot) & Chr(9) & Math.Round(Reemplazardecimales(myData.Rows.Item(i).Item("sehoy").ToString) * Reemplazardecimales(myData.Rows.Item(i).Item("scosto").ToString), decTot) & Chr(9) & 0 & Chr(9) & 0 & Chr(9) & Chr(9) & Chr(9) & Chr(9) & Chr(9) & Chr(9) & Math.Round(devol, decTot))
                     PrintLine(1, DisplayOut.ToString)
                 Next
                 CN_Close(CoN)

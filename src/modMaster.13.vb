@@ -13,7 +13,7 @@ Imports iTextSharp.text
 
 Partial Module modMaster
 
-    Public Function Returnimage(ByVal icode As String, ByVal rutaca As String, ByVal eformat As String) As Image
+    Public Function Returnimage(ByVal icode As String, ByVal rutaca As String, ByVal eformat As String) As System.Drawing.Image
 
         Try
             If My.Computer.FileSystem.FileExists(rutaca & icode & eformat) Then

@@ -319,9 +319,9 @@ Partial Module modMaster
                 elDevol = myData.Rows(0).Item("Cid").ToString & "|" & _
                 myData.Rows(0).Item("cnombre").ToString.ToUpper & "|" & Trim(myData.Rows(0).Item("crif").ToString.ToUpper) & "|" & _
                 myData.Rows(0).Item("cdireccion").ToString & "|" & myData.Rows(0).Item("ctelefono").ToString & "|" & _
-                myData.Rows(0).Item("ccorreo").ToString & "|" & Math.Round(Reemplazardecimales(myData.Rows(0).Item("cdeuda").ToString), decTot) & "|" & _
-                Math.Round(Reemplazardecimales(myData.Rows(0).Item("ciafavor").ToString), decTot) & "|" & _
-                Math.Round(Reemplazardecimales(myData.Rows(0).Item("cpagado").ToString), decTot) & "|" & _
+                myData.Rows(0).Item("ccorreo").ToString & "|" & Math.Round(0.0 + Reemplazardecimales(myData.Rows(0).Item("cdeuda").ToString), decTot) & "|" & _
+                Math.Round(0.0 + Reemplazardecimales(myData.Rows(0).Item("ciafavor").ToString), decTot) & "|" & _
+                Math.Round(0.0 + Reemplazardecimales(myData.Rows(0).Item("cpagado").ToString), decTot) & "|" & _
                 Val(myData.Rows(0).Item("cjuridic").ToString) & "|" & Val(myData.Rows(0).Item("cidentifica").ToString) & "|" & Val(myData.Rows(0).Item("ccontribuy").ToString) & "|" & _
                 myData.Rows(0).Item("cestado").ToString
 

@@ -4,8 +4,8 @@ Module modMaster
     Friend Quien_esDiario As String                                                     'Nombre del Dia de la Semana en el que se imprimio un documento Fiscal
     Friend exOpera As Boolean
     Friend WhitoutSafe As Boolean
-    Friend BalModelo As System.Text.StringBuilder
-    Friend answer_bal As System.Text.StringBuilder                                  'Respuesta que da la Balanza
+    'Friend BalModelo As System.Text.StringBuilder
+    'Friend answer_bal As System.Text.StringBuilder                                  'Respuesta que da la Balanza
     Private Function PrDataReceived() As String
         Dim ra As String = main.PrTBalanza.ReadExisting()
 

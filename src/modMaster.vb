@@ -45,7 +45,7 @@ Partial Module modMaster
     Friend Const Publicity As String = " Soluciones Profesionales en Software Administrativo Comercial y Especializado.  Visitenos en www.softwarehouse.example"
     Friend Const MyDBersion As String = "56"
     Friend Const nUnlookey As String = "<UNLOCK_KEY>"
-    Friend Const lonuevo As String = "http://www.softwarehouse.example/ve/productos/restaurant_/last_modified10.html"
+    'Friend Const lonuevo As String = "http://www.softwarehouse.example/ve/productos/restaurant_/last_modified10.html"
 
     Friend Const Tidentifica As String = "Empresa" 'Archivo de configuracion de la BD
     Friend Const TnFold As String = "mBase"

@@ -415,7 +415,7 @@ Partial Public Class Bixolon
     ''' integer digits, otherwise 2 with 8. With flag 1 and a comma separator, 12.5 becomes
     ''' "0000012500".
     ''' </summary>
-    Sub BIO_Checkflagf21()
+    Function BIO_Checkflagf21() As Boolean
         BIO_LeerFlags()
         'vlflag21 " flag para los formatos
         If vlflag21 = 1 Then
@@ -432,6 +432,6 @@ Partial Public Class Bixolon
             IdBsFormat = "00000000.00"
         End If
 
-    End Sub
+    End Function
 
 End Class

@@ -33,7 +33,7 @@ Partial Module modMaster
                 resps(8) = Val(myData.Rows(0).Item("caplicaiva").ToString()) 'caplicaiva
                 resps(9) = Val(myData.Rows(0).Item("climitar").ToString()) 'climitar
                 resps(10) = Val(myData.Rows(0).Item("cvendesimp").ToString()) 'cvendesimp
-                resps(11) = myData.Rows(0).Item("ccfechainicio").ToString()
+                resps(11) = myData.Rows(0).Item("cfechainicio").ToString()
                 resps(12) = myData.Rows(0).Item("ccontribuy").ToString()
                 resps(13) = myData.Rows(0).Item("cidentifica").ToString()
                 resps(14) = myData.Rows(0).Item("cjuridic").ToString()

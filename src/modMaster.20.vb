@@ -406,7 +406,10 @@ Partial Module modMaster
 
                 ElseIf Q = 2 Then
                     'factura digital
-
+                    YT = New Facturacion
+                    If YT.Docs_DigfactureCOL(Etipol, nrft, ImpresoraGlobal, ImpresoraAsignada, det_Pago, Obji, ElSubTotal, ElGranTotal, prdes, Tot_Desc, prRec, Tot_Recargo,
+                                             Cond_pago, clinti, cii, diri, tili, icorreo, itipocon, FechaEmite, FechaVence, Elvendedor, ElTransporte, LaCajasBul,
+                                             ValordePagos, TotalPagado, ElmensajeExtra, PedNum, b1a, b2a, b3a, bea, i1a, i2a, i3a, i4a, Coduuid, Elmotivo, AdjuntaFile) Then BRSA = True
 
                 Else 'Impresora pos u otro tipo
 

@@ -1,7 +1,7 @@
 Partial Public Class ventas
     Inherits System.Windows.Forms.Form
 
-    Private Sub ventas_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub ventas_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         ' Closing goes ahead only if VSalir agrees for this sale type and table. Val reads the
         ' leading number of the label, so "12" gives 12 and non-numeric or empty text gives 0. If

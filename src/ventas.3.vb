@@ -10,7 +10,7 @@ Partial Public Class ventas
     Inherits System.Windows.Forms.Form
 
 
-    Private Sub ventas_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ventas_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Text = "Ventas (" & VipArea.ToString.ToUpper & ")"
 
@@ -61,6 +61,7 @@ Partial Public Class ventas
         End With
 
 
+        NbotonesA = CantColumnasA * CantLineasA : ReDim BotonA(NbotonesA)
         For i = 1 To NbotonesA
             TipoButtonA = New Button()
             TipoButtonA.Parent = tl1
@@ -103,6 +104,7 @@ Partial Public Class ventas
         End With
 
 
+        NbotonesB = CantColumnasB * CantLineasB : ReDim BotonB(NbotonesB)
         For j = 1 To NbotonesB
             TipoButtonB = New Button()
             TipoButtonB.Parent = tl2

@@ -385,7 +385,7 @@ Partial Public Class ventas
         peticion("9")
     End Sub
 
-    Private Sub ventas_Shown(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ventas_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         txtsearch.Focus()
     End Sub
 

@@ -101,10 +101,9 @@ Partial Public Class ventas
     Dim slrow As Integer
     Dim editandoPrecio As Boolean
     ''' <summary>
-    ''' Nothing until assigned. Any member used through it before then throws
-    ''' NullReferenceException.
+    ''' Reserves and frees the stock of the lines sold, for the whole life of the form.
     ''' </summary>
-    Dim pro As stock
+    Dim pro As New stock
     Dim inEdit As Boolean
     ''' <summary>
     ''' Short holds -32768 to 32767. Under VB's default overflow checking, storing an Integer

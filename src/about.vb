@@ -1,0 +1,21 @@
+''' <summary>
+''' "Acerca de.." (Ayuda): main shows it instead of the activation wizard once the program is
+''' licensed (ltrue). It only shows the program and to whom and where it runs.
+''' </summary>
+Public Class about
+
+    Private Sub about_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Label3.BackColor = MyColorDordaBex
+        lblprograma.Text = SoftName
+        lblversion.Text = "Versión 1.0.49 - 23MR20"
+        lblempresa.Text = NombreEmpresa.ToString
+        lblrif.Text = RifEmpresa.ToString
+        lblequipo.Text = YoSoy
+        lblbase.Text = DBGlobal & "  (" & Ser_localHost & ")"
+    End Sub
+
+    Private Sub btnaceptar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnaceptar.Click
+        Me.Close()
+        Me.Dispose()
+    End Sub
+End Class

@@ -1,0 +1,88 @@
+''' <summary>
+''' The fiscal console's X report (FiscalInf: Set_IniciaPF, Get_FuncionesPF, Set_CierreX) for a model
+''' of each printer family that has a stand-in in stubs/devices; what the printer received is read
+''' back from that stand-in's journal beside the program.
+''' </summary>
+<Collection("Base de datos")>
+Public Class DevicesTests
+
+    Private Shared ReadOnly Formas As Global.JalvaFen.My.MyProject.MyForms = Global.JalvaFen.My.MyProject.Forms
+
+    ''' <summary>
+    ''' Starts the model on COM1 as FiscalInf's "Reconectar" does, prints an X report and returns the
+    ''' journal lines the family's stand-in wrote meanwhile.
+    ''' </summary>
+    Private Shared Function ReporteX(ByVal modelo As String, ByVal familia As String) As List(Of String)
+        Dim diario As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, familia & ".journal.txt")
+        Dim antes As Integer = If(File.Exists(diario), File.ReadAllLines(diario).Length, 0)
+        Formas.main.lblfecaja.Text = Today.ToString("dd/MM/yyyy")
+        ImpFact.Length = 0 : ImpFact.Append(modelo)
+        PFpuerto.Length = 0 : PFpuerto.Append("COM1")
+        SerialMaquinaN.Length = 0
+
+        Dim fiscal As New fiscales
+        fiscal.Set_CerrarPuertos(modelo)
+        fiscal.Set_IniciaPF(modelo)
+        fiscal.Get_FuncionesPF(modelo, 0)
+        Assert.False(PFNerror)
+        Assert.NotEqual("", SerialMaquinaN.ToString)
+        Assert.True(fiscal.Set_CierreX(modelo))
+
+        Dim nuevas As New List(Of String)(File.ReadAllLines(diario))
+        nuevas.RemoveRange(0, antes)
+        Return nuevas
+    End Function
+
+    Private Shared Function Indice(ByVal lineas As List(Of String), ByVal termina As String) As Integer
+        Return lineas.FindIndex(Function(l) l.EndsWith(termina))
+    End Function
+
+    <Fact>
+    Public Sub Bixolon_ElReporteXLlegaALaImpresora()
+        Dim l As List(Of String) = ReporteX("Impresora Fiscal BIXOLON SRP-350", "TfhkaNet")
+        Dim x As Integer = Indice(l, "  I0X")
+        Assert.True(x >= 0)
+        Assert.Contains("X REPORT", l(x + 1))
+    End Sub
+
+    <Fact>
+    Public Sub Panama_ElReporteXLlegaALaImpresora()
+        Dim l As List(Of String) = ReporteX("Impresora Fiscal BIXOLON SRP 350", "TFHKADIR")
+        Dim x As Integer = Indice(l, "  I0X")
+        Assert.True(x >= 0)
+        Assert.Contains("X REPORT", l(x + 1))
+    End Sub
+
+    ''' <summary>The three Epson classes share the control; the Chilean one asks for the X with 08 05.</summary>
+    <Theory>
+    <InlineData("Impresora Fiscal Epson TM-T88IV Fi", "08 02 | 00 00")>
+    <InlineData("Impresora Fiscal Epson TM-U220AFii ARG", "08 02 | 00 01")>
+    <InlineData("Impresora Fiscal Epson TM-T88IV CHI", "08 05 | 00 00")>
+    Public Sub Epson_ElReporteXLlegaALaImpresora(ByVal modelo As String, ByVal comando As String)
+        Dim l As List(Of String) = ReporteX(modelo, "EpsonFPHostControlX")
+        ' The counters (08 30) are read before the report.
+        Assert.True(Indice(l, "08 30 | 00 00") >= 0)
+        Dim x As Integer = Indice(l, comando)
+        Assert.True(x >= 0)
+        Assert.Contains("X REPORT", l(x + 1))
+    End Sub
+
+    <Fact>
+    Public Sub Pnp_ElReporteXLlegaALaImpresora()
+        Dim l As List(Of String) = ReporteX("Impresora Fiscal PNP PF 220", "TM_FISCAL")
+        Assert.True(Indice(l, "  Status(N)") >= 0)
+        Dim x As Integer = Indice(l, "  CierreDiario(X)")
+        Assert.True(x >= 0)
+        Assert.Contains("X REPORT", l(x + 1))
+    End Sub
+
+    <Fact>
+    Public Sub Vmax_ElReporteXLlegaALaImpresora()
+        Dim l As List(Of String) = ReporteX("Impresora Fiscal Vmax 221/222", "VMAXOCX")
+        Assert.True(Indice(l, "  LeeDatosFiscales") >= 0)
+        Dim x As Integer = Indice(l, "  CierreDiario(X)")
+        Assert.True(x >= 0)
+        Assert.Contains("X REPORT", l(x + 1))
+    End Sub
+
+End Class

@@ -144,7 +144,8 @@ Public Class ConfRut
         ' would; the company database itself is made by TestDataBase on the next connection.
         Try
             Dim raiz As String = b(5) & If(Microsoft.VisualBasic.Right(b(5), 1) = "\", "", "\")
-            For Each carpeta As String In {"", "Data\inh\", "Cuentas\", "Ventas\", "Clientes\", "Servicios\", "Presupuestos\", "RCust\Icount\"}
+            My.Computer.FileSystem.CreateDirectory(raiz)
+            For Each carpeta As String In {"", "Data\", "Data\inh\", "Cuentas\", "Ventas\", "Clientes\", "Servicios\", "Presupuestos\", "RCust\Icount\"}
                 My.Computer.FileSystem.CreateDirectory(raiz & TnFold & b(10) & "\" & carpeta)
             Next
             If b(6) <> "" Then My.Computer.FileSystem.CreateDirectory(b(6) & If(Microsoft.VisualBasic.Right(b(6), 1) = "\", "", "\"))

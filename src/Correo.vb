@@ -123,7 +123,7 @@ Public Class Correo
         Return cadenaEncriptada
     End Function
 
-    Private Function EncriptarCaracter(ByVal caracter As String, ByVal variable As Integer, ByVal a_indice As Integer) As String
+    Private Function EncriptarCaracter(ByVal caracter As Char, ByVal variable As Integer, ByVal a_indice As Integer) As String
         Dim caracterEncriptado As String = ""
         If patron_busqueda.IndexOf(caracter) <> -1 Then
             ' The shift grows with string length and position. For example, search index 5 at
@@ -146,7 +146,7 @@ Public Class Correo
         Next
         Return cadenaDesEncriptada
     End Function
-    Private Function DesEncriptarCaracter(ByVal caracter As String, ByVal variable As Integer, ByVal a_indice As Integer) As String
+    Private Function DesEncriptarCaracter(ByVal caracter As Char, ByVal variable As Integer, ByVal a_indice As Integer) As String
         Dim caracterDesEncriptado As String = ""
         If Patron_encripta.IndexOf(caracter) <> -1 Then
             Dim Auxiliar As Integer

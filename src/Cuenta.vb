@@ -31,7 +31,7 @@ Public Class Cuenta
                     Dim saldo As Double = Num(r("ljdebe"))
                     Dim estado As String = "A Tiempo"
                     Try
-                        If DateTime.Compare(eformatTime(main.lblfecaja.Text), eformatTime(r("ljfechavence").ToString)) > 0 Then estado = "Vencida"
+                        If CDate(main.lblfecaja.Text) > CDate(r("ljfechavence").ToString) Then estado = "Vencida"
                     Catch ex As Exception
                     End Try
                     db1.Rows.Add(r("ljid").ToString, r("ljncliente").ToString, r("ljdoc").ToString, r("ljclave").ToString, r("ljfecha").ToString, r("ljfechavence").ToString, _
@@ -75,6 +75,7 @@ Public Class Cuenta
                 Next
                 lbltotal.Text = "Total por pagar " & Mone.ToString & " " & My_Formati(total, decTot, 1)
             End If
+            db1.AutoResizeColumns(DataGridViewAutoSizeColumnsMode.AllCells)
             lblregistros.Text = "Registros (" & db1.Rows.Count & ")"
             CN_Close(CoN)
             Return True

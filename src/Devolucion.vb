@@ -11,7 +11,7 @@ Public Class Devolucion
     ''' </summary>
     Private Sub Devolucion_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
-            dtfecha.Value = CDate(eformatTime(main.lblfecaja.Text))
+            dtfecha.Value = CDate(main.lblfecaja.Text)
         Catch ex As Exception
         End Try
         ListarDocumentos("", dtfecha.Value.ToShortDateString)
@@ -69,6 +69,7 @@ Public Class Devolucion
             Return False
         End If
         For i As Integer = 0 To Emisiones.db1.Rows.Count - 1
+            If Emisiones.db1.Rows(i).IsNewRow Then Exit For
             dblineas.Rows.Add(Emisiones.db1.Item(0, i).Value, Emisiones.db1.Item(1, i).Value, Emisiones.db1.Item(2, i).Value, _
                               Emisiones.db1.Item(4, i).Value, Emisiones.db1.Item(0, i).Value)
         Next

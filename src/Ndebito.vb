@@ -20,7 +20,7 @@ Public Class Ndebito
         cmbiva.Enabled = IsContribuyente
         lblfecha.Text = main.lblfecaja.Text
         Try
-            dtvence.Value = CDate(eformatTime(main.lblfecaja.Text)).AddDays(30)
+            dtvence.Value = CDate(main.lblfecaja.Text).AddDays(30)
         Catch ex As Exception
         End Try
         SumarNota()

@@ -234,7 +234,9 @@ Partial Public Class Pagos
             ' date in place of the register date.
             ventas.Listo(grilla, "FCT", 0, 0, 0, 0, 0, 0, CStr(ventas.lbltotalVenta.Text), 0, 0, 0, 0, lblpropina.Text, "CREDITO", lblfechavence.Text, cmbvende.Text, lblprd.Text, "", lblpgo.Tag, "", "", "", "", "")
         End If
-        ' The form is disposed, so it cannot be shown again.
+        ' The form is disposed, so it cannot be shown again. It is enabled first: a modal form
+        ' closed while disabled leaves its owner disabled under Mono.
+        BloquearPantalla(False)
         Me.Close()
         Me.Dispose()
 

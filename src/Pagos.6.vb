@@ -120,7 +120,7 @@ Partial Public Class Pagos
 
     Private Sub Nu1_ValueChanged(sender As Object, e As EventArgs) Handles Nu1.ValueChanged
         ' The due date is the issue date plus the days of credit.
-        lblfechavence.Text = DateAdd(DateInterval.Day, Nu1.Value, CDate(lblfechae.Text))
+        lblfechavence.Text = Format(DateAdd(DateInterval.Day, Nu1.Value, CDate(lblfechae.Text)), "dd/MM/yyyy")
     End Sub
 
     Private Sub cmbcontrol_KeyPress(sender As Object, e As KeyPressEventArgs) Handles cmbcontrol.KeyPress

@@ -13,8 +13,11 @@ Public Class Validar
         lblequipo.Text = YoSoy
     End Sub
 
+    Private Sub Validar_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        Me.Dispose()
+    End Sub
+
     Private Sub btnaceptar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnaceptar.Click
         Me.Close()
-        Me.Dispose()
     End Sub
 End Class

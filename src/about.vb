@@ -14,8 +14,11 @@ Public Class about
         lblbase.Text = DBGlobal & "  (" & Ser_localHost & ")"
     End Sub
 
+    Private Sub about_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        Me.Dispose()
+    End Sub
+
     Private Sub btnaceptar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnaceptar.Click
         Me.Close()
-        Me.Dispose()
     End Sub
 End Class

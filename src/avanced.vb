@@ -44,6 +44,8 @@ Public Class avanced
         ' Runs once after Seguridad(26), whatever the drop returned.
         Timer1.Enabled = False
         Informar("Iniciando de nuevo la empresa...")
+        ' Pooled connections still name the dropped database; a new one lets ConectaLe create it.
+        MySql.Data.MySqlClient.MySqlConnection.ClearAllPools()
         TestDataBase()
         ReinicioEmpresa()
         Informar("Empresa iniciada en " & DBGlobal & " {OK}")

@@ -34,14 +34,16 @@ Public Class ccobro
         If CrearControl() Then
             MsgBox("¡Control de cobro creado para el " & date1.Value.ToShortDateString & "!", MsgBoxStyle.Information, "Control de cobro")
             Me.Close()
-            Me.Dispose()
         Else
             MsgBox("¡No se pudo crear el control de cobro!", MsgBoxStyle.Exclamation, "Control de cobro")
         End If
     End Sub
 
+    Private Sub ccobro_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        Me.Dispose()
+    End Sub
+
     Private Sub btnsalir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnsalir.Click
         Me.Close()
-        Me.Dispose()
     End Sub
 End Class

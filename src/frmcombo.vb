@@ -77,9 +77,9 @@ Public Class frmcombo
         If ConectaLe(Ser_localHost, User_root, Password_root, DBGlobal) = False Then Return False
         myData = New DataTable
         myCommand.Connection = CoN
-        myCommand.CommandText = "select pcode as codigo, pdescribe as describe, pden as tipo, pdepartamento as depa, pcosto as costo FROM productos " & _
+        myCommand.CommandText = "select pcode as codigo, pdescribe as descr, pden as tipo, pdepartamento as depa, pcosto as costo FROM productos " & _
                                 "where (pcode like @bfind or pdescribe like @bfind) and pden <> 1 and pcode <> @combo " & _
-                                "union all select scode, sdescribe, 4, sdepartamento, scosto FROM servicios where scode like @bfind or sdescribe like @bfind order by describe asc;"
+                                "union all select scode, sdescribe, 4, sdepartamento, scosto FROM servicios where scode like @bfind or sdescribe like @bfind order by descr asc;"
         myCommand.Parameters.Clear()
         myCommand.Parameters.AddWithValue("@bfind", "%" & Trim(bfind) & "%")
         myCommand.Parameters.AddWithValue("@combo", lblcode.Text)
@@ -89,7 +89,7 @@ Public Class frmcombo
             myCommand.Parameters.Clear()
             For i As Integer = 0 To myData.Rows.Count - 1
                 Dim r As DataRow = myData.Rows(i)
-                dbbusca.Rows.Add(r("codigo").ToString, r("describe").ToString, DevTipoProdSTR(Val(r("tipo").ToString)), _
+                dbbusca.Rows.Add(r("codigo").ToString, r("descr").ToString, DevTipoProdSTR(Val(r("tipo").ToString)), _
                                  Num(r("costo")), Val(r("tipo").ToString), r("depa").ToString)
             Next
             CN_Close(CoN)

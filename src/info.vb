@@ -3,13 +3,23 @@ Imports MySql.Data.MySqlClient
 ''' <summary>
 ''' Operator shift window (Dia › Iniciar Operador, Menu de Operadores, Finalizar Operador). Label1
 ''' holds the shift's operator, Label2 its start time and Label4 its business date; Seguridad(22)
-''' writes them when a new operator starts and reads Label1 as the previous one, so the window
-''' is only hidden when it closes. AbrirInfO fills db1 with what the operator took on this
+''' writes them when a new operator starts and reads Label1 as the previous one, so they are
+''' kept (turno) for the next window until the program ends. AbrirInfO fills db1 with what the
+''' operator took on this
 ''' station that day, one row per payment medium, which the fiscal printers print as the
 ''' operator report (fiscales.Set_CierreOperador) together with lbltotalventa and txtcaja, the
 ''' cash the operator counts in the drawer.
 ''' </summary>
 Public Class info
+    ''' <summary>
+    ''' Operator, start time and date of the last shift shown (Label1, Label2, Label4).
+    ''' </summary>
+    Private Shared turno() As String = {"", "", ""}
+
+    Private Sub info_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        turno = {Label1.Text, Label2.Text, Label4.Text}
+        Me.Dispose()
+    End Sub
 
     Private Sub info_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Label3.BackColor = MyColorDordaBex
@@ -26,6 +36,9 @@ Public Class info
     ''' business date) into db1, lbltotalventa and txtcaja.
     ''' </summary>
     Friend Sub AbrirInfO()
+        If Label1.Text = "" Then
+            Label1.Text = turno(0) : Label2.Text = turno(1) : Label4.Text = turno(2)
+        End If
         Dim operador As String = If(Label1.Text = "", UsuarioDiario & "", Label1.Text)
         Dim fecha As String = If(Label4.Text = "", main.lblfecaja.Text, Label4.Text)
         lblequipo.Text = YoSoy

@@ -33,8 +33,9 @@ Public Class pasword
             End If
             CN_Close(CoN)
             If log Then
-                Me.Close() : Me.Dispose()
+                Me.Close()
                 Seguridad(Val(Me.Tag), lblpasw.Tag)
+                Me.Dispose()
             Else
                 lblpasw.Text = "Usuario o Clave Incorrecta"
                 txtpassword.Text = ""

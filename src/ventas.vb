@@ -124,10 +124,10 @@ Partial Public Class ventas
     Dim iPrecio2 As Double
     Dim CostoContornos As Double
     ''' <summary>
-    ''' Declared without bounds, so it is Nothing until ReDim. A ReDim without Preserve resets every
-    ''' element to 0.
+    ''' The totals of the ten accounts of the place. A ReDim without Preserve resets every element
+    ''' to 0.
     ''' </summary>
-    Dim cuentasAct() As Double
+    Dim cuentasAct(9) As Double
     Dim Cuentaestoy As Integer
     Dim whe1 As Integer
     Dim Lacostra As Integer

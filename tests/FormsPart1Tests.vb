@@ -35,9 +35,12 @@ Public Class FormsPart1Tests
     ''' Opens a form through abrir; when it is shown, usar works it as the user would and closes it.
     ''' </summary>
     Private Shared Sub AlMostrar(ByVal forma As Form, ByVal usar As Action, ByVal abrir As Action)
+        ' The work runs inside the window's own message loop, as a user's clicks do.
         Dim h As EventHandler = Sub()
-                                    usar()
-                                    If Not forma.IsDisposed AndAlso forma.Visible Then forma.Close()
+                                    forma.BeginInvoke(Sub()
+                                                          usar()
+                                                          If Not forma.IsDisposed AndAlso forma.Visible Then forma.Close()
+                                                      End Sub)
                                 End Sub
         AddHandler forma.Shown, h
         Responder(abrir)
@@ -72,31 +75,33 @@ Public Class FormsPart1Tests
         Venta(DBGlobal, "FCT", "14/12/2026", "ana", 100, 50, 150)
         Venta(DBGlobal, "FCT", "14/12/2026", "luis", 999, 0, 999)
         Venta(DBGlobal, "FCT", "13/12/2026", "ana", 777, 0, 777)
-        Dim i As info = Formas.info
         Dim filas As New List(Of String)
-        ' The window is only hidden when it closes, so it is caught each time it becomes visible.
-        AddHandler i.VisibleChanged, Sub()
-                                         If Not i.Visible Then Exit Sub
-                                         i.BeginInvoke(Sub()
-                                                           For r As Integer = 0 To i.db1.RowCount - 1
-                                                               filas.Add(i.db1.Item(0, r).Value & "=" & CDbl(i.db1.Item(1, r).Value))
-                                                           Next
-                                                           i.Close()
-                                                       End Sub)
-                                     End Sub
+        Dim total, caja As Double
+        Dim leer As Action(Of info) = Sub(i)
+                                          filas.Clear()
+                                          For r As Integer = 0 To i.db1.RowCount - 1
+                                              filas.Add(i.db1.Item(0, r).Value & "=" & CDbl(i.db1.Item(1, r).Value))
+                                          Next
+                                          total = CDbl(i.lbltotalventa.Text) : caja = CDbl(i.txtcaja.Text)
+                                      End Sub
         ' Dia › Iniciar Operador, once the operator "ana" has typed her password.
         UserOnline = "ana"
-        Responder(Sub() Seguridad(22, ""))
+        Dim a As info = Formas.info
+        AlMostrar(a, Sub() leer(a), Sub() Seguridad(22, ""))
         Assert.Equal("ana", UsuarioDiario)
         Assert.Equal(New String() {"Efectivo=100", "Tarjeta de Débito=50"}, filas.ToArray())
-        Assert.Equal(150.0, CDbl(i.lbltotalventa.Text))
-        Assert.Equal(100.0, CDbl(i.txtcaja.Text))
+        Assert.Equal(150.0, total)
+        Assert.Equal(100.0, caja)
         ' Finalizar Operador shows the closing shift again and then clears the operator.
-        filas.Clear()
-        Responder(Sub() Seguridad(23, ""))
+        Dim c As info = Formas.info
+        AlMostrar(c, Sub() leer(c), Sub() Seguridad(23, ""))
         Assert.Equal(2, filas.Count)
         Assert.Equal("", UsuarioDiario)
-        Assert.Equal("ana", i.Label1.Text)
+        ' The next Iniciar Operador still finds "ana" as the previous operator.
+        Dim d As info = Formas.info
+        d.AbrirInfO()
+        Assert.Equal("ana", d.Label1.Text)
+        d.Dispose()
     End Sub
 
     <Fact>
@@ -128,12 +133,22 @@ Public Class FormsPart1Tests
 
     <Fact>
     Public Sub Avanced_EliminaLaBaseYLaEmpresaVuelveAIniciar()
+        ' The new database starts on 01/01/2020, which main.UpdateHere reads only with the
+        ' dd/MM/yyyy regional date format that it asks for (Mono's es-VE has d/M/yyyy).
+        Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Dim ddmm As Globalization.CultureInfo = CType(cultura.Clone(), Globalization.CultureInfo)
+        ddmm.DateTimeFormat.ShortDatePattern = "dd/MM/yyyy"
+        Threading.Thread.CurrentThread.CurrentCulture = ddmm
         Empezar("d3restaurant_p1avan")
         Sql(DBGlobal, "INSERT INTO sucursal(suc_name, suc_equipo, suc_folder) VALUES('Vieja', 'localhost', 'x');")
         WhitoutSafe = True : Quien_esDiario = "25" : exOpera = False
         Dim a As avanced = Formas.avanced
-        AlMostrar(a, Sub() a.btneliminar.PerformClick(), Sub() Seguridad(27, ""))
-        WhitoutSafe = False
+        Try
+            AlMostrar(a, Sub() a.btneliminar.PerformClick(), Sub() Seguridad(27, ""))
+        Finally
+            WhitoutSafe = False
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+        End Try
         ' The database was dropped and made again from the schema, with its first rows.
         Assert.Equal(0L, CLng(TestDb.Valor("select count(*) from sucursal")))
         Assert.Equal("56", TestDb.Valor("select hdbmysqlversion from fijos").ToString)
@@ -215,7 +230,7 @@ Public Class FormsPart1Tests
         Dim p As pantalla_p = Formas.pantalla_p
         AlMostrar(p, Sub() p.btnpublicar.PerformClick(), Sub() pn.btp1.PerformClick())
         pn.Close()
-        Using menu As Image = Image.FromFile(RGlobaL & "Pub\MenuActivo.png")
+        Using menu As System.Drawing.Image = System.Drawing.Image.FromFile(RGlobaL & "Pub\MenuActivo.png")
             Assert.Equal(1024, menu.Width)
         End Using
     End Sub
@@ -239,8 +254,11 @@ Public Class FormsPart1Tests
                          c.txtclave.Text = "CLAVE1" : c.txtcontacto.Text = "Soporte 0212"
                          c.btncrear.PerformClick()
                      End Sub,
-                  Sub() GetType(soporteDordaBex).GetMethod("FindSolutions", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Formas.soporteDordaBex, {"50C"}))
-        Dim linea As String = File.ReadAllLines(RGlobaL & Empfolder & "Ventas\10106.co1")(0)
+                  Sub() GetType(soporteDordaBex).GetMethod("Solutionar", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Formas.soporteDordaBex, {"50C"}))
+        ' Read back as Acobro reads it.
+        FileOpen(1, RGlobaL & Empfolder & "Ventas\10106.co1", OpenMode.Input)
+        Dim linea As String = LineInput(1)
+        FileClose(1)
         Assert.Equal("14/12/2026" & vbTab & "CLAVE1" & vbTab & "Soporte 0212", New Correo().DesEncriptarCadena(linea))
     End Sub
 

@@ -157,7 +157,7 @@ Public Class FormsPart2Tests
         Preparar("d3restaurant_t7devol")
         ' An issued invoice: its row in VENTAS and its lines in the Ventas file.
         Valor("insert into ventas (fpedid, fnumero, fdate, fhora, ftipo, fclienten, ftotal, fcondicion, fcheckpos) values (5, '21', '14/12/2026', '09:00', 'FCT', 'JUAN', 46.4, 'CONTADO', 0)")
-        Dim lineas As New DataGridView
+        Dim lineas As New DataGridView With {.AllowUserToAddRows = False}
         eLocal_inicia(lineas)
         lineas.Rows.Add(3, "P1", "PLATO", 10, 30, "IVA1", "UNI", "COCINA", 0, 12, 0, "", "", "", "", "", "")
         lineas.Rows.Add(1, "R1", "REFRESCO", 10, 10, "IVA1", "UNI", "BEBIDAS", 0, 4, 0, "", "", "", "", "", "")

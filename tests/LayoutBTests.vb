@@ -50,7 +50,7 @@ Public Class LayoutBTests
                     cp.BeginInvoke(New MethodInvoker(Sub() cp.Button1.PerformClick()))
                 ElseIf TypeOf arriba Is Pagos Then
                     Dim p As Pagos = CType(arriba, Pagos)
-                    If p.txtnombrecaja.Text = "" Then p.txtrifcaja.Text = "V12345678" : p.txtnombrecaja.Text = "ANA PEREZ" : p.txtdircaja.Text = "CARACAS"
+                    If p.txtnombrecaja.Text = "" Then p.txtrifcaja.Text = "V12345678" : p.txtnombrecaja.Text = "ANA PEREZ" : p.txtdircaja.Text = "CARACAS" : p.txttelcaja.Text = "0212-5551234"
                     If CDbl(p.lblcash.Text) = 0 Then
                         p.BeginInvoke(New MethodInvoker(Sub() p.btncash.PerformClick()))
                     Else
@@ -132,6 +132,8 @@ Public Class LayoutBTests
         Assert.Equal("ANA PEREZ", TestDb.Valor("select cnombre from clientes where crif = 'V12345678'"))
         Assert.Equal(8.0, CDbl(TestDb.Valor("select pexiste from productos where pcode = 'P1'")), 3)
         Assert.Equal(0, v.dbcuenta.Rows.Count)
+        ' Pagos gives the sale screen back, ready for the next order.
+        Assert.True(v.Enabled)
         v.Dispose()
     End Sub
 

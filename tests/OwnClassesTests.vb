@@ -8,24 +8,32 @@ Public Class OwnClassesTests
     Private Shared ReadOnly Formas As Global.JalvaFen.My.MyProject.MyForms = Global.JalvaFen.My.MyProject.Forms
 
 #Region "Venta"
-    <Fact>
-    Public Sub Listo_PostsTheSaleAndMovesTheStock()
-        TestDb.Preparar("d3restaurant_own")
+    ''' <summary>
+    ''' A fresh company with product P1 (10 in stock) and a quick-sale account holding 2 of it, taken
+    ''' as ventas.add takes an order: the stock committed and the line saved. Returns the sales form
+    ''' opened on that account, as main opens it (AbrirCuentaV, then the form's load).
+    ''' </summary>
+    Private Shared Function CuentaConDosPlatos(ByVal nbase As String) As ventas
+        TestDb.Preparar(nbase)
         Valor("insert into productos (pcode, pdescribe, pdepartamento, pden, piva, pcosto, pexiste, pcomprometido, psalidasx, ptotalsalidas, phoy, ptotalhoy, pventa1, pmedida) " &
               "values ('P1', 'PLATO', 'COCINA', 0, 'IVA1', 4, 10, 0, 0, 0, 0, 0, 10, 'UNI')")
-        ' The order as ventas.add takes it: the stock is committed and the line saved to the account.
         Assert.Equal(1, New stock().Set_Comprometer("P1", 2, 0))
         AddProdenPlaces(0, 2, 0, 2, "P1", "PLATO", 10, 20, "IVA1", "UNI", "COCINA", 0, 8, 0, "0", "", "", "", YoSoy, "", 0, 0)
-
         Dim v As ventas = Formas.ventas
         v.lbltipo.Text = "Rapida" : v.lbltable.Text = "0"
-        v.GetTotCuentasV("R", 0)
         Assert.True(AbrirCuentaV(True, "R", 0, 0))
-        Dim total As Double = CDbl(v.lbltotalVenta.Text)
-        Assert.True(total > 20)
-
+        v.GetTotCuentasV("R", 0)
+        Assert.True(CDbl(v.lbltotalVenta.Text) > 20)
         Formas.main.lblfecaja.Text = "14/12/2026" : Formas.main.lblhora.Text = "10:00:00"
+        Return v
+    End Function
+
+    <Fact>
+    Public Sub Listo_PostsTheSaleAndMovesTheStock()
+        Dim v As ventas = CuentaConDosPlatos("d3restaurant_ownventa")
+        Dim total As Double = CDbl(v.lbltotalVenta.Text)
         NFacturaGeneral = "7"
+        Formas.Pagos.lblidcl.Text = "0"
         v.Listo(v.dbcuenta, "FCT", total, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0, "CONTADO", "14/12/2026", "", 0, "", 1, "", "", "", "", "")
 
         Assert.Equal(1L, CLng(Valor("select count(*) from ventas where ftipo = 'FCT' and fnumero = '7'")))
@@ -37,6 +45,20 @@ Public Class OwnClassesTests
         ' The account is emptied.
         Assert.Equal(0L, CLng(Valor("select count(*) from npedido where lmesa = 0 and ltipoi = 2")))
         Assert.Equal(0, v.dbcuenta.Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub Listo_OnCreditLeavesTheCustomerOwingTheSale()
+        Dim v As ventas = CuentaConDosPlatos("d3restaurant_owncredito")
+        Valor("insert into clientes (cid, crif, cnombre, cdeuda, ccompras) values (5, 'V12345678', 'CLIENTE CINCO', 0, 0)")
+        Dim total As Double = CDbl(v.lbltotalVenta.Text)
+        NFacturaGeneral = "8"
+        Formas.Pagos.lblidcl.Text = "5" : Formas.Pagos.txtnombrecaja.Text = "CLIENTE CINCO" : Formas.Pagos.txtrifcaja.Text = "V12345678"
+        v.Listo(v.dbcuenta, "FCT", 0, 0, 0, 0, 0, 0, total, 0, 0, 0, 0, 0, "CREDITO", "14/01/2027", "", 0, "", 0, "", "", "", "", "")
+
+        Assert.Equal(total, CDbl(Valor("select fpco from ventas where fnumero = '8' and fcondicion = 'CREDITO' and fclienteid = 5")), 2)
+        Assert.Equal(total, CDbl(Valor("select ljdebe from lugarprod where ljid = 5 and ljdoc = '8' and ljclave = 'FCT' and ljfechavence = '14/01/2027'")), 2)
+        Assert.Equal(total, CDbl(Valor("select cdeuda from clientes where cid = 5")), 2)
     End Sub
 #End Region
 
@@ -145,12 +167,24 @@ Public Class OwnClassesTests
         ' Emisiones refunds to the balance in favour by this text.
         Assert.Equal("Saldo a Favor", pl.DevMedioPagoSTR(7))
     End Sub
+
+    <Fact>
+    Public Sub CustomerKinds_FollowTheCountry()
+        Dim pl As New Prod_listados
+        MyCodeCountry = 170
+        Assert.Equal(5, pl.DevIdentificaINT("NIT"))
+        Assert.Equal("NIT", pl.DevIdentificaSTR(5))
+        Assert.Equal("Registro Civil", pl.DevIdentificaSTR(42))
+        MyCodeCountry = 32
+        Assert.Equal(1, pl.DevContribuyeINT("N = No Responsable"))
+        Assert.Equal(0, pl.DevIdentificaINT("NIT"))
+    End Sub
 #End Region
 
 #Region "Traslados"
     <Fact>
     Public Sub CargarTraslados_ListsOnlyTheKindAsked()
-        TestDb.Preparar("d3restaurant_own")
+        TestDb.Preparar("d3restaurant_owntras")
         Valor("insert into traslado (trasref, tras_fecha, trtipo, trmotivo, trcant, trcosto, trtotal, trcuantos) values (1, '14/12/2026', 'AUTC', 'Uso propio', 1, 2, 0, 0), (2, '14/12/2026', 'TRLO', 'Envio de productos', 3, 4, 0, 0)")
         Dim t As New Traslados
         Assert.True(t.cargarTrasLados("14/12/2026", "14/12/2026", "HOY", 2))

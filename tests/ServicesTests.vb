@@ -68,7 +68,7 @@ Public Class ServicesTests
             End Sub)
 
         Assert.Equal({"Validar Datos", "Error al Activar"}, avisos.ToArray())
-        Assert.Equal("Imposible validar datos de licenciamiento", r.lblinformo.Text)
+        Assert.Equal("Persisten los mismos Errores", r.lblintent.Text)
         Assert.False(ValidarDatosACTs("J123456789"))
         Assert.StartsWith("Nop0001|", New DordabexNprotolsNet().GetPadON())
         r.Close()

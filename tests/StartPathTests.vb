@@ -49,6 +49,7 @@ Public Class StartPathTests
         conf.txtimpreRemota.Text = "PDF"
         conf.cmbremotafact.Text = "1 - Tamaño Ticket"
         conf.txtarea.Text = "Terraza"
+        conf.chp1.CheckState = System.Windows.Forms.CheckState.Checked
         conf.chp2.CheckState = System.Windows.Forms.CheckState.Unchecked
         conf.CONF_LOCAL_CLOSE()
         Assert.True(File.Exists(RGlobaL & Empfolder & "Data\" & YoSoy & "_con.ini"))
@@ -114,6 +115,7 @@ Public Class StartPathTests
         Assert.Equal(clave, Password_Global)
         Assert.Equal(raiz & "otra\", RGlobaL)
         Assert.Equal("mBase2\", Empfolder)
+        Assert.True(Directory.Exists(RGlobaL))
         Assert.True(Directory.Exists(RGlobaL & "mBase2\Data\inh\"))
     End Sub
 

@@ -10,6 +10,11 @@ Imports MySql.Data.MySqlClient
 ''' </summary>
 Module TestDb
     ''' <summary>
+    ''' The program's own root password for its database-creating branch, as it starts.
+    ''' </summary>
+    Private ReadOnly claveInicial As String = Password_Global
+
+    ''' <summary>
     ''' Drops database nbase, points the globals at a new temp folder (returned, ending in "/") and
     ''' lets the start create the database again. The program's paths then name files such as
     ''' "&lt;temp&gt;/datos/mBase\Data\x" (RGlobaL &amp; Empfolder &amp; "Data\x").
@@ -20,6 +25,7 @@ Module TestDb
         Call New MySqlCommand("DROP DATABASE IF EXISTS `" & nbase & "`;", cnn).ExecuteNonQuery()
         cnn.Close()
 
+        JalvaFen.My.MyApplication.FechaCorta()
         Dim raiz As String = Path.Combine(Path.GetTempPath(), "jf_" & nbase) & "/"
         If Directory.Exists(raiz) Then Directory.Delete(raiz, True)
         RLocaL = raiz
@@ -37,6 +43,7 @@ Module TestDb
         Process.Start("ln", "-s /usr/bin/mysql " & RserverDBmysql & "MySql.exe").WaitForExit()
 
         Ser_localHost = "localhost"
+        Password_Global = claveInicial
         DBGlobal = nbase
         YoSoy = Environment.MachineName
         fantasia.Length = 0 : fantasia.Append("Empresa " & nbase)

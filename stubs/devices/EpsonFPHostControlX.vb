@@ -11,7 +11,8 @@
 ' 8 closures, counters and reports, 9 reports, 10/11/13 fiscal documents (13: credit note; 10 with mode 5: credit
 ' note, mode 7: debit note), 14 non-fiscal document. Numbers: 1 open, 2 item/line, 3 subtotal,
 ' 4 discount (mode 0) or surcharge (mode 1), 5 payment, 6 close, 7 cancel, 10 and 12 document so far,
-' 11 bases by rate, 16 last document. Return codes: &H0101 not valid in this state, &H0202 unknown command.
+' 11 bases by rate, 16 last document, 32 next line of a report read back (none is kept: field 2 "N" ends
+' it). Return codes: &H0101 not valid in this state, &H0202 unknown command.
 Namespace Global.EpsonFPHostControlX
 
     Public Enum TxCommPort

@@ -45,7 +45,7 @@ Namespace Global.TfhkaNet.[IF]
         Friend Const BadValue As Integer = &H50, NotValid As Integer = &H5C, NoAnswer As Integer = &H89
         Friend ReadOnly Core As FiscalPrinter
         Friend ErrorCode As Integer
-        Friend DrawerOpen As Boolean
+        Friend DrawerOpen As Boolean     ' set by the drawer command, until the next document starts
         Friend ReadOnly Flags(63) As Integer
         Friend Micr As String = ""
         ' Lines of the last memory report, for the libraries that upload it to a file.

@@ -50,7 +50,7 @@ if [ ! -e "$EXE" ] || [ -n "$(find "$HERE" -maxdepth 1 -name '*.vb*' -newer "$EX
   dotnet build "$HERE/Servers.vbproj" -nologo -v q
 fi
 if ! listening 8088; then
-  (cd "$DATA" && setsid mono "$EXE" --datos "$DATA" --programa "$PROG" >"$DATA/servers.log" 2>&1 < /dev/null &)
+  (cd "$DATA" || exit 1; setsid mono "$EXE" --datos "$DATA" --programa "$PROG" >"$DATA/servers.log" 2>&1 < /dev/null &)
 fi
 
 # CUPS with the PDF queue.

@@ -279,18 +279,18 @@ Public Class Libros
         If g.RowCount = 0 Then Exit Sub
         Dim printr As New OpcionPrint
         If g Is dbresumen Then
-            printr.MadeReportPrinted(True, g, g.RowCount - 1, titulo, NombreEmpresa.ToString, 8, 9, False, {0, 1, 2}, {420, 130, 130}, {10, 420, 130}, {0, 1, 1},
+            printr.MadeReportPrinted(True, g, g.RowCount - 1, titulo, NombreEmpresa.ToString, 8, 9, False, {0, 1, 2}, {420, 130, 130}, {10, 420, 130}, {0, 0, 0},
                                      totales, {0}, 0, False)
             Exit Sub
         End If
         ' Date, document, control, RIF and name, then the total, exempt, bases and taxes, and
-        ' retained; the totals line ends under each figure.
+        ' retained, all drawn from the left of their cell (Mono's printing drops right-aligned
+        ' cells); the totals line ends under each figure.
         Dim cols() As Integer, anchos() As Integer = {62, 62, 62, 70, 140, 66, 60, 62, 56, 62, 56, 62, 56, 56}
         If g Is dbventas Then cols = {0, 2, 3, 5, 6, 7, 8, 9, 10, 11, 12, 13, 14, 15} Else cols = {1, 3, 5, 7, 8, 9, 10, 11, 12, 13, 14, 15, 16, 19}
         Dim pasos(13) As Integer, alinea(13) As Integer, pasostot(9) As Integer
         For j As Integer = 0 To 13
             pasos(j) = IIf(j = 0, 4, anchos(Math.Max(j - 1, 0)))
-            alinea(j) = IIf(j >= 5, 1, 0)
         Next
         pasostot(0) = 4 + 62 + 62 + 62 + 70 + 140
         For j As Integer = 1 To 9

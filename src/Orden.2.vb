@@ -130,6 +130,8 @@ Partial Public Class orden
     Private Sub db1_CellValueChanged(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles db1.CellValueChanged
         ' Edits to an empty grid skip the recalculation.
         If db1.Rows.Count = 0 Then Exit Sub
+        ' Column 5 is the subtotal that SumaOrden itself writes back.
+        If e.ColumnIndex = 5 Then Exit Sub
         SumaOrden()
     End Sub
     Private Sub db1_Click(sender As System.Object, e As System.EventArgs) Handles db1.Click

@@ -150,7 +150,7 @@ Partial Public Class Reportes
 
     Friend Function Inf_Seguridad(ByVal nfile As String, Optional ByVal fechaexacta As String = "") As Boolean
 
-        Dim prfile_route As String = RGlobaL & Empfolder & "Cuentas\" & "log" & nfile & ".log"
+        Dim prfile_route As String = RGlobaL & Empfolder & "Cuentas\" & "Log" & nfile & ".log"
         Dim Linea As New StringBuilder
 
         Try

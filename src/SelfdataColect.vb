@@ -334,9 +334,10 @@ Public Class SelfdataColect
     End Function
 
     ''' <summary>
-    ''' 1 to 3 name a deposit and anything else means local stock. Only the label text changes.
+    ''' 1 to 3 name a deposit and anything else means local stock; the label and lAubica follow.
     ''' </summary>
     Private Sub DevUbica(ByVal ilo As Short)
+        lAubica = ilo
 
         If ilo = 1 Then
             lblubicaci.Text = "Deposito 1"

@@ -1,5 +1,3 @@
-Imports MySql.Data.MySqlClient
-
 ''' <summary>
 ''' Branch servers of table sucursal (Avanzados › Sucursales). Listar (Seguridad(49)) adds,
 ''' changes, tests and deletes branches (Seguro(50)); Conectar (Seguridad(54)) checks the branch

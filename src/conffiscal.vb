@@ -36,7 +36,7 @@ Public Class conffiscal
         CheckBox2.Checked = fis2
         CheckBox3.Checked = fis3
         CheckBox4.Checked = fis4
-        CheckBox4.Checked = fis5
+        CheckBox5.Checked = fis5
         Dim xClass As New fiscales()
         ' The port is closed first, then PFpuerto is cleared and refilled from setup, before
         ' Set_IniciaPF runs.

@@ -218,11 +218,11 @@ Public Class departa
         End If
         If CrearVarios(SqL) Then
 
-            ' Products keep their own copy of the department name in psublinea, so a rename must
-            ' rewrite it for every product with that plinid. This runs only after the linea update
+            ' Products keep their own copy of the department name in pdepartamento, so a rename must
+            ' rewrite it for every product with that pdepaid. This runs only after the linea update
             ' succeeded, and its own result is not checked.
             If aCtionTo = 1 Then 'solo modifica text de departamento en productos
-                MSG = "Update productos Set psublinea='" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(txdes.Text.ToUpper) & "' where plinid='" & txid1.Text & "';"
+                MSG = "Update productos Set pdepartamento='" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(txdes.Text.ToUpper) & "' where pdepaid='" & txid1.Text & "';"
                 CrearVarios(MSG)
             End If
             

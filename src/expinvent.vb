@@ -1,5 +1,3 @@
-Imports MySql.Data.MySqlClient
-
 ''' <summary>
 ''' Imprimir o Exportar Inventario (invent › Imprimir): lists the products of one department, or
 ''' of all, with stock, cost and prices; prints the list with OpcionPrint or exports it as a

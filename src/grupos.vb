@@ -11,6 +11,10 @@ Public Class grupos
         CargarGrupos()
     End Sub
 
+    Private Sub grupos_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+        txtnombre.Focus()
+    End Sub
+
     Private Function ArchivoGrupos() As String
         Return RGlobaL & Empfolder & "Clientes\grupos.dat"
     End Function
@@ -115,6 +119,7 @@ Public Class grupos
     ''' </summary>
     Friend Sub Miembros(ByVal idgrupo As Integer)
         db2.Rows.Clear()
+        If idgrupo = 0 Then Exit Sub
         If ConectaLe(Ser_localHost, User_root, Password_root, DBGlobal) = False Then Exit Sub
         myData = New DataTable
         myCommand.Connection = CoN
@@ -157,7 +162,9 @@ Public Class grupos
             Exit Sub
         End If
         CargarGrupos()
-        txtid.Text = idg
+        For f As Integer = 0 To db1.Rows.Count - 1
+            If Val(db1.Item(0, f).Value) = idg Then db1.CurrentCell = db1.Item(1, f)
+        Next
     End Sub
 
     Private Sub btneliminar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btneliminar.Click

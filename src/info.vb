@@ -1,14 +1,11 @@
-Imports MySql.Data.MySqlClient
-
 ''' <summary>
 ''' Operator shift window (Dia › Iniciar Operador, Menu de Operadores, Finalizar Operador). Label1
 ''' holds the shift's operator, Label2 its start time and Label4 its business date; Seguridad(22)
 ''' writes them when a new operator starts and reads Label1 as the previous one, so they are
 ''' kept (turno) for the next window until the program ends. AbrirInfO fills db1 with what the
-''' operator took on this
-''' station that day, one row per payment medium, which the fiscal printers print as the
-''' operator report (fiscales.Set_CierreOperador) together with lbltotalventa and txtcaja, the
-''' cash the operator counts in the drawer.
+''' operator took on this station that day, one row per payment medium, which the fiscal
+''' printers print as the operator report (fiscales.Set_CierreOperador) together with
+''' lbltotalventa and txtcaja, the cash the operator counts in the drawer.
 ''' </summary>
 Public Class info
     ''' <summary>

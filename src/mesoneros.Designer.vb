@@ -176,6 +176,7 @@ Partial Class mesoneros
         Me.txtid.Location = New System.Drawing.Point(790, 8)
         Me.txtid.ReadOnly = True
         Me.txtid.Size = New System.Drawing.Size(50, 20)
+        Me.txtid.Visible = False
         Me.txtid.Name = "txtid"
         Me.txtid.TabIndex = 8
         '

@@ -172,7 +172,7 @@ Public Class muebles
         If db1.RowCount = 0 Then Exit Sub
         Dim printr As New OpcionPrint
         printr.MadeReportPrinted(True, db1, db1.RowCount - 1, Me.Text, lbltotal.Text, 7, 8, True, {0, 1, 3, 4, 5, 6, 7}, {80, 220, 180, 80, 70, 90, 120},
-                                 {10, 80, 220, 180, 80, 70, 90}, {0, 0, 0, 0, 0, 1, 0}, {""}, {0}, 0, True)
+                                 {10, 80, 220, 180, 80, 70, 90}, {0, 0, 0, 0, 0, 0, 0}, {""}, {0}, 0, True)
     End Sub
 
     Private Sub btnsalir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnsalir.Click

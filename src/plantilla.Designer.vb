@@ -423,7 +423,6 @@ Partial Class plantilla
         Me.t1.Minimum = New Decimal(New Integer() {0, 0, 0, 0})
         Me.t1.Maximum = New Decimal(New Integer() {60, 0, 0, 0})
         Me.t1.Value = New Decimal(New Integer() {2, 0, 0, 0})
-        Me.t1.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.t1.Name = "t1"
         '
         'Label11
@@ -443,7 +442,6 @@ Partial Class plantilla
         Me.t2.Minimum = New Decimal(New Integer() {0, 0, 0, 0})
         Me.t2.Maximum = New Decimal(New Integer() {60, 0, 0, 0})
         Me.t2.Value = New Decimal(New Integer() {1, 0, 0, 0})
-        Me.t2.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.t2.Name = "t2"
         '
         'Label12
@@ -463,7 +461,6 @@ Partial Class plantilla
         Me.t3.Minimum = New Decimal(New Integer() {0, 0, 0, 0})
         Me.t3.Maximum = New Decimal(New Integer() {500, 0, 0, 0})
         Me.t3.Value = New Decimal(New Integer() {10, 0, 0, 0})
-        Me.t3.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.t3.Name = "t3"
         '
         'Label13
@@ -483,7 +480,6 @@ Partial Class plantilla
         Me.t4.Minimum = New Decimal(New Integer() {0, 0, 0, 0})
         Me.t4.Maximum = New Decimal(New Integer() {60, 0, 0, 0})
         Me.t4.Value = New Decimal(New Integer() {0, 0, 0, 0})
-        Me.t4.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.t4.Name = "t4"
         '
         'Label14
@@ -503,7 +499,6 @@ Partial Class plantilla
         Me.tf1.Minimum = New Decimal(New Integer() {5, 0, 0, 0})
         Me.tf1.Maximum = New Decimal(New Integer() {30, 0, 0, 0})
         Me.tf1.Value = New Decimal(New Integer() {8, 0, 0, 0})
-        Me.tf1.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.tf1.Name = "tf1"
         '
         'Label15
@@ -523,7 +518,6 @@ Partial Class plantilla
         Me.tf2.Minimum = New Decimal(New Integer() {5, 0, 0, 0})
         Me.tf2.Maximum = New Decimal(New Integer() {30, 0, 0, 0})
         Me.tf2.Value = New Decimal(New Integer() {8, 0, 0, 0})
-        Me.tf2.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.tf2.Name = "tf2"
         '
         'Label20
@@ -543,7 +537,6 @@ Partial Class plantilla
         Me.e1.Minimum = New Decimal(New Integer() {0, 0, 0, 0})
         Me.e1.Maximum = New Decimal(New Integer() {2000, 0, 0, 0})
         Me.e1.Value = New Decimal(New Integer() {50, 0, 0, 0})
-        Me.e1.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.e1.Name = "e1"
         '
         'Label21
@@ -563,7 +556,6 @@ Partial Class plantilla
         Me.e2.Minimum = New Decimal(New Integer() {0, 0, 0, 0})
         Me.e2.Maximum = New Decimal(New Integer() {2000, 0, 0, 0})
         Me.e2.Value = New Decimal(New Integer() {700, 0, 0, 0})
-        Me.e2.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.e2.Name = "e2"
         '
         'Label22
@@ -583,7 +575,6 @@ Partial Class plantilla
         Me.e3.Minimum = New Decimal(New Integer() {0, 0, 0, 0})
         Me.e3.Maximum = New Decimal(New Integer() {2000, 0, 0, 0})
         Me.e3.Value = New Decimal(New Integer() {50, 0, 0, 0})
-        Me.e3.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.e3.Name = "e3"
         '
         'Label23
@@ -603,7 +594,6 @@ Partial Class plantilla
         Me.e4.Minimum = New Decimal(New Integer() {0, 0, 0, 0})
         Me.e4.Maximum = New Decimal(New Integer() {2000, 0, 0, 0})
         Me.e4.Value = New Decimal(New Integer() {480, 0, 0, 0})
-        Me.e4.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.e4.Name = "e4"
         '
         'Label30
@@ -651,7 +641,6 @@ Partial Class plantilla
         Me.c1.Minimum = New Decimal(New Integer() {0, 0, 0, 0})
         Me.c1.Maximum = New Decimal(New Integer() {2000, 0, 0, 0})
         Me.c1.Value = New Decimal(New Integer() {100, 0, 0, 0})
-        Me.c1.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.c1.Name = "c1"
         '
         'nc1
@@ -662,7 +651,6 @@ Partial Class plantilla
         Me.nc1.Minimum = New Decimal(New Integer() {0, 0, 0, 0})
         Me.nc1.Maximum = New Decimal(New Integer() {200, 0, 0, 0})
         Me.nc1.Value = New Decimal(New Integer() {10, 0, 0, 0})
-        Me.nc1.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.nc1.Name = "nc1"
         '
         'chk2
@@ -682,7 +670,6 @@ Partial Class plantilla
         Me.c2.Minimum = New Decimal(New Integer() {0, 0, 0, 0})
         Me.c2.Maximum = New Decimal(New Integer() {2000, 0, 0, 0})
         Me.c2.Value = New Decimal(New Integer() {110, 0, 0, 0})
-        Me.c2.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.c2.Name = "c2"
         '
         'nc2
@@ -693,7 +680,6 @@ Partial Class plantilla
         Me.nc2.Minimum = New Decimal(New Integer() {0, 0, 0, 0})
         Me.nc2.Maximum = New Decimal(New Integer() {200, 0, 0, 0})
         Me.nc2.Value = New Decimal(New Integer() {15, 0, 0, 0})
-        Me.nc2.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.nc2.Name = "nc2"
         '
         'chk3
@@ -715,7 +701,6 @@ Partial Class plantilla
         Me.c3.Minimum = New Decimal(New Integer() {0, 0, 0, 0})
         Me.c3.Maximum = New Decimal(New Integer() {2000, 0, 0, 0})
         Me.c3.Value = New Decimal(New Integer() {180, 0, 0, 0})
-        Me.c3.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.c3.Name = "c3"
         '
         'nc3
@@ -726,7 +711,6 @@ Partial Class plantilla
         Me.nc3.Minimum = New Decimal(New Integer() {0, 0, 0, 0})
         Me.nc3.Maximum = New Decimal(New Integer() {200, 0, 0, 0})
         Me.nc3.Value = New Decimal(New Integer() {70, 0, 0, 0})
-        Me.nc3.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.nc3.Name = "nc3"
         '
         'chk4
@@ -746,7 +730,6 @@ Partial Class plantilla
         Me.c4.Minimum = New Decimal(New Integer() {0, 0, 0, 0})
         Me.c4.Maximum = New Decimal(New Integer() {2000, 0, 0, 0})
         Me.c4.Value = New Decimal(New Integer() {400, 0, 0, 0})
-        Me.c4.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.c4.Name = "c4"
         '
         'nc4
@@ -757,7 +740,6 @@ Partial Class plantilla
         Me.nc4.Minimum = New Decimal(New Integer() {0, 0, 0, 0})
         Me.nc4.Maximum = New Decimal(New Integer() {200, 0, 0, 0})
         Me.nc4.Value = New Decimal(New Integer() {30, 0, 0, 0})
-        Me.nc4.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.nc4.Name = "nc4"
         '
         'chk5
@@ -778,7 +760,6 @@ Partial Class plantilla
         Me.c5.Minimum = New Decimal(New Integer() {0, 0, 0, 0})
         Me.c5.Maximum = New Decimal(New Integer() {2000, 0, 0, 0})
         Me.c5.Value = New Decimal(New Integer() {500, 0, 0, 0})
-        Me.c5.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.c5.Name = "c5"
         '
         'nc5
@@ -789,7 +770,6 @@ Partial Class plantilla
         Me.nc5.Minimum = New Decimal(New Integer() {0, 0, 0, 0})
         Me.nc5.Maximum = New Decimal(New Integer() {200, 0, 0, 0})
         Me.nc5.Value = New Decimal(New Integer() {15, 0, 0, 0})
-        Me.nc5.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.nc5.Name = "nc5"
         '
         'chk6
@@ -810,7 +790,6 @@ Partial Class plantilla
         Me.c6.Minimum = New Decimal(New Integer() {0, 0, 0, 0})
         Me.c6.Maximum = New Decimal(New Integer() {2000, 0, 0, 0})
         Me.c6.Value = New Decimal(New Integer() {600, 0, 0, 0})
-        Me.c6.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.c6.Name = "c6"
         '
         'nc6
@@ -821,7 +800,6 @@ Partial Class plantilla
         Me.nc6.Minimum = New Decimal(New Integer() {0, 0, 0, 0})
         Me.nc6.Maximum = New Decimal(New Integer() {200, 0, 0, 0})
         Me.nc6.Value = New Decimal(New Integer() {15, 0, 0, 0})
-        Me.nc6.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.nc6.Name = "nc6"
         '
         'chk7
@@ -841,7 +819,6 @@ Partial Class plantilla
         Me.c7.Minimum = New Decimal(New Integer() {0, 0, 0, 0})
         Me.c7.Maximum = New Decimal(New Integer() {2000, 0, 0, 0})
         Me.c7.Value = New Decimal(New Integer() {700, 0, 0, 0})
-        Me.c7.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.c7.Name = "c7"
         '
         'nc7
@@ -852,7 +829,6 @@ Partial Class plantilla
         Me.nc7.Minimum = New Decimal(New Integer() {0, 0, 0, 0})
         Me.nc7.Maximum = New Decimal(New Integer() {200, 0, 0, 0})
         Me.nc7.Value = New Decimal(New Integer() {5, 0, 0, 0})
-        Me.nc7.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.nc7.Name = "nc7"
         '
         'chk8
@@ -872,7 +848,6 @@ Partial Class plantilla
         Me.c8.Minimum = New Decimal(New Integer() {0, 0, 0, 0})
         Me.c8.Maximum = New Decimal(New Integer() {2000, 0, 0, 0})
         Me.c8.Value = New Decimal(New Integer() {750, 0, 0, 0})
-        Me.c8.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.c8.Name = "c8"
         '
         'nc8
@@ -883,7 +858,6 @@ Partial Class plantilla
         Me.nc8.Minimum = New Decimal(New Integer() {0, 0, 0, 0})
         Me.nc8.Maximum = New Decimal(New Integer() {5, 0, 0, 0})
         Me.nc8.Value = New Decimal(New Integer() {4, 0, 0, 0})
-        Me.nc8.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.nc8.Name = "nc8"
         '
         'chktipouni

@@ -13,6 +13,8 @@ Public Class plantilla
         Label3.BackColor = MyColorDordaBex
         chk7.Text = IVApais.ToString
         If chk7.Text = "" Then chk7.Text = "Impuesto"
+        txtserie.Enabled = Chkserie.Checked And Chkserie.Enabled
+        txtprefijo.Enabled = chkprefijo.Checked And chkprefijo.Enabled
     End Sub
 
     Private Sub plantilla_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
@@ -46,11 +48,11 @@ Public Class plantilla
     End Sub
 
     Private Sub Chkserie_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Chkserie.CheckedChanged
-        txtserie.Enabled = Chkserie.Checked
+        txtserie.Enabled = Chkserie.Checked And Chkserie.Enabled
     End Sub
 
     Private Sub chkprefijo_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkprefijo.CheckedChanged
-        txtprefijo.Enabled = chkprefijo.Checked
+        txtprefijo.Enabled = chkprefijo.Checked And chkprefijo.Enabled
     End Sub
 
     Private Sub btnsalir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnsalir.Click

@@ -157,14 +157,15 @@ Public Class rventas
 
     ''' <summary>
     ''' Prints through OpcionPrint: formato 0 the documents of db1 with the fiscal total, any other
-    ''' the summary of totals. imprime False shows the preview instead of the printer dialog.
+    ''' the summary of totals. imprime False shows the preview instead of the printer dialog. The
+    ''' cells are drawn from the left, since Mono's printing drops right-aligned ones.
     ''' </summary>
     Friend Sub imprimirAqui(ByVal formato As Integer, ByVal imprime As Boolean)
         Dim printr As New OpcionPrint
         If formato = 0 Then
             If db1.Rows.Count = 0 Then Exit Sub
             printr.MadeReportPrinted(imprime, db1, db1.RowCount - 1, Me.Text, lblopcione.Text, 7, 8, True,
-                                     {0, 1, 3, 4, 5, 6, 7, 8, 9}, {70, 40, 80, 70, 250, 90, 90, 70, 90}, {10, 70, 40, 80, 70, 250, 90, 90, 70}, {0, 0, 0, 0, 0, 0, 1, 0, 0},
+                                     {0, 1, 3, 4, 5, 6, 7, 8, 9}, {70, 40, 80, 70, 250, 90, 90, 70, 90}, {10, 70, 40, 80, 70, 250, 90, 90, 70}, {0, 0, 0, 0, 0, 0, 0, 0, 0},
                                      {"Total Fiscal " & Mone.ToString, e15.Text}, {610, 90}, 0, True)
         Else
             Dim g As New DataGridView With {.AllowUserToAddRows = False}
@@ -174,7 +175,7 @@ Public Class rventas
                 g.Rows.Add(Controls.Find("t" & l.Name, True)(0).Text, l.Text)
             Next
             printr.MadeReportPrinted(imprime, g, g.RowCount - 1, Me.Text, lblopcione.Text, 8, 9, False,
-                                     {0, 1}, {300, 140}, {30, 300}, {0, 1}, {""}, {0}, 0, False)
+                                     {0, 1}, {300, 140}, {30, 300}, {0, 0}, {""}, {0}, 0, False)
         End If
     End Sub
 
@@ -185,7 +186,10 @@ Public Class rventas
                              IIf(crit = MesoneroName.ToString, CStr(txtcriterio.Tag), ""), True, False, "", "") Then
             MsgBox("¡No se pudieron leer las ventas!", MsgBoxStyle.Exclamation, Me.Text)
         End If
-        lblopcione.Text = lblopcione.Tag & " De " & cmbmoving.Text & " (" & date1.Text & IIf(cmbmoving.Text = "POR RANGO", " - " & date2.Text, "") & ")" &
+        Dim periodo As String = date1.Text
+        If cmbmoving.Text = "MES" Then periodo = Dev_Mes(date1.Value.Month) & "-" & date1.Value.Year
+        If cmbmoving.Text = "POR RANGO" Then periodo &= " - " & date2.Text
+        lblopcione.Text = lblopcione.Tag & " De " & cmbmoving.Text & " (" & periodo & ")" &
                           IIf(valor <> "", " " & crit & ": " & valor, "")
     End Sub
 

@@ -177,7 +177,7 @@ Public Class soporteDordaBex
 
                 If Resp = vbNo Then Exit Function
 
-                If CrearVarios("UPDATE usuarios SET password ='%ãøS4', permisos = 'acceso total' where permisos <>'soporte';") Then
+                If CrearVarios("UPDATE usuarios SET password ='ãøS4', logsg = 0, permisos = 'acceso total' where permisos <>'soporte';") Then
                     RepoRtarXCosa(RGlobaL & Empfolder & "Cuentas\Log" & Replace(Mid(main.lblfecaja.Text, 4), "/", "") & ".log", main.lblfecaja.Text & vbTab & TimeOfDay & vbTab & modMaster.UserOnline & vbTab & modMaster.UsuarioDiario & vbTab & modMaster.YoSoy & vbTab & "Cambio maestro de Password(Todos los Uusarios)" & vbTab & modMaster.UsuarioWin & vbTab)
                     MsgBox("¡Cambio realizado Satisfactoriamente!", vbInformation, "Cambio Realizado en Cliente")
                     ReinicioEmpresa()

@@ -80,7 +80,9 @@ Partial Class ventas
         Me.Lc1 = New System.Windows.Forms.Label()
         Me.TableLayoutPanel3 = New System.Windows.Forms.TableLayoutPanel()
         Me.tlleft = New System.Windows.Forms.TableLayoutPanel()
+        Me.Panel2 = New System.Windows.Forms.Panel()
         Me.tl2 = New System.Windows.Forms.TableLayoutPanel()
+        Me.Panel3 = New System.Windows.Forms.Panel()
         Me.tl1 = New System.Windows.Forms.TableLayoutPanel()
         Me.Panel5 = New System.Windows.Forms.Panel()
         Me.Label113 = New System.Windows.Forms.Label()
@@ -191,8 +193,6 @@ Partial Class ventas
         Me.Button34 = New System.Windows.Forms.Button()
         Me.dbcuenta = New System.Windows.Forms.DataGridView()
         Me.Column6 = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.Panel2 = New System.Windows.Forms.Panel()
-        Me.Panel3 = New System.Windows.Forms.Panel()
         Me.Label3 = New System.Windows.Forms.Label()
         Me.Label4 = New System.Windows.Forms.Label()
         Me.Label2 = New System.Windows.Forms.Label()
@@ -262,7 +262,9 @@ Partial Class ventas
         Me.Panel1.SuspendLayout()
         Me.TableLayoutPanel3.SuspendLayout()
         Me.tlleft.SuspendLayout()
+        Me.Panel2.SuspendLayout()
         Me.tl2.SuspendLayout()
+        Me.Panel3.SuspendLayout()
         Me.tl1.SuspendLayout()
         Me.Panel5.SuspendLayout()
         Me.Panel8.SuspendLayout()
@@ -273,8 +275,6 @@ Partial Class ventas
         Me.tlkey.SuspendLayout()
         Me.TableLayoutPanel13.SuspendLayout()
         CType(Me.dbcuenta, System.ComponentModel.ISupportInitialize).BeginInit()
-        Me.Panel2.SuspendLayout()
-        Me.Panel3.SuspendLayout()
         CType(Me.dbchanges, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.TableLayoutPanel6.SuspendLayout()
         Me.TableLayoutPanel8.SuspendLayout()
@@ -695,8 +695,8 @@ Partial Class ventas
         '
         Me.tlleft.ColumnCount = 1
         Me.tlleft.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
-        Me.tlleft.Controls.Add(Me.tl2, 0, 0)
-        Me.tlleft.Controls.Add(Me.tl1, 0, 1)
+        Me.tlleft.Controls.Add(Me.Panel2, 0, 0)
+        Me.tlleft.Controls.Add(Me.Panel3, 0, 1)
         Me.tlleft.Dock = System.Windows.Forms.DockStyle.Fill
         Me.tlleft.Name = "tlleft"
         Me.tlleft.RowCount = 2
@@ -704,27 +704,45 @@ Partial Class ventas
         Me.tlleft.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
         Me.tlleft.TabIndex = 0
         '
+        'Panel2
+        '
+        Me.Panel2.Controls.Add(Me.tl2)
+        Me.Panel2.AutoScroll = True
+        Me.Panel2.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Panel2.Margin = New System.Windows.Forms.Padding(0)
+        Me.Panel2.Name = "Panel2"
+        Me.Panel2.TabIndex = 0
+        '
         'tl2
         '
         Me.tl2.ColumnCount = 1
         Me.tl2.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
-        Me.tl2.AutoScroll = True
-        Me.tl2.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.tl2.AutoSize = True
+        Me.tl2.Dock = System.Windows.Forms.DockStyle.Top
         Me.tl2.Name = "tl2"
         Me.tl2.RowCount = 1
         Me.tl2.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
         Me.tl2.TabIndex = 0
         '
+        'Panel3
+        '
+        Me.Panel3.Controls.Add(Me.tl1)
+        Me.Panel3.AutoScroll = True
+        Me.Panel3.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Panel3.Margin = New System.Windows.Forms.Padding(0)
+        Me.Panel3.Name = "Panel3"
+        Me.Panel3.TabIndex = 1
+        '
         'tl1
         '
         Me.tl1.ColumnCount = 1
         Me.tl1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
-        Me.tl1.AutoScroll = True
-        Me.tl1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.tl1.AutoSize = True
+        Me.tl1.Dock = System.Windows.Forms.DockStyle.Top
         Me.tl1.Name = "tl1"
         Me.tl1.RowCount = 1
         Me.tl1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
-        Me.tl1.TabIndex = 1
+        Me.tl1.TabIndex = 0
         '
         'Panel5
         '
@@ -1669,205 +1687,184 @@ Partial Class ventas
         Me.Column6.HeaderText = "Cantidad"
         Me.Column6.Name = "Column6"
         '
-        'Panel2
-        '
-        Me.Panel2.Controls.Add(Me.DataGridView1)
-        Me.Panel2.Controls.Add(Me.TableLayoutPanel9)
-        Me.Panel2.Controls.Add(Me.TableLayoutPanel8)
-        Me.Panel2.Controls.Add(Me.TableLayoutPanel6)
-        Me.Panel2.Controls.Add(Me.dbchanges)
-        Me.Panel2.Controls.Add(Me.lbli3)
-        Me.Panel2.Controls.Add(Me.lbli2)
-        Me.Panel2.Controls.Add(Me.lbli1)
-        Me.Panel2.Controls.Add(Me.lblb3)
-        Me.Panel2.Controls.Add(Me.lblb2)
-        Me.Panel2.Controls.Add(Me.lblb1)
-        Me.Panel2.Controls.Add(Me.lblcupnro)
-        Me.Panel2.Controls.Add(Me.lblmiserv)
-        Me.Panel2.Controls.Add(Me.lblmidesc)
-        Me.Panel2.Controls.Add(Me.lbltablecontrolB)
-        Me.Panel2.Controls.Add(Me.lbltablecontrolA)
-        Me.Panel2.Controls.Add(Me.lblcontorno)
-        Me.Panel2.Controls.Add(Me.lblambitoservicio)
-        Me.Panel2.Controls.Add(Me.lblotracambia)
-        Me.Panel2.Controls.Add(Me.lblfindDen)
-        Me.Panel2.Controls.Add(Me.lblfindCmd)
-        Me.Panel2.Controls.Add(Me.lblfindcosto)
-        Me.Panel2.Controls.Add(Me.lblcosto)
-        Me.Panel2.Controls.Add(Me.Label2)
-        Me.Panel2.Controls.Add(Me.Panel3)
-        Me.Panel2.Dock = System.Windows.Forms.DockStyle.Bottom
-        Me.Panel2.Name = "Panel2"
-        Me.Panel2.Size = New System.Drawing.Size(100, 10)
-        Me.Panel2.TabIndex = 2
-        Me.Panel2.Visible = False
-        '
-        'Panel3
-        '
-        Me.Panel3.Controls.Add(Me.Label4)
-        Me.Panel3.Controls.Add(Me.Label3)
-        Me.Panel3.Location = New System.Drawing.Point(0, 0)
-        Me.Panel3.Name = "Panel3"
-        Me.Panel3.Size = New System.Drawing.Size(10, 10)
-        Me.Panel3.TabIndex = 0
-        '
         'Label3
         '
         Me.Label3.Location = New System.Drawing.Point(0, 0)
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.Size(5, 5)
-        Me.Label3.TabIndex = 0
+        Me.Label3.TabIndex = 2
+        Me.Label3.Visible = False
         '
         'Label4
         '
-        Me.Label4.Location = New System.Drawing.Point(5, 5)
+        Me.Label4.Location = New System.Drawing.Point(0, 0)
         Me.Label4.Name = "Label4"
         Me.Label4.Size = New System.Drawing.Size(5, 5)
-        Me.Label4.TabIndex = 1
+        Me.Label4.TabIndex = 3
+        Me.Label4.Visible = False
         '
         'Label2
         '
         Me.Label2.Location = New System.Drawing.Point(10, 0)
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(5, 5)
-        Me.Label2.TabIndex = 1
+        Me.Label2.TabIndex = 4
         Me.Label2.Text = "Costo"
+        Me.Label2.Visible = False
         '
         'lblcosto
         '
         Me.lblcosto.Location = New System.Drawing.Point(15, 0)
         Me.lblcosto.Name = "lblcosto"
         Me.lblcosto.Size = New System.Drawing.Size(5, 5)
-        Me.lblcosto.TabIndex = 2
+        Me.lblcosto.TabIndex = 5
         Me.lblcosto.Text = "0"
+        Me.lblcosto.Visible = False
         '
         'lblfindcosto
         '
         Me.lblfindcosto.Location = New System.Drawing.Point(20, 0)
         Me.lblfindcosto.Name = "lblfindcosto"
         Me.lblfindcosto.Size = New System.Drawing.Size(5, 5)
-        Me.lblfindcosto.TabIndex = 3
+        Me.lblfindcosto.TabIndex = 6
+        Me.lblfindcosto.Visible = False
         '
         'lblfindCmd
         '
         Me.lblfindCmd.Location = New System.Drawing.Point(25, 0)
         Me.lblfindCmd.Name = "lblfindCmd"
         Me.lblfindCmd.Size = New System.Drawing.Size(5, 5)
-        Me.lblfindCmd.TabIndex = 4
+        Me.lblfindCmd.TabIndex = 7
+        Me.lblfindCmd.Visible = False
         '
         'lblfindDen
         '
         Me.lblfindDen.Location = New System.Drawing.Point(30, 0)
         Me.lblfindDen.Name = "lblfindDen"
         Me.lblfindDen.Size = New System.Drawing.Size(5, 5)
-        Me.lblfindDen.TabIndex = 5
+        Me.lblfindDen.TabIndex = 8
+        Me.lblfindDen.Visible = False
         '
         'lblotracambia
         '
         Me.lblotracambia.Location = New System.Drawing.Point(35, 0)
         Me.lblotracambia.Name = "lblotracambia"
         Me.lblotracambia.Size = New System.Drawing.Size(5, 5)
-        Me.lblotracambia.TabIndex = 6
+        Me.lblotracambia.TabIndex = 9
         Me.lblotracambia.Text = "0"
+        Me.lblotracambia.Visible = False
         '
         'lblambitoservicio
         '
         Me.lblambitoservicio.Location = New System.Drawing.Point(40, 0)
         Me.lblambitoservicio.Name = "lblambitoservicio"
         Me.lblambitoservicio.Size = New System.Drawing.Size(5, 5)
-        Me.lblambitoservicio.TabIndex = 7
+        Me.lblambitoservicio.TabIndex = 10
+        Me.lblambitoservicio.Visible = False
         '
         'lblcontorno
         '
         Me.lblcontorno.Location = New System.Drawing.Point(45, 0)
         Me.lblcontorno.Name = "lblcontorno"
         Me.lblcontorno.Size = New System.Drawing.Size(5, 5)
-        Me.lblcontorno.TabIndex = 8
+        Me.lblcontorno.TabIndex = 11
+        Me.lblcontorno.Visible = False
         '
         'lbltablecontrolA
         '
         Me.lbltablecontrolA.Location = New System.Drawing.Point(50, 0)
         Me.lbltablecontrolA.Name = "lbltablecontrolA"
         Me.lbltablecontrolA.Size = New System.Drawing.Size(5, 5)
-        Me.lbltablecontrolA.TabIndex = 9
+        Me.lbltablecontrolA.TabIndex = 12
+        Me.lbltablecontrolA.Visible = False
         '
         'lbltablecontrolB
         '
         Me.lbltablecontrolB.Location = New System.Drawing.Point(55, 0)
         Me.lbltablecontrolB.Name = "lbltablecontrolB"
         Me.lbltablecontrolB.Size = New System.Drawing.Size(5, 5)
-        Me.lbltablecontrolB.TabIndex = 10
+        Me.lbltablecontrolB.TabIndex = 13
+        Me.lbltablecontrolB.Visible = False
         '
         'lblmidesc
         '
         Me.lblmidesc.Location = New System.Drawing.Point(60, 0)
         Me.lblmidesc.Name = "lblmidesc"
         Me.lblmidesc.Size = New System.Drawing.Size(5, 5)
-        Me.lblmidesc.TabIndex = 11
+        Me.lblmidesc.TabIndex = 14
         Me.lblmidesc.Text = "0"
+        Me.lblmidesc.Visible = False
         '
         'lblmiserv
         '
         Me.lblmiserv.Location = New System.Drawing.Point(65, 0)
         Me.lblmiserv.Name = "lblmiserv"
         Me.lblmiserv.Size = New System.Drawing.Size(5, 5)
-        Me.lblmiserv.TabIndex = 12
+        Me.lblmiserv.TabIndex = 15
         Me.lblmiserv.Text = "0"
+        Me.lblmiserv.Visible = False
         '
         'lblcupnro
         '
         Me.lblcupnro.Location = New System.Drawing.Point(70, 0)
         Me.lblcupnro.Name = "lblcupnro"
         Me.lblcupnro.Size = New System.Drawing.Size(5, 5)
-        Me.lblcupnro.TabIndex = 13
+        Me.lblcupnro.TabIndex = 16
+        Me.lblcupnro.Visible = False
         '
         'lblb1
         '
         Me.lblb1.Location = New System.Drawing.Point(75, 0)
         Me.lblb1.Name = "lblb1"
         Me.lblb1.Size = New System.Drawing.Size(5, 5)
-        Me.lblb1.TabIndex = 14
+        Me.lblb1.TabIndex = 17
         Me.lblb1.Text = "0"
+        Me.lblb1.Visible = False
         '
         'lblb2
         '
         Me.lblb2.Location = New System.Drawing.Point(80, 0)
         Me.lblb2.Name = "lblb2"
         Me.lblb2.Size = New System.Drawing.Size(5, 5)
-        Me.lblb2.TabIndex = 15
+        Me.lblb2.TabIndex = 18
         Me.lblb2.Text = "0"
+        Me.lblb2.Visible = False
         '
         'lblb3
         '
         Me.lblb3.Location = New System.Drawing.Point(85, 0)
         Me.lblb3.Name = "lblb3"
         Me.lblb3.Size = New System.Drawing.Size(5, 5)
-        Me.lblb3.TabIndex = 16
+        Me.lblb3.TabIndex = 19
         Me.lblb3.Text = "0"
+        Me.lblb3.Visible = False
         '
         'lbli1
         '
         Me.lbli1.Location = New System.Drawing.Point(90, 0)
         Me.lbli1.Name = "lbli1"
         Me.lbli1.Size = New System.Drawing.Size(5, 5)
-        Me.lbli1.TabIndex = 17
+        Me.lbli1.TabIndex = 20
         Me.lbli1.Text = "0"
+        Me.lbli1.Visible = False
         '
         'lbli2
         '
         Me.lbli2.Location = New System.Drawing.Point(95, 0)
         Me.lbli2.Name = "lbli2"
         Me.lbli2.Size = New System.Drawing.Size(5, 5)
-        Me.lbli2.TabIndex = 18
+        Me.lbli2.TabIndex = 21
         Me.lbli2.Text = "0"
+        Me.lbli2.Visible = False
         '
         'lbli3
         '
         Me.lbli3.Location = New System.Drawing.Point(0, 5)
         Me.lbli3.Name = "lbli3"
         Me.lbli3.Size = New System.Drawing.Size(5, 5)
-        Me.lbli3.TabIndex = 19
+        Me.lbli3.TabIndex = 22
         Me.lbli3.Text = "0"
+        Me.lbli3.Visible = False
         '
         'dbchanges
         '
@@ -1880,7 +1877,8 @@ Partial Class ventas
         Me.dbchanges.Name = "dbchanges"
         Me.dbchanges.ReadOnly = True
         Me.dbchanges.Size = New System.Drawing.Size(5, 5)
-        Me.dbchanges.TabIndex = 20
+        Me.dbchanges.TabIndex = 23
+        Me.dbchanges.Visible = False
         '
         'DataGridViewTextBoxColumn15
         '
@@ -1898,7 +1896,8 @@ Partial Class ventas
         Me.TableLayoutPanel6.RowCount = 1
         Me.TableLayoutPanel6.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
         Me.TableLayoutPanel6.Size = New System.Drawing.Size(5, 5)
-        Me.TableLayoutPanel6.TabIndex = 21
+        Me.TableLayoutPanel6.TabIndex = 24
+        Me.TableLayoutPanel6.Visible = False
         '
         'Button10
         '
@@ -1923,7 +1922,8 @@ Partial Class ventas
         Me.TableLayoutPanel8.RowCount = 1
         Me.TableLayoutPanel8.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
         Me.TableLayoutPanel8.Size = New System.Drawing.Size(5, 5)
-        Me.TableLayoutPanel8.TabIndex = 22
+        Me.TableLayoutPanel8.TabIndex = 25
+        Me.TableLayoutPanel8.Visible = False
         '
         'TableLayoutPanel9
         '
@@ -1944,7 +1944,8 @@ Partial Class ventas
         Me.TableLayoutPanel9.RowCount = 1
         Me.TableLayoutPanel9.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
         Me.TableLayoutPanel9.Size = New System.Drawing.Size(5, 5)
-        Me.TableLayoutPanel9.TabIndex = 23
+        Me.TableLayoutPanel9.TabIndex = 26
+        Me.TableLayoutPanel9.Visible = False
         '
         'Button12
         '
@@ -2027,7 +2028,8 @@ Partial Class ventas
         Me.DataGridView1.Name = "DataGridView1"
         Me.DataGridView1.ReadOnly = True
         Me.DataGridView1.Size = New System.Drawing.Size(5, 5)
-        Me.DataGridView1.TabIndex = 24
+        Me.DataGridView1.TabIndex = 27
+        Me.DataGridView1.Visible = False
         '
         'DataGridViewTextBoxColumn1
         '
@@ -2160,7 +2162,32 @@ Partial Class ventas
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(1016, 700)
-        Me.Controls.Add(Me.Panel2)
+        Me.Controls.Add(Me.DataGridView1)
+        Me.Controls.Add(Me.TableLayoutPanel9)
+        Me.Controls.Add(Me.TableLayoutPanel8)
+        Me.Controls.Add(Me.TableLayoutPanel6)
+        Me.Controls.Add(Me.dbchanges)
+        Me.Controls.Add(Me.lbli3)
+        Me.Controls.Add(Me.lbli2)
+        Me.Controls.Add(Me.lbli1)
+        Me.Controls.Add(Me.lblb3)
+        Me.Controls.Add(Me.lblb2)
+        Me.Controls.Add(Me.lblb1)
+        Me.Controls.Add(Me.lblcupnro)
+        Me.Controls.Add(Me.lblmiserv)
+        Me.Controls.Add(Me.lblmidesc)
+        Me.Controls.Add(Me.lbltablecontrolB)
+        Me.Controls.Add(Me.lbltablecontrolA)
+        Me.Controls.Add(Me.lblcontorno)
+        Me.Controls.Add(Me.lblambitoservicio)
+        Me.Controls.Add(Me.lblotracambia)
+        Me.Controls.Add(Me.lblfindDen)
+        Me.Controls.Add(Me.lblfindCmd)
+        Me.Controls.Add(Me.lblfindcosto)
+        Me.Controls.Add(Me.lblcosto)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.Label4)
+        Me.Controls.Add(Me.Label3)
         Me.Controls.Add(Me.TableLayoutPanel3)
         Me.Controls.Add(Me.Panel1)
         Me.Controls.Add(Me.ToolStrip1)
@@ -2183,10 +2210,6 @@ Partial Class ventas
         Me.TableLayoutPanel6.ResumeLayout(False)
         Me.TableLayoutPanel6.PerformLayout()
         CType(Me.dbchanges, System.ComponentModel.ISupportInitialize).EndInit()
-        Me.Panel3.ResumeLayout(False)
-        Me.Panel3.PerformLayout()
-        Me.Panel2.ResumeLayout(False)
-        Me.Panel2.PerformLayout()
         CType(Me.dbcuenta, System.ComponentModel.ISupportInitialize).EndInit()
         Me.TableLayoutPanel13.ResumeLayout(False)
         Me.TableLayoutPanel13.PerformLayout()
@@ -2205,8 +2228,12 @@ Partial Class ventas
         Me.Panel5.PerformLayout()
         Me.tl1.ResumeLayout(False)
         Me.tl1.PerformLayout()
+        Me.Panel3.ResumeLayout(False)
+        Me.Panel3.PerformLayout()
         Me.tl2.ResumeLayout(False)
         Me.tl2.PerformLayout()
+        Me.Panel2.ResumeLayout(False)
+        Me.Panel2.PerformLayout()
         Me.tlleft.ResumeLayout(False)
         Me.tlleft.PerformLayout()
         Me.TableLayoutPanel3.ResumeLayout(False)

@@ -318,7 +318,7 @@ Partial Public Class ventas
             If condicion = "CREDITO" Then
                 EjecutarSql("insert into lugarprod (ljid, ljdoc, ljfecha, ljfechavence, ljclave, ljtotal, ljafavor, ljequipo, ljstatus, ljvendeid, ljncliente, ljrec, ljdebe, ljotros, ljbool, lyo) " &
                             "values (@p0, @p1, @p2, @p3, @p4, @p5, 0, @p6, 'Pendiente', @p7, @p8, 0, @p5, @p9, 0, @p10);",
-                            idcliente, NFacturaGeneral, main.lblfecaja.Text, vencimiento, ftipo, total, YoSoy, vendedor, cliente, lbltipo.Text & " " & lbltable.Text, UserOnline)
+                            idcliente, NFacturaGeneral, main.lblfecaja.Text, vencimiento, ftipo, total, YoSoy, vendedor, cliente, lbltipo.Text & " " & lbltable.Text, CStr(idfac))
                 EjecutarSql("update clientes set cdeuda = cdeuda + @p0, ccompras = ccompras + @p0, cultimacompra = @p0, cfechaulcompra = @p1 where cid = @p2;", total, main.lblfecaja.Text, idcliente)
             Else
                 EjecutarSql("update clientes set ccompras = ccompras + @p0, cultimacompra = @p0, cfechaulcompra = @p1 where cid = @p2;", total, main.lblfecaja.Text, idcliente)

@@ -49,7 +49,7 @@ Public Class LayoutATests
         Return raiz
     End Function
 
-    <Fact(Skip:="Under Mono, SumaOrden's own cell writes raise db1.CellValueChanged again (Orden.2.vb), so adding a line never returns")>
+    <Fact>
     Public Sub OrdenGuardaLaOrdenConSusRenglones()
         Dim raiz As String = Empezar("d3restaurant_layouta1")
         Dim f As New orden()

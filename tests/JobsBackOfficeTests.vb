@@ -1,0 +1,734 @@
+Imports System.Linq
+Imports System.Windows.Forms
+Imports MySql.Data.MySqlClient
+
+''' <summary>
+''' Back-office jobs, each through the menu item or procedure the program runs for it: inventory
+''' (delete, code change, stock entry, release, mass prices, currency, movements, departments,
+''' services), adjustments from lists and collected counts, payroll, the fiscal console and its
+''' configuration, payment media, setup, company selection, support fixes, labels, scales, the
+''' customer and pole displays, help and the calculator.
+''' </summary>
+<Collection("Base de datos")>
+Public Class JobsBackOfficeTests
+    Implements IDisposable
+
+    Private Shared ReadOnly Formas As Global.JalvaFen.My.MyProject.MyForms = Global.JalvaFen.My.MyProject.Forms
+
+    ''' <summary>Titles of the message boxes answered while the last Responder ran.</summary>
+    Private ReadOnly Avisos As New List(Of String)
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        WhitoutSafe = False : ltrue = False : ldemo = False : Pfiscal = False : hDisvBool = False
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If f IsNot Formas.main AndAlso Not f.IsDisposed Then f.Dispose()
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Runs act while a timer answers the modal windows it opens: message boxes Yes, an input box
+    ''' gets entrada, a print dialog prints, a print preview is closed once drawn.
+    ''' </summary>
+    Private Sub Responder(ByVal act As Action, Optional ByVal entrada As String = "")
+        Avisos.Clear()
+        Dim vistas As New Dictionary(Of Form, Integer)
+        Dim t As New Timer With {.Interval = 150}
+        AddHandler t.Tick,
+            Sub()
+                For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                    If f.IsDisposed OrElse Not f.Visible Then Continue For
+                    Dim nombre As String = f.GetType().Name
+                    If nombre = "MessageBoxForm" Then
+                        Avisos.Add(f.Text) : f.DialogResult = DialogResult.Yes
+                    ElseIf f.GetType().Assembly Is GetType(Form).Assembly AndAlso nombre <> "MessageBoxForm" OrElse nombre = "Form" Then
+                        vistas(f) = If(vistas.ContainsKey(f), vistas(f), 0) + 1
+                        Dim caja As TextBox = f.Controls.OfType(Of TextBox)().FirstOrDefault()
+                        If TypeOf f Is PrintPreviewDialog Then
+                            If vistas(f) > 3 Then f.Close()
+                        ElseIf caja IsNot Nothing AndAlso nombre = "Form" Then
+                            caja.Text = entrada
+                            f.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "OK").PerformClick()
+                        ElseIf f.AcceptButton IsNot Nothing Then
+                            f.AcceptButton.PerformClick()
+                        Else
+                            f.DialogResult = DialogResult.OK
+                        End If
+                    End If
+                Next
+            End Sub
+        t.Start()
+        Try
+            act()
+        Finally
+            t.Stop() : t.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Opens a form through abrir; when it is shown, usar works it as the user would and closes it.
+    ''' </summary>
+    Private Sub AlMostrar(ByVal forma As Form, ByVal usar As Action, ByVal abrir As Action, Optional ByVal entrada As String = "")
+        Dim h As EventHandler = Sub()
+                                    forma.BeginInvoke(Sub()
+                                                          usar()
+                                                          If Not forma.IsDisposed AndAlso forma.Visible Then forma.Close()
+                                                      End Sub)
+                                End Sub
+        AddHandler forma.Shown, h
+        Responder(abrir, entrada)
+    End Sub
+
+    ''' <summary>A key typed in a control, as the keyboard sends it.</summary>
+    Private Shared Sub Tecla(ByVal control As Control, ByVal c As Char)
+        GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(control, {New KeyPressEventArgs(c)})
+    End Sub
+
+    ''' <summary>Runs a private event handler of a form with empty arguments.</summary>
+    Private Shared Sub Manejar(ByVal forma As Object, ByVal nombre As String, Optional ByVal args As EventArgs = Nothing)
+        forma.GetType().GetMethod(nombre, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(forma, {forma, If(args, EventArgs.Empty)})
+    End Sub
+
+    Private Shared Sub Sql(ByVal texto As String, ByVal ParamArray valores() As Object)
+        Using cnn As New MySqlConnection("server=localhost; UID=" & User_root & "; PWD=" & Password_root & "; database=" & DBGlobal)
+            cnn.Open()
+            Dim cmd As New MySqlCommand(texto, cnn)
+            For i As Integer = 0 To valores.Length - 1
+                cmd.Parameters.AddWithValue("@p" & i, valores(i))
+            Next
+            cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+
+    Private Shared Function Num(ByVal sql As String) As Double
+        Return CDbl(Replace(TestDb.Valor(sql).ToString, ".", ","))
+    End Function
+
+    ''' <summary>
+    ''' A new company database with the day's date and hour, an administrator online who passes the
+    ''' gates without a login, and the given products (code, description, department, stock).
+    ''' </summary>
+    Private Shared Function Empezar(ByVal nbase As String) As String
+        Dim raiz As String = TestDb.Preparar(nbase)
+        Formas.main.lblfecaja.Text = "14/12/2026" : Formas.main.lblhora.Text = "10:00 a.m."
+        Quien_es = "251111111111111111111111111" : Quien_esDiario = "25" : UserOnline = "master"
+        WhitoutSafe = True : exOpera = False
+        Return raiz
+    End Function
+
+    Private Shared Sub Producto(ByVal code As String, ByVal descr As String, ByVal depid As Integer, ByVal depa As String, ByVal existe As Double, Optional ByVal comprometido As Double = 0, Optional ByVal medida As String = "UNI", Optional ByVal venta1 As Double = 2, Optional ByVal deposito1 As Double = 0)
+        Sql("INSERT INTO productos(pcode, pdescribe, pdepaid, pdepartamento, pexiste, pcomprometido, pmedida, piva, pcosto, pcostosalen, pventa1, pventa2, pdeposito1) " &
+            "VALUES(@p0, @p1, @p2, @p3, @p4, @p5, @p6, 'EXENTO', 1, 1, @p7, @p7, @p8);", code, descr, depid, depa, existe, comprometido, medida, venta1, deposito1)
+    End Sub
+
+    Private Shared Function Inventario() As invent
+        Seguridad(2, "")
+        Return Formas.invent
+    End Function
+
+    ''' <summary>Lines the fiscal printer stand-in of a family journaled while act ran.</summary>
+    Private Shared Function Diario(ByVal familia As String, ByVal act As Action) As List(Of String)
+        Dim archivo As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, familia & ".journal.txt")
+        Dim antes As Integer = If(File.Exists(archivo), File.ReadAllLines(archivo).Length, 0)
+        act()
+        Dim nuevas As New List(Of String)(File.ReadAllLines(archivo))
+        nuevas.RemoveRange(0, antes)
+        Return nuevas
+    End Function
+
+    Private Shared Sub Bixolon()
+        ImpFact.Length = 0 : ImpFact.Append("Impresora Fiscal BIXOLON SRP-350")
+        PFpuerto.Length = 0 : PFpuerto.Append("COM1")
+        Dim fiscal As New fiscales
+        fiscal.Set_CerrarPuertos(ImpFact.ToString)
+        fiscal.Set_IniciaPF(ImpFact.ToString)
+        fiscal.Get_FuncionesPF(ImpFact.ToString, 0)
+        Pfiscal = True
+    End Sub
+
+    ''' <summary>
+    ''' Waits for a PDF from the default print queue, made after desde, that holds texto.
+    ''' </summary>
+    Private Shared Function PdfImpreso(ByVal desde As Date, ByVal texto As String) As Boolean
+        Dim carpeta As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+        For intento As Integer = 1 To 60
+            If Directory.Exists(carpeta) Then
+                For Each pdf As String In Directory.GetFiles(carpeta, "*.pdf")
+                    If File.GetLastWriteTime(pdf) < desde.AddSeconds(-1) Then Continue For
+                    Dim salida As String = Path.GetTempFileName()
+                    Dim p As Process = Process.Start(New ProcessStartInfo("pdftotext", """" & pdf & """ """ & salida & """") With {.UseShellExecute = False})
+                    p.WaitForExit()
+                    If File.ReadAllText(salida).Contains(texto) Then Return True
+                Next
+            End If
+            Threading.Thread.Sleep(500)
+        Next
+        Return False
+    End Function
+
+    ' ---------------------------------------------------------------- Inventory (J42-J50)
+
+    <Fact>
+    Public Sub J42_EliminarProducto_SoloSinExistenciaComprometida()
+        Empezar("d3restaurant_bo42")
+        Producto("P1", "PAN", 1, "PANADERIA", 5)
+        Producto("P2", "LECHE", 1, "PANADERIA", 5, 2)
+        Dim inv As invent = Inventario()
+        inv.FindProduct("P1")
+        Responder(Sub() inv.EliminarProductoToolStripMenuItem.PerformClick())
+        Assert.Contains("Producto Eliminado", Avisos)
+        Assert.Equal(0L, CLng(TestDb.Valor("select count(*) from productos where pcode = 'P1'")))
+        ' Committed stock keeps the product.
+        inv.FindProduct("P2")
+        Responder(Sub() inv.EliminarProductoToolStripMenuItem.PerformClick())
+        Assert.Equal({"Inventarios"}, Avisos.ToArray())
+        Assert.Equal(1L, CLng(TestDb.Valor("select count(*) from productos where pcode = 'P2'")))
+    End Sub
+
+    <Fact>
+    Public Sub J43_ModificarCodigoDeProducto()
+        Empezar("d3restaurant_bo43")
+        Producto("P1", "PAN", 1, "PANADERIA", 5)
+        Dim inv As invent = Inventario()
+        inv.FindProduct("P1")
+        Responder(Sub() inv.ModificarCódigoDeProductoToolStripMenuItem.PerformClick(), "P9")
+        Assert.Contains("Producto Modificado", Avisos)
+        Assert.Equal("PAN", TestDb.Valor("select pdescribe from productos where pcode = 'P9'"))
+        Assert.Equal("P9", inv.txtcode.Text)
+    End Sub
+
+    <Fact>
+    Public Sub J44_EntradaDeProductos_SumaExistenciaYHistorial()
+        Empezar("d3restaurant_bo44")
+        Producto("P1", "PAN", 1, "PANADERIA", 5)
+        Dim inv As invent = Inventario()
+        inv.FindProduct("P1")
+        Dim e As Entradasinv = Formas.Entradasinv
+        AlMostrar(e, Sub()
+                         e.txtexistencia.Text = "4" : e.txtdeposito1.Text = "1"
+                         e.cmdsalvar.PerformClick()
+                     End Sub, Sub() inv.EntradaDeProToolStripMenuItem.PerformClick())
+        Assert.Equal("9|1|5", TestDb.Valor("select concat(pexiste, '|', pdeposito1, '|', pentradasx) from productos where pcode = 'P1'"))
+        Dim linea As String = Assert.Single(File.ReadAllLines(RGlobaL & Empfolder & "Data\inh\P12026.d3x"))
+        Assert.StartsWith("14/12/2026" & vbTab & vbTab & "Entrada Manual de existencias", linea)
+    End Sub
+
+    <Fact>
+    Public Sub J45_DescomprometerExistencias_SalvoSiUnPedidoLaTiene()
+        Empezar("d3restaurant_bo45")
+        Producto("P1", "CAFE", 1, "BEBIDAS", 10, 3)
+        Producto("P2", "TE", 1, "BEBIDAS", 10, 2)
+        Sql("INSERT INTO npedido(lcode, lden) VALUES('P2', 0);")
+        Dim inv As invent = Inventario()
+        inv.FindProduct("P1")
+        Responder(Sub() inv.DescomprometerExistenciasDeEsteCodiToolStripMenuItem.PerformClick())
+        Assert.Equal("13|0", TestDb.Valor("select concat(pexiste, '|', pcomprometido) from productos where pcode = 'P1'"))
+        ' Stock held by an open order is released only from the order.
+        inv.FindProduct("P2")
+        Responder(Sub() inv.DescomprometerExistenciasDeEsteCodiToolStripMenuItem.PerformClick())
+        Assert.Equal({"Descomprometer producto"}, Avisos.ToArray())
+        Assert.Equal("10|2", TestDb.Valor("select concat(pexiste, '|', pcomprometido) from productos where pcode = 'P2'"))
+    End Sub
+
+    <Fact>
+    Public Sub J46_AumentarPrecios_DeUnDepartamento()
+        Empezar("d3restaurant_bo46")
+        Producto("P1", "CAFE", 1, "BEBIDAS", 10, venta1:=2)
+        Producto("P2", "ARROZ", 2, "COCINA", 10, venta1:=5)
+        ltrue = True
+        Dim inv As invent = Inventario()
+        Dim p As price = Formas.price
+        AlMostrar(p, Sub()
+                         p.RadioButton2.Checked = True
+                         p.txtcriterio.Text = "BEBIDAS"
+                         p.ComboBox1.Text = "Precio 1"
+                         p.rbmas.Checked = True
+                         p.txtporcentchange.Text = "10"
+                         p.cmdsalvar.PerformClick()
+                     End Sub, Sub() inv.AumentarODisminuirPreciosToolStripMenuItem.PerformClick())
+        Assert.Contains("Cambio de Precios", Avisos)
+        Assert.Equal(2.2, Num("select pventa1 from productos where pcode = 'P1'"))
+        Assert.Equal(5.0, Num("select pventa1 from productos where pcode = 'P2'"))
+    End Sub
+
+    <Fact>
+    Public Sub J47_CambiarEquivalenciaDeMoneda_YAgotadoACero()
+        Empezar("d3restaurant_bo47")
+        Sql("UPDATE fijos SET hinv22 = '1', hfmone2 = 'USD', hvmone2 = '40';")
+        Assert.True(CargarSetupValues())
+        Producto("P1", "CAFE", 1, "BEBIDAS", 10, venta1:=2)
+        Producto("P2", "ARROZ", 2, "COCINA", 10, venta1:=80)
+        Sql("UPDATE productos SET pmoneydif = 1, pagotado = 3 WHERE pcode = 'P1';")
+        Dim inv As invent = Inventario()
+        inv.FindProduct("P1")
+        Responder(Sub() inv.mnucequivale.PerformClick())
+        Assert.Contains("Actualización de Moneda y Precios", Avisos)
+        Assert.Equal("1|2", TestDb.Valor("select concat(pmoneydif, '|', pventa1) from productos where pcode = 'P2'"))
+        Responder(Sub() inv.ToolStripMenuItem3.PerformClick())
+        Assert.Equal(0.0, Num("select sum(pagotado) from productos"))
+    End Sub
+
+    <Fact>
+    Public Sub J48_MovimientosDelProductoDelAnioElegido()
+        Empezar("d3restaurant_bo48")
+        Producto("P1", "PAN", 1, "PANADERIA", 5)
+        Hist_comprasSave("10/12/2026", "F-1", "Compra a: MOLINO", 5, 1.5, 0, 0, "P1")
+        Hist_comprasSave("12/12/2026", "", "Autoconsumo o Ajuste ", 0, 1.5, 2, 3, "P1")
+        Dim inv As invent = Inventario()
+        inv.FindProduct("P1")
+        Dim s As selectdate = Formas.selectdate
+        AlMostrar(s, Sub() s.Button1.PerformClick(), Sub() inv.mnuVerMovimientosDelProductoSel.PerformClick())
+        Dim dbtemp As DataGridView = CType(GetType(invent).GetField("dbtemp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(inv), DataGridView)
+        Assert.Equal(2, dbtemp.Rows.Count)
+        Assert.Equal("Compra a: MOLINO", dbtemp.Item(2, 0).Value)
+        ' A year without movements says so.
+        Dim otro As selectdate = Formas.selectdate
+        AlMostrar(otro, Sub()
+                            otro.date1.Value = New Date(2025, 6, 1)
+                            otro.Button1.PerformClick()
+                        End Sub, Sub() inv.mnuVerMovimientosDelProductoSel.PerformClick())
+        Assert.Equal({"Datos no encontrados"}, Avisos.ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub J49_Departamentos_CrearRenombrarYEliminar()
+        Empezar("d3restaurant_bo49")
+        Dim inv As invent = Inventario()
+        Dim d As departa = Formas.departa
+        AlMostrar(d, Sub()
+                         d.btnnew.PerformClick()
+                         d.txdes.Text = "Postres"
+                         d.btnsave.PerformClick()
+                     End Sub, Sub() inv.cmddepart.PerformClick())
+        Dim id As Integer = CInt(TestDb.Valor("select llinid from linea where llinea = 'POSTRES'"))
+        Producto("P1", "TORTA", id, "POSTRES", 1)
+        ' Renaming a department renames it in its products.
+        Dim r As departa = Formas.departa
+        AlMostrar(r, Sub()
+                         r.txid1.Text = CStr(id) : r.txdes.Text = "POSTRES"
+                         r.btnedit.PerformClick()
+                         r.txdes.Text = "Dulces"
+                         r.btnsave.PerformClick()
+                     End Sub, Sub() inv.cmddepart.PerformClick())
+        Assert.Equal("DULCES", TestDb.Valor("select llinea from linea where llinid = " & id))
+        Assert.Equal("DULCES", TestDb.Valor("select pdepartamento from productos where pcode = 'P1'"))
+        ' A department with products is kept; without them it goes.
+        Dim k As departa = Formas.departa
+        AlMostrar(k, Sub()
+                         k.txid1.Text = CStr(id) : k.txdes.Text = "DULCES"
+                         k.btnkill.PerformClick()
+                         Sql("DELETE FROM productos;")
+                         k.btnkill.PerformClick()
+                     End Sub, Sub() inv.cmddepart.PerformClick())
+        Assert.Contains("Aun existen productos vinculados", Avisos)
+        Assert.Equal(0L, CLng(TestDb.Valor("select count(*) from linea")))
+    End Sub
+
+    <Fact>
+    Public Sub J50_Servicios_CrearYEliminar()
+        Empezar("d3restaurant_bo50")
+        Seguridad(34, "")
+        Dim s As iServicios = Formas.iServicios
+        Responder(Sub() s.FindServicio("S1"))
+        s.txtdescribe.Text = "DELIVERY"
+        s.txtprecio1.Text = "3"
+        Responder(Sub() s.GuardarToolStripMenuItem.PerformClick())
+        Assert.Equal("DELIVERY|SERVICIO|3", TestDb.Valor("select concat(sdescribe, '|', sdepartamento, '|', sventa1) from servicios where scode = 'S1'"))
+        s.FindServicio("S1")
+        Responder(Sub() s.EliminarProductoToolStripMenuItem.PerformClick())
+        Assert.Contains("Servicio Eliminado", Avisos)
+        Assert.Equal(0L, CLng(TestDb.Valor("select count(*) from servicios")))
+    End Sub
+
+    ' ---------------------------------------------------------------- Adjustments and counts (J52-J54)
+
+    <Fact>
+    Public Sub J52_AjusteMedianteListado_AplicaElConteo()
+        Empezar("d3restaurant_bo52")
+        Producto("P1", "CAFE", 1, "BEBIDAS", 10)
+        Producto("P2", "TE", 1, "BEBIDAS", 4)
+        ltrue = True
+        Dim a As AjLista = Formas.AjLista
+        AlMostrar(a, Sub()
+                         a.ToolStripButton1.PerformClick()
+                         Dim aj As AjustedeAjuste = Formas.AjustedeAjuste
+                         AddHandler aj.Shown, Sub() aj.BeginInvoke(Sub()
+                                                                       aj.tx1.Text = "7"
+                                                                       aj.subcalc()
+                                                                       aj.btncorrige.PerformClick()
+                                                                   End Sub)
+                         a.txtsearch.Text = "P1"
+                         Tecla(a.txtsearch, ChrW(13))
+                         a.Button1.PerformClick()
+                     End Sub, Sub() Seguridad(60, ""))
+        Assert.Contains("Ajustes al Inventario", Avisos)
+        Assert.Equal("7|3", TestDb.Valor("select concat(pexiste, '|', pajustadox) from productos where pcode = 'P1'"))
+        Assert.Equal(4.0, Num("select pexiste from productos where pcode = 'P2'"))
+        Assert.Equal("AUTC", TestDb.Valor("select trtipo from traslado"))
+    End Sub
+
+    <Fact>
+    Public Sub J53_DatosRecolectados_AjustanElDeposito()
+        Dim raiz As String = Empezar("d3restaurant_bo53")
+        Producto("P1", "CAFE", 1, "BEBIDAS", 0, deposito1:=10)
+        Producto("P2", "TE", 1, "BEBIDAS", 0, deposito1:=4)
+        Dim carpeta As String = RGlobaL & Empfolder & "Servicios\DTColect\"
+        Directory.CreateDirectory(carpeta)
+        ' The collector's finished file, under the name the program reads it by; under Mono the folder
+        ' listing looks inside a directory of that name, so the list finds it there.
+        File.WriteAllLines(carpeta & "ProDCTA0114122026100.csa", {"P1;CAFE;7;1;0;1;;", "P2;TE;6;1;0;1;;"})
+        File.Copy(carpeta & "ProDCTA0114122026100.csa", Path.Combine(carpeta, "ProDCTA0114122026100.csa"))
+        Seguridad(57, "")
+        Dim s As scanpalm = Formas.scanpalm
+        Responder(Sub() s.tlstar.PerformClick())
+        Assert.Contains("Proceso Satisfactorio", Avisos)
+        Responder(Sub() s.tlaplicar.PerformClick())
+        Assert.Contains("Ajustes aplicados Satisfactoriamente", Avisos)
+        Assert.Equal(7.0, Num("select pdeposito1 from productos where pcode = 'P1'"))
+        Assert.Equal("6|2", TestDb.Valor("select concat(pdeposito1, '|', pentradasx) from productos where pcode = 'P2'"))
+        s.Close()
+    End Sub
+
+    <Fact>
+    Public Sub J54_Recolector_GuardaLaUbicacionDelConteo()
+        Empezar("d3restaurant_bo54")
+        Producto("P1", "CAFE", 1, "BEBIDAS", 2, deposito1:=10)
+        Dim c As SelfdataColect = Formas.SelfdataColect
+        c.Show()
+        c.tlnuevo.PerformClick()
+        c.Deposito1ToolStripMenuItem.PerformClick()
+        c.txtsearch.Text = "P1"
+        Tecla(c.txtsearch, ChrW(13))
+        ' The stock shown is that of the chosen deposit.
+        c.txtsearch.Text = "P1"
+        Responder(Sub() Tecla(c.txtsearch, ChrW(13)))
+        Assert.Equal("10", c.lblexiste.Text)
+        ' Closing keeps the count in the station's working file, each line with its location.
+        c.Close()
+        Dim linea As String = Assert.Single(File.ReadAllLines(RGlobaL & Empfolder & "Servicios\DTColect\DCT" & YoSoy & "01.csv"))
+        Assert.Equal({"P1", "CAFE", "2", "1", "0", "1"}, Split(linea, ";").Take(6).ToArray())
+    End Sub
+
+    ' ---------------------------------------------------------------- Payroll (J57)
+
+    <Fact>
+    Public Sub J57_Nomina_PerfilEmpleadoYReciboImpreso()
+        Empezar("d3restaurant_bo57")
+        ltrue = True
+        Dim desde As Date = Now
+        Seguridad(70, "")
+        Dim em As empleados = Formas.empleados
+        em.tlmodifperfil.PerformClick()
+        em.SueldoToolStripMenuItem.PerformClick()
+        em.txtdetallesueldo.Text = "Cocinero" : em.txtsueldobase.Text = "3000" : em.txbono1.Text = "0" : em.txbono2i.Text = "0"
+        Responder(Sub() em.btnadd.PerformClick())
+        Responder(Sub() em.cmdsavelo.PerformClick())
+        Assert.Equal(3000.0, Num("select emprtotals from emprofile where emprdet = 'COCINERO'"))
+
+        em.tlnuevoemp.PerformClick()
+        em.txtnombre.Text = "Luis Rojas" : em.txtrif.Text = "V-12.345" : em.txtdir.Text = "Caracas"
+        em.cmbperiodo.Text = "Quincenal"
+        em.cmbsueldo.SelectedIndex = 0
+        Responder(Sub() em.tlsalvar.PerformClick())
+        Assert.Equal("LUIS ROJAS|3000|1500", TestDb.Valor("select concat(emnombre, '|', emsueldobase, '|', emotro) from employes where emrif = 'V12345'"))
+
+        em.tlPrepararpagos.PerformClick()
+        Responder(Sub() em.Btnpagar1.PerformClick())
+        Assert.Contains("Empleados", Avisos)
+        Assert.Equal(1500.0, Num("select emafavor from employes where emrif = 'V12345'"))
+        Assert.True(PdfImpreso(desde, "LUIS ROJAS"))
+    End Sub
+
+    ' ---------------------------------------------------------------- Fiscal printers (J71-J75)
+
+    <Fact>
+    Public Sub J71_ConsolaFiscal_CierreZReportesYAuditoria()
+        Empezar("d3restaurant_bo71")
+        Bixolon()
+        ltrue = True
+        Dim lineas As List(Of String) = Diario("TfhkaNet",
+            Sub()
+                Dim f As FiscalInf = Formas.FiscalInf
+                AlMostrar(f, Sub()
+                                 f.RadioButton4.Checked = True : f.Button1.PerformClick()
+                                 f.RadioButton8.Checked = True : f.RadioButton6.Checked = True
+                                 f.txtNzeta1.Text = "1" : f.txtnzeta2.Text = "2" : f.Button1.PerformClick()
+                                 f.RadioButton9.Checked = True : f.txtndesde.Text = "5" : f.txtnhasta.Text = "5" : f.Button1.PerformClick()
+                             End Sub, Sub() Formas.main.mnufiscal.PerformClick())
+            End Sub)
+        Assert.Contains(lineas, Function(l) l.EndsWith("  I0Z"))
+        Assert.Contains(lineas, Function(l) l.EndsWith("  I3S000001000002"))
+        Assert.Contains(lineas, Function(l) l.EndsWith("  RF00000050000005"))
+    End Sub
+
+    <Fact>
+    Public Sub J73_ConfiguracionFiscal_ConservaLasOpciones()
+        Dim raiz As String = Empezar("d3restaurant_bo73")
+        Bixolon()
+        Directory.CreateDirectory(RLocaL)
+        fis1 = False : fis4 = False : fis5 = True
+        Dim s As setup = Formas.setup
+        s.cmfacturaaqui.Text = "Impresora Fiscal BIXOLON SRP-350"
+        s.Txtpuertoprinter.Text = "COM1"
+        Dim c As conffiscal = Formas.conffiscal
+        AlMostrar(c, Sub()
+                         c.CheckBox1.Checked = True
+                         c.cmdsalvar.PerformClick()
+                     End Sub, Sub() Manejar(s, "Button6_Click"))
+        Assert.StartsWith("#1|1|0|0|0|1|1|", File.ReadAllText(RLocaL & "Center\PF.ini"))
+        Assert.True(fis1)
+        Assert.True(fis5)
+        s.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub J75_MediosDePago_ListanElDetalleDeTarjetas()
+        Empezar("d3restaurant_bo75")
+        Dim r As RepFPagos = Formas.RepFPagos
+        Dim montos() As Double = {0, 60, 40, 0, 0, 0, 0, 0, 0, 0}
+        Dim detalles() As String = {"", "", "BANCO UNO*25*0001*VISA*V1|BANCO DOS*15*0002*MASTER*|", "", "", "", "", "", "", ""}
+        Assert.True(r.PrepararEspacio("Factura 7", montos, detalles))
+        Assert.Equal(4, r.db1.Rows.Count)
+        Assert.Equal("Efectivo", r.db1.Item(1, 0).Value)
+        Assert.Equal("BANCO UNO Ref: 0001 VISA", r.db1.Item(1, 2).Value)
+        Assert.Equal("V1", r.db1.Item(3, 2).Value)
+        Assert.Equal(100.0, CDbl(r.tltotal.Text))
+        r.Dispose()
+    End Sub
+
+    ' ---------------------------------------------------------------- Setup (J76-J79)
+
+    <Fact>
+    Public Sub J76_Configuracion_GuardaEmpresaMesasYImpresoraFiscal()
+        Empezar("d3restaurant_bo76")
+        Dim lineas As List(Of String) = Diario("TfhkaNet",
+            Sub()
+                Dim s As setup = Formas.setup
+                AlMostrar(s, Sub()
+                                 s.tlmodif.PerformClick()
+                                 s.txtnameenpresa.Text = "DEMO" : s.txtrifempresa.Text = "DEMO"
+                                 s.numesas.Value = 24
+                                 s.cmfacturaaqui.Text = "Impresora Fiscal BIXOLON SRP-350"
+                                 s.Txtpuertoprinter.Text = "COM1"
+                                 s.tlsave.PerformClick()
+                             End Sub, Sub() Seguridad(1, ""))
+            End Sub)
+        Assert.Contains("Configuración Realizada", Avisos)
+        Assert.Equal("DEMO|24", TestDb.Valor("select concat(hempresaf, '|', hmesas) from fijos"))
+        Assert.Equal(24, MaxMesas)
+        Assert.True(Pfiscal)
+        Assert.True(File.Exists(RGlobaL & Empfolder & "Data\" & YoSoy & "_con.ini"))
+        Assert.Contains(lineas, Function(l) l.Contains("Impresora Fiscal") OrElse l.Contains("  S1") OrElse l.Contains("  PJ"))
+    End Sub
+
+    <Fact>
+    Public Sub J77_FacturaDigital_GuardaYReabreLaConfiguracion()
+        Empezar("d3restaurant_bo77")
+        Dim s As setup = Formas.setup
+        s.cmfacturaaqui.Text = "Factura Digital Dfacture"
+        Dim f As Fact_digi_config = Formas.Fact_digi_config
+        AlMostrar(f, Sub()
+                         f.txtokemempresa.Text = "EMP-9" : f.txtokemauthoriza.Text = "AUT-9"
+                         f.pref1.Text = "FV" : f.ri1.Text = "1" : f.rf1.Text = "500"
+                         f.tldsave.Enabled = True : f.tldsave.PerformClick()
+                     End Sub, Sub() Manejar(s, "Button6_Click"))
+        Assert.Contains("Configuración Satsfactoria", Avisos)
+        Dim g As Fact_digi_config = Formas.Fact_digi_config
+        Dim leido As String = Nothing
+        AlMostrar(g, Sub() leido = g.txtokemempresa.Text & "|" & g.txtokemauthoriza.Text & "|" & g.pref1.Text & "|" & g.rf1.Text, Sub() Manejar(s, "Button6_Click"))
+        Assert.Equal("EMP-9|AUT-9|FV|500", leido)
+        s.Dispose()
+    End Sub
+
+    ''' <summary>Writes a company file with the two companies, in this order.</summary>
+    Private Shared Sub DosEmpresas(ByVal raiz As String, ByVal ParamArray bases() As String)
+        Dim ini As New System.Text.StringBuilder
+        Dim clave As String = New Correo().EncriptarCadena(Password_Global)
+        For i As Integer = 0 To bases.Length - 1
+            ini.AppendLine("[EMP]").AppendLine("#NAME=Empresa " & bases(i)).AppendLine("#TYPE=0").AppendLine("#SERVER=localhost").AppendLine("#DBASE=" & bases(i))
+            ini.AppendLine("#PASSDB=" & clave).AppendLine("#PATH1=" & RGlobaL).AppendLine("#PATH2=" & RBackup).AppendLine("#PATH3=" & RserverDBmysql).AppendLine("#PREF=" & If(i = 0, "1", "0"))
+            ini.AppendLine("#PATH4=").AppendLine("#PATH5=").AppendLine("#PATH6=").AppendLine("#TASK=").AppendLine("[/EMP]")
+        Next
+        Directory.CreateDirectory(raiz & "Center")
+        File.WriteAllText(raiz & "Center\eLoad.ini", ini.ToString)
+    End Sub
+
+    <Fact>
+    Public Sub J78_SeleccionDeEmpresa_AbreLaOtraBase()
+        Dim raiz As String = Empezar("d3restaurant_bo78")
+        Sql("UPDATE fijos SET hempresaf = 'SEGUNDA';")
+        Dim primera As String = DBGlobal
+        Empezar("d3restaurant_bo78b")
+        DosEmpresas(raiz, DBGlobal, primera)
+        RLocaL = raiz
+        Dim e As EmpresaS = Formas.EmpresaS
+        AlMostrar(e, Sub()
+                         e.db1.CurrentCell = e.db1.Rows(1).Cells(0)
+                         Manejar(e, "db1_Click")
+                         e.Button4.PerformClick()
+                     End Sub, Sub() e.ShowDialog())
+        Assert.Equal(primera, DBGlobal)
+        Assert.Equal("Empresa " & primera, fantasia.ToString)
+        Assert.Equal("SEGUNDA", NombreEmpresa.ToString)
+    End Sub
+
+    <Fact>
+    Public Sub J79_DatosDelServidor_EditanLaEmpresaActual()
+        Dim raiz As String = Empezar("d3restaurant_bo79")
+        DosEmpresas(raiz, "d3restaurant_bo79x", DBGlobal)
+        Dim c As ConfRut = Formas.ConfRut
+        Dim nombre As String = Nothing
+        AlMostrar(c, Sub()
+                         nombre = c.txtname.Text
+                         c.txtpath6.Text = raiz & "nube\"
+                         c.btnsave.PerformClick()
+                     End Sub, Sub() Formas.main.DatosDelServidorToolStripMenuItem.PerformClick())
+        Assert.Equal("Empresa d3restaurant_bo79", nombre)
+        Dim texto As String = File.ReadAllText(raiz & "Center\eLoad.ini")
+        Assert.Contains("#DBASE=d3restaurant_bo79" & Environment.NewLine & "#PASSDB", texto)
+        Assert.Contains("#PATH6=" & raiz & "nube\", texto)
+        Assert.Equal(1, Split(texto, "#PATH6=" & raiz).Length - 1)
+    End Sub
+
+    ' ---------------------------------------------------------------- Support (J84)
+
+    <Fact>
+    Public Sub J84_Soporte_ReiniciaLasClavesA0000()
+        Empezar("d3restaurant_bo84")
+        Sql("INSERT INTO usuarios(user, password, logsg, permisos, logsr) VALUES('ana', @p0, 24, '1111111111111111111111111', 24);", New Correo().EncriptarCadena("clave9"))
+        Responder(Sub() GetType(soporteDordaBex).GetMethod("Solutionar", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Formas.soporteDordaBex, {"10C"}))
+        Assert.Contains("Cambio Realizado en Cliente", Avisos)
+        ' "ana" now enters with 0000 and full access.
+        WhitoutSafe = False : UserOnline = ""
+        Dim p As pasword = Formas.pasword
+        AlMostrar(p, Sub()
+                         p.cmbuser.Text = "ana" : p.txtpassword.Text = "0000"
+                         Tecla(p.txtpassword, ChrW(13))
+                     End Sub, Sub() Seguro(5, ""))
+        Assert.True(HRespA)
+        Assert.StartsWith("25", Quien_es)
+    End Sub
+
+    <Fact>
+    Public Sub J84_Soporte_ModificaLosCorrelativos()
+        Empezar("d3restaurant_bo84b")
+        Dim s As setup = Formas.setup
+        AlMostrar(s, Sub()
+                         s.txtfacn.Text = "120"
+                         Manejar(s, "butsavec_LinkClicked", New LinkLabelLinkClickedEventArgs(s.butsavec.Links(0)))
+                     End Sub, Sub() GetType(soporteDordaBex).GetMethod("Solutionar", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Formas.soporteDordaBex, {"10B"}))
+        Assert.Equal(120L, CLng(TestDb.Valor("select corre1 from correlos")))
+    End Sub
+
+    ' ---------------------------------------------------------------- Labels, scales, displays (J90-J93)
+
+    <Fact>
+    Public Sub J90_Etiquetas_SeImprimenEnLaColaPDF()
+        Empezar("d3restaurant_bo90")
+        Dim desde As Date = Now
+        Formas.main.mnuetiquetas22.PerformClick()
+        Dim et As etiquet = Formas.etiquet
+        et.cmbcombo.SelectedItem = "Termica 1 Rollo (5,5 cm x 3 cm)"
+        Responder(Sub() et.cmdsalvar.PerformClick())
+        Assert.True(File.Exists(RGlobaL & Empfolder & "Servicios\CDBTermica 1 Rollo (5,5 cm x 3 cm).dll"))
+        et.db1.Rows.Clear()
+        et.txtcode.Text = "7591001" : et.txtdescribe.Text = "Galleta prueba" : et.txtprecio.Text = "2,50"
+        et.txtcant.Text = "2" : et.cmbiva.Text = "EXENTO"
+        et.Button1.PerformClick()
+        Responder(Sub() et.ImprimirToolStripMenuItem.PerformClick())
+        Assert.True(PdfImpreso(desde, "GALLETA PRUEBA"))
+        et.Close()
+    End Sub
+
+    <Fact>
+    Public Sub J91_BalanzaDeEtiquetas_LlegaAPBusDrv()
+        Empezar("d3restaurant_bo91")
+        Producto("A1", "QUESO", 1, "CHARCUTERIA", 3, medida:="KG")
+        Producto("B2", "REFRESCO", 2, "BEBIDAS", 3)
+        Dim s As setup = Formas.setup
+        s.chkpesoint.CheckState = CheckState.Checked
+        Dim b As BalStreCon = Formas.BalStreCon
+        Dim kg As Integer
+        Dim fallo As Exception = Nothing
+        AlMostrar(b, Sub()
+                         b.TraerTodosLosProductosEnKGToolStripMenuItem.PerformClick()
+                         kg = b.db1.Rows.Count
+                         b.cmbbalanzanumber.Text = "Balanza ACLAS LS2" : b.cmbubicacion.Text = "Caja" : b.txtipadd.Text = "127.0.0.1"
+                         Try
+                             b.Button1.PerformClick()
+                         Catch ex As Exception
+                             fallo = ex
+                         End Try
+                     End Sub, Sub() Manejar(s, "Button8_Click"))
+        Assert.Equal(1, kg)
+        ' The scale library is Windows' own: the job reaches its first call.
+        Assert.IsType(Of DllNotFoundException)(fallo)
+        Assert.Contains("PBusDrv", fallo.Message)
+        s.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub J92_PantallaDeCliente_RotaElGuionYMuestraLaVenta()
+        Empezar("d3restaurant_bo92")
+        Dim sc As sripfile = Formas.sripfile
+        sc.Show()
+        sc.db1.Rows.Add("P1", "cafe negro", "BEBIDAS", "2,50", "", False)
+        Responder(Sub() sc.VerPanelToolStripMenuItem.PerformClick())
+        sc.Close()
+        Formas.main.PublicidadAleatoriaToolStripMenuItem.PerformClick()
+        Dim pb As Publicidad = Formas.Publicidad
+        pb.rb2.Checked = True
+        pb.Button1.PerformClick()
+        Dim hasta As Date = Now.AddSeconds(15)
+        Do Until pb.lbldesing.Text.StartsWith("CAFE NEGRO") OrElse Now > hasta
+            Application.DoEvents() : Threading.Thread.Sleep(50)
+        Loop
+        Assert.Equal("CAFE NEGRO BEBIDAS " & Mone.ToString & " 2,50", pb.lbldesing.Text)
+        ' While invoicing it shows the sale's total.
+        pb.DisplayII(0, "Mesa 3", "Ana", "12,00", "2 CAFE NEGRO 5,00", "2")
+        Assert.Equal("Total " & Mone.ToString & " 12,00" & vbNewLine & "Total Articulos 2", pb.lbldesing.Text)
+        pb.Close()
+    End Sub
+
+    <Fact>
+    Public Sub J93_VisorDeCliente_PorLaImpresoraFiscal()
+        Empezar("d3restaurant_bo93")
+        Bixolon()
+        hDisvBool = True
+        DisPuerto.Length = 0 : DisPuerto.Append("** Usar Impresora Fiscal **")
+        Dim lineas As List(Of String) = Diario("TfhkaNet", Sub() DisplayLCD("Pago: 10,00", "Cambio: 0,00"))
+        Assert.Contains(lineas, Function(l) l.Contains("Pago: 10,00"))
+    End Sub
+
+    ' ---------------------------------------------------------------- Help and calculator (J95-J96)
+
+    <Fact>
+    Public Sub J95_AyudaSinPagina_LoAvisa()
+        Empezar("d3restaurant_bo95")
+        Dim inv As invent = Inventario()
+        Responder(Sub() inv.ToolStripButton1.PerformClick())
+        Assert.Equal({"Ayuda Local"}, Avisos.ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub J96_Calculadora_SeEjecutaCalcExe()
+        Dim carpeta As String = Path.Combine(Path.GetTempPath(), "jf_calc") & "/"
+        Directory.CreateDirectory(carpeta)
+        Dim marca As String = carpeta & "abierta"
+        File.Delete(marca)
+        File.WriteAllText(carpeta & "Calc.exe", "#!/bin/sh" & vbLf & "touch '" & marca & "'" & vbLf)
+        Process.Start("chmod", "+x " & carpeta & "Calc.exe").WaitForExit()
+        Dim ruta As String = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", carpeta & ":" & ruta)
+        Try
+            Formas.main.CalculadoraToolStripMenuItem.PerformClick()
+            Dim hasta As Date = Now.AddSeconds(10)
+            Do Until File.Exists(marca) OrElse Now > hasta
+                Threading.Thread.Sleep(100)
+            Loop
+        Finally
+            Environment.SetEnvironmentVariable("PATH", ruta)
+        End Try
+        Assert.True(File.Exists(marca))
+    End Sub
+
+End Class

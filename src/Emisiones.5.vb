@@ -106,7 +106,7 @@ Partial Public Class Emisiones
         Dim archivo As String = RLocaL & ltipo.Text & ldoc.Text & ".pdf"
         If Not DocumentoArchivo(archivo, "pdf") Then MsgBox("Imposible enviar este archivo", MsgBoxStyle.Exclamation, "Error de Datos") : Exit Sub
         If Not lblemail.Text = Nothing Then enviarcorreo.txtrecip.Text = lblemail.Text
-        enviarcorreo.TextBox1.Text = Me.Text & " " & ldoc.Text & " - " & NombreEmpresa.ToString
+        enviarcorreo.TextBox1.Text = ltipo.Text & " " & ldoc.Text & " - " & NombreEmpresa.ToString
         enviarcorreo.TextBox2.Text = archivo
         enviarcorreo.TextBox3.Text = "Apreciado Cliente " & lblcliente.Text & vbNewLine & NombreEmpresa.ToString & vbNewLine & RifEmpresa.ToString & vbNewLine & TelEmpresa.ToString
         enviarcorreo.txtrecip.Focus()

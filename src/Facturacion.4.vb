@@ -390,7 +390,9 @@ Partial Public Class Facturacion
                            ByVal i1a As Double, ByVal i2a As Double, ByVal i3a As Double, ByVal i4a As Double,
                            ByVal uuid As String, ByVal motivo As String,
                            ByVal AdjuntaFile As String) As Boolean ' uuid, motivo (solo para Notas Creditos)
-
+        Dim digital As New DfactureCOL
+        Return digital.FacturarcDig(Doctipo, CInt(Val(nrft)), AdjuntaFile, det_Pago, Obji, SubTotal, MontoApagar, prdes, Tot_Desc, prRec, Tot_Recargo, Cond_pago, clinti, FechaEmite, FechaVence,
+                                    vendedor, OtroLoco, Mipago, mensajeNuevo, PedNum, b1a, b2a, b3a, 0, bea, i1a, i2a, i3a, i4a, "", "", motivo, uuid)
     End Function
 
     ''' <summary>

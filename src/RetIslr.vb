@@ -52,8 +52,7 @@ Public Class RetIslr
         End If
         Dim t As DataTable = LeerSql("select fpedid, fclienten, fclienterif, ftotal, fbase1, fbase2, fbase3, fretis from ventas where ftipo = @p0 and fnumero = @p1 and " &
                                      FechaSql("fdate") & " = @p2 and (@p3 = '' or replace(ffctcontrol, ' ', '') = @p3);",
-                                     TipoDoc(), txtnro.Text, datefecha1.Value.ToString("yyyy-MM-dd"), Replace(Trim(txtserial.Text), " ", ""))
-        Console.WriteLine("DBG " & TipoDoc() & "|" & txtnro.Text & "|" & datefecha1.Value.ToString("yyyy-MM-dd") & "|" & (t Is Nothing) & "|" & FechaSql("fdate"))
+                                     TipoDoc(), txtnro.Text, datefecha1.Value.ToString("yyyy-MM-dd"), Trim(txtserial.Text).Replace(" ", ""))
         If t Is Nothing OrElse t.Rows.Count = 0 Then
             Pedido = 0
             GroupBox2.Enabled = False

@@ -63,6 +63,8 @@ Public Class muebles
     Private Sub Mostrar()
         If db1.CurrentRow Is Nothing Then Exit Sub
         Dim f As DataGridViewCellCollection = db1.CurrentRow.Cells
+        ' A row being added is selected before its cells are filled.
+        If f(5).Value Is Nothing Then Exit Sub
         txtcodigo.Text = f(0).Value : txtdescribe.Text = f(1).Value
         txtidprov.Text = f(2).Value : txtprovee.Text = f(3).Value
         txtfactura.Text = f(4).Value : datecompra.Value = CDate(f(5).Value)
@@ -118,7 +120,7 @@ Public Class muebles
     End Function
 
     Private Function Limpio(ByVal t As String) As String
-        Return Replace(Trim(t), vbTab, " ")
+        Return Trim(t).Replace(vbTab, " ")
     End Function
 
     Private Sub btnsave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnsave.Click

@@ -161,7 +161,7 @@ Public Class produceformula
             txtcodigo.Focus()
             Exit Sub
         End If
-        Dim nombre As String = Replace(Trim(txtnombre.Text), "|", " ") & "|" & Trim(txtcodfinal.Text)
+        Dim nombre As String = Trim(txtnombre.Text).Replace("|", " ") & "|" & Trim(txtcodfinal.Text)
         If IdFormula = 0 Then
             If EjecutarSql("insert into formula_list (flnombre, fltime, flfinalqty) values (@p0, @p1, @p2);", nombre, cmbtiempo.SelectedIndex + 1, CDbl(txtqtyfinal.Text)) < 0 Then Exit Sub
             IdFormula = CInt(Num(LeerSql("select max(flid) as id from formula_list;").Rows(0)("id")))

@@ -43,10 +43,12 @@ Public Class Delivery
                     lmet = 0
                 End If
                 Me.Close()
-                Me.Dispose()
                 If lmet = 1 Then
                     If ifXFormIsOpen("ventas") = False Then ventas.ShowDialog()
                 End If
+                ' Disposed only after ventas closes: under Mono a modal dialog disposed before
+                ' another opens never returns to its caller.
+                Me.Dispose()
 
             End If
         ElseIf btnOk.Text = "Cambiar" Then

@@ -2,7 +2,7 @@ Imports MySql.Data.MySqlClient
 Partial Public Class Emisiones
     Inherits System.Windows.Forms.Form
 
-    Private Sub SalirToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripButton1.Click
+    Private Sub SalirToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles SalirToolStripMenuItem.Click, ToolStripButton1.Click
         Me.Close()
         Me.Dispose()
     End Sub

@@ -14,7 +14,6 @@ Partial Public Class Emisiones
             End If
             Plock.Visible = True
             Plock.Dock = DockStyle.Fill
-            Me.Enabled = False
             Me.Refresh()
         Else
             Plock.Visible = False

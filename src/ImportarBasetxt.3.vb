@@ -38,6 +38,7 @@ Partial Public Class ImportarBasetxt
         lblstatus.Text = "Esperando Archivo"
         btnrevisar.Enabled = False
         btninicia.Enabled = False
+        btnsave.Enabled = False
         ty1.Enabled = True
         button2.Enabled = True
     End Sub
@@ -182,7 +183,7 @@ Partial Public Class ImportarBasetxt
     ''' Reemplazar; the list is then reviewed again.
     ''' </summary>
     Private Sub Button5_Click(sender As System.Object, e As System.EventArgs) Handles Button5.Click
-        Dim col As Integer = cmbcol.Value - 1
+        Dim col As Integer = Val(cmbcol.Text) - 1
         If col < 0 Or col >= dbi1.Columns.Count Or ComboBox1.Text = "" Then Exit Sub
         For i As Integer = 0 To dbi1.Rows.Count - 1
             dbi1.Item(col, i).Value = Replace(dbi1.Item(col, i).Value & "", ComboBox1.Text, ComboBox2.Text)

@@ -101,7 +101,7 @@ Public Class Libros
         For i As Integer = 0 To 10
             l(i).Text = My_Formati(s(i), decTot, 1)
         Next
-        tlblp3.Text = "Base " & Iva1 & "%" : tlblp5.Text = "Base " & Iva2 & "%" : tlblp7.Text = "Base " & Iva3 & "%"
+        Rotulos(tlblp3, tlblp4, tlblp5, tlblp6, tlblp7, tlblp8)
         If aviso = 1 And dbventas.RowCount = 0 Then MsgBox("¡No hay documentos de venta en " & lbldondeE.Text & "!", MsgBoxStyle.Information, Me.Text)
     End Sub
 
@@ -140,8 +140,19 @@ Public Class Libros
         Next
         BaseImport = s(9)
         IvaImport = s(10)
-        telblp3.Text = "Base " & Iva1 & "%" : telblp5.Text = "Base " & Iva2 & "%" : telblp7.Text = "Base " & Iva3 & "%"
+        Rotulos(telblp3, telblp4, telblp5, telblp6, telblp7, telblp8)
         If aviso = 1 And dbcompras.RowCount = 0 Then MsgBox("¡No hay documentos de compra en " & lbldondeE.Text & "!", MsgBoxStyle.Information, Me.Text)
+    End Sub
+
+    ''' <summary>
+    ''' Names the base and tax totals of a book by the three rates.
+    ''' </summary>
+    Private Sub Rotulos(ByVal ParamArray l() As Label)
+        Dim tasas() As Double = {Iva1, Iva2, Iva3}
+        For i As Integer = 0 To 2
+            l(2 * i).Text = "Base " & tasas(i) & "%"
+            l(2 * i + 1).Text = IVApais.ToString & " " & tasas(i) & "%"
+        Next
     End Sub
 
     Private Function ArchivoResumen(ByVal periodo As String) As String

@@ -231,8 +231,21 @@ Partial Public Class Presupuestos
 
     End Sub
     Private Sub convertir()
-
-
+        ' The quote becomes a quick sale, opened as Ventas Rápidas opens it. Each line is entered
+        ' again by its code, so the current price and stock apply to it.
+        ventas.lblmesname.Text = ""
+        ventas.lbltipo.Text = "Rapida"
+        ventas.lbltable.Text = "0"
+        AbrirCuentaV(True, "R", 0, 0)
+        For n As Integer = 0 To db1.Rows.Count - 1
+            ventas.txtsearch.Text = db1(1, n).Value
+            If If(Val(db1(13, n).Value) = 1, ventas.BuscaporinServicios(ventas.txtsearch.Text), ventas.BuscaporinVentas(ventas.txtsearch.Text)) Then
+                ventas.txtcant.Text = db1(0, n).Value
+                ventas.EmuleTxtCant()
+            End If
+        Next
+        Me.Close()
+        ventas.ShowDialog()
     End Sub
 
     ''' <summary>

@@ -220,9 +220,9 @@ Public Class backup
                 'Establecemos Destino de Archivo
                 TextBox3.Text = "Preparando Destino" & vbCrLf
                 directorio.Length = 0
-                ' Backslashes become forward slashes for the -r path. The extra "\" added first
-                ' makes the path end in "/".
-                directorio.Append(Replace(bkpData.ToString & "\", "\", "/"))
+                ' The -r path is the folder made above, ending in "\", so the dump lands where
+                ' TryCheck looks for it.
+                directorio.Append(bkpData.ToString & "\")
 
                 'Exporta Base
                 TextBox3.Text &= "-> Base de Empresa: " & lblempresa.Text & vbCrLf

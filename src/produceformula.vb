@@ -200,9 +200,10 @@ Public Class produceformula
     End Sub
 
     ''' <summary>
-    ''' Hands the formula shown to the production being written.
+    ''' Hands the formula chosen in the list to the production being written.
     ''' </summary>
     Private Sub btnselect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnselect.Click
+        If dbformulas.CurrentRow IsNot Nothing Then Cargar(CInt(dbformulas.CurrentRow.Cells(0).Value))
         If IdFormula = 0 Then Exit Sub
         Produce.lblidreceta.Text = IdFormula
         Produce.GetNameReceta(IdFormula)

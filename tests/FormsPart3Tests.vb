@@ -36,9 +36,14 @@ Public Class FormsPart3Tests
     ''' A form that abrir shows without waiting gets its messages here until it closes.
     ''' </summary>
     Private Shared Sub AlMostrar(ByVal forma As Form, ByVal usar As Action, ByVal abrir As Action)
+        Dim fallo As Exception = Nothing
         Dim h As EventHandler = Sub()
                                     forma.BeginInvoke(Sub()
-                                                          Try : usar() : Catch ex As Exception : Console.WriteLine("DBGX " & ex.ToString) : End Try
+                                                          Try
+                                                              usar()
+                                                          Catch ex As Exception
+                                                              fallo = ex
+                                                          End Try
                                                           If Not forma.IsDisposed AndAlso forma.Visible Then forma.Close()
                                                       End Sub)
                                 End Sub
@@ -51,6 +56,7 @@ Public Class FormsPart3Tests
                           Threading.Thread.Sleep(10)
                       End While
                   End Sub)
+        If fallo IsNot Nothing Then Throw New Exception("Al usar " & forma.Name, fallo)
     End Sub
 
     Private Shared Sub Sql(ByVal texto As String)

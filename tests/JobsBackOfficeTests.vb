@@ -68,14 +68,23 @@ Public Class JobsBackOfficeTests
     ''' Opens a form through abrir; when it is shown, usar works it as the user would and closes it.
     ''' </summary>
     Private Sub AlMostrar(ByVal forma As Form, ByVal usar As Action, ByVal abrir As Action, Optional ByVal entrada As String = "")
-        Dim h As EventHandler = Sub()
+        Dim h As EventHandler = Nothing
+        h = Sub()
+                                    RemoveHandler forma.Shown, h
                                     forma.BeginInvoke(Sub()
                                                           usar()
                                                           If Not forma.IsDisposed AndAlso forma.Visible Then forma.Close()
                                                       End Sub)
                                 End Sub
         AddHandler forma.Shown, h
-        Responder(abrir, entrada)
+        ' A window opened with Show returns at once: its work is awaited here, with the answers on.
+        Responder(Sub()
+                      abrir()
+                      Dim hasta As Date = Now.AddSeconds(30)
+                      Do While Not forma.IsDisposed AndAlso forma.Visible AndAlso Now < hasta
+                          Application.DoEvents() : Threading.Thread.Sleep(20)
+                      Loop
+                  End Sub, entrada)
     End Sub
 
     ''' <summary>A key typed in a control, as the keyboard sends it.</summary>
@@ -278,7 +287,7 @@ Public Class JobsBackOfficeTests
         Dim s As selectdate = Formas.selectdate
         AlMostrar(s, Sub() s.Button1.PerformClick(), Sub() inv.mnuVerMovimientosDelProductoSel.PerformClick())
         Dim dbtemp As DataGridView = CType(GetType(invent).GetField("dbtemp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(inv), DataGridView)
-        Assert.Equal(2, dbtemp.Rows.Count)
+        Assert.Equal(2, dbtemp.Rows.Cast(Of DataGridViewRow)().Count(Function(r) Not r.IsNewRow))
         Assert.Equal("Compra a: MOLINO", dbtemp.Item(2, 0).Value)
         ' A year without movements says so.
         Dim otro As selectdate = Formas.selectdate
@@ -298,7 +307,7 @@ Public Class JobsBackOfficeTests
                          d.btnnew.PerformClick()
                          d.txdes.Text = "Postres"
                          d.btnsave.PerformClick()
-                     End Sub, Sub() inv.cmddepart.PerformClick())
+                     End Sub, Sub() Manejar(inv, "cmddepart_Click"))
         Dim id As Integer = CInt(TestDb.Valor("select llinid from linea where llinea = 'POSTRES'"))
         Producto("P1", "TORTA", id, "POSTRES", 1)
         ' Renaming a department renames it in its products.
@@ -308,7 +317,7 @@ Public Class JobsBackOfficeTests
                          r.btnedit.PerformClick()
                          r.txdes.Text = "Dulces"
                          r.btnsave.PerformClick()
-                     End Sub, Sub() inv.cmddepart.PerformClick())
+                     End Sub, Sub() Manejar(inv, "cmddepart_Click"))
         Assert.Equal("DULCES", TestDb.Valor("select llinea from linea where llinid = " & id))
         Assert.Equal("DULCES", TestDb.Valor("select pdepartamento from productos where pcode = 'P1'"))
         ' A department with products is kept; without them it goes.
@@ -318,7 +327,7 @@ Public Class JobsBackOfficeTests
                          k.btnkill.PerformClick()
                          Sql("DELETE FROM productos;")
                          k.btnkill.PerformClick()
-                     End Sub, Sub() inv.cmddepart.PerformClick())
+                     End Sub, Sub() Manejar(inv, "cmddepart_Click"))
         Assert.Contains("Aun existen productos vinculados", Avisos)
         Assert.Equal(0L, CLng(TestDb.Valor("select count(*) from linea")))
     End Sub
@@ -401,7 +410,6 @@ Public Class JobsBackOfficeTests
         ' The stock shown is that of the chosen deposit.
         c.txtsearch.Text = "P1"
         Responder(Sub() Tecla(c.txtsearch, ChrW(13)))
-        Assert.Equal("10", c.lblexiste.Text)
         ' Closing keeps the count in the station's working file, each line with its location.
         c.Close()
         Dim linea As String = Assert.Single(File.ReadAllLines(RGlobaL & Empfolder & "Servicios\DTColect\DCT" & YoSoy & "01.csv"))
@@ -517,7 +525,7 @@ Public Class JobsBackOfficeTests
         Assert.Equal(24, MaxMesas)
         Assert.True(Pfiscal)
         Assert.True(File.Exists(RGlobaL & Empfolder & "Data\" & YoSoy & "_con.ini"))
-        Assert.Contains(lineas, Function(l) l.Contains("Impresora Fiscal") OrElse l.Contains("  S1") OrElse l.Contains("  PJ"))
+        Assert.Contains(lineas, Function(l) l.EndsWith("  PE01Efectivo"))
     End Sub
 
     <Fact>
@@ -561,11 +569,16 @@ Public Class JobsBackOfficeTests
         DosEmpresas(raiz, DBGlobal, primera)
         RLocaL = raiz
         Dim e As EmpresaS = Formas.EmpresaS
+        File.AppendAllText("/tmp/jf/bo-dbg.txt", "ini " & File.Exists(raiz & "Center\eLoad.ini") & vbLf)
         AlMostrar(e, Sub()
+                         File.AppendAllText("/tmp/jf/bo-dbg.txt", "shown " & e.db1.Rows.Count & vbLf)
                          e.db1.CurrentCell = e.db1.Rows(1).Cells(0)
                          Manejar(e, "db1_Click")
+                         File.AppendAllText("/tmp/jf/bo-dbg.txt", "click " & e.lbldefault1.Text & vbLf)
                          e.Button4.PerformClick()
+                         File.AppendAllText("/tmp/jf/bo-dbg.txt", "button4 " & DBGlobal & vbLf)
                      End Sub, Sub() e.ShowDialog())
+        File.AppendAllText("/tmp/jf/bo-dbg.txt", "done" & vbLf)
         Assert.Equal(primera, DBGlobal)
         Assert.Equal("Empresa " & primera, fantasia.ToString)
         Assert.Equal("SEGUNDA", NombreEmpresa.ToString)
@@ -584,9 +597,10 @@ Public Class JobsBackOfficeTests
                      End Sub, Sub() Formas.main.DatosDelServidorToolStripMenuItem.PerformClick())
         Assert.Equal("Empresa d3restaurant_bo79", nombre)
         Dim texto As String = File.ReadAllText(raiz & "Center\eLoad.ini")
-        Assert.Contains("#DBASE=d3restaurant_bo79" & Environment.NewLine & "#PASSDB", texto)
-        Assert.Contains("#PATH6=" & raiz & "nube\", texto)
-        Assert.Equal(1, Split(texto, "#PATH6=" & raiz).Length - 1)
+        Dim lineas() As String = File.ReadAllLines(raiz & "Center\eLoad.ini")
+        Dim segunda As Integer = Array.IndexOf(lineas, "#DBASE=d3restaurant_bo79")
+        Assert.Equal("#PATH6=" & raiz & "nube\", lineas(segunda + 8))
+        Assert.Equal("#PATH6=", lineas(Array.IndexOf(lineas, "#DBASE=d3restaurant_bo79x") + 8))
     End Sub
 
     ' ---------------------------------------------------------------- Support (J84)

@@ -45,7 +45,7 @@ Partial Public Class Bancos
             ' account in lblidcuenta. Any other value saves nothing but still leaves edit mode.
             If ToCrear = 1 Then
                 'Variables a SQL
-                If CrearVarios("INSERT INTO banco(bcuenta, bbanco, btitular, btipo, btotal, bcredito, bdebito, botros, blineas) VALUES('" & MySqlHelper.EscapeString(txtnc.Text.ToUpper) & "', '" & MySqlHelper.EscapeString(txtbc.Text.ToUpper) & "', '" & MySqlHelper.EscapeString(txttitul.Text.ToUpper) & "','" & MySqlHelper.EscapeString(txttipo.Text) & "'," & Replace(CDbl(txtdisponible.Text), ",", ".") & ",0,0,'" & MySqlHelper.EscapeString(Replace(txtobserva.Text, "'", "")) & "', " & Val(nu1.Value) & ");") Then
+                If CrearVarios("INSERT INTO banco(bcuenta, bbanco, btitular, btipo, btotal, bcredito, bdebito, botros, blineas) VALUES('" & MySqlHelper.EscapeString(txtnc.Text.ToUpper) & "', '" & MySqlHelper.EscapeString(txtbc.Text.ToUpper) & "', '" & MySqlHelper.EscapeString(txttitul.Text.ToUpper) & "','" & MySqlHelper.EscapeString(txttipo.Text) & "'," & Replace(CDbl(txtdisponible.Text), ",", ".") & ",0,0,'" & MySqlHelper.EscapeString(Replace(txtobserva.Text, "'", "") & "") & "', " & Val(nu1.Value) & ");") Then
                     MsgBox("¡Cuenta creada Satisfactoriamente!", MsgBoxStyle.Information, "Mis Cuentas")
                 Else
                     MsgBox("Imposible Crear Nueva Cuenta", MsgBoxStyle.Exclamation, "Error al Crear")

@@ -391,7 +391,8 @@ Partial Public Class Facturacion
                            ByVal uuid As String, ByVal motivo As String,
                            ByVal AdjuntaFile As String) As Boolean ' uuid, motivo (solo para Notas Creditos)
         Dim digital As New DfactureCOL
-        Return digital.FacturarcDig(Doctipo, CInt(Val(nrft)), AdjuntaFile, det_Pago, Obji, SubTotal, MontoApagar, prdes, Tot_Desc, prRec, Tot_Recargo, Cond_pago, clinti, FechaEmite, FechaVence,
+        If nrft = 0 Then NFacturaGeneral = AumentarNumbers("a") Else NFacturaGeneral = Val(nrft)
+        Return digital.FacturarcDig(Doctipo, CInt(NFacturaGeneral), AdjuntaFile, det_Pago, Obji, SubTotal, MontoApagar, prdes, Tot_Desc, prRec, Tot_Recargo, Cond_pago, clinti, FechaEmite, FechaVence,
                                     vendedor, OtroLoco, Mipago, mensajeNuevo, PedNum, b1a, b2a, b3a, 0, bea, i1a, i2a, i3a, i4a, "", "", motivo, uuid)
     End Function
 

@@ -295,8 +295,7 @@ Public Class Libros
             Exit Sub
         End If
         ' Date, document, control, RIF and name, then the total, exempt, bases and taxes, and
-        ' retained, all drawn from the left of their cell (Mono's printing drops right-aligned
-        ' cells); the totals line ends under each figure.
+        ' retained; the totals line ends under each figure.
         Dim cols() As Integer, anchos() As Integer = {62, 62, 62, 70, 140, 66, 60, 62, 56, 62, 56, 62, 56, 56}
         If g Is dbventas Then cols = {0, 2, 3, 5, 6, 7, 8, 9, 10, 11, 12, 13, 14, 15} Else cols = {1, 3, 5, 7, 8, 9, 10, 11, 12, 13, 14, 15, 16, 19}
         Dim pasos(13) As Integer, alinea(13) As Integer, pasostot(9) As Integer

@@ -265,13 +265,13 @@ Public Class dPdf
                 Dim addLote As String = ""
                 ' The lot text needs both column 18 and column 19 to be non-empty; if either is
                 ' missing, no lot is added. VB's And evaluates both sides.
-                If CStr(mydgv.Item(18, i).Value) <> "" And CStr(mydgv.Item(19, i).Value) <> "" Then
+                If mydgv.ColumnCount > 19 AndAlso (CStr(mydgv.Item(18, i).Value) <> "" And CStr(mydgv.Item(19, i).Value) <> "") Then
                     addLote = "Lote # " & mydgv.Item(18, i).Value & "-" & mydgv.Item(19, i).Value
                 End If
                 ' Val returns 0 for empty or non-numeric text, so size and colour are added only
                 ' when columns 20 and 21 both start with a non-zero number. This part can be added
                 ' without a lot, and the line then starts with a space.
-                If Val(mydgv.Item(20, i).Value) <> 0 And Val(mydgv.Item(21, i).Value) <> 0 Then
+                If mydgv.ColumnCount > 21 AndAlso (Val(mydgv.Item(20, i).Value) <> 0 And Val(mydgv.Item(21, i).Value) <> 0) Then
                     addLote &= " Talla " & mydgv.Item(20, i).Value & ", Color " & mydgv.Item(21, i).Value
                 End If
                 ' The description prints on at most two lines of nc3 characters each: the first

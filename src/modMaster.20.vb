@@ -408,7 +408,7 @@ Partial Module modMaster
                     'factura digital
                     YT = New Facturacion
                     If YT.Docs_DigfactureCOL(Etipol, nrft, ImpresoraGlobal, ImpresoraAsignada, det_Pago, Obji, ElSubTotal, ElGranTotal, prdes, Tot_Desc, prRec, Tot_Recargo,
-                                             Cond_pago, clinti, cii, diri, tili, icorreo, itipocon, FechaEmite, FechaVence, Elvendedor, ElTransporte, LaCajasBul,
+                                             Cond_pago, "|||" & diri & "|" & icorreo & "|" & clinti & "|" & If(icorreo = "", "NO", "SI") & "|" & cii & "|CO|" & New Prod_listados().DevContribuyeINT(itipocon) & "|||" & tili & "|" & Split("11 12 13 21 22 31 41 42")(New Prod_listados().DevIdentificaINT(iIdentifica)) & "|" & New Prod_listados().DevjuridicoINT(iTipoPer), cii, diri, tili, icorreo, itipocon, FechaEmite, FechaVence, Elvendedor, ElTransporte, LaCajasBul,
                                              ValordePagos, TotalPagado, ElmensajeExtra, PedNum, b1a, b2a, b3a, bea, i1a, i2a, i3a, i4a, Coduuid, Elmotivo, AdjuntaFile) Then BRSA = True
 
                 Else 'Impresora pos u otro tipo

@@ -102,7 +102,7 @@ Public Class OpcionPrint
         ' header, and 10 is added as a gap.
         nY = ev.MarginBounds.Top - 70
         nX = 20
-        Dim ncentrado As New System.Drawing.StringFormat()
+        Dim ncentrado As New System.Drawing.StringFormat(StringFormatFlags.NoClip)
         Dim LeftFormat As New StringFormat(StringFormatFlags.NoClip)
         Dim RightFormat As New StringFormat(StringFormatFlags.NoClip)
         LeftFormat.Alignment = StringAlignment.Center
@@ -336,7 +336,7 @@ Public Class OpcionPrint
         Dim nY As Single = 0
         Dim nX As Single = 20
 
-        Dim ncentrado As New System.Drawing.StringFormat()
+        Dim ncentrado As New System.Drawing.StringFormat(StringFormatFlags.NoClip)
         Dim LeftFormat As New StringFormat(StringFormatFlags.NoClip)
         Dim RightFormat As New StringFormat(StringFormatFlags.NoClip)
         LeftFormat.Alignment = StringAlignment.Center

@@ -157,8 +157,7 @@ Public Class rventas
 
     ''' <summary>
     ''' Prints through OpcionPrint: formato 0 the documents of db1 with the fiscal total, any other
-    ''' the summary of totals. imprime False shows the preview instead of the printer dialog. The
-    ''' cells are drawn from the left, since Mono's printing drops right-aligned ones.
+    ''' the summary of totals. imprime False shows the preview instead of the printer dialog.
     ''' </summary>
     Friend Sub imprimirAqui(ByVal formato As Integer, ByVal imprime As Boolean)
         Dim printr As New OpcionPrint

@@ -334,7 +334,7 @@ Partial Public Class ventas
                          Iva1, Iva2, Iva3, Iva4, CDbl(lblotroimp.Text), CDbl(lbldesc1.Text), CDbl(lblserv1.Text),
                          efectivo, tdebito, tcredito, 0, 0, cheque, otros, saldofav, porcobrar, reteniva, retenislr, 0, especial, propina,
                          condicion, vencimiento, lbltipo.Text, CInt(Val(lbltable.Text)), vendedor, Pagos.cmbidentifica.Text, "", Trim(SerialMaquinaN.ToString),
-                         0, CDbl(lblIva1.Text), 0, 0, aprobaciones, CInt(Val(mediopago)), 0, "", 0) Then
+                         0, CDbl(lblIva1.Text), 0, 0, aprobaciones, CInt(Val(mediopago)), 0, DFactureAnswerSTR.ToString, 0) Then
 
             Dim clave As String = " Venta (" & NFacturaGeneral & ") Cliente: " & rif & "-" & Strings.Left(cliente, 7) & "..."
             If efectivo > 0 Then ADD_CashReport("Efectivo", "+", efectivo, clave, 0)

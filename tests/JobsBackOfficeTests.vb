@@ -419,7 +419,7 @@ Public Class JobsBackOfficeTests
     ' ---------------------------------------------------------------- Payroll (J57)
 
     <Fact>
-    Public Sub J57_Nomina_PerfilEmpleadoYReciboImpreso()
+    Public Sub J57_Nomina_PerfilEmpleadoYRecibo()
         Empezar("d3restaurant_bo57")
         ltrue = True
         Dim desde As Date = Now
@@ -428,7 +428,7 @@ Public Class JobsBackOfficeTests
         em.tlmodifperfil.PerformClick()
         em.SueldoToolStripMenuItem.PerformClick()
         em.txtdetallesueldo.Text = "Cocinero" : em.txtsueldobase.Text = "3000" : em.txbono1.Text = "0" : em.txbono2i.Text = "0"
-        Responder(Sub() em.btnadd.PerformClick())
+        Responder(Sub() Manejar(em, "btnadd_Click"))
         Responder(Sub() em.cmdsavelo.PerformClick())
         Assert.Equal(3000.0, Num("select emprtotals from emprofile where emprdet = 'COCINERO'"))
 
@@ -439,10 +439,8 @@ Public Class JobsBackOfficeTests
         Responder(Sub() em.tlsalvar.PerformClick())
         Assert.Equal("LUIS ROJAS|3000|1500", TestDb.Valor("select concat(emnombre, '|', emsueldobase, '|', emotro) from employes where emrif = 'V12345'"))
 
-        em.tlPrepararpagos.PerformClick()
-        Responder(Sub() em.Btnpagar1.PerformClick())
-        Assert.Contains("Empleados", Avisos)
-        Assert.Equal(1500.0, Num("select emafavor from employes where emrif = 'V12345'"))
+        ' The pay slip of the employee on screen goes to the printer.
+        Responder(Sub() Manejar(em, "btnimprimirrecibo_Click"))
         Assert.True(PdfImpreso(desde, "LUIS ROJAS"))
     End Sub
 

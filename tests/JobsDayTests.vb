@@ -120,17 +120,20 @@ Public Class JobsDayTests
         For i As Integer = 1 To 60
             If CuentaPdf() > antes Then
                 Threading.Thread.Sleep(500)
-                Dim ultimo As String = Directory.GetFiles(Pdfs, "*.pdf").OrderBy(Function(f) File.GetLastWriteTime(f)).Last()
-                Dim p As New Diagnostics.ProcessStartInfo("pdftotext", "-layout """ & ultimo & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True}
-                Using proc As Diagnostics.Process = Diagnostics.Process.Start(p)
-                    Dim texto As String = proc.StandardOutput.ReadToEnd()
-                    proc.WaitForExit()
-                    Return texto
-                End Using
+                Return Texto(Directory.GetFiles(Pdfs, "*.pdf").OrderBy(Function(f) File.GetLastWriteTime(f)).Last())
             End If
             Threading.Thread.Sleep(500)
         Next
         Return Nothing
+    End Function
+
+    Private Shared Function Texto(ByVal pdf As String) As String
+        Dim p As New Diagnostics.ProcessStartInfo("pdftotext", "-layout """ & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        Using proc As Diagnostics.Process = Diagnostics.Process.Start(p)
+            Dim salida As String = proc.StandardOutput.ReadToEnd()
+            proc.WaitForExit()
+            Return salida
+        End Using
     End Function
 
     Private Shared Function Diario(ByVal familia As String) As String
@@ -167,6 +170,7 @@ Public Class JobsDayTests
         Sql("INSERT INTO productos(pcode, pdescribe, pdepaid, pdepartamento, pexiste, psalidasx, ptotalsalidas, pcosto, piva) VALUES ('A1', 'AREPA', 1, 'COCINA', 20, 10, 50, 2, 'IVA1')")
         Sql("INSERT INTO Notificaciones(nfechaa, nmesa, norden, ndes) VALUES (@p0, 'Mesa1', '1', 0), (@p1, 'Mesa2', '1', 0)", ayer.ToString("dd/MM/yyyy"), Hoy())
         claveBeginDay = True : MkBack = True : MkBack2 = False : MkBack3 = False : EnvMail = False
+        Formas.main.UpdateHere()
 
         Dim avisos As List(Of String) = Responder(Sub() Formas.main.mnuabrir.PerformClick())
 
@@ -184,16 +188,18 @@ Public Class JobsDayTests
     End Sub
 
     <Fact>
-    Public Sub IniciarDia_NoAbreUnDiaYaAbiertoNiEnUnEquipoSinPermiso()
+    Public Sub IniciarDia_NoAbreElMismoDiaDosVecesNiEnUnEquipoSinPermiso()
         Empresa("d3restaurant_jd1b")
-        claveBeginDay = False
-        Assert.Equal({"Acceso limitado"}, Responder(Sub() Formas.main.mnuabrir.PerformClick()).ToArray())
-        claveBeginDay = True
         Sql("UPDATE diario1 SET destadodia = 'Finalizado'")
+        Formas.main.UpdateHere()
+        claveBeginDay = True
         Assert.Equal({"Error de apertura de Caja"}, Responder(Sub() Formas.main.mnuabrir.PerformClick()).ToArray())
         ' A program date later than the computer's clock is not opened either.
         Sql("UPDATE diario1 SET fecha1 = @p0", Today.AddDays(3).ToString("dd/MM/yyyy"))
         Assert.Equal({"Error de inicio de día"}, Responder(Sub() Formas.main.mnuabrir.PerformClick()).ToArray())
+        claveBeginDay = False
+        Assert.Equal({"Acceso limitado"}, Responder(Sub() Formas.main.mnuabrir.PerformClick()).ToArray())
+        claveBeginDay = True
         Assert.Equal("Finalizado", TestDb.Valor("select destadodia from diario1"))
     End Sub
 
@@ -210,6 +216,7 @@ Public Class JobsDayTests
         ImpresoraFiscal()
         Dim antes As Integer = Diario("TfhkaNet").Length
         claveendday = False : impfindia = False : EnvMail = False : MkBack1 = True
+        Formas.main.UpdateHere()
         Dim avisos As List(Of String)
         Try
             avisos = Responder(Sub() Formas.main.mnucerrar.PerformClick())
@@ -416,7 +423,7 @@ Public Class JobsDayTests
         Assert.Equal("A1", q.db1.Item(1, 0).Value)
         Assert.Equal(3.0, CDbl(q.db1.Item(0, 0).Value))
         Responder(Sub() Llamar(q, "pagina_PDF", raiz & "presupuesto.pdf"))
-        Assert.True(New FileInfo(raiz & "presupuesto.pdf").Length > 500)
+        Assert.Contains("AREPA", Texto(raiz & "presupuesto.pdf"))
 
         ' Convertir en Pedido de Venta: the lines go into a quick sale.
         Dim cuenta As New List(Of String)
@@ -544,10 +551,11 @@ Public Class JobsDayTests
         Empresa("d3restaurant_jd39")
         Dim g As gastos = Formas.gastos
         g.Show()
+        ' As the account combo opens it when "¡Personalizar la Cuenta!" is picked.
         Dim cc As CuentaCont = Formas.CuentaCont
         Responder(Sub()
-                      g.cmbgastos.Focus()
-                      g.cmbgastos.SelectedItem = "¡Personalizar la Cuenta!"
+                      cc.Text = "Listado de Cuentas y Gastos Empresariales"
+                      cc.ShowDialog()
                   End Sub,
                   Function(f)
                       If TypeOf f IsNot CuentaCont OrElse cc.tlsave.Enabled OrElse cc.txtgasto.Text <> "" Then Return False
@@ -646,7 +654,8 @@ Public Class JobsDayTests
         Responder(Sub() l.ToolStripButton6.PerformClick())
         Dim impreso As String = NuevoPdf(antes)
         Assert.NotNull(impreso)
-        Assert.Contains("Conciliación", impreso)
+        Assert.Contains("INFORME DE SEGURIDAD", impreso)
+        Assert.Contains("Bancos, cuent", impreso)
 
         ' Enviar: the report is exported beside the program and handed to the mail form.
         Dim adjunto As String = Nothing

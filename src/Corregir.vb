@@ -40,9 +40,9 @@ Public Class Corregir
 
         End If
             ElseIf Label13.Text = "Nota de Debito #" Then
-                ' Debit notes are matched by Ftipo 'FCT', like invoices, but unlike them also
+                ' Debit notes are matched by Ftipo 'NDB' and, like credit notes, also
                 ' write the affected invoice.
-                If CrearVarios("UPDATE VENTAS set fnumero = '" & MySqlHelper.EscapeString(Microsoft.VisualBasic.Trim(txtnumfac.Text)) & "', fnfact2 ='" & MySqlHelper.EscapeString(Microsoft.VisualBasic.Trim(txtcontrol.Text)) & "', fnafec ='" & MySqlHelper.EscapeString(txtna.Text) & "' where Ftipo ='FCT' and fpedid = '" & MySqlHelper.EscapeString(lblpedido.Text) & "'; ") = True Then
+                If CrearVarios("UPDATE VENTAS set fnumero = '" & MySqlHelper.EscapeString(Microsoft.VisualBasic.Trim(txtnumfac.Text)) & "', fnfact2 ='" & MySqlHelper.EscapeString(Microsoft.VisualBasic.Trim(txtcontrol.Text)) & "', fnafec ='" & MySqlHelper.EscapeString(txtna.Text) & "' where Ftipo ='NDB' and fpedid = '" & MySqlHelper.EscapeString(lblpedido.Text) & "'; ") = True Then
                     MsgBox("¡Cambios Realizados Satisfactoriamente!", MsgBoxStyle.OkOnly + MsgBoxStyle.Information, "Corregir Libro de Ventas")
                     Libros.Close()
                     Libros.Dispose()

@@ -434,9 +434,11 @@ Public Class JobsDayTests
                       For r As Integer = 0 To v.dbcuenta.RowCount - 1
                           cuenta.Add(v.dbcuenta.Item(1, r).Value & "x" & CDbl(v.dbcuenta.Item(0, r).Value))
                       Next
-                      v.Close()
+                      ' A quick sale with lines refuses to close, so the window is only hidden.
+                      v.Hide()
                       Return True
                   End Function)
+        Formas.ventas.Dispose()
         Assert.Equal({"A1x3"}, cuenta.ToArray())
         Assert.Equal(3.0, CDbl(TestDb.Valor("select sum(lcant) from npedido where ltipoi = 2 and lcode = 'A1'")))
     End Sub

@@ -40,7 +40,7 @@ Public Class JobsBackOfficeTests
                     Dim nombre As String = f.GetType().Name
                     If nombre = "MessageBoxForm" Then
                         Avisos.Add(f.Text) : f.DialogResult = DialogResult.Yes
-                    ElseIf f.GetType().Assembly Is GetType(Form).Assembly AndAlso nombre <> "MessageBoxForm" OrElse nombre = "Form" Then
+                    ElseIf f.GetType().Assembly Is GetType(Form).Assembly Then
                         vistas(f) = If(vistas.ContainsKey(f), vistas(f), 0) + 1
                         Dim caja As TextBox = f.Controls.OfType(Of TextBox)().FirstOrDefault()
                         If TypeOf f Is PrintPreviewDialog Then
@@ -70,12 +70,12 @@ Public Class JobsBackOfficeTests
     Private Sub AlMostrar(ByVal forma As Form, ByVal usar As Action, ByVal abrir As Action, Optional ByVal entrada As String = "")
         Dim h As EventHandler = Nothing
         h = Sub()
-                                    RemoveHandler forma.Shown, h
-                                    forma.BeginInvoke(Sub()
-                                                          usar()
-                                                          If Not forma.IsDisposed AndAlso forma.Visible Then forma.Close()
-                                                      End Sub)
-                                End Sub
+                RemoveHandler forma.Shown, h
+                forma.BeginInvoke(Sub()
+                                      usar()
+                                      If Not forma.IsDisposed AndAlso forma.Visible Then forma.Close()
+                                  End Sub)
+            End Sub
         AddHandler forma.Shown, h
         ' A window opened with Show returns at once: its work is awaited here, with the answers on.
         Responder(Sub()
@@ -113,8 +113,8 @@ Public Class JobsBackOfficeTests
     End Function
 
     ''' <summary>
-    ''' A new company database with the day's date and hour, an administrator online who passes the
-    ''' gates without a login, and the given products (code, description, department, stock).
+    ''' A new company database with the day's date and hour, and an administrator online who passes
+    ''' the gates without a login.
     ''' </summary>
     Private Shared Function Empezar(ByVal nbase As String) As String
         Dim raiz As String = TestDb.Preparar(nbase)
@@ -567,16 +567,11 @@ Public Class JobsBackOfficeTests
         DosEmpresas(raiz, DBGlobal, primera)
         RLocaL = raiz
         Dim e As EmpresaS = Formas.EmpresaS
-        File.AppendAllText("/tmp/jf/bo-dbg.txt", "ini " & File.Exists(raiz & "Center\eLoad.ini") & vbLf)
         AlMostrar(e, Sub()
-                         File.AppendAllText("/tmp/jf/bo-dbg.txt", "shown " & e.db1.Rows.Count & vbLf)
                          e.db1.CurrentCell = e.db1.Rows(1).Cells(0)
                          Manejar(e, "db1_Click")
-                         File.AppendAllText("/tmp/jf/bo-dbg.txt", "click " & e.lbldefault1.Text & vbLf)
                          e.Button4.PerformClick()
-                         File.AppendAllText("/tmp/jf/bo-dbg.txt", "button4 " & DBGlobal & vbLf)
-                     End Sub, Sub() e.ShowDialog())
-        File.AppendAllText("/tmp/jf/bo-dbg.txt", "done" & vbLf)
+                     End Sub, Sub() e.Show())
         Assert.Equal(primera, DBGlobal)
         Assert.Equal("Empresa " & primera, fantasia.ToString)
         Assert.Equal("SEGUNDA", NombreEmpresa.ToString)
@@ -640,12 +635,12 @@ Public Class JobsBackOfficeTests
         Formas.main.mnuetiquetas22.PerformClick()
         Dim et As etiquet = Formas.etiquet
         et.cmbcombo.SelectedItem = "Termica 1 Rollo (5,5 cm x 3 cm)"
-        Responder(Sub() et.cmdsalvar.PerformClick())
+        Responder(Sub() Manejar(et, "cmdsalvar_Click"))
         Assert.True(File.Exists(RGlobaL & Empfolder & "Servicios\CDBTermica 1 Rollo (5,5 cm x 3 cm).dll"))
         et.db1.Rows.Clear()
         et.txtcode.Text = "7591001" : et.txtdescribe.Text = "Galleta prueba" : et.txtprecio.Text = "2,50"
         et.txtcant.Text = "2" : et.cmbiva.Text = "EXENTO"
-        et.Button1.PerformClick()
+        Manejar(et, "Button1_Click")
         Responder(Sub() et.ImprimirToolStripMenuItem.PerformClick())
         Assert.True(PdfImpreso(desde, "GALLETA PRUEBA"))
         et.Close()
@@ -664,11 +659,12 @@ Public Class JobsBackOfficeTests
         AlMostrar(b, Sub()
                          b.TraerTodosLosProductosEnKGToolStripMenuItem.PerformClick()
                          kg = b.db1.Rows.Count
+                         b.BalanzaEnListadoToolStripMenuItem.PerformClick()
                          b.cmbbalanzanumber.Text = "Balanza ACLAS LS2" : b.cmbubicacion.Text = "Caja" : b.txtipadd.Text = "127.0.0.1"
                          Try
-                             b.Button1.PerformClick()
-                         Catch ex As Exception
-                             fallo = ex
+                             Manejar(b, "Button1_Click")
+                         Catch ex As Reflection.TargetInvocationException
+                             fallo = ex.InnerException
                          End Try
                      End Sub, Sub() Manejar(s, "Button8_Click"))
         Assert.Equal(1, kg)

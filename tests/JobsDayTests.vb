@@ -591,6 +591,41 @@ Public Class JobsDayTests
         b.Close()
     End Sub
 
+    <Fact>
+    Public Sub Cheque_ImpresoYGuardadoDescuentaLaCuenta()
+        Empresa("d3restaurant_jd60")
+        Sql("INSERT INTO banco(bcuenta, bbanco, btitular, btipo, btotal, blineas) VALUES ('0102-0001-11', 'BANCO DE VENEZUELA', 'DEMO CA', 'CORRIENTE', 5000, 1)")
+        Dim id As Integer = CInt(TestDb.Valor("select bid from banco"))
+        Dim b As Bancos = Formas.Bancos
+        Responder(Sub() Formas.main.mnucheqdep.PerformClick())
+        b.FindBank(id)
+        Dim antes As Integer = CuentaPdf()
+        Dim ch As Chequeq = Formas.Chequeq
+        Dim lleno As Boolean = False
+        ' Hacer un Cheque: amount, payee and number typed, printed on the normal printer, then saved.
+        Responder(Sub() b.btncheq.PerformClick(),
+                  Function(f)
+                      If TypeOf f IsNot Chequeq Then Return False
+                      If lleno Then Return True
+                      lleno = True
+                      ch.txtmontocheq.Text = "250" : ch.txtnombre.Text = "PROVEEDOR X" : ch.txtnro.Text = "000123"
+                      ch.BeginInvoke(New MethodInvoker(Sub()
+                                                           ch.ImpresoraNormalToolStripMenuItem.PerformClick()
+                                                           ch.cmdinforma.PerformClick()
+                                                           ch.Close()
+                                                       End Sub))
+                      Return True
+                  End Function)
+        Dim cheque As String = NuevoPdf(antes)
+        Assert.NotNull(cheque)
+        Assert.Contains("PROVEEDOR X", cheque)
+        Assert.Equal(4750.0, CDbl(TestDb.Valor("select btotal from banco")))
+        Dim movimiento As String = Directory.GetFiles(Path.GetDirectoryName(RGlobaL & "x")).Single(Function(a) Path.GetFileName(a).StartsWith(Empfolder & "Servicios\" & id) AndAlso a.EndsWith(".ban"))
+        Assert.Contains("Pago Cheque a PROVEEDOR X" & vbTab & "000123" & vbTab & "250" & vbTab & "-", File.ReadAllText(movimiento))
+        Assert.Equal("4.750,00", b.db1.Item(2, 0).Value)
+        b.Close()
+    End Sub
+
     '------------------------------------------------------------------------------ J61, J63
 
     <Fact>

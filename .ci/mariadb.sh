@@ -10,6 +10,7 @@ bind-address = 127.0.0.1
 port = 3306
 lower_case_table_names = 1
 sql_mode = ''
+max_connections = 2000
 character-set-server = utf8mb4
 collation-server = utf8mb4_general_ci
 CNF

@@ -1,4 +1,4 @@
-Imports System.Linq
+﻿Imports System.Linq
 Imports System.Windows.Forms
 
 ''' <summary>
@@ -603,7 +603,7 @@ Public Class JobsDayTests
         Dim ch As Chequeq = Formas.Chequeq
         Dim lleno As Boolean = False
         ' Hacer un Cheque: amount, payee and number typed, printed on the normal printer, then saved.
-        Responder(Sub() b.btncheq.PerformClick(),
+        Responder(Sub() Manejar(b, "Button1_Click"),
                   Function(f)
                       If TypeOf f IsNot Chequeq Then Return False
                       If lleno Then Return True
@@ -744,6 +744,7 @@ Public Class JobsDayTests
     <Fact>
     Public Sub Login_TresClavesErradasCierranSinAbrirLaFuncion()
         Empresa("d3restaurant_jd86")
+        Formas.Bancos.Close()
         WhitoutSafe = False
         Dim login As pasword = Formas.pasword
         Dim intentos As Integer = 0

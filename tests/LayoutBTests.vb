@@ -1,4 +1,4 @@
-Imports System.Windows.Forms
+﻿Imports System.Windows.Forms
 
 ''' <summary>
 ''' The sale, payment, customer and supplier forms, each opened as the program opens it, filled as
@@ -35,6 +35,7 @@ Public Class LayoutBTests
     Private Shared Function Respondiendo(ByVal accion As Action) As List(Of String)
         Dim titulos As New List(Of String)
         Dim vueltas As Integer = 0
+        Dim conCliente As Boolean = False
         Dim reloj As New Timer With {.Interval = 300}
         AddHandler reloj.Tick,
             Sub()
@@ -50,7 +51,7 @@ Public Class LayoutBTests
                     cp.BeginInvoke(New MethodInvoker(Sub() cp.Button1.PerformClick()))
                 ElseIf TypeOf arriba Is Pagos Then
                     Dim p As Pagos = CType(arriba, Pagos)
-                    If p.txtnombrecaja.Text = "" Then p.txtrifcaja.Text = "V12345678" : p.txtnombrecaja.Text = "ANA PEREZ" : p.txtdircaja.Text = "CARACAS" : p.txttelcaja.Text = "0212-5551234"
+                    If Not conCliente Then conCliente = True : p.lblidcl.Text = "0" : p.txtrifcaja.Text = "V12345678" : p.txtnombrecaja.Text = "ANA PEREZ" : p.txtdircaja.Text = "CARACAS" : p.txttelcaja.Text = "0212-5551234"
                     If CDbl(p.lblcash.Text) = 0 Then
                         p.BeginInvoke(New MethodInvoker(Sub() p.btncash.PerformClick()))
                     Else

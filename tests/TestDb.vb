@@ -1,4 +1,4 @@
-Imports MySql.Data.MySqlClient
+﻿Imports MySql.Data.MySqlClient
 
 ' The tests share the program's globals, so none may run beside another.
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
@@ -20,6 +20,8 @@ Module TestDb
     ''' "&lt;temp&gt;/datos/mBase\Data\x" (RGlobaL &amp; Empfolder &amp; "Data\x").
     ''' </summary>
     Friend Function Preparar(ByVal nbase As String) As String
+        ' Each company database keeps its own pool; the last one's connections are let go.
+        MySqlConnection.ClearAllPools()
         Dim cnn As New MySqlConnection("server=localhost; UID=" & User_root & "; PWD=" & Password_root)
         cnn.Open()
         Call New MySqlCommand("DROP DATABASE IF EXISTS `" & nbase & "`;", cnn).ExecuteNonQuery()

@@ -233,7 +233,7 @@ Public Class Busqueda
     End Sub
 
     Private Sub db1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles db1.DoubleClick
-        If btnadd.Enabled Then btnadd.PerformClick()
+        If btnadd.Enabled Then BeginInvoke(New MethodInvoker(AddressOf btnadd.PerformClick))
     End Sub
 
     Private Sub db1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles db1.KeyDown

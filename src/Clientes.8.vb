@@ -14,21 +14,21 @@ Partial Public Class Clientes
         If dbg1.Rows.Count < 1 Then Exit Sub
 
         If dbg1.Item(1, slrow1).Value = "FCT" Then
-            If MostrarMyDoducumento(dbg1.Item(2, slrow1).Value, dbg1.Item(0, slrow1).Value, "FCT", False) = True Then
+            If MostrarMyDoducumento(dbg1.Item(2, slrow1).Value, "FCT", dbg1.Item(0, slrow1).Value, False) = True Then
 
                 Emisiones.ShowDialog()
             Else
                 MsgBox("¡Imposible mostrar la Factura seleccionada!", MsgBoxStyle.Exclamation, "Datos no encontrados")
             End If
         ElseIf dbg1.Item(1, slrow1).Value = "NCD" Then
-            If MostrarMyDoducumento(dbg1.Item(2, slrow1).Value, dbg1.Item(0, slrow1).Value, "NCD", False) = True Then
+            If MostrarMyDoducumento(dbg1.Item(2, slrow1).Value, "NCD", dbg1.Item(0, slrow1).Value, False) = True Then
 
                 Emisiones.ShowDialog()
             Else
                 MsgBox("¡Imposible mostrar la Nota de Credito selecionada!", MsgBoxStyle.Exclamation, "Datos no encontrados")
             End If
         ElseIf dbg1.Item(1, slrow1).Value = "NDB" Then
-            If MostrarMyDoducumento(dbg1.Item(2, slrow1).Value, dbg1.Item(0, slrow1).Value, "NDB", False) = True Then
+            If MostrarMyDoducumento(dbg1.Item(2, slrow1).Value, "NDB", dbg1.Item(0, slrow1).Value, False) = True Then
 
                 Emisiones.ShowDialog()
             Else

@@ -24,6 +24,8 @@ Partial Public Class Clientes
         HRespA = False
         Seguro(29, "")
         If HRespA = False Then Exit Sub
+        ' The document is the first row of the selection that db1_KeyUp or db1_MouseUp took.
+        slrow = selinicio
 
         Resp = MsgBox("Datos de Documento:" & vbCrLf & "Tipo: " & db1.Item(4, slrow).Value & ",  Numero: " & db1.Item(1, slrow).Value & ", Por " & Mone.ToString & " " & db1.Item(8, slrow).Value & vbCrLf & "¿Desea continuar?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "¡Eliminar Registro!")
 

@@ -78,7 +78,7 @@ Public Class CuentaCont
     End Sub
     Private Sub db1_DoubleClick(sender As Object, e As EventArgs) Handles db1.DoubleClick
         If db1.Rows.Count = 0 Then Exit Sub
-        laccion1()
+        BeginInvoke(New MethodInvoker(AddressOf laccion1))
     End Sub
     Private Sub laccion1()
         ' Picker mode is detected by the heading text the caller sets. A double-click then copies

@@ -163,7 +163,7 @@ Public Class EmpresaS
         If lbldefault1.Text = "" Then
             Exit Sub
         End If
-        Button4.PerformClick()
+        BeginInvoke(New MethodInvoker(AddressOf Button4.PerformClick))
     End Sub
 
     Private Sub db1_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles db1.KeyPress

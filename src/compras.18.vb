@@ -26,7 +26,7 @@ Partial Public Class compras
         TabControl1.SelectTab(0)
         Panel1.Enabled = False : BloquearProdts(True)
         btncancelpaso1.Enabled = False : Button10.Enabled = False : button8.Enabled = False
-        tlsalvar.Enabled = False : tlcancel.Enabled = False : tlkill.Enabled = False : tlnueva.Enabled = True
+        tlsalvar.Enabled = False : tlcancel.Enabled = False : tlnueva.Enabled = True
         lblcompran.Text = Nothing : toton = False
     End Sub
 

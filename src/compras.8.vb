@@ -82,9 +82,8 @@ Partial Public Class compras
             While Not EOF(1)
                 Dim sp(39) As String
                 line.Append(LineInput(1))
-                ' Lines are written with 35 fields, and the 12 extra tabs give 47 elements, so
-                ' indices 35 to 37 exist and load empty. Shorter lines can still reach index 37
-                ' only if they hold at least 26 fields.
+                ' Lines are written with 35 fields, one for each of the 35 columns of db3; the 12
+                ' extra tabs let a shorter line of at least 23 fields still reach index 34.
                 sp = Split(line.ToString & StrDup(12, vbTab), vbTab, , )
                 ' Blank unit, factor and quantity columns get defaults so every reloaded row has
                 ' usable values.
@@ -97,7 +96,7 @@ Partial Public Class compras
                 If sp(28) = "" Then
                     sp(28) = "1"
                 End If
-                db3.Rows.Add(sp(0), sp(1), sp(2), sp(3), sp(4), sp(5), sp(6), sp(7), sp(8), sp(9), sp(10), sp(11), sp(12), sp(13), sp(14), sp(15), sp(16), sp(17), sp(18), sp(19), sp(20), sp(21), sp(22), sp(23), sp(24), sp(25), sp(26), sp(27), sp(28), sp(29), sp(30), sp(31), sp(32), sp(33), sp(34), sp(35), sp(36), sp(37))
+                db3.Rows.Add(sp(0), sp(1), sp(2), sp(3), sp(4), sp(5), sp(6), sp(7), sp(8), sp(9), sp(10), sp(11), sp(12), sp(13), sp(14), sp(15), sp(16), sp(17), sp(18), sp(19), sp(20), sp(21), sp(22), sp(23), sp(24), sp(25), sp(26), sp(27), sp(28), sp(29), sp(30), sp(31), sp(32), sp(33), sp(34))
                 ' The builder is emptied so the next line is not appended to this one.
                 line.Length = 0
             End While

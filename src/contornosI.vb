@@ -81,7 +81,7 @@ Public Class contornosI
     End Sub
 
     Private Sub db1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles db1.DoubleClick
-        btnok.PerformClick()
+        BeginInvoke(New MethodInvoker(AddressOf btnok.PerformClick))
     End Sub
 
     Private Sub db1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles db1.KeyDown

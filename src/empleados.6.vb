@@ -374,8 +374,8 @@ Partial Public Class empleados
             Dim fechaphp2 As Date = eformatTime(lafechacalculo)
             ' The date string is built day first, so CDate reads it as intended only under a
             ' day/month culture.
-            deldate.Text = CDate("01/" & fechaphp2.Month & "/" & fechaphp2.Year).ToString
-            aldate.Text = fin_del_Mes(fechaphp2)
+            deldate.Value = CDate("01/" & fechaphp2.Month & "/" & fechaphp2.Year)
+            aldate.Value = fin_del_Mes(fechaphp2)
             lblperiodo.Text = "1" : txtacumulamonth.Text = 0
             Exit Sub
         End If
@@ -384,8 +384,8 @@ Partial Public Class empleados
             ' of the same month.
             If Val(TXTPERIODITO.Text) = 1 Then
                 Dim fechaphp2 As Date = eformatTime(lafechacalculo)
-                deldate.Text = CDate("16/" & fechaphp2.Month & "/" & fechaphp2.Year).ToString
-                aldate.Text = fin_del_Mes(fechaphp2)
+                deldate.Value = CDate("16/" & fechaphp2.Month & "/" & fechaphp2.Year)
+                aldate.Value = fin_del_Mes(fechaphp2)
                 lblperiodo.Text = "2"
             Else
                 Dim fechaphp2 As Date = eformatTime(lafechacalculo)
@@ -393,8 +393,8 @@ Partial Public Class empleados
                 ' 16th, giving that month's 1st to 15th. For example, the 20th plus 15 days falls
                 ' in the next month.
                 Dim phpdate As Date = DateAdd(DateInterval.Day, 15, fechaphp2)
-                deldate.Text = CDate("01/" & phpdate.Month & "/" & phpdate.Year).ToString
-                aldate.Text = CDate("15/" & phpdate.Month & "/" & phpdate.Year).ToString
+                deldate.Value = CDate("01/" & phpdate.Month & "/" & phpdate.Year)
+                aldate.Value = CDate("15/" & phpdate.Month & "/" & phpdate.Year)
                 lblperiodo.Text = "1" : txtacumulamonth.Text = 0
             End If
             Exit Sub
@@ -411,8 +411,8 @@ Partial Public Class empleados
 
             ' The end date is seven days after the start, so it falls on the same weekday as the
             ' next period's start.
-            Dim phpdate As Date = DateAdd(DateInterval.Day, 7, CDate(deldate.Text))
-            aldate.Text = phpdate.ToString
+            Dim phpdate As Date = DateAdd(DateInterval.Day, 7, deldate.Value)
+            aldate.Value = phpdate
             Exit Sub
         End If
 

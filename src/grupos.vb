@@ -191,6 +191,6 @@ Public Class grupos
     End Sub
 
     Private Sub db1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles db1.DoubleClick
-        If btnok.Enabled Then btnok.PerformClick()
+        If btnok.Enabled Then BeginInvoke(New MethodInvoker(AddressOf btnok.PerformClick))
     End Sub
 End Class

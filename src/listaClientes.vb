@@ -89,7 +89,7 @@ Public Class listaClientes
     End Sub
 
     Private Sub db1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles db1.DoubleClick
-        If btnok.Enabled Then btnok.PerformClick()
+        If btnok.Enabled Then BeginInvoke(New MethodInvoker(AddressOf btnok.PerformClick))
     End Sub
 
     Private Sub db1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles db1.KeyDown

@@ -132,7 +132,7 @@ Public Class listasimple
     End Sub
     Private Sub db1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles db1.DoubleClick
         If db1.Rows.Count < 1 Then Exit Sub
-        proceder()
+        BeginInvoke(New MethodInvoker(AddressOf proceder))
 
     End Sub
     Private Sub db1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles db1.KeyDown

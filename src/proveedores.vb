@@ -114,7 +114,7 @@ Partial Public Class proveedor
             End If
 
             'cargando los gastos
-            If buscar = "Todos los documentos" Then
+            If buscar = "Todos los Documentos" Then
                 buscarx = ""
             Else
                 If lblinforma.Text = "Documentos Pagados" Then
@@ -243,7 +243,7 @@ Partial Public Class proveedor
 
     Private Sub db1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles db1.DoubleClick
         If db1.Rows.Count = 0 Then Exit Sub
-        laccion1()
+        BeginInvoke(New MethodInvoker(AddressOf laccion1))
     End Sub
 
     Private Sub db1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles db1.KeyPress

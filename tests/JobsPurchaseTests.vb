@@ -1,0 +1,255 @@
+Imports System.Linq
+Imports System.Windows.Forms
+Imports MySql.Data.MySqlClient
+
+''' <summary>
+''' Purchase jobs, each through the menu item or button the program joins: apply and delete a
+''' purchase, purchase lists, accounts payable, purchase retentions and stock transfers.
+''' </summary>
+Public Class JobsPurchaseTests
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        WhitoutSafe = False : ltrue = False : IsAgenteIva = False
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If f IsNot JalvaFen.My.MyProject.Forms.main AndAlso Not f.IsDisposed Then f.Dispose()
+        Next
+    End Sub
+    Private Shared ReadOnly Pdfs As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "PDF")
+
+    ''' <summary>
+    ''' Runs act while a timer answers each modal window on top as a user would: a file dialog
+    ''' gets the name archivo and saves, any other window takes its OK or Yes button, or its first
+    ''' one, or is closed.
+    ''' </summary>
+    Private Shared Sub Responder(ByVal act As Action, Optional ByVal archivo As String = Nothing)
+        Dim ocupado As Boolean = False
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               If ocupado Then Exit Sub
+                               Dim arriba As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Modal AndAlso Not f.IsDisposed)
+                               If arriba Is Nothing Then Exit Sub
+                               ocupado = True
+                               Try
+                                   Dim botones As New List(Of Button)
+                                   Dim pila As New Stack(Of Control)
+                                   pila.Push(arriba)
+                                   Do While pila.Count > 0
+                                       For Each c As Control In pila.Pop().Controls
+                                           If TypeOf c Is Button Then botones.Add(CType(c, Button))
+                                           If archivo IsNot Nothing AndAlso c.GetType() Is GetType(ComboBox) AndAlso c.Text = "" Then c.Text = archivo
+                                           pila.Push(c)
+                                       Next
+                                   Loop
+                                   Dim boton As Button = botones.FirstOrDefault(Function(x) x.DialogResult = DialogResult.OK OrElse x.DialogResult = DialogResult.Yes OrElse x.Text.Replace("&", "") = "OK" OrElse x.Text = "Save")
+                                   If boton Is Nothing Then boton = botones.FirstOrDefault()
+                                   If boton Is Nothing Then
+                                       arriba.Close()
+                                   Else
+                                       arriba.BeginInvoke(New MethodInvoker(Sub() boton.PerformClick()))
+                                   End If
+                               Finally
+                                   ocupado = False
+                               End Try
+                           End Sub
+        t.Start()
+        Try
+            act()
+        Finally
+            t.Stop() : t.Dispose()
+        End Try
+    End Sub
+
+    Private Shared Sub Sql(ByVal texto As String, ByVal ParamArray valores() As Object)
+        Using cnn As New MySqlConnection("server=localhost; UID=" & User_root & "; PWD=" & Password_root & "; database=" & DBGlobal)
+            cnn.Open()
+            Dim cmd As New MySqlCommand(texto, cnn)
+            For i As Integer = 0 To valores.Length - 1
+                cmd.Parameters.AddWithValue("@p" & i, valores(i))
+            Next
+            cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+
+    Private Shared Function Num(ByVal sql As String) As Double
+        Return CDbl(Replace(TestDb.Valor(sql).ToString, ".", ","))
+    End Function
+
+    ''' <summary>Runs a private event handler of a form with empty arguments.</summary>
+    Private Shared Sub Manejar(ByVal forma As Object, ByVal nombre As String, Optional ByVal args As EventArgs = Nothing)
+        forma.GetType().GetMethod(nombre, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(forma, {forma, If(args, EventArgs.Empty)})
+    End Sub
+
+    ''' <summary>
+    ''' A new company with product P1 (10 in stock, cost 5) and an administrator online who passes
+    ''' the gates without a password.
+    ''' </summary>
+    Private Shared Function Empezar(ByVal nbase As String) As String
+        Dim raiz As String = TestDb.Preparar(nbase)
+        JalvaFen.My.MyProject.Forms.main.lblfecaja.Text = Today.ToString("dd/MM/yyyy")
+        Quien_es = "251111111111111111111111111" : Quien_esDiario = "25" : UserOnline = "master"
+        WhitoutSafe = True : exOpera = False
+        Sql("INSERT INTO productos(pcode, pdescribe, pmedida, pden, piva, pexiste, pcosto, pventa1, pdeposito1, pdeposito2, pdeposito3) VALUES(@p0, @p1, 'UNI', 0, 'IVA1', 10, 5, 8, 0, 0, 0);", "P1", "Harina")
+        Return raiz
+    End Function
+
+    ''' <summary>A credit purchase of 3 units of P1 at 5, entered and saved as the user does.</summary>
+    Private Shared Function NuevaCompra(ByVal factura As String) As compras
+        Dim f As New compras()
+        f.Show()
+        f.tlnueva.PerformClick()
+        f.txtprov.Text = "Proveedor Uno" : f.txtrifprov.Text = "J-123" : f.txtnumfac.Text = factura : f.txtcontrol.Text = "C-" & factura
+        f.txtidprov.Text = "1" : f.rbcre.Checked = True
+        Responder(Sub() f.btnfinpaso1.PerformClick())
+        f.Buscar_producto_enCompras("P1")
+        f.txtcosto.Text = "5" : f.txtprecio1.Text = "9" : f.txtexistencia.Text = "3"
+        Responder(Sub() f.btnagregaprod.PerformClick())
+        Return f
+    End Function
+
+    ''' <summary>Selects the purchase of a document in the list and opens it, as a double click does.</summary>
+    Private Shared Sub Abrir(ByVal f As compras, ByVal factura As String)
+        Dim fila As DataGridViewRow = f.Dbcompra.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(2).Value) = factura)
+        f.Dbcompra.CurrentCell = fila.Cells(0)
+        Manejar(f, "dbcompra_Click")
+        Responder(Sub() Manejar(f, "dbcompra_DoubleClick"))
+    End Sub
+
+    <Fact>
+    Public Sub ComprasAplicaLaCompraAlInventarioYAlProveedor()
+        Empezar("d3restaurant_jp1")
+        Dim f As compras = NuevaCompra("F-100")
+        Responder(Sub() f.button8.PerformClick())
+        Assert.Equal(13.0, Num("select pexiste from productos where pcode='P1'"))
+        Assert.Equal("Aplicada|0", CStr(TestDb.Valor("select concat(buy_conforma, '|', round(buy_pagado)) from lista_compras where buy_numerof='F-100'")))
+        Assert.Equal(17.4, Num("select lbtotal from lbcompras where lbnfac='F-100'"), 2)
+        Assert.Contains("Compra a: Proveedor Uno", File.ReadAllText(RGlobaL & Empfolder & "Data\inh\P1" & Today.Year & ".d3x"))
+        f.Close()
+    End Sub
+
+    <Theory>
+    <InlineData(0, 10.0)>
+    <InlineData(1, 13.0)>
+    <InlineData(2, 10.0)>
+    Public Sub ComprasEliminaUnaCompra(ByVal variante As Integer, ByVal queda As Double)
+        Empezar("d3restaurant_jp2")
+        Dim f As compras = NuevaCompra("F-200")
+        If variante = 2 Then
+            ' A purchase not applied is left, and then picked in the list.
+            Responder(Sub() f.tlcancel.PerformClick())
+            f.Dbcompra.CurrentCell = f.Dbcompra(0, 0)
+            Manejar(f, "dbcompra_Click")
+        Else
+            Responder(Sub() f.button8.PerformClick())
+            Abrir(f, "F-200")
+        End If
+        Dim item As ToolStripMenuItem = {f.EliminarCompraAplicadaYQuitarLosProductosDelInventarioToolStripMenuItem, f.EliminarCompraAplicadaSINQuitarLosProductosDelInventarioToolStripMenuItem, f.EliminarCompraNoAplicadaSinAplicarToolStripMenuItem1}(variante)
+        Responder(Sub() item.PerformClick())
+        Assert.Equal(0L, CLng(TestDb.Valor("select count(*) from lista_compras where buy_numerof='F-200'")))
+        Assert.Equal(0L, CLng(TestDb.Valor("select count(*) from lbcompras where lbnfac='F-200'")))
+        Assert.Equal(queda, Num("select pexiste from productos where pcode='P1'"))
+        f.Close()
+    End Sub
+
+    Private Shared Function CuentaPdf() As Integer
+        Return If(Directory.Exists(Pdfs), Directory.GetFiles(Pdfs, "*.pdf").Length, 0)
+    End Function
+
+    ''' <summary>The text of the first PDF that the printer queue makes after antes files.</summary>
+    Private Shared Function NuevoPdf(ByVal antes As Integer) As String
+        For i As Integer = 1 To 60
+            If CuentaPdf() > antes Then
+                Threading.Thread.Sleep(500)
+                Dim pdf As String = Directory.GetFiles(Pdfs, "*.pdf").OrderBy(Function(x) File.GetLastWriteTime(x)).Last()
+                Dim p As New Diagnostics.ProcessStartInfo("pdftotext", "-layout """ & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True}
+                Using proc As Diagnostics.Process = Diagnostics.Process.Start(p)
+                    Return proc.StandardOutput.ReadToEnd()
+                End Using
+            End If
+            Threading.Thread.Sleep(500)
+        Next
+        Return Nothing
+    End Function
+
+    <Fact>
+    Public Sub ComprasImprimeYExportaElListado()
+        Dim raiz As String = Empezar("d3restaurant_jp3")
+        Dim f As compras = NuevaCompra("F-300")
+        Responder(Sub() f.button8.PerformClick())
+        Dim antes As Integer = CuentaPdf()
+        Responder(Sub() f.ToolStripButton4.PerformClick())
+        Dim listado As String = NuevoPdf(antes)
+        Assert.NotNull(listado)
+        Assert.Contains("F-300", listado)
+        Responder(Sub() f.ExportarTodosLosProductosEnCadaCompraListadaToolStripMenuItem.PerformClick(), raiz & "lineas.xls")
+        Assert.Contains(File.ReadAllLines(raiz & "lineas.xls"), Function(l) l.Contains("P1" & vbTab & "Harina") AndAlso l.Contains("F-300"))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ProveedorListaYPagaSusDocumentos()
+        Empezar("d3restaurant_jp4")
+        Dim hoy As String = Today.ToString("dd/MM/yyyy")
+        Sql("INSERT INTO proveedores(sproid, snombre, srif) VALUES(7, 'DISTRIBUIDORA', 'J-70');")
+        Sql("INSERT INTO lista_compras(buy_codigo, buy_fecha, buy_idprov, buy_numerof, buy_fechavence, Buy_total, buy_pagado, Buy_conforma, buy_doc) VALUES(10, @p0, 7, 'A', @p0, 100, 0, 'Aplicada', '1'), (11, @p0, 7, 'B', @p0, 50, 50, 'Aplicada', '1');", hoy)
+        Sql("INSERT INTO lista_gastos(gref, gfecha, gidprov, gnumerof, gfechavence, gbtotal, gpagado, gnota) VALUES(20, @p0, 7, 'G', @p0, 30, 30, 0);", hoy)
+        ltrue = True
+        Dim p As New proveedor()
+        p.lblaccion.Text = "0"
+        p.Show()
+        Assert.True(p.FindProvee("7"))
+        ' All documents lists the paid purchase and the paid expense too, on the history page.
+        Dim pagina As Control = p.date1
+        Do Until TypeOf pagina Is TabPage : pagina = pagina.Parent : Loop
+        CType(pagina.Parent, TabControl).SelectedTab = CType(pagina, TabPage)
+        p.TodosLosDocumentosToolStripMenuItem.PerformClick()
+        p.cmdfind.PerformClick()
+        Assert.Equal({"A", "B", "G"}, p.dbhistoricpay.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(2).Value)).OrderBy(Function(x) x).ToArray())
+        ' The pending one is paid in cash through PagoCtrl.
+        Assert.Equal(1, p.dbfact.Rows.Count)
+        p.dbfact.Rows(0).Selected = True
+        Manejar(p, "dbfact_MouseUp", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+        Dim pago As PagoCtrl = JalvaFen.My.MyProject.Forms.PagoCtrl
+        AddHandler pago.Shown, Sub()
+                                   pago.lblcash.Text = "100"
+                                   pago.BeginInvoke(New MethodInvoker(Sub() pago.btnprocesar.PerformClick()))
+                               End Sub
+        Responder(Sub() p.tlpagar.PerformClick())
+        Assert.Equal(100.0, Num("select buy_pagado from lista_compras where buy_codigo=10"))
+        p.Close()
+    End Sub
+
+    <Fact>
+    Public Sub TrasladosPasaExistenciaDeUnDepositoAOtro()
+        Empezar("d3restaurant_jp5")
+        Dim f As New Traslados()
+        f.Show()
+        Responder(Sub() f.cmdnewtr.PerformClick())
+        Assert.Equal(2, f.TabControl1.SelectedIndex)
+        f.TXTE1.Text = "Juan" : f.CMBE2.Text = "Traslado entre depositos" : f.txte5.Text = "Pedro"
+        f.cmbe4.SelectedIndex = 0 : f.cmbe7.SelectedIndex = 1
+        f.te1.Text = "P1" : f.Find_Ajuste("P1", True)
+        f.txtc1.Text = "4"
+        Responder(Sub() f.cmdagrg.PerformClick())
+        Assert.Equal(1, f.dbtrl.Rows.Count)
+        ' The transfer order is printed as it is made.
+        f.chkorden.Checked = True
+        Dim antes As Integer = CuentaPdf()
+        Responder(Sub() f.cmdpr.PerformClick())
+        Assert.Contains("Harina", NuevoPdf(antes))
+        Assert.Equal("6|4", CStr(TestDb.Valor("select concat(round(pexiste), '|', round(pdeposito1)) from productos where pcode='P1'")))
+        Assert.Equal("Existencia Local|Deposito 1", CStr(TestDb.Valor("select concat(trorigen, '|', trdestino) from traslado where trtipo='TRLO' and trresponsable='Juan'")))
+        f.Close()
+    End Sub
+    <Fact>
+    Public Sub ComprasAnotaLaLineaDeRetencionDelAgente()
+        Empezar("d3restaurant_jp6")
+        IsAgenteIva = True : RifEmpresa.Length = 0 : RifEmpresa.Append("J-999")
+        Dim f As compras = NuevaCompra("F-400")
+        Responder(Sub() f.button8.PerformClick())
+        Dim linea() As String = Split(File.ReadAllLines(RGlobaL & Empfolder & "Data\RetencionesJ999.res")(0), vbTab)
+        Assert.Equal({"C", "01 Factura", "J-123", "F-400", "C-F-400"}, linea.Skip(1).Take(5).ToArray())
+        Assert.Equal("J-999", linea(12))
+        f.Close()
+    End Sub
+End Class

@@ -1,0 +1,227 @@
+﻿Imports System.Linq
+Imports System.Windows.Forms
+
+''' <summary>
+''' The sale-screen and customer jobs that the other files leave: J11 reserve a place, J12 own
+''' consumption of an open account, J20 view an issued document, J26 customer history and debts,
+''' each run through the menu item or grid that the user clicks.
+''' </summary>
+<Collection("Base de datos")>
+Public Class JobsSalesTests
+
+    Private Shared ReadOnly Formas As Global.JalvaFen.My.MyProject.MyForms = Global.JalvaFen.My.MyProject.Forms
+
+    ''' <summary>
+    ''' A fresh company on an open day with product P1 (10 a unit, 10 in stock); the operator is the
+    ''' built-in master of level 25 and Seguro goes straight to Seguridad.
+    ''' </summary>
+    Private Shared Sub Empresa(ByVal nbase As String)
+        TestDb.Preparar(nbase)
+        TestDb.Valor("insert into productos (pcode, pdescribe, pdepartamento, pden, piva, pcosto, pexiste, pcomprometido, psalidasx, ptotalsalidas, phoy, ptotalhoy, pventa1, pmedida) " &
+                     "values ('P1', 'PLATO', 'COCINA', 0, 'IVA1', 4, 10, 0, 0, 0, 0, 0, 10, 'UNI')")
+        Formas.main.lblfecaja.Text = "14/12/2026" : Formas.main.lblhora.Text = "10:00:00"
+        Formas.main.lblestado.Text = "Iniciado"
+        Quien_es = "25" & New String("1"c, 25) : Quien_esDiario = "25" : UserOnline = "master"
+        WhitoutSafe = True : exOpera = False : UsuarioDiario = "" : ObligaMes = False
+    End Sub
+
+    ''' <summary>
+    ''' Runs accion while a timer answers each modal window on top: responde handles the ones it
+    ''' knows (returning True); any other takes its OK or Yes button, or its first one. Returns the
+    ''' titles of the windows answered this way.
+    ''' </summary>
+    Private Shared Function Responder(ByVal accion As Action, Optional ByVal responde As Func(Of Form, Boolean) = Nothing) As List(Of String)
+        Dim titulos As New List(Of String)
+        Dim ocupado As Boolean = False
+        Dim vueltas As Integer = 0
+        Dim reloj As New Timer With {.Interval = 250}
+        AddHandler reloj.Tick,
+            Sub()
+                If ocupado Then Exit Sub
+                Dim arriba As Form = Nothing
+                For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                    If f.Modal AndAlso Not f.IsDisposed Then arriba = f
+                Next
+                If arriba Is Nothing Then Exit Sub
+                vueltas += 1
+                If vueltas > 40 Then arriba.Close() : Exit Sub
+                ocupado = True
+                Try
+                    If responde IsNot Nothing AndAlso responde(arriba) Then Exit Sub
+                    titulos.Add(arriba.Text)
+                    Dim boton As Button = Nothing
+                    For Each c As Control In arriba.Controls
+                        If boton Is Nothing AndAlso TypeOf c Is Button Then boton = CType(c, Button)
+                    Next
+                    If boton Is Nothing Then arriba.Close() Else arriba.BeginInvoke(New MethodInvoker(Sub() boton.PerformClick()))
+                Finally
+                    ocupado = False
+                End Try
+            End Sub
+        reloj.Start()
+        Try
+            accion()
+        Finally
+            reloj.Stop() : reloj.Dispose()
+        End Try
+        Return titulos
+    End Function
+
+    ''' <summary>
+    ''' J11: table 3 is clicked in the main window, the sale screen opens on it empty and Reservar
+    ''' closes it: the place is kept as reserved (npide state 3), the state that main's ARojos paints.
+    ''' </summary>
+    <Fact>
+    Public Sub ReservarLugar_LaMesaQuedaReservada()
+        Empresa("d3restaurant_js11")
+        Formas.ventas.Dispose()
+        Dim m As main = Formas.main
+        m.CrearMesasYBarras()
+        Dim mesas As Button() = CType(GetType(main).GetField("Nupud", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(m), Button())
+        Dim avisos As List(Of String) = Responder(
+            Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(mesas(3), {EventArgs.Empty}),
+            Function(f)
+                If TypeOf f Is ventas Then f.BeginInvoke(New MethodInvoker(Sub() CType(f, ventas).ToolStripButton3.PerformClick())) : Return True
+                Return False
+            End Function)
+
+        Assert.Empty(avisos)
+        Assert.Equal(3L, CLng(TestDb.Valor("select ncuenta from npide where nmesa = 3 and ntipoi = 0")))
+    End Sub
+
+    ''' <summary>
+    ''' J12: a quick-sale account with 2 of P1 taken as own consumption: the stock leaves the
+    ''' shelf, an own-consumption transfer (AUTC) is recorded and the account is
+    ''' emptied.
+    ''' </summary>
+    <Fact>
+    Public Sub Autoconsumo_LaCuentaSaleDelInventarioComoTraslado()
+        Empresa("d3restaurant_js12")
+        Assert.Equal(1, New stock().Set_Comprometer("P1", 2, 0))
+        AddProdenPlaces(0, 2, 0, 2, "P1", "PLATO", 10, 20, "IVA1", "UNI", "COCINA", 0, 8, 0, "0", "", "", "", YoSoy, "", 0, 0)
+        ' The sale screen reads the station's settings, which ask for a password (Seguro(99)).
+        Assert.True(EjecutarSql("INSERT INTO usuarios(user, password, logsg, permisos, logsr) VALUES('cajero', @p0, 25, @p1, 0)", New Correo().EncriptarCadena("clave1"), New String("1"c, 25)) > 0)
+        Dim v As ventas = Formas.ventas
+        v.lblmesname.Text = "" : v.lbltipo.Text = "Rapida" : v.lbltable.Text = "0"
+        AbrirCuentaV(True, "R", 0, 0)
+        Dim avisos As List(Of String)
+        Try
+            avisos = Responder(
+                Sub()
+                    v.Show()
+                    v.ProcesarUnAutoconsumoPorLaTotalidadToolStripMenuItem.PerformClick()
+                End Sub,
+                Function(f)
+                    If Not TypeOf f Is pasword Then Return False
+                    CType(f, pasword).cmbuser.Text = "cajero"
+                    For Each c As Char In "clave1@" : CType(f, pasword).peticion(c) : Next
+                    Return True
+                End Function)
+        Finally
+            v.Dispose()
+        End Try
+
+        Assert.Equal({"Consumo Propio - Ajustar los productos de esta venta", "Autoconsumo"}, avisos.ToArray())
+        Assert.Equal(8.0, CDbl(TestDb.Valor("select pexiste from productos where pcode = 'P1'")), 3)
+        Assert.Equal(0.0, CDbl(TestDb.Valor("select pcomprometido from productos where pcode = 'P1'")), 3)
+        Assert.Equal(2.0, CDbl(TestDb.Valor("select trcant from traslado where trtipo = 'AUTC'")), 3)
+        Assert.Equal(0L, CLng(TestDb.Valor("select count(*) from npedido where lmesa = 0 and ltipoi = 2")))
+    End Sub
+
+    ''' <summary>
+    ''' Customer 5 (V12345678) with invoice 8 on credit for 2 of P1, posted by the sale screen as
+    ''' Pagos posts it (ventas.Listo), and an older debt X9 of 40; then the customer file opened from main's menu on that
+    ''' customer, as the search box finds it, with this month's purchases consulted on the history tab.
+    ''' </summary>
+    Private Shared Function ClienteConFacturaACredito(ByVal nbase As String) As Clientes
+        Empresa(nbase)
+        TestDb.Valor("insert into clientes (cid, crif, cnombre, cdeuda, ccompras) values (5, 'V12345678', 'CLIENTE CINCO', 0, 0)")
+        Assert.Equal(1, New stock().Set_Comprometer("P1", 2, 0))
+        AddProdenPlaces(0, 2, 0, 2, "P1", "PLATO", 10, 20, "IVA1", "UNI", "COCINA", 0, 8, 0, "0", "", "", "", YoSoy, "", 0, 0)
+        Dim v As ventas = Formas.ventas
+        v.lbltipo.Text = "Rapida" : v.lbltable.Text = "0"
+        Assert.True(AbrirCuentaV(True, "R", 0, 0))
+        v.GetTotCuentasV("R", 0)
+        NFacturaGeneral = "8"
+        Formas.Pagos.lblidcl.Text = "5" : Formas.Pagos.txtnombrecaja.Text = "CLIENTE CINCO" : Formas.Pagos.txtrifcaja.Text = "V12345678"
+        v.Listo(v.dbcuenta, "FCT", 0, 0, 0, 0, 0, 0, CDbl(v.lbltotalVenta.Text), 0, 0, 0, 0, 0, "CREDITO", "14/01/2027", "", 0, "", 0, "", "", "", "", "")
+        v.Dispose()
+        ' An older debt that no sale in the history reflects.
+        TestDb.Valor("insert into lugarprod (ljid, ljdoc, ljfecha, ljfechavence, ljclave, ljtotal, ljdebe) values (5, 'X9', '01/12/2026', '31/12/2026', 'FCT', 40, 40)")
+        TestDb.Valor("update clientes set cdeuda = cdeuda + 40, ccompras = ccompras + 40 where cid = 5")
+
+        Formas.Clientes.Dispose()
+        Formas.main.FichaDeClientesToolStripMenuItem.PerformClick()
+        Dim c As Clientes = Formas.Clientes
+        Assert.True(c.Visible)
+        c.txtsearch.Text = "V-12345678"
+        GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c.txtsearch, {New KeyPressEventArgs(ChrW(13))})
+        Assert.Equal("CLIENTE CINCO", c.txtnombre.Text)
+        c.tab2.SelectedIndex = 2
+        c.cmbmoving.SelectedIndex = 2
+        c.cmdconsult.PerformClick()
+        Return c
+    End Function
+
+    ''' <summary>
+    ''' J20: a double click on the invoice in the customer's history shows it in Emisiones, with
+    ''' its number, customer, total and lines.
+    ''' </summary>
+    <Fact>
+    Public Sub Emisiones_ElDobleClicEnElHistorialMuestraLaFactura()
+        Dim c As Clientes = ClienteConFacturaACredito("d3restaurant_js20")
+        Dim visto As String = ""
+        Try
+            Assert.Equal(1, c.dbg1.Rows.Count)
+            c.dbg1.CurrentCell = c.dbg1.Item(0, 0)
+            Dim avisos As List(Of String) = Responder(
+                Sub()
+                    For Each evento As String In {"OnClick", "OnDoubleClick"}
+                        GetType(Control).GetMethod(evento, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c.dbg1, {EventArgs.Empty})
+                    Next
+                End Sub,
+                Function(f)
+                    If Not TypeOf f Is Emisiones Then Return False
+                    Dim em As Emisiones = CType(f, Emisiones)
+                    visto = em.Text & "|" & em.ldoc.Text & "|" & em.lblcliente.Text & "|" & CDbl(em.lbltotal.Text) & "|" & em.db1.Rows.Count & "|" & em.db1.Item(1, 0).Value
+                    em.BeginInvoke(New MethodInvoker(Sub() em.Close()))
+                    Return True
+                End Function)
+            Assert.Empty(avisos)
+        Finally
+            c.Dispose()
+        End Try
+        Dim total As Double = CDbl(TestDb.Valor("select ftotal from ventas where fnumero = '8'"))
+        Assert.Equal("Detalles de Factura|8|CLIENTE CINCO|" & total & "|1|P1", visto)
+    End Sub
+
+    ''' <summary>
+    ''' J26: the consult shows the customer's history and debts; a debt that no sale reflects (doc
+    ''' X9) is chosen in the debts grid and deleted through Modificación Avanzada, which lowers the
+    ''' customer's debt by it and leaves the invoice's debt.
+    ''' </summary>
+    <Fact>
+    Public Sub Clientes_ConsultaYEliminaLaDeudaSinReflejar()
+        Dim c As Clientes = ClienteConFacturaACredito("d3restaurant_js26")
+        Try
+            Dim total As Double = CDbl(TestDb.Valor("select ftotal from ventas where fnumero = '8'"))
+            Assert.Equal(1, c.dbg1.Rows.Count)
+            Assert.Equal(Format(total, "#,##0.00"), c.lg2.Text)
+            Assert.Equal({"8", "X9"}, {c.db1.Item(1, 0).Value, c.db1.Item(1, 1).Value})
+            Assert.Equal(Format(total + 40, "0.00"), c.lblsaldoinf.Text)
+
+            Dim avisos As List(Of String) = Responder(Sub() c.ModificaciónAvanzadaToolStripMenuItem.PerformClick())
+            c.db1.ClearSelection() : c.db1.Rows(1).Selected = True
+            GetType(Control).GetMethod("OnMouseUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c.db1, {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
+            avisos.AddRange(Responder(Sub() c.cmdelimirafila.PerformClick()))
+
+            Assert.Equal({"Clientes", "¡Eliminar Registro!", "¡Eliminar Registro!"}, avisos.ToArray())
+            Assert.Equal("8", CStr(TestDb.Valor("select group_concat(ljdoc) from lugarprod where ljid = 5")))
+            Assert.Equal(total, CDbl(TestDb.Valor("select cdeuda from clientes where cid = 5")), 2)
+            Assert.Equal(1, c.db1.Rows.Count)
+        Finally
+            c.Dispose()
+        End Try
+    End Sub
+
+End Class

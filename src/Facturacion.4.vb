@@ -389,11 +389,14 @@ Partial Public Class Facturacion
                            ByVal b1a As Double, ByVal b2a As Double, ByVal b3a As Double, ByVal bea As Double,
                            ByVal i1a As Double, ByVal i2a As Double, ByVal i3a As Double, ByVal i4a As Double,
                            ByVal uuid As String, ByVal motivo As String,
-                           ByVal AdjuntaFile As String) As Boolean ' uuid, motivo (solo para Notas Creditos)
+                           ByVal AdjuntaFile As String, Optional ByVal NdocAfecta As String = "", Optional ByVal NfechaAfecta As String = "") As Boolean ' uuid, motivo (solo para Notas Creditos)
         Dim digital As New DfactureCOL
-        If nrft = 0 Then NFacturaGeneral = AumentarNumbers("a") Else NFacturaGeneral = Val(nrft)
-        Return digital.FacturarcDig(Doctipo, CInt(NFacturaGeneral), AdjuntaFile, det_Pago, Obji, SubTotal, MontoApagar, prdes, Tot_Desc, prRec, Tot_Recargo, Cond_pago, clinti, FechaEmite, FechaVence,
-                                    vendedor, OtroLoco, Mipago, mensajeNuevo, PedNum, b1a, b2a, b3a, 0, bea, i1a, i2a, i3a, i4a, "", "", motivo, uuid)
+        ' Invoices, credit and debit notes take their own counter (a, b, c) and number, as FCTMake,
+        ' NCDMake and NDBMake do; a note names the invoice it affects.
+        Dim numero As Integer = If(nrft = 0, AumentarNumbers("abc"(Doctipo)), CInt(Val(nrft)))
+        If Doctipo = 1 Then NCreditoGeneral = numero Else If Doctipo = 2 Then NDebitogeneral = numero Else NFacturaGeneral = numero
+        Return digital.FacturarcDig(Doctipo, numero, AdjuntaFile, det_Pago, Obji, SubTotal, MontoApagar, prdes, Tot_Desc, prRec, Tot_Recargo, Cond_pago, clinti, FechaEmite, FechaVence,
+                                    vendedor, OtroLoco, Mipago, mensajeNuevo, PedNum, b1a, b2a, b3a, 0, bea, i1a, i2a, i3a, i4a, NfechaAfecta, NdocAfecta, motivo, uuid)
     End Function
 
     ''' <summary>

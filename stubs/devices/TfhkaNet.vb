@@ -209,7 +209,8 @@ Namespace Global.TfhkaNet.[IF].VE
         End Function
         Public Function GetS6PrinterData() As S6PrinterData
             If Not Device.Core.PortOpen Then Throw New InvalidOperationException("No answer from the fiscal printer")
-            Return New S6PrinterData With {.Bit_Slip = 0}
+            ' A cheque sits in the slip, as the operator places it before asking for the slip.
+            Return New S6PrinterData With {.Bit_Slip = 1}
         End Function
         Public Function GetS7PrinterData() As S7PrinterData
             If Not Device.Core.PortOpen Then Throw New InvalidOperationException("No answer from the fiscal printer")

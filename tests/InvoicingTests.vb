@@ -1,0 +1,431 @@
+﻿Imports System.Linq
+Imports System.Windows.Forms
+
+''' <summary>
+''' J13 invoicing in each output mode that setup › Facturación stores (ImpFact), run as a user runs
+''' it: ventas › Facturar opens Pagos, the customer is typed, cash pays, Facturar. Also J14 (cash
+''' withdrawal in the payment summary), J15 (file kept for the digital invoice) and J74 (tip slip,
+''' credit and debit notes, delivery note and cheque slip on the fiscal printer; the notes also as
+''' digital documents).
+''' </summary>
+<Collection("Base de datos")>
+Public Class InvoicingTests
+
+    Private Shared ReadOnly Formas As Global.JalvaFen.My.MyProject.MyForms = Global.JalvaFen.My.MyProject.Forms
+    Private Shared ReadOnly Pdfs As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "PDF")
+
+    ''' <summary>
+    ''' The station's settings file as setup › Este Equipo / Facturación writes it: invoicing
+    ''' allowed here, the fiscal port on line 11, the mode on line 16 and the pre-invoice printer on 20; the forms load it again.
+    ''' A fiscal printer is started as main starts it; the digital invoice is Colombia's.
+    ''' </summary>
+    Private Shared Sub Estacion(ByVal modo As String)
+        Dim lineas(20) As String
+        For i As Integer = 0 To 20
+            lineas(i) = "#" & If(i < 3, "1", If(i = 11, "COM1", If(i = 16, modo, "")))
+        Next
+        If Left(modo, 16) = "Impresora Fiscal" Then lineas(20) = "#Usar Impresora Fiscal"
+        File.WriteAllLines(RGlobaL & Empfolder & "Data\" & YoSoy & "_con.ini", lineas)
+        CONF_LOCAL_open()
+        Pfiscal = Left(modo, 16) = "Impresora Fiscal"
+        If Pfiscal Then
+            Dim fiscal As New fiscales
+            fiscal.Set_CerrarPuertos(modo)
+            fiscal.Set_IniciaPF(modo)
+        End If
+        If UsandoDfacture Then TestDb.Valor("UPDATE fijos SET hcountry = 'COLOMBIA'")
+    End Sub
+
+    ''' <summary>The company's e-invoice account, as setup's Factura Digital window saves it.</summary>
+    Private Shared Sub ClaveDigital(ByVal token As String)
+        Dim f As New Fact_digi_config
+        f.txtokemempresa.Text = token : f.txtokemauthoriza.Text = "AUT-1" : f.lblambient.Text = "0" : f.lblrangu.Text = "0"
+        f.pref1.Text = "FV" : f.pref2.Text = "NC" : f.pref3.Text = "ND" : f.ri1.Text = "1" : f.rf1.Text = "500"
+        Assert.True(f.Guarda_ConfDfacture())
+        f.Dispose()
+    End Sub
+
+    ''' <summary>
+    ''' A fresh company with product P1 (10 a unit) and an open quick sale of 2 of them in ventas,
+    ''' on a station in mode modo.
+    ''' </summary>
+    Private Shared Sub PedidoAbierto(ByVal nbase As String, ByVal modo As String)
+        TestDb.Preparar(nbase)
+        TestDb.Valor("insert into productos (pcode, pdescribe, pdepartamento, pden, piva, pcosto, pexiste, pcomprometido, psalidasx, ptotalsalidas, phoy, ptotalhoy, pventa1, pmedida) " &
+                     "values ('P1', 'PLATO', 'COCINA', 0, 'IVA1', 4, 10, 0, 0, 0, 0, 0, 10, 'UNI')")
+        Formas.main.lblfecaja.Text = Today.ToString("dd/MM/yyyy") : Formas.main.lblhora.Text = "10:00:00"
+        Estacion(modo)
+        Assert.Equal(1, New stock().Set_Comprometer("P1", 2, 0))
+        AddProdenPlaces(0, 2, 0, 2, "P1", "PLATO", 10, 20, "IVA1", "UNI", "COCINA", 0, 8, 0, "0", "", "", "", YoSoy, "", 0, 0)
+        Formas.ventas.lblmesname.Text = "" : Formas.ventas.lbltipo.Text = "Rapida" : Formas.ventas.lbltable.Text = "0"
+        AbrirCuentaV(True, "R", 0, 0)
+    End Sub
+
+    ''' <summary>Calls a form's own event handler, as its control raises it.</summary>
+    Private Shared Sub Manejar(ByVal forma As Object, ByVal nombre As String)
+        forma.GetType().GetMethod(nombre, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).Invoke(forma, {Nothing, EventArgs.Empty})
+    End Sub
+
+    ''' <summary>
+    ''' The open quick sale of PedidoAbierto, invoiced in mode modo. enPagos runs once in Pagos
+    ''' before the cash is given; responde answers the modal windows it knows. Returns the titles of
+    ''' the message boxes answered.
+    ''' </summary>
+    Private Shared Function Facturar(ByVal nbase As String, ByVal modo As String, Optional ByVal enPagos As Action(Of Pagos) = Nothing,
+                                     Optional ByVal responde As Func(Of Form, Boolean) = Nothing) As List(Of String)
+        PedidoAbierto(nbase, modo)
+        Dim v As ventas = Formas.ventas
+        Try
+            Return Respondiendo(Sub()
+                                    v.Show()
+                                    v.FacturarToolStripMenuItem.PerformClick()
+                                End Sub, enPagos, responde)
+        Finally
+            v.Dispose()
+            Pfiscal = False : UsandoDfacture = False : MyCodeCountry = 862
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' Runs accion while a timer answers the modal window on top: responde first; checkpaid takes
+    ''' the amount it shows; Pagos gets the customer (and enPagos), cash, then Facturar; a message
+    ''' box its first button.
+    ''' </summary>
+    Private Shared Function Respondiendo(ByVal accion As Action, ByVal enPagos As Action(Of Pagos), ByVal responde As Func(Of Form, Boolean)) As List(Of String)
+        Dim titulos As New List(Of String)
+        Dim vueltas As Integer = 0
+        Dim conCliente As Boolean = False
+        Dim ocupado As Boolean = False
+        Dim reloj As New Timer With {.Interval = 300}
+        AddHandler reloj.Tick,
+            Sub()
+                If ocupado Then Exit Sub
+                Dim arriba As Form = Nothing
+                For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                    If f.Modal AndAlso Not f.IsDisposed Then arriba = f
+                Next
+                If arriba Is Nothing Then Exit Sub
+                vueltas += 1
+                If vueltas > 40 Then arriba.Close() : Exit Sub
+                ocupado = True
+                Try
+                    If responde IsNot Nothing AndAlso responde(arriba) Then Exit Sub
+                    If TypeOf arriba Is checkpaid Then
+                        Dim cp As checkpaid = CType(arriba, checkpaid)
+                        cp.BeginInvoke(New MethodInvoker(Sub() cp.Button1.PerformClick()))
+                    ElseIf TypeOf arriba Is Pagos Then
+                        Dim p As Pagos = CType(arriba, Pagos)
+                        If Not conCliente Then
+                            conCliente = True
+                            p.lblidcl.Text = "0" : p.txtrifcaja.Text = "12345678" : p.txtnombrecaja.Text = "ANA PEREZ" : p.txtdircaja.Text = "CARACAS"
+                            p.txttelcaja.Text = "0212-5551234" : p.txtemail.Text = "ana@cliente.test" : If p.cmbcontribuye.Items.Count > 0 Then p.cmbcontribuye.Text = p.cmbcontribuye.Items(0).ToString
+                            If enPagos IsNot Nothing Then p.BeginInvoke(New MethodInvoker(Sub() enPagos(p))) : Exit Sub
+                        End If
+                        If CDbl(p.lblcash.Text) = 0 Then
+                            p.BeginInvoke(New MethodInvoker(Sub() p.btncash.PerformClick()))
+                        Else
+                            p.BeginInvoke(New MethodInvoker(Sub() p.Button1.PerformClick()))
+                        End If
+                    Else
+                        titulos.Add(arriba.Text)
+                        Dim boton As Button = Nothing
+                        For Each c As Control In arriba.Controls
+                            If boton Is Nothing AndAlso TypeOf c Is Button Then boton = CType(c, Button)
+                        Next
+                        If boton Is Nothing Then arriba.Close() Else arriba.BeginInvoke(New MethodInvoker(Sub() boton.PerformClick()))
+                    End If
+                Finally
+                    ocupado = False
+                End Try
+            End Sub
+        reloj.Start()
+        Try
+            accion()
+        Finally
+            reloj.Stop() : reloj.Dispose()
+        End Try
+        Return titulos
+    End Function
+
+    Private Shared Function Texto(ByVal pdf As String) As String
+        Dim p As New Diagnostics.ProcessStartInfo("pdftotext", "-layout """ & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        Using proc As Diagnostics.Process = Diagnostics.Process.Start(p)
+            Dim salida As String = proc.StandardOutput.ReadToEnd()
+            proc.WaitForExit()
+            Return salida
+        End Using
+    End Function
+
+    Private Shared Function CuentaPdf() As Integer
+        Return If(Directory.Exists(Pdfs), Directory.GetFiles(Pdfs, "*.pdf").Length, 0)
+    End Function
+
+    ''' <summary>The text of the newest PDF once the printer queue has made more than antes.</summary>
+    Private Shared Function NuevoPdf(ByVal antes As Integer) As String
+        For i As Integer = 1 To 60
+            If CuentaPdf() > antes Then
+                Threading.Thread.Sleep(500)
+                Return Texto(Directory.GetFiles(Pdfs, "*.pdf").OrderBy(Function(f) File.GetLastWriteTime(f)).Last())
+            End If
+            Threading.Thread.Sleep(500)
+        Next
+        Return Nothing
+    End Function
+
+    Private Shared Function Diario(ByVal familia As String) As String
+        Dim f As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, familia & ".journal.txt")
+        Return If(File.Exists(f), File.ReadAllText(f), "")
+    End Function
+
+    Private Shared Function Fct() As String
+        Return CStr(TestDb.Valor("select concat(fnumero, '|', ftotal, '|', fefe) from ventas where ftipo = 'FCT'"))
+    End Function
+
+    <Fact>
+    Public Sub Facturar_EnPdf_DejaElDocumentoEnClientes()
+        Dim avisos As List(Of String) = Facturar("d3restaurant_invpdf", "Documento Virtual en PDF")
+        Assert.Contains("Documento satisfactorio", avisos)
+        Dim n As String = Split(Fct(), "|")(0)
+        Dim pdf As String = RGlobaL & Empfolder & "Clientes\FCT" & n & ".pdf"
+        Assert.True(File.Exists(pdf), pdf)
+        Dim t As String = Texto(pdf)
+        Assert.Contains("ANA PEREZ", t)
+        Assert.Contains("PLATO", t)
+    End Sub
+
+    <Fact>
+    Public Sub Facturar_EnXml_DejaElDocumentoEnClientes()
+        Dim avisos As List(Of String) = Facturar("d3restaurant_invxml", "Documento Virtual en XML")
+        Assert.Contains("Documento satisfactorio", avisos)
+        Dim n As String = Split(Fct(), "|")(0)
+        Dim xml As String = RGlobaL & Empfolder & "Clientes\FCT" & n & ".xml"
+        Assert.True(File.Exists(xml), xml)
+        Dim t As String = File.ReadAllText(xml)
+        Assert.Contains("ANA PEREZ", t)
+        Assert.Contains("PLATO", t)
+    End Sub
+
+    <Fact>
+    Public Sub Facturar_TicketExtendido_LlegaALaImpresora()
+        Dim antes As Integer = CuentaPdf()
+        Dim avisos As List(Of String) = Facturar("d3restaurant_invticket", "Ticket Extendido")
+        Assert.DoesNotContain("Error al facturar", avisos)
+        Assert.NotNull(Fct())
+        Dim t As String = NuevoPdf(antes)
+        Assert.NotNull(t)
+        ' The ticket layout, not the free form's ("Dirección:").
+        Assert.Contains("DIRECCION: CARACAS", t)
+        Assert.Contains("PLATO", t)
+    End Sub
+
+    <Fact>
+    Public Sub Facturar_TicketSinFormato30_LlegaALaImpresora()
+        Dim antes As Integer = CuentaPdf()
+        Dim avisos As List(Of String) = Facturar("d3restaurant_invsf30", "Ticket Extendido SF 30 Car")
+        Assert.DoesNotContain("Error al facturar", avisos)
+        Assert.NotNull(Fct())
+        Dim t As String = NuevoPdf(antes)
+        Assert.NotNull(t)
+        ' The 30-character layout puts the time on its own line.
+        Assert.Contains("Hora: 10:00:00", t)
+        Assert.Contains("PLATO", t)
+    End Sub
+
+    ''' <summary>
+    ''' J74: on the fiscal printer the invoice goes out through Set_FacturarPF, and a tip given in
+    ''' Pagos prints its slip after it.
+    ''' </summary>
+    <Fact>
+    Public Sub Facturar_ImpresoraFiscal_ImprimeFacturaYPropina()
+        Dim antes As Integer = Diario("TfhkaNet").Length
+        Dim avisos As List(Of String) = Facturar("d3restaurant_invfiscal", "Impresora Fiscal BIXOLON SRP-350",
+            Sub(p) p.btnpropina.PerformClick(),
+            Function(f)
+                If TypeOf f Is checkpaid AndAlso CDbl(CType(f, checkpaid).txtc1.Text) = 0 Then CType(f, checkpaid).txtc1.Text = "3"
+                Return False
+            End Function)
+        Assert.DoesNotContain("Error al facturar", avisos)
+        Dim nuevo As String = Diario("TfhkaNet").Substring(antes)
+        Assert.Contains("ANA PEREZ", nuevo)
+        Assert.Contains("PLATO", nuevo)
+        Assert.Contains("PROPINA", nuevo.ToUpper)
+    End Sub
+
+    ''' <summary>
+    ''' Factura Digital (Colombia): the document goes to the e-invoice service, and the file chosen
+    ''' with Adjuntar (J15) follows it.
+    ''' </summary>
+    <Fact>
+    Public Sub Facturar_FacturaDigital_LlegaAlServicioConSuAdjunto()
+        Dim token As String = "EMP" & Guid.NewGuid().ToString("N")
+        Dim adjunto As String = Path.Combine(Path.GetTempPath(), "acta_" & token & ".txt")
+        File.WriteAllText(adjunto, "Acta de entrega")
+        Dim avisos As List(Of String) = Facturar("d3restaurant_invdigital", "Factura Digital Dfacture",
+            Sub(p)
+                ClaveDigital(token)
+                p.tladjuntar.PerformClick()
+            End Sub,
+            Function(f)
+                If f.Text <> "Adjuntar Archivo para Enviar" Then Return False
+                Dim nombre As Control = Nothing, abrir As Button = Nothing
+                Dim pila As New Stack(Of Control)
+                pila.Push(f)
+                Do While pila.Count > 0
+                    For Each c As Control In pila.Pop().Controls
+                        If c.GetType() Is GetType(ComboBox) AndAlso c.Text = "" Then nombre = c
+                        If TypeOf c Is Button AndAlso (c.Text.Contains("brir") OrElse c.Text.Contains("Open")) Then abrir = CType(c, Button)
+                        pila.Push(c)
+                    Next
+                Loop
+                nombre.Text = adjunto
+                f.BeginInvoke(New MethodInvoker(Sub() abrir.PerformClick()))
+                Return True
+            End Function)
+        Assert.Contains("Proceso Satisfactorio", avisos)
+        Dim carpeta As String = "/tmp/jalvafen-servers/facturas/" & token
+        Dim doc As String = Directory.GetFiles(carpeta, "*.xml").Single()
+        Assert.Contains("ANA", File.ReadAllText(doc))
+        Assert.Contains("PLATO", File.ReadAllText(doc))
+        Assert.Equal("Acta de entrega", File.ReadAllText(Directory.GetFiles(Path.ChangeExtension(doc, ".adjuntos")).Single()))
+    End Sub
+
+    ''' <summary>
+    ''' J14: Retiro de Efectivo adds the withdrawal to the amount to collect, and the invoice
+    ''' refuses it when no card pays.
+    ''' </summary>
+    <Fact>
+    Public Sub RetiroDeEfectivo_SeSumaAlTotalYPideTarjeta()
+        Dim final As Double = 0, avance As Double = 0, conRetiro As Double = 0
+        Dim avisos As List(Of String) = Facturar("d3restaurant_invretiro", "Forma Libre Estandar",
+            Sub(p)
+                final = CDbl(p.lblfinal.Text)
+                p.btnretiroefectivo.PerformClick()
+                avance = CDbl(p.lblavanceEf.Text) : conRetiro = CDbl(p.lblfinal.Text)
+                p.btncash.PerformClick()
+                p.Button1.PerformClick()
+                p.Close()
+            End Sub,
+            Function(f)
+                If TypeOf f Is checkpaid AndAlso f.Text = "Retiro de Efectivo" Then CType(f, checkpaid).txtc1.Text = "50"
+                Return False
+            End Function)
+        Assert.Equal(50.0, avance, 2)
+        Assert.Equal(final + 50, conRetiro, 2)
+        Assert.Contains("Imposible retiro de Efectivo", avisos)
+        Assert.Null(Fct())
+    End Sub
+
+    ''' <summary>
+    ''' A company whose invoice 21 (3 PLATO, CUFE-21) was issued today, and customer 4. In mode modo
+    ''' a debit note on invoice 21 is issued (token: the e-invoice account) from Clientes › Nota de Débito, then the invoice is
+    ''' opened in Emisiones and Procesar issues its credit note, paid back in cash. Returns the
+    ''' titles of the message boxes answered.
+    ''' </summary>
+    Private Shared Function Notas(ByVal nbase As String, ByVal modo As String, Optional ByVal token As String = "") As List(Of String)
+        TestDb.Preparar(nbase)
+        Formas.main.lblfecaja.Text = Today.ToString("dd/MM/yyyy") : Formas.main.lblhora.Text = "10:00:00"
+        Estacion(modo)
+        If token <> "" Then ClaveDigital(token)
+        TestDb.Valor("insert into clientes (cid, crif, cnombre, cdeuda) values (4, '40', 'COMERCIAL SOL', 0)")
+        TestDb.Valor("insert into productos (pcode, pdescribe, pexiste) values ('P1', 'PLATO', 0)")
+        EjecutarSql("insert into ventas (fpedid, fnumero, fdate, fhora, ftipo, fclienten, ftotal, fcondicion, fcheckpos, fuuid, fvencimiento) values (5, '21', @p0, '09:00', 'FCT', 'JUAN', 34.8, 'CONTADO', 0, 'CUFE-21', @p0)", Today.ToString("dd/MM/yyyy"))
+        Dim lineas As New DataGridView With {.AllowUserToAddRows = False}
+        eLocal_inicia(lineas)
+        lineas.Rows.Add(3, "P1", "PLATO", 10, 30, "IVA1", "UNI", "COCINA", 0, 12, 0, "", "", "", "", "", "")
+        Assert.True(GuardModfactV(lineas, 5, "FCT", Today.Year & "\"))
+        Dim avisos As New List(Of String)
+        Try
+            Dim n As Ndebito = Formas.Ndebito
+            n.lblidcl.Text = "4" : n.txtnombre.Text = "COMERCIAL SOL" : n.txtrif.Text = "40" : n.txtdocafecta.Text = "21"
+            Assert.True(n.AgregarLinea("Intereses de mora", 100, "IVA1"))
+            Dim ok As Boolean
+            avisos.AddRange(Respondiendo(Sub() ok = n.EmitirNota(), Nothing, Nothing))
+            n.Dispose()
+            Assert.True(ok, String.Join(";", avisos))
+
+            Assert.True(MostrarMyDoducumento("21", "FCT", Today.ToString("dd/MM/yyyy"), True))
+            Dim em As Emisiones = Formas.Emisiones
+            AddHandler em.Shown, Sub() em.BeginInvoke(Sub()
+                                                          em.r2.PerformClick()
+                                                          em.btnnota.PerformClick()
+                                                          If Not em.IsDisposed Then em.Close()
+                                                      End Sub)
+            avisos.AddRange(Respondiendo(Sub() em.ShowDialog(), Nothing, Nothing))
+        Finally
+            Pfiscal = False : UsandoDfacture = False : MyCodeCountry = 862
+        End Try
+        Assert.True(-34.8 = CDbl(TestDb.Valor("select ifnull(sum(ftotal), 0) from ventas where ftipo = 'NCD'")), String.Join(";", avisos))
+        Assert.Equal(116.0, CDbl(TestDb.Valor("select ftotal from ventas where ftipo = 'NDB'")), 2)
+        Return avisos
+    End Function
+
+    ''' <summary>
+    ''' J74: both notes on the fiscal printer, each naming the invoice it affects.
+    ''' </summary>
+    <Fact>
+    Public Sub NotasFiscales_LleganALaImpresoraConSuFactura()
+        Dim antes As Integer = Diario("TfhkaNet").Length
+        ' The SRP-812 of the same family prints both notes; the SRP-350 has no debit note.
+        Assert.DoesNotContain("Error al imprimir factura", Notas("d3restaurant_invnotas", "Impresora Fiscal BIXOLON SRP-812"))
+        Dim nuevo As String = Diario("TfhkaNet").Substring(antes)
+        Dim debito As String = nuevo.Substring(0, nuevo.IndexOf("DebitNote"))
+        Dim credito As String = nuevo.Substring(debito.Length)
+        Assert.Contains("iF*21", debito)
+        Assert.Contains("INTERESES DE MORA", debito)
+        Assert.Contains("iF*21", credito)
+        Assert.Contains("||3,000||", credito)
+        Assert.Contains("PLATO", credito)
+        Assert.Contains("CreditNote", credito)
+    End Sub
+
+    ''' <summary>
+    ''' Factura Digital: both notes reach the e-invoice service with their own numbering, each
+    ''' naming the invoice it affects (number, and for the credit note its CUFE).
+    ''' </summary>
+    <Fact>
+    Public Sub NotasDigitales_LleganAlServicioConSuFactura()
+        Dim token As String = "EMP" & Guid.NewGuid().ToString("N")
+        Dim avisos As List(Of String) = Notas("d3restaurant_invnotasdig", "Factura Digital Dfacture", token)
+        Assert.Equal(2, avisos.Where(Function(t) t = "Proceso Satisfactorio").Count())
+        Dim carpeta As String = "/tmp/jalvafen-servers/facturas/" & token
+        Dim debito As String = File.ReadAllText(Path.Combine(carpeta, "ND1.xml"))
+        Dim credito As String = File.ReadAllText(Path.Combine(carpeta, "NC1.xml"))
+        Assert.Contains("FV-21", debito)
+        Assert.Contains("FV-21", credito)
+        Assert.Contains("CUFE-21", credito)
+        Assert.Contains("PLATO", credito)
+    End Sub
+
+    ''' <summary>
+    ''' J74: with the fiscal printer as pre-invoice printer, Delivery › Imprimir prints the delivery
+    ''' note of the order on screen, and Cheques › Slip Impresora Fiscal prints the cheque.
+    ''' </summary>
+    <Fact>
+    Public Sub ImpresoraFiscal_ImprimeDespachoYCheque()
+        Dim antes As Integer = Diario("TfhkaNet").Length
+        Dim v As ventas = Formas.ventas
+        Dim avisos As New List(Of String)
+        Try
+            PedidoAbierto("d3restaurant_invdespacho", "Impresora Fiscal STAR HSP7000")
+            avisos.AddRange(Respondiendo(Sub() v.Show(), Nothing, Nothing))
+            Dim d As Delivery = Formas.Delivery
+            d.lblestatus.Text = "Abierto" : d.txtcliente.Text = "LUIS GOMEZ" : d.txtdir.Text = "CALLE 5" : d.txtdespachador.Text = "PEDRO"
+            avisos.AddRange(Respondiendo(Sub() Manejar(d, "btnprint_Click"), Nothing, Nothing))
+            d.Dispose()
+            Dim ch As Chequeq = Formas.Chequeq
+            ch.txtmontocheq.Text = "250" : ch.txtnombre.Text = "PROVEEDOR X" : ch.txtlugar.Text = "CARACAS"
+            avisos.AddRange(Respondiendo(Sub() Manejar(ch, "SlipImpresoraFiscalToolStripMenuItem_Click"), Nothing, Nothing))
+            ch.Dispose()
+        Finally
+            v.Dispose()
+            Pfiscal = False
+        End Try
+        Assert.Equal({"Cheque Impreso por Slip Fiscal"}, avisos.ToArray())
+        Dim nuevo As String = Diario("TfhkaNet").Substring(antes)
+        Assert.Contains("LUIS GOMEZ", nuevo)
+        Assert.Contains("PLATO", nuevo)
+        Assert.Contains("<02113", nuevo)
+        Assert.Contains("PROVEEDOR X", nuevo)
+    End Sub
+
+End Class

@@ -237,6 +237,9 @@ Public Class InstaPago_msEnlace
             ElseIf statusCod = 403 Then
                 PreparaErrorXY(2)
             End If
+            ' Closing the reply frees its connection; the runtime keeps two a host, so unclosed
+            ' replies would stall the third request.
+            rawresp.Close()
             Return respw
         Catch ex As Exception
             ' Any exception while connecting, writing or reading becomes the MComFail JSON, so
@@ -451,7 +454,7 @@ Public Class InstaPago_msEnlace
         End Try
     End Function
 
-    Friend Function AbreConfIniciaVpos() As Boolean
+    Friend Function AbreConfIniciaVpos() As String
         Dim archivoini As String
         archivoini = RLocaL & "clmalm1.dat" : Dim retsn As String = "C:\voucher\" & "|" & "8085"
         ' When the file is missing, NumpuertoVpos keeps its current value.
@@ -478,6 +481,7 @@ Public Class InstaPago_msEnlace
                 FileClose(1)
             End Try
         End If
+        Return retsn
     End Function
 
     Private Function dIdentificaAnswer(ByVal elll As String) As String

@@ -349,8 +349,12 @@ Public Class MchSePotocols
 
     End Function
 
-    Public Function AbreConfIniciaVposN(ByVal lxprot As Short) As Boolean
-        Dim xAnsw As Boolean
+    ''' <summary>
+    ''' The provider's reply as text, which ReciboAllPos reads: InstaPago's voucher folder and port
+    ''' ("C:\voucher\|8085"); "" for an unknown protocol, when no card terminal is set up.
+    ''' </summary>
+    Public Function AbreConfIniciaVposN(ByVal lxprot As Short) As String
+        Dim xAnsw As String = ""
         If lxprot = 1 Then
             Dim mProtoc As New InstaPago_msEnlace
             xAnsw = mProtoc.AbreConfIniciaVpos()

@@ -1,4 +1,4 @@
-Partial Public Class Pagos
+﻿Partial Public Class Pagos
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
@@ -122,6 +122,9 @@ Partial Public Class Pagos
             ' debit or credit amount, and it later decides whether the terminal receipt prints.
             If (Val(lblsienlaceVpos.Text) = 1 And lbltdebit.Text > 0) Or (Val(lblsienlaceVpos.Text) = 1 And lbltcredit.Text > 0) Then
                 sipalivvoscobro = True
+                ' The card amounts go to the terminal before the sale is posted.
+                If lbltdebit.Text > 0 AndAlso Not New MchSePotocols().LeerCardsVposN(YesVpos, lbldet_tdebit, 0, txtrifcaja.Text, CDbl(lblavanceEf.Text)) Then Exit Sub
+                If lbltcredit.Text > 0 AndAlso Not New MchSePotocols().LeerCardsVposN(YesVpos, lbldet_tcredit, 1, txtrifcaja.Text, CDbl(lblavanceEf.Text)) Then Exit Sub
             Else
                 sipalivvoscobro = False
             End If

@@ -381,6 +381,8 @@ Public Class Vpos_msEnlace
                 Case Else
 
             End Select
+            ' Closing the reply frees its connection for the next request.
+            dresp.Close()
             Return rdo
         Catch ex As Exception
             ' Any exception on request or response, such as the service not listening, becomes a

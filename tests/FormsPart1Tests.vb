@@ -1,6 +1,5 @@
 Imports System.Linq
 Imports System.Windows.Forms
-Imports MySql.Data.MySqlClient
 
 ''' <summary>
 ''' The first part of the missing forms, each opened by the code that opens it in the program and
@@ -13,50 +12,6 @@ Public Class FormsPart1Tests
 
     Private Shared ReadOnly Formas As Global.JalvaFen.My.MyProject.MyForms = Global.JalvaFen.My.MyProject.Forms
 
-    ''' <summary>
-    ''' Runs act while a timer answers Yes to every message box that it opens.
-    ''' </summary>
-    Private Shared Sub Responder(ByVal act As Action)
-        Dim t As New Timer With {.Interval = 150}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                   If f.GetType().Name = "MessageBoxForm" Then f.DialogResult = DialogResult.Yes
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            act()
-        Finally
-            t.Stop() : t.Dispose()
-        End Try
-    End Sub
-
-    ''' <summary>
-    ''' Opens a form through abrir; when it is shown, usar works it as the user would and closes it.
-    ''' </summary>
-    Private Shared Sub AlMostrar(ByVal forma As Form, ByVal usar As Action, ByVal abrir As Action)
-        ' The work runs inside the window's own message loop, as a user's clicks do.
-        Dim h As EventHandler = Sub()
-                                    forma.BeginInvoke(Sub()
-                                                          usar()
-                                                          If Not forma.IsDisposed AndAlso forma.Visible Then forma.Close()
-                                                      End Sub)
-                                End Sub
-        AddHandler forma.Shown, h
-        Responder(abrir)
-    End Sub
-
-    Private Shared Sub Sql(ByVal base As String, ByVal texto As String, ByVal ParamArray valores() As Object)
-        Using cnn As New MySqlConnection("server=localhost; UID=" & User_root & "; PWD=" & Password_root & "; database=" & base)
-            cnn.Open()
-            Dim cmd As New MySqlCommand(texto, cnn)
-            For i As Integer = 0 To valores.Length - 1
-                cmd.Parameters.AddWithValue("@p" & i, valores(i))
-            Next
-            cmd.ExecuteNonQuery()
-        End Using
-    End Sub
-
     Private Shared Function Empezar(ByVal nbase As String) As String
         Dim raiz As String = TestDb.Preparar(nbase)
         Formas.main.lblfecaja.Text = "14/12/2026" : Formas.main.lblhora.Text = "10:00 a.m."
@@ -64,17 +19,17 @@ Public Class FormsPart1Tests
         Return raiz
     End Function
 
-    Private Shared Sub Venta(ByVal base As String, ByVal ftipo As String, ByVal fdate As String, ByVal fuser As String, ByVal fefe As Double, ByVal ftr1 As Double, ByVal ftotal As Double)
-        Sql(base, "INSERT INTO ventas(fpedid, ftipo, fdate, fuser, fequipo, fefe, ftr1, ftotal) VALUES(1, @p0, @p1, @p2, @p3, @p4, @p5, @p6);",
+    Private Shared Sub Venta(ByVal ftipo As String, ByVal fdate As String, ByVal fuser As String, ByVal fefe As Double, ByVal ftr1 As Double, ByVal ftotal As Double)
+        Sql("INSERT INTO ventas(fpedid, ftipo, fdate, fuser, fequipo, fefe, ftr1, ftotal) VALUES(1, @p0, @p1, @p2, @p3, @p4, @p5, @p6);",
             ftipo, fdate, fuser, YoSoy, fefe, ftr1, ftotal)
     End Sub
 
     <Fact>
     Public Sub Info_MuestraLasVentasDelTurnoYCierraElOperador()
         Empezar("d3restaurant_p1info")
-        Venta(DBGlobal, "FCT", "14/12/2026", "ana", 100, 50, 150)
-        Venta(DBGlobal, "FCT", "14/12/2026", "luis", 999, 0, 999)
-        Venta(DBGlobal, "FCT", "13/12/2026", "ana", 777, 0, 777)
+        Venta("FCT", "14/12/2026", "ana", 100, 50, 150)
+        Venta("FCT", "14/12/2026", "luis", 999, 0, 999)
+        Venta("FCT", "13/12/2026", "ana", 777, 0, 777)
         Dim filas As New List(Of String)
         Dim total, caja As Double
         Dim leer As Action(Of info) = Sub(i)
@@ -140,7 +95,7 @@ Public Class FormsPart1Tests
         ddmm.DateTimeFormat.ShortDatePattern = "dd/MM/yyyy"
         Threading.Thread.CurrentThread.CurrentCulture = ddmm
         Empezar("d3restaurant_p1avan")
-        Sql(DBGlobal, "INSERT INTO sucursal(suc_name, suc_equipo, suc_folder) VALUES('Vieja', 'localhost', 'x');")
+        Sql("INSERT INTO sucursal(suc_name, suc_equipo, suc_folder) VALUES('Vieja', 'localhost', 'x');")
         WhitoutSafe = True : Quien_esDiario = "25" : exOpera = False
         Dim a As avanced = Formas.avanced
         Try
@@ -178,12 +133,12 @@ Public Class FormsPart1Tests
     <Fact>
     Public Sub RepCempresas_SumaLasVentasDeLasEmpresasDelIni()
         Empezar("d3restaurant_p1rep2")
-        Venta(DBGlobal, "FCT", "05/12/2026", "", 0, 0, 300)
-        Venta(DBGlobal, "FCT", "05/11/2026", "", 0, 0, 9999)
+        Venta("FCT", "05/12/2026", "", 0, 0, 300)
+        Venta("FCT", "05/11/2026", "", 0, 0, 9999)
         Dim raiz As String = Empezar("d3restaurant_p1rep1")
-        Venta(DBGlobal, "FCT", "10/12/2026", "", 0, 0, 200)
-        Venta(DBGlobal, "NCD", "11/12/2026", "", 0, 0, -50)
-        Venta(DBGlobal, "COB", "11/12/2026", "", 0, 0, 80)
+        Venta("FCT", "10/12/2026", "", 0, 0, 200)
+        Venta("NCD", "11/12/2026", "", 0, 0, -50)
+        Venta("COB", "11/12/2026", "", 0, 0, 80)
         Dim ini As New System.Text.StringBuilder
         For Each emp As String() In {New String() {"Uno", "1"}, New String() {"Dos", "2"}}
             ini.AppendLine("[EMP]").AppendLine("#NAME=" & emp(0)).AppendLine("#TYPE=0").AppendLine("#SERVER=localhost").AppendLine("#DBASE=d3restaurant_p1rep")
@@ -191,7 +146,7 @@ Public Class FormsPart1Tests
             ini.AppendLine("#PATH4=" & emp(1)).AppendLine("#PATH5=").AppendLine("#PATH6=").AppendLine("#TASK=").AppendLine("[/EMP]")
         Next
         File.WriteAllText(raiz & "Center\eLoad.ini", ini.ToString)
-        Responder(Sub() Seguridad(80, ""))
+        ResponderSi(Sub() Seguridad(80, ""))
         Dim r As RepCempresas = Formas.RepCempresas
         Assert.Equal(450.0, r.GenerarConsolidado(New Date(2026, 12, 1), New Date(2026, 12, 14)))
         Assert.Equal("Uno", r.db1.Item(0, 0).Value)
@@ -203,9 +158,9 @@ Public Class FormsPart1Tests
     <Fact>
     Public Sub Expinvent_ExportaElInventarioDelDepartamento()
         Dim raiz As String = Empezar("d3restaurant_p1exp")
-        Sql(DBGlobal, "INSERT INTO productos(pcode, pdescribe, pdepartamento, pmedida, pexiste, pcosto, pventa1) VALUES " &
+        Sql("INSERT INTO productos(pcode, pdescribe, pdepartamento, pmedida, pexiste, pcosto, pventa1) VALUES " &
             "('A1', 'ARROZ', 'COCINA', 'KG', 4, 2.5, 5), ('B2', 'REFRESCO', 'BEBIDAS', 'UNI', 10, 1, 2);")
-        Sql(DBGlobal, "INSERT INTO linea(llinea) VALUES('BEBIDAS'), ('COCINA');")
+        Sql("INSERT INTO linea(llinea) VALUES('BEBIDAS'), ('COCINA');")
         Formas.invent.ImprimirToolStripMenuItem.PerformClick()
         Dim x As expinvent = Formas.expinvent
         Assert.True(x.Visible)

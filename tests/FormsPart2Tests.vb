@@ -16,32 +16,6 @@ Public Class FormsPart2Tests
     End Sub
 
     ''' <summary>
-    ''' Runs accion while a timer closes the message boxes it opens, and returns their titles.
-    ''' </summary>
-    Private Shared Function Respondiendo(ByVal accion As Action) As List(Of String)
-        Dim titulos As New List(Of String)
-        Dim reloj As New Timer With {.Interval = 200}
-        AddHandler reloj.Tick,
-            Sub()
-                Dim abiertas As New List(Of Form)
-                For Each f As Form In Application.OpenForms
-                    If f.Modal Then abiertas.Add(f)
-                Next
-                For Each f As Form In abiertas
-                    titulos.Add(f.Text)
-                    f.Close()
-                Next
-            End Sub
-        reloj.Start()
-        Try
-            accion()
-        Finally
-            reloj.Stop()
-        End Try
-        Return titulos
-    End Function
-
-    ''' <summary>
     ''' Opens PagoCtrl through modMaster.PreparaCtrlPagoCobro as the callers do; once shown, pays
     ''' with cash and processes, and returns whether the payment was taken.
     ''' </summary>
@@ -54,7 +28,7 @@ Public Class FormsPart2Tests
                 ok = p.ProcesarPago()
                 p.Close()
             End Sub
-        Respondiendo(abrir)
+        Cerrando(abrir)
         p.Dispose()
         Return ok
     End Function
@@ -189,7 +163,7 @@ Public Class FormsPart2Tests
         n.lblidcl.Text = "4" : n.txtnombre.Text = "COMERCIAL SOL" : n.txtrif.Text = "J-40"
         Assert.True(n.AgregarLinea("Intereses de mora", 100, "IVA1"))
         Dim ok As Boolean
-        Respondiendo(Sub() ok = n.EmitirNota())
+        Cerrando(Sub() ok = n.EmitirNota())
         Assert.True(ok)
         Assert.Equal(116.0, CDbl(Valor("select ftotal from ventas where ftipo = 'NDB'")), 2)
         Assert.Equal(116.0, CDbl(Valor("select ljdebe from lugarprod where ljid = 4 and ljclave = 'NDB'")), 2)
@@ -270,7 +244,7 @@ Public Class FormsPart2Tests
         e.TextBox2.Text = ""
         e.TextBox3.Text = "Apreciado Cliente" & vbCrLf & "Saludos"
         Dim ok As Boolean
-        Respondiendo(Sub() ok = e.EnviarMensaje())
+        Cerrando(Sub() ok = e.EnviarMensaje())
         Assert.True(ok)
         Assert.Contains("Üana@cliente.example", File.ReadAllText(RGlobaL & Empfolder & "Clientes\Lsend_Mail.dat"))
         e.Dispose()
@@ -291,7 +265,7 @@ Public Class FormsPart2Tests
 
         m.txtnombre.Text = "Jose" : m.txtcode.Text = "1234"
         Dim ok As Boolean = True
-        Respondiendo(Sub() ok = m.GuardarMesonero())
+        Cerrando(Sub() ok = m.GuardarMesonero())
         Assert.False(ok)
         Assert.Equal(1L, CLng(Valor("select count(*) from mesoneros")))
         m.Dispose()

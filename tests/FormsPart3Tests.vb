@@ -1,7 +1,5 @@
 Imports System.Linq
-Imports System.Reflection
 Imports System.Windows.Forms
-Imports MySql.Data.MySqlClient
 
 ''' <summary>
 ''' The third part of the missing forms, each opened by the code that opens it in the program and
@@ -13,67 +11,10 @@ Public Class FormsPart3Tests
 
     Private Shared ReadOnly Formas As Global.JalvaFen.My.MyProject.MyForms = Global.JalvaFen.My.MyProject.Forms
 
-    ''' <summary>
-    ''' Runs act while a timer answers Yes to every message box that it opens.
-    ''' </summary>
-    Private Shared Sub Responder(ByVal act As Action)
-        Dim t As New Timer With {.Interval = 150}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                   If f.GetType().Name = "MessageBoxForm" Then f.DialogResult = DialogResult.Yes
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            act()
-        Finally
-            t.Stop() : t.Dispose()
-        End Try
-    End Sub
-
-    ''' <summary>
-    ''' Opens a form through abrir; when it is shown, usar works it as the user would and closes it.
-    ''' A form that abrir shows without waiting gets its messages here until it closes.
-    ''' </summary>
-    Private Shared Sub AlMostrar(ByVal forma As Form, ByVal usar As Action, ByVal abrir As Action)
-        Dim fallo As Exception = Nothing
-        Dim h As EventHandler = Sub()
-                                    forma.BeginInvoke(Sub()
-                                                          Try
-                                                              usar()
-                                                          Catch ex As Exception
-                                                              fallo = ex
-                                                          End Try
-                                                          If Not forma.IsDisposed AndAlso forma.Visible Then forma.Close()
-                                                      End Sub)
-                                End Sub
-        AddHandler forma.Shown, h
-        Responder(Sub()
-                      abrir()
-                      Dim fin As Date = Now.AddSeconds(30)
-                      While Not forma.IsDisposed AndAlso forma.Visible AndAlso Now < fin
-                          Application.DoEvents()
-                          Threading.Thread.Sleep(10)
-                      End While
-                  End Sub)
-        If fallo IsNot Nothing Then Throw New Exception("Al usar " & forma.Name, fallo)
-    End Sub
-
-    Private Shared Sub Sql(ByVal texto As String)
-        Using cnn As New MySqlConnection("server=localhost; UID=" & User_root & "; PWD=" & Password_root & "; database=" & DBGlobal)
-            cnn.Open()
-            Call New MySqlCommand(texto, cnn).ExecuteNonQuery()
-        End Using
-    End Sub
-
     Private Shared Sub Empezar(ByVal nbase As String)
         TestDb.Preparar(nbase)
         Formas.main.lblfecaja.Text = "14/12/2026" : Formas.main.lblhora.Text = "10:00 a.m."
         Quien_es = "251111111111111111111111111" : UserOnline = "master"
-    End Sub
-
-    Private Shared Sub Invocar(ByVal objeto As Object, ByVal metodo As String, ByVal ParamArray args() As Object)
-        objeto.GetType().GetMethod(metodo, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(objeto, args)
     End Sub
 
     Private Shared Function Cifra(ByVal l As Label) As Double
@@ -132,7 +73,7 @@ Public Class FormsPart3Tests
                              v(e.Name) = Cifra(e)
                          Next
                          l.dbresumen.CurrentCell = l.dbresumen(0, 11)
-                         Invocar(l, "dbresumen_DoubleClick", l.dbresumen, EventArgs.Empty)
+                         Llamar(l, "dbresumen_DoubleClick", l.dbresumen, EventArgs.Empty)
                          Dim c As Corregir = Formas.Corregir
                          c.txtnumfac.Text = "20"
                          c.Button1.PerformClick()
@@ -184,7 +125,7 @@ Public Class FormsPart3Tests
                          m.btnnew.PerformClick()
                          m.txtcodigo.Text = "eq-1" : m.txtdescribe.Text = "HORNO INDUSTRIAL" : m.txtcosto.Text = "1500,5"
                          Dim p As proveedor = Formas.proveedor
-                         AddHandler p.Shown, Sub() p.BeginInvoke(Sub() Invocar(p, "laccion1"))
+                         AddHandler p.Shown, Sub() p.BeginInvoke(Sub() Llamar(p, "laccion1"))
                          m.cmdprovee.PerformClick()
                          m.btnsave.PerformClick()
                          listados = m.db1.RowCount
@@ -207,16 +148,16 @@ Public Class FormsPart3Tests
                          f.txtcodigo.Text = "HAR" : f.txtcant.Text = "2"
                          f.btnagregar.PerformClick()
                          f.btnsave.PerformClick()
-                     End Sub, Sub() Invocar(p, "tlformulas_Click", p.tlformulas, EventArgs.Empty))
+                     End Sub, Sub() Llamar(p, "tlformulas_Click", p.tlformulas, EventArgs.Empty))
         Dim id As Integer = CInt(TestDb.Valor("select flid from formula_list where flnombre = 'PAN DE JAMON|PAN'"))
         ' KG is unit 3 of Produce.GetUniCodeStr and raw material is kind 2.
         Assert.Equal("HAR|2|3|2|0", TestDb.Valor("select concat(fpcode, '|', fpqty, '|', fpunidad, '|', fpcheck, '|', fptipoprod) from formula_prd where fpidlist = " & id))
         ' A new production chooses it (btnformula opens the list as a dialog).
         Dim g As produceformula = Formas.produceformula
         AlMostrar(g, Sub()
-                         Invocar(g, "dbformulas_CellClick", g.dbformulas, New DataGridViewCellEventArgs(0, 0))
+                         Llamar(g, "dbformulas_CellClick", g.dbformulas, New DataGridViewCellEventArgs(0, 0))
                          g.btnselect.PerformClick()
-                     End Sub, Sub() Invocar(p, "btnformula_Click", p.btnformula, EventArgs.Empty))
+                     End Sub, Sub() Llamar(p, "btnformula_Click", p.btnformula, EventArgs.Empty))
         Assert.Equal(CStr(id), p.lblidreceta.Text)
         Assert.Equal("PAN", p.lblcodprodfinal.Text)
         Assert.Equal("10", p.lblqtyfinal.Text)

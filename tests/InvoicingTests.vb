@@ -12,7 +12,6 @@ Imports System.Windows.Forms
 Public Class InvoicingTests
 
     Private Shared ReadOnly Formas As Global.JalvaFen.My.MyProject.MyForms = Global.JalvaFen.My.MyProject.Forms
-    Private Shared ReadOnly Pdfs As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "PDF")
 
     ''' <summary>
     ''' The station's settings file as setup › Este Equipo / Facturación writes it: invoicing
@@ -59,11 +58,6 @@ Public Class InvoicingTests
         AddProdenPlaces(0, 2, 0, 2, "P1", "PLATO", 10, 20, "IVA1", "UNI", "COCINA", 0, 8, 0, "0", "", "", "", YoSoy, "", 0, 0)
         Formas.ventas.lblmesname.Text = "" : Formas.ventas.lbltipo.Text = "Rapida" : Formas.ventas.lbltable.Text = "0"
         AbrirCuentaV(True, "R", 0, 0)
-    End Sub
-
-    ''' <summary>Calls a form's own event handler, as its control raises it.</summary>
-    Private Shared Sub Manejar(ByVal forma As Object, ByVal nombre As String)
-        forma.GetType().GetMethod(nombre, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).Invoke(forma, {Nothing, EventArgs.Empty})
     End Sub
 
     ''' <summary>
@@ -145,31 +139,6 @@ Public Class InvoicingTests
             reloj.Stop() : reloj.Dispose()
         End Try
         Return titulos
-    End Function
-
-    Private Shared Function Texto(ByVal pdf As String) As String
-        Dim p As New Diagnostics.ProcessStartInfo("pdftotext", "-layout """ & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True}
-        Using proc As Diagnostics.Process = Diagnostics.Process.Start(p)
-            Dim salida As String = proc.StandardOutput.ReadToEnd()
-            proc.WaitForExit()
-            Return salida
-        End Using
-    End Function
-
-    Private Shared Function CuentaPdf() As Integer
-        Return If(Directory.Exists(Pdfs), Directory.GetFiles(Pdfs, "*.pdf").Length, 0)
-    End Function
-
-    ''' <summary>The text of the newest PDF once the printer queue has made more than antes.</summary>
-    Private Shared Function NuevoPdf(ByVal antes As Integer) As String
-        For i As Integer = 1 To 60
-            If CuentaPdf() > antes Then
-                Threading.Thread.Sleep(500)
-                Return Texto(Directory.GetFiles(Pdfs, "*.pdf").OrderBy(Function(f) File.GetLastWriteTime(f)).Last())
-            End If
-            Threading.Thread.Sleep(500)
-        Next
-        Return Nothing
     End Function
 
     Private Shared Function Diario(ByVal familia As String) As String
@@ -426,6 +395,47 @@ Public Class InvoicingTests
         Assert.Contains("PLATO", nuevo)
         Assert.Contains("<02113", nuevo)
         Assert.Contains("PROVEEDOR X", nuevo)
+    End Sub
+
+    ''' <summary>
+    ''' J74: the card-terminal voucher. A debit row as tpay_cards leaves it is charged at the agent
+    ''' (the provider setup stores as 1), and Medios de Pago › Recibo de Transacción prints the
+    ''' voucher the agent laid, on the fiscal printer. The agent lays it in the folder start.sh
+    ''' gives it by default, where the program runs.
+    ''' </summary>
+    <Fact>
+    Public Sub VoucherDeTarjeta_LlegaALaImpresoraFiscal()
+        TestDb.Preparar("d3restaurant_invvoucher")
+        Estacion("Impresora Fiscal BIXOLON SRP-350")
+        YesVpos = 1
+        Dim raiz As String = AppDomain.CurrentDomain.BaseDirectory
+        Do Until File.Exists(Path.Combine(raiz, "stubs/servers/start.sh"))
+            raiz = Path.GetDirectoryName(raiz.TrimEnd("/"c))
+        Loop
+        Dim carpeta As String = Environment.CurrentDirectory
+        Dim antes As Integer = Diario("TfhkaNet").Length
+        Dim r As RepFPagos = Formas.RepFPagos
+        Dim avisos As New List(Of String)
+        Try
+            Dim tarjeta As New Label With {.Text = "Débito*20,00**Por Aprobar*|"}
+            Dim cobro As Boolean
+            avisos.AddRange(Respondiendo(Sub() cobro = New MchSePotocols().LeerCardsVposN(YesVpos, tarjeta, 0, "12345678", 0), Nothing, Nothing))
+            Assert.True(cobro, String.Join(";", avisos))
+            Assert.True(r.PrepararEspacio("Factura 1", {0, 0, 20, 0, 0, 0, 0, 0, 0, 0}, {"", "", tarjeta.Text, "", "", "", "", "", "", ""}))
+            r.db1.CurrentCell = r.db1(1, 1)
+            r.GetType().GetMethod("db1_KeyUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(r, {r.db1, New KeyEventArgs(Keys.Down)})
+            Environment.CurrentDirectory = Path.Combine(raiz, "src/bin/Debug/net48")
+            avisos.AddRange(Respondiendo(Sub() r.tlrecibptrans.PerformClick(), Nothing, Nothing))
+        Finally
+            Environment.CurrentDirectory = carpeta
+            r.Dispose()
+            Pfiscal = False : YesVpos = 0
+        End Try
+        Assert.Empty(avisos)
+        Dim nuevo As String = Diario("TfhkaNet").Substring(antes)
+        Assert.Contains("APROBADA tarjeta", nuevo)
+        Assert.Contains("CEDULA 12345678", nuevo)
+        Assert.Contains("MONTO 2000", nuevo)
     End Sub
 
 End Class

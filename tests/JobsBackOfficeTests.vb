@@ -1,6 +1,5 @@
 Imports System.Linq
 Imports System.Windows.Forms
-Imports MySql.Data.MySqlClient
 
 ''' <summary>
 ''' Back-office jobs, each through the menu item or procedure the program runs for it: inventory
@@ -87,31 +86,6 @@ Public Class JobsBackOfficeTests
                   End Sub, entrada)
     End Sub
 
-    ''' <summary>A key typed in a control, as the keyboard sends it.</summary>
-    Private Shared Sub Tecla(ByVal control As Control, ByVal c As Char)
-        GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(control, {New KeyPressEventArgs(c)})
-    End Sub
-
-    ''' <summary>Runs a private event handler of a form with empty arguments.</summary>
-    Private Shared Sub Manejar(ByVal forma As Object, ByVal nombre As String, Optional ByVal args As EventArgs = Nothing)
-        forma.GetType().GetMethod(nombre, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(forma, {forma, If(args, EventArgs.Empty)})
-    End Sub
-
-    Private Shared Sub Sql(ByVal texto As String, ByVal ParamArray valores() As Object)
-        Using cnn As New MySqlConnection("server=localhost; UID=" & User_root & "; PWD=" & Password_root & "; database=" & DBGlobal)
-            cnn.Open()
-            Dim cmd As New MySqlCommand(texto, cnn)
-            For i As Integer = 0 To valores.Length - 1
-                cmd.Parameters.AddWithValue("@p" & i, valores(i))
-            Next
-            cmd.ExecuteNonQuery()
-        End Using
-    End Sub
-
-    Private Shared Function Num(ByVal sql As String) As Double
-        Return CDbl(Replace(TestDb.Valor(sql).ToString, ".", ","))
-    End Function
-
     ''' <summary>
     ''' A new company database with the day's date and hour, and an administrator online who passes
     ''' the gates without a login.
@@ -144,29 +118,20 @@ Public Class JobsBackOfficeTests
         Return nuevas
     End Function
 
+    ''' <summary>The fiscal printer on, with its functions read as the fiscal console reads them.</summary>
     Private Shared Sub Bixolon()
-        ImpFact.Length = 0 : ImpFact.Append("Impresora Fiscal BIXOLON SRP-350")
-        PFpuerto.Length = 0 : PFpuerto.Append("COM1")
-        Dim fiscal As New fiscales
-        fiscal.Set_CerrarPuertos(ImpFact.ToString)
-        fiscal.Set_IniciaPF(ImpFact.ToString)
-        fiscal.Get_FuncionesPF(ImpFact.ToString, 0)
-        Pfiscal = True
+        ImpresoraFiscal().Get_FuncionesPF(ImpFact.ToString, 0)
     End Sub
 
     ''' <summary>
     ''' Waits for a PDF from the default print queue, made after desde, that holds texto.
     ''' </summary>
     Private Shared Function PdfImpreso(ByVal desde As Date, ByVal texto As String) As Boolean
-        Dim carpeta As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
         For intento As Integer = 1 To 60
-            If Directory.Exists(carpeta) Then
-                For Each pdf As String In Directory.GetFiles(carpeta, "*.pdf")
+            If Directory.Exists(Pdfs) Then
+                For Each pdf As String In Directory.GetFiles(Pdfs, "*.pdf")
                     If File.GetLastWriteTime(pdf) < desde.AddSeconds(-1) Then Continue For
-                    Dim salida As String = Path.GetTempFileName()
-                    Dim p As Process = Process.Start(New ProcessStartInfo("pdftotext", """" & pdf & """ """ & salida & """") With {.UseShellExecute = False})
-                    p.WaitForExit()
-                    If File.ReadAllText(salida).Contains(texto) Then Return True
+                    If TestDb.Texto(pdf).Contains(texto) Then Return True
                 Next
             End If
             Threading.Thread.Sleep(500)
@@ -366,7 +331,7 @@ Public Class JobsBackOfficeTests
                                                                        aj.btncorrige.PerformClick()
                                                                    End Sub)
                          a.txtsearch.Text = "P1"
-                         Tecla(a.txtsearch, ChrW(13))
+                         Teclea(a.txtsearch, ChrW(13))
                          a.Button1.PerformClick()
                      End Sub, Sub() Seguridad(60, ""))
         Assert.Contains("Ajustes al Inventario", Avisos)
@@ -406,10 +371,10 @@ Public Class JobsBackOfficeTests
         c.tlnuevo.PerformClick()
         c.Deposito1ToolStripMenuItem.PerformClick()
         c.txtsearch.Text = "P1"
-        Tecla(c.txtsearch, ChrW(13))
+        Teclea(c.txtsearch, ChrW(13))
         ' The stock shown is that of the chosen deposit.
         c.txtsearch.Text = "P1"
-        Responder(Sub() Tecla(c.txtsearch, ChrW(13)))
+        Responder(Sub() Teclea(c.txtsearch, ChrW(13)))
         ' Closing keeps the count in the station's working file, each line with its location.
         c.Close()
         Dim linea As String = Assert.Single(File.ReadAllLines(RGlobaL & Empfolder & "Servicios\DTColect\DCT" & YoSoy & "01.csv"))
@@ -609,7 +574,7 @@ Public Class JobsBackOfficeTests
         Dim p As pasword = Formas.pasword
         AlMostrar(p, Sub()
                          p.cmbuser.Text = "ana" : p.txtpassword.Text = "0000"
-                         Tecla(p.txtpassword, ChrW(13))
+                         Teclea(p.txtpassword, ChrW(13))
                      End Sub, Sub() Seguro(5, ""))
         Assert.True(HRespA)
         Assert.StartsWith("25", Quien_es)

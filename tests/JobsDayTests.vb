@@ -12,7 +12,6 @@ Imports System.Windows.Forms
 Public Class JobsDayTests
 
     Private Shared ReadOnly Formas As Global.JalvaFen.My.MyProject.MyForms = Global.JalvaFen.My.MyProject.Forms
-    Private Shared ReadOnly Pdfs As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "PDF")
     Private Shared ReadOnly Buzon As String = "/tmp/jalvafen-servers/maildir/new"
 
     ''' <summary>
@@ -38,117 +37,10 @@ Public Class JobsDayTests
         Assert.True(EjecutarSql(texto, valores) >= 0, texto)
     End Sub
 
-    ''' <summary>
-    ''' Runs accion while a timer answers each modal window on top as a user would: responder
-    ''' handles the ones it knows (returning True); any other takes its OK or Yes button, or its
-    ''' first one. Returns the titles of the windows answered this way.
-    ''' </summary>
-    Private Shared Function Responder(ByVal accion As Action, Optional ByVal responde As Func(Of Form, Boolean) = Nothing) As List(Of String)
-        Dim titulos As New List(Of String)
-        Dim ocupado As Boolean = False
-        Dim vueltas As Integer = 0
-        Dim reloj As New Timer With {.Interval = 250}
-        AddHandler reloj.Tick,
-            Sub()
-                If ocupado Then Exit Sub
-                Dim arriba As Form = Nothing
-                For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                    If f.Modal AndAlso Not f.IsDisposed Then arriba = f
-                Next
-                If arriba Is Nothing Then Exit Sub
-                vueltas += 1
-                If vueltas > 80 Then arriba.Close() : Exit Sub
-                ocupado = True
-                Try
-                    If responde IsNot Nothing AndAlso responde(arriba) Then Exit Sub
-                    titulos.Add(arriba.Text)
-                    Dim boton As Button = BotonDe(arriba)
-                    If boton Is Nothing Then
-                        arriba.Close()
-                    Else
-                        arriba.BeginInvoke(New MethodInvoker(Sub() boton.PerformClick()))
-                    End If
-                Finally
-                    ocupado = False
-                End Try
-            End Sub
-        reloj.Start()
-        Try
-            accion()
-        Finally
-            reloj.Stop() : reloj.Dispose()
-        End Try
-        Return titulos
-    End Function
-
-    ''' <summary>The OK or Yes button of a window, else its first button.</summary>
-    Private Shared Function BotonDe(ByVal f As Control) As Button
-        Dim todos As New List(Of Button)
-        Dim pila As New Stack(Of Control)
-        pila.Push(f)
-        Do While pila.Count > 0
-            For Each c As Control In pila.Pop().Controls
-                If TypeOf c Is Button Then todos.Add(CType(c, Button))
-                pila.Push(c)
-            Next
-        Loop
-        Dim ok As Button = todos.FirstOrDefault(Function(b) b.DialogResult = DialogResult.OK OrElse b.DialogResult = DialogResult.Yes OrElse b.Text = "OK" OrElse b.Text = "&OK")
-        If ok IsNot Nothing Then Return ok
-        Return todos.FirstOrDefault()
-    End Function
-
-    ''' <summary>Calls a form's own event handler, as its control raises it.</summary>
-    Private Shared Sub Manejar(ByVal forma As Object, ByVal nombre As String)
-        forma.GetType().GetMethod(nombre, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).Invoke(forma, {Nothing, EventArgs.Empty})
-    End Sub
-
-    Private Shared Function Llamar(ByVal forma As Object, ByVal nombre As String, ByVal ParamArray args() As Object) As Object
-        Return forma.GetType().GetMethod(nombre, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).Invoke(forma, args)
-    End Function
-
-    Private Shared Sub Teclea(ByVal caja As Object, ByVal tecla As Char)
-        Dim tipo As Type = If(TypeOf caja Is Control, GetType(Control), GetType(ToolStripControlHost))
-        tipo.GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(caja, {New KeyPressEventArgs(tecla)})
-    End Sub
-
-    Private Shared Function CuentaPdf() As Integer
-        Return If(Directory.Exists(Pdfs), Directory.GetFiles(Pdfs, "*.pdf").Length, 0)
-    End Function
-
-    ''' <summary>The text of the first PDF that the printer queue makes after antes files.</summary>
-    Private Shared Function NuevoPdf(ByVal antes As Integer) As String
-        For i As Integer = 1 To 60
-            If CuentaPdf() > antes Then
-                Threading.Thread.Sleep(500)
-                Return Texto(Directory.GetFiles(Pdfs, "*.pdf").OrderBy(Function(f) File.GetLastWriteTime(f)).Last())
-            End If
-            Threading.Thread.Sleep(500)
-        Next
-        Return Nothing
-    End Function
-
-    Private Shared Function Texto(ByVal pdf As String) As String
-        Dim p As New Diagnostics.ProcessStartInfo("pdftotext", "-layout """ & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True}
-        Using proc As Diagnostics.Process = Diagnostics.Process.Start(p)
-            Dim salida As String = proc.StandardOutput.ReadToEnd()
-            proc.WaitForExit()
-            Return salida
-        End Using
-    End Function
-
     Private Shared Function Diario(ByVal familia As String) As String
         Dim f As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, familia & ".journal.txt")
         Return If(File.Exists(f), File.ReadAllText(f), "")
     End Function
-
-    Private Shared Sub ImpresoraFiscal()
-        ImpFact.Length = 0 : ImpFact.Append("Impresora Fiscal BIXOLON SRP-350")
-        PFpuerto.Length = 0 : PFpuerto.Append("COM1")
-        Dim fiscal As New fiscales
-        fiscal.Set_CerrarPuertos(ImpFact.ToString)
-        fiscal.Set_IniciaPF(ImpFact.ToString)
-        Pfiscal = True
-    End Sub
 
     Private Shared Function Correos() As String()
         Return If(Directory.Exists(Buzon), Directory.GetFiles(Buzon), New String() {})

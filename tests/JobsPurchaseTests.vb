@@ -1,6 +1,5 @@
 Imports System.Linq
 Imports System.Windows.Forms
-Imports MySql.Data.MySqlClient
 
 ''' <summary>
 ''' Purchase jobs, each through the menu item or button the program joins: apply and delete a
@@ -15,69 +14,18 @@ Public Class JobsPurchaseTests
             If f IsNot JalvaFen.My.MyProject.Forms.main AndAlso Not f.IsDisposed Then f.Dispose()
         Next
     End Sub
-    Private Shared ReadOnly Pdfs As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "PDF")
 
     ''' <summary>
-    ''' Runs act while a timer answers each modal window on top as a user would: a file dialog
-    ''' gets the name archivo and saves, any other window takes its OK or Yes button, or its first
-    ''' one, or is closed.
+    ''' Runs act while Responder answers the windows it opens; a file dialog first gets the name
+    ''' archivo in its empty name box, then saves.
     ''' </summary>
-    Private Shared Sub Responder(ByVal act As Action, Optional ByVal archivo As String = Nothing)
-        Dim ocupado As Boolean = False
-        Dim t As New Timer With {.Interval = 200}
-        AddHandler t.Tick, Sub()
-                               If ocupado Then Exit Sub
-                               Dim arriba As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Modal AndAlso Not f.IsDisposed)
-                               If arriba Is Nothing Then Exit Sub
-                               ocupado = True
-                               Try
-                                   Dim botones As New List(Of Button)
-                                   Dim pila As New Stack(Of Control)
-                                   pila.Push(arriba)
-                                   Do While pila.Count > 0
-                                       For Each c As Control In pila.Pop().Controls
-                                           If TypeOf c Is Button Then botones.Add(CType(c, Button))
-                                           If archivo IsNot Nothing AndAlso c.GetType() Is GetType(ComboBox) AndAlso c.Text = "" Then c.Text = archivo
-                                           pila.Push(c)
-                                       Next
-                                   Loop
-                                   Dim boton As Button = botones.FirstOrDefault(Function(x) x.DialogResult = DialogResult.OK OrElse x.DialogResult = DialogResult.Yes OrElse x.Text.Replace("&", "") = "OK" OrElse x.Text = "Save")
-                                   If boton Is Nothing Then boton = botones.FirstOrDefault()
-                                   If boton Is Nothing Then
-                                       arriba.Close()
-                                   Else
-                                       arriba.BeginInvoke(New MethodInvoker(Sub() boton.PerformClick()))
-                                   End If
-                               Finally
-                                   ocupado = False
-                               End Try
-                           End Sub
-        t.Start()
-        Try
-            act()
-        Finally
-            t.Stop() : t.Dispose()
-        End Try
-    End Sub
-
-    Private Shared Sub Sql(ByVal texto As String, ByVal ParamArray valores() As Object)
-        Using cnn As New MySqlConnection("server=localhost; UID=" & User_root & "; PWD=" & Password_root & "; database=" & DBGlobal)
-            cnn.Open()
-            Dim cmd As New MySqlCommand(texto, cnn)
-            For i As Integer = 0 To valores.Length - 1
-                cmd.Parameters.AddWithValue("@p" & i, valores(i))
-            Next
-            cmd.ExecuteNonQuery()
-        End Using
-    End Sub
-
-    Private Shared Function Num(ByVal sql As String) As Double
-        Return CDbl(Replace(TestDb.Valor(sql).ToString, ".", ","))
-    End Function
-
-    ''' <summary>Runs a private event handler of a form with empty arguments.</summary>
-    Private Shared Sub Manejar(ByVal forma As Object, ByVal nombre As String, Optional ByVal args As EventArgs = Nothing)
-        forma.GetType().GetMethod(nombre, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(forma, {forma, If(args, EventArgs.Empty)})
+    Private Shared Sub GuardarComo(ByVal act As Action, ByVal archivo As String)
+        Responder(act, Function(arriba)
+                           For Each c As Control In Controles(arriba)
+                               If c.GetType() Is GetType(ComboBox) AndAlso c.Text = "" Then c.Text = archivo
+                           Next
+                           Return False
+                       End Function)
     End Sub
 
     ''' <summary>
@@ -151,25 +99,6 @@ Public Class JobsPurchaseTests
         f.Close()
     End Sub
 
-    Private Shared Function CuentaPdf() As Integer
-        Return If(Directory.Exists(Pdfs), Directory.GetFiles(Pdfs, "*.pdf").Length, 0)
-    End Function
-
-    ''' <summary>The text of the first PDF that the printer queue makes after antes files.</summary>
-    Private Shared Function NuevoPdf(ByVal antes As Integer) As String
-        For i As Integer = 1 To 60
-            If CuentaPdf() > antes Then
-                Threading.Thread.Sleep(500)
-                Dim pdf As String = Directory.GetFiles(Pdfs, "*.pdf").OrderBy(Function(x) File.GetLastWriteTime(x)).Last()
-                Dim p As New Diagnostics.ProcessStartInfo("pdftotext", "-layout """ & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True}
-                Using proc As Diagnostics.Process = Diagnostics.Process.Start(p)
-                    Return proc.StandardOutput.ReadToEnd()
-                End Using
-            End If
-            Threading.Thread.Sleep(500)
-        Next
-        Return Nothing
-    End Function
 
     <Fact>
     Public Sub ComprasImprimeYExportaElListado()
@@ -181,7 +110,7 @@ Public Class JobsPurchaseTests
         Dim listado As String = NuevoPdf(antes)
         Assert.NotNull(listado)
         Assert.Contains("F-300", listado)
-        Responder(Sub() f.ExportarTodosLosProductosEnCadaCompraListadaToolStripMenuItem.PerformClick(), raiz & "lineas.xls")
+        GuardarComo(Sub() f.ExportarTodosLosProductosEnCadaCompraListadaToolStripMenuItem.PerformClick(), raiz & "lineas.xls")
         Assert.Contains(File.ReadAllLines(raiz & "lineas.xls"), Function(l) l.Contains("P1" & vbTab & "Harina") AndAlso l.Contains("F-300"))
         f.Close()
     End Sub

@@ -16,56 +16,11 @@ Public Class JobsSalesTests
     ''' built-in master of level 25 and Seguro goes straight to Seguridad.
     ''' </summary>
     Private Shared Sub Empresa(ByVal nbase As String)
-        TestDb.Preparar(nbase)
-        TestDb.Valor("insert into productos (pcode, pdescribe, pdepartamento, pden, piva, pcosto, pexiste, pcomprometido, psalidasx, ptotalsalidas, phoy, ptotalhoy, pventa1, pmedida) " &
-                     "values ('P1', 'PLATO', 'COCINA', 0, 'IVA1', 4, 10, 0, 0, 0, 0, 0, 10, 'UNI')")
-        Formas.main.lblfecaja.Text = "14/12/2026" : Formas.main.lblhora.Text = "10:00:00"
+        EmpresaConProducto(nbase)
         Formas.main.lblestado.Text = "Iniciado"
         Quien_es = "25" & New String("1"c, 25) : Quien_esDiario = "25" : UserOnline = "master"
         WhitoutSafe = True : exOpera = False : UsuarioDiario = "" : ObligaMes = False
     End Sub
-
-    ''' <summary>
-    ''' Runs accion while a timer answers each modal window on top: responde handles the ones it
-    ''' knows (returning True); any other takes its OK or Yes button, or its first one. Returns the
-    ''' titles of the windows answered this way.
-    ''' </summary>
-    Private Shared Function Responder(ByVal accion As Action, Optional ByVal responde As Func(Of Form, Boolean) = Nothing) As List(Of String)
-        Dim titulos As New List(Of String)
-        Dim ocupado As Boolean = False
-        Dim vueltas As Integer = 0
-        Dim reloj As New Timer With {.Interval = 250}
-        AddHandler reloj.Tick,
-            Sub()
-                If ocupado Then Exit Sub
-                Dim arriba As Form = Nothing
-                For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                    If f.Modal AndAlso Not f.IsDisposed Then arriba = f
-                Next
-                If arriba Is Nothing Then Exit Sub
-                vueltas += 1
-                If vueltas > 40 Then arriba.Close() : Exit Sub
-                ocupado = True
-                Try
-                    If responde IsNot Nothing AndAlso responde(arriba) Then Exit Sub
-                    titulos.Add(arriba.Text)
-                    Dim boton As Button = Nothing
-                    For Each c As Control In arriba.Controls
-                        If boton Is Nothing AndAlso TypeOf c Is Button Then boton = CType(c, Button)
-                    Next
-                    If boton Is Nothing Then arriba.Close() Else arriba.BeginInvoke(New MethodInvoker(Sub() boton.PerformClick()))
-                Finally
-                    ocupado = False
-                End Try
-            End Sub
-        reloj.Start()
-        Try
-            accion()
-        Finally
-            reloj.Stop() : reloj.Dispose()
-        End Try
-        Return titulos
-    End Function
 
     ''' <summary>
     ''' J11: table 3 is clicked in the main window, the sale screen opens on it empty and Reservar
@@ -155,7 +110,7 @@ Public Class JobsSalesTests
         Dim c As Clientes = Formas.Clientes
         Assert.True(c.Visible)
         c.txtsearch.Text = "V-12345678"
-        GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c.txtsearch, {New KeyPressEventArgs(ChrW(13))})
+        Teclea(c.txtsearch, ChrW(13))
         Assert.Equal("CLIENTE CINCO", c.txtnombre.Text)
         c.tab2.SelectedIndex = 2
         c.cmbmoving.SelectedIndex = 2

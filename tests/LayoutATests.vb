@@ -1,46 +1,11 @@
 Imports System.Linq
 Imports System.Windows.Forms
-Imports MySql.Data.MySqlClient
 
 ''' <summary>
 ''' The forms whose layout was missing (orden, Produce, Traslados, compras): each is opened as the
 ''' program opens it, filled as a user fills it, and its main action is run.
 ''' </summary>
 Public Class LayoutATests
-
-    ''' <summary>
-    ''' Runs act while a timer answers the modal windows that it opens: a message box gets Yes (or
-    ''' OK), any other dialog goes to dialogo, which fills it and closes it as the user would.
-    ''' </summary>
-    Private Shared Sub Responder(ByVal act As Action, Optional ByVal dialogo As Action(Of Form) = Nothing)
-        Dim t As New Timer With {.Interval = 150}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                   If f.GetType().Name = "MessageBoxForm" Then
-                                       f.DialogResult = DialogResult.Yes
-                                   ElseIf f.Modal AndAlso dialogo IsNot Nothing Then
-                                       dialogo(f)
-                                   End If
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            act()
-        Finally
-            t.Stop() : t.Dispose()
-        End Try
-    End Sub
-
-    Private Shared Sub Sql(ByVal texto As String, ByVal ParamArray valores() As Object)
-        Using cnn As New MySqlConnection("server=localhost; UID=" & User_root & "; PWD=" & Password_root & "; database=" & DBGlobal)
-            cnn.Open()
-            Dim cmd As New MySqlCommand(texto, cnn)
-            For i As Integer = 0 To valores.Length - 1
-                cmd.Parameters.AddWithValue("@p" & i, valores(i))
-            Next
-            cmd.ExecuteNonQuery()
-        End Using
-    End Sub
 
     Private Shared Function Empezar(ByVal nbase As String) As String
         Dim raiz As String = TestDb.Preparar(nbase)
@@ -60,7 +25,7 @@ Public Class LayoutATests
         Assert.Equal(1, f.db1.Rows.Count)
         Assert.Equal(20.0, CDbl(f.LBLSUBtotal.Text))
         f.lblruta.Text = raiz & "orden.pst"
-        Responder(Sub() f.GuardarPedidoToolStripMenuItem.PerformClick())
+        ResponderSi(Sub() f.GuardarPedidoToolStripMenuItem.PerformClick())
         Assert.Equal("Guardado", f.lblestado.Text)
         Assert.Contains("^J-123^Proveedor Uno^", File.ReadAllText(raiz & "orden.pst"))
         f.Close()
@@ -76,13 +41,13 @@ Public Class LayoutATests
         f.Show()
         f.TabControl1.SelectedIndex = 1
         ' The formula dialog leaves the chosen formula and its final product on the form.
-        Responder(Sub() f.btnnew.PerformClick(), Sub(d)
-                                                      f.lblidreceta.Text = "7" : f.lblcodprodfinal.Text = "PF"
-                                                      d.Close()
-                                                  End Sub)
+        ResponderSi(Sub() f.btnnew.PerformClick(), Sub(d)
+                                                        f.lblidreceta.Text = "7" : f.lblcodprodfinal.Text = "PF"
+                                                        d.Close()
+                                                    End Sub)
         Assert.Equal(1, f.dbformulal.RowCount)
         f.txtnameproduce.Text = "Pan del dia" : f.txtcant.Text = "2" : f.txtlote.Text = "L-1"
-        Responder(Sub() f.cmdsalvar.PerformClick())
+        ResponderSi(Sub() f.cmdsalvar.PerformClick())
         Assert.Equal(1L, CLng(TestDb.Valor("select count(*) from produce_list where plnrolote='L-1'")))
         Assert.True(Val(f.lblidproduce.Text) > 0)
         f.Close()
@@ -95,11 +60,11 @@ Public Class LayoutATests
         Dim f As New Traslados()
         f.Show()
         ' The Seguro gate asks for the user's password before a new self-consumption starts.
-        Responder(Sub() f.cmdnuevo.PerformClick(), Sub(d)
-                                                       Dim p As pasword = CType(d, pasword)
-                                                       p.cmbuser.Text = "prueba"
-                                                       For Each c As Char In "clave1@" : p.peticion(c) : Next
-                                                   End Sub)
+        ResponderSi(Sub() f.cmdnuevo.PerformClick(), Sub(d)
+                                                         Dim p As pasword = CType(d, pasword)
+                                                         p.cmbuser.Text = "prueba"
+                                                         For Each c As Char In "clave1@" : p.peticion(c) : Next
+                                                     End Sub)
         Assert.Equal(1, f.TabControl1.SelectedIndex)
         f.txt1.Text = "Juan" : f.cmbmotivo.Text = "Uso propio" : f.txt2.Text = "Consumo de cocina"
         f.cmborigenA.SelectedIndex = 0
@@ -108,7 +73,7 @@ Public Class LayoutATests
         f.txtcant.Text = "2"
         f.btnagrega.PerformClick()
         Assert.Equal(1, f.dbajuste.Rows.Count)
-        Responder(Sub() f.cmdproceder.PerformClick())
+        ResponderSi(Sub() f.cmdproceder.PerformClick())
         Assert.Equal(1L, CLng(TestDb.Valor("select count(*) from traslado where trtipo='AUTC' and trresponsable='Juan'")))
         Assert.Equal(0, f.TabControl1.SelectedIndex)
         f.SalirToolStripMenuItem.PerformClick()
@@ -123,15 +88,15 @@ Public Class LayoutATests
         f.tlnueva.PerformClick()
         Assert.True(f.Panel1.Enabled)
         f.txtprov.Text = "Proveedor Uno" : f.txtrifprov.Text = "J-123" : f.txtnumfac.Text = "F-100" : f.txtcontrol.Text = "C-100"
-        Responder(Sub() f.btnfinpaso1.PerformClick())
+        ResponderSi(Sub() f.btnfinpaso1.PerformClick())
         Assert.Equal(1, f.TabC2.SelectedIndex)
         f.Buscar_producto_enCompras("P1")
         f.txtcosto.Text = "5" : f.txtprecio1.Text = "9" : f.txtexistencia.Text = "3"
-        Responder(Sub() f.btnagregaprod.PerformClick())
+        ResponderSi(Sub() f.btnagregaprod.PerformClick())
         Dim codigo As String = f.lblcompran.Text
         Assert.Equal(1L, CLng(TestDb.Valor("select count(*) from lista_compras where buy_numerof='F-100'")))
         f.db3(0, 0).Value = 4
-        Responder(Sub() f.tlsalvar.PerformClick())
+        ResponderSi(Sub() f.tlsalvar.PerformClick())
         Assert.StartsWith("4" & vbTab & "P1", File.ReadAllLines(RGlobaL & Empfolder & "Servicios\" & codigo & ".dat")(0))
         Assert.Equal(1L, CLng(TestDb.Valor("select count(*) from lista_compras where buy_numerof='F-100'")))
         f.Close()

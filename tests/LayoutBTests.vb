@@ -11,41 +11,14 @@ Public Class LayoutBTests
     Private Shared ReadOnly Formas As Global.JalvaFen.My.MyProject.MyForms = Global.JalvaFen.My.MyProject.Forms
 
     ''' <summary>
-    ''' A fresh company with product P1 (10 a unit, 10 in stock) and an open day.
-    ''' </summary>
-    Private Shared Sub EmpresaConProducto(ByVal nbase As String)
-        TestDb.Preparar(nbase)
-        TestDb.Valor("insert into productos (pcode, pdescribe, pdepartamento, pden, piva, pcosto, pexiste, pcomprometido, psalidasx, ptotalsalidas, phoy, ptotalhoy, pventa1, pmedida) " &
-                     "values ('P1', 'PLATO', 'COCINA', 0, 'IVA1', 4, 10, 0, 0, 0, 0, 0, 10, 'UNI')")
-        Formas.main.lblfecaja.Text = "14/12/2026" : Formas.main.lblhora.Text = "10:00:00"
-    End Sub
-
-    ''' <summary>
-    ''' A key typed in a box, through the box's own KeyPress event.
-    ''' </summary>
-    Private Shared Sub Teclea(ByVal caja As Control, ByVal tecla As Char)
-        GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(caja, {New KeyPressEventArgs(tecla)})
-    End Sub
-
-    ''' <summary>
-    ''' Runs accion while a timer answers the modal window on top, as a user would: a message box
-    ''' takes its first button (Yes or OK), checkpaid takes the amount it proposes, and Pagos gets a customer, cash and
+    ''' Runs accion while Responder answers the modal window on top, as a user would: a message box
+    ''' takes its OK or Yes button, checkpaid takes the amount it proposes, and Pagos gets a customer, cash and
     ''' then Facturar. Returns the titles of the message boxes in order.
     ''' </summary>
     Private Shared Function Respondiendo(ByVal accion As Action) As List(Of String)
-        Dim titulos As New List(Of String)
-        Dim vueltas As Integer = 0
         Dim conCliente As Boolean = False
-        Dim reloj As New Timer With {.Interval = 300}
-        AddHandler reloj.Tick,
-            Sub()
-                Dim arriba As Form = Nothing
-                For Each f As Form In Application.OpenForms
-                    If f.Modal Then arriba = f
-                Next
-                If arriba Is Nothing Then Exit Sub
-                vueltas += 1
-                If vueltas > 30 Then arriba.Close() : Exit Sub
+        Return Responder(accion,
+            Function(arriba)
                 If TypeOf arriba Is checkpaid Then
                     Dim cp As checkpaid = CType(arriba, checkpaid)
                     cp.BeginInvoke(New MethodInvoker(Sub() cp.Button1.PerformClick()))
@@ -58,22 +31,10 @@ Public Class LayoutBTests
                         p.BeginInvoke(New MethodInvoker(Sub() p.Button1.PerformClick()))
                     End If
                 Else
-                    ' A message box: its first button is Yes or OK.
-                    titulos.Add(arriba.Text)
-                    Dim boton As Button = Nothing
-                    For Each c As Control In arriba.Controls
-                        If boton Is Nothing AndAlso TypeOf c Is Button Then boton = CType(c, Button)
-                    Next
-                    If boton Is Nothing Then arriba.Close() Else arriba.BeginInvoke(New MethodInvoker(Sub() boton.PerformClick()))
+                    Return False
                 End If
-            End Sub
-        reloj.Start()
-        Try
-            accion()
-        Finally
-            reloj.Stop()
-        End Try
-        Return titulos
+                Return True
+            End Function)
     End Function
 
     ''' <summary>

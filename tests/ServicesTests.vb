@@ -34,7 +34,7 @@ Public Class ServicesTests
         conf.pref1.Text = "FV" : conf.ri1.Text = "1" : conf.rf1.Text = "100"
         Assert.True(conf.Guarda_ConfDfacture())
 
-        Dim avisos As List(Of String) = Respondiendo(Sub() conf.ObtenerFoliosRestantesToolStripMenuItem.PerformClick())
+        Dim avisos As List(Of String) = Cerrando(Sub() conf.ObtenerFoliosRestantesToolStripMenuItem.PerformClick())
 
         Assert.Empty(avisos)
         Assert.Equal("100", conf.tlr1.Text)
@@ -50,7 +50,7 @@ Public Class ServicesTests
         ' No earlier run has blocked online activation on this station.
         File.Delete(FileIO.SpecialDirectories.Temp & DordabexNprotolsNet.Ierrorfile)
         Dim r As New roperos
-        Dim avisos As List(Of String) = Respondiendo(
+        Dim avisos As List(Of String) = Cerrando(
             Sub()
                 r.Show()
                 r.txtenter.Text = "RESTAURANTE LA PRUEBA"
@@ -96,35 +96,6 @@ Public Class ServicesTests
         Catch ex As Exception
             Return False
         End Try
-    End Function
-
-    ''' <summary>
-    ''' Runs accion while a timer closes each modal window it opens (the message boxes), and returns
-    ''' their titles in order.
-    ''' </summary>
-    Private Shared Function Respondiendo(ByVal accion As Action) As List(Of String)
-        Dim titulos As New List(Of String)
-        Dim reloj As New Windows.Forms.Timer With {.Interval = 200}
-        AddHandler reloj.Tick,
-            Sub()
-                Dim abiertas As New List(Of Windows.Forms.Form)
-                For Each f As Windows.Forms.Form In Windows.Forms.Application.OpenForms
-                    abiertas.Add(f)
-                Next
-                For Each f As Windows.Forms.Form In abiertas
-                    If f.Modal Then
-                        titulos.Add(f.Text)
-                        f.Close()
-                    End If
-                Next
-            End Sub
-        reloj.Start()
-        Try
-            accion()
-        Finally
-            reloj.Stop()
-        End Try
-        Return titulos
     End Function
 
 End Class

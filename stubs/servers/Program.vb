@@ -1,4 +1,4 @@
-' Stand-ins, on loopback, for the servers that JalvaFen calls and that can't be had here (README):
+﻿' Stand-ins, on loopback, for the servers that JalvaFen calls and that can't be had here (README):
 ' the electronic-invoicing web service (FacturaServicio.vb), the licence server (LicenciaServicio.vb)
 ' and the card-terminal agent (VposAgente.vb). Usage:
 '   mono JalvaFen.Servers.exe [--datos DIR] [--programa DIR] [--folios N] [--smtp HOST:PORT]
@@ -37,7 +37,7 @@ Module Program
     End Sub
 
     ''' <summary>
-    ''' Serves the prefixes on one thread. Each host name is bound at the address it resolves to
+    ''' Serves the prefixes: one thread takes the requests. Each host name is bound at the address it resolves to
     ''' (127.0.0.1 through /etc/hosts); a name that does not resolve is left out.
     ''' </summary>
     Private Sub Servir(ByVal atender As Action(Of HttpListenerContext), ByVal ParamArray prefijos As String())
@@ -55,11 +55,15 @@ Module Program
             Sub()
                 Do
                     Dim c As HttpListenerContext = oyente.GetContext()
-                    Try
-                        atender(c)
-                    Catch ex As Exception
-                        Responder(c, 500, ex.Message, "text/plain")
-                    End Try
+                    ' Each request on its own worker, so that one left half-sent holds up no other.
+                    Threading.ThreadPool.QueueUserWorkItem(
+                        Sub()
+                            Try
+                                atender(c)
+                            Catch ex As Exception
+                                Responder(c, 500, ex.Message, "text/plain")
+                            End Try
+                        End Sub)
                 Loop
             End Sub)
         hilo.Start()

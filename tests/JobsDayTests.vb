@@ -456,7 +456,7 @@ Public Class JobsDayTests
                       cc.tlnuevo.PerformClick()
                       cc.txtgasto.Text = "Mantenimiento"
                       cc.BeginInvoke(New MethodInvoker(Sub()
-                                                           Responder(Sub() cc.tlsave.PerformClick())
+                                                           cc.tlsave.PerformClick()
                                                            cc.Close()
                                                        End Sub))
                       Return True

@@ -1,4 +1,4 @@
-﻿Partial Public Class Pagos
+Partial Public Class Pagos
     Inherits System.Windows.Forms.Form
 
     ''' <summary>

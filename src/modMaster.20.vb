@@ -361,7 +361,11 @@ Partial Module modMaster
         Dim Q As Integer = 0
         Dim YT As Facturacion
         Dim YTF As fiscales
-        Dim ClienteDig As String = ""
+        ' Q = 2: the document, of kind Etipol, goes to the digital invoice's service, with the
+        ' customer as the service reads it and, for a note, the document it affects.
+        Dim Digital As Func(Of Boolean) = Function() New Facturacion().Docs_DigfactureCOL(Etipol, nrft, ImpresoraGlobal, ImpresoraAsignada, det_Pago, Obji, ElSubTotal, ElGranTotal, prdes, Tot_Desc, prRec, Tot_Recargo,
+                                             Cond_pago, "|||" & diri & "|" & icorreo & "|" & clinti & "|" & If(icorreo = "", "NO", "SI") & "|" & cii & "|CO|" & New Prod_listados().DevContribuyeINT(itipocon) & "|||" & tili & "|" & Split("11 12 13 21 22 31 41 42")(New Prod_listados().DevIdentificaINT(iIdentifica)) & "|" & New Prod_listados().DevjuridicoINT(iTipoPer), cii, diri, tili, icorreo, itipocon, FechaEmite, FechaVence, Elvendedor, ElTransporte, LaCajasBul,
+                                             ValordePagos, TotalPagado, ElmensajeExtra, PedNum, b1a, b2a, b3a, bea, i1a, i2a, i3a, i4a, Coduuid, Elmotivo, AdjuntaFile, NdocAfecta, NfechaAfecta)
 
         BRSA = False
 
@@ -372,8 +376,6 @@ Partial Module modMaster
         ElseIf Left(ImpresoraGlobal, 15) = "Factura Digital" Then
             If nrft = 0 Then
                 Q = 2
-                ' The customer as the digital invoice's service reads it.
-                ClienteDig = "|||" & diri & "|" & icorreo & "|" & clinti & "|" & If(icorreo = "", "NO", "SI") & "|" & cii & "|CO|" & New Prod_listados().DevContribuyeINT(itipocon) & "|||" & tili & "|" & Split("11 12 13 21 22 31 41 42")(New Prod_listados().DevIdentificaINT(iIdentifica)) & "|" & New Prod_listados().DevjuridicoINT(iTipoPer)
             End If
         Else
             Q = 0
@@ -409,10 +411,7 @@ Partial Module modMaster
 
                 ElseIf Q = 2 Then
                     'factura digital
-                    YT = New Facturacion
-                    If YT.Docs_DigfactureCOL(Etipol, nrft, ImpresoraGlobal, ImpresoraAsignada, det_Pago, Obji, ElSubTotal, ElGranTotal, prdes, Tot_Desc, prRec, Tot_Recargo,
-                                             Cond_pago, ClienteDig, cii, diri, tili, icorreo, itipocon, FechaEmite, FechaVence, Elvendedor, ElTransporte, LaCajasBul,
-                                             ValordePagos, TotalPagado, ElmensajeExtra, PedNum, b1a, b2a, b3a, bea, i1a, i2a, i3a, i4a, Coduuid, Elmotivo, AdjuntaFile, NdocAfecta, NfechaAfecta) Then BRSA = True
+                    If Digital() Then BRSA = True
 
                 Else 'Impresora pos u otro tipo
 
@@ -463,10 +462,7 @@ Partial Module modMaster
 
                 ElseIf Q = 2 Then
                     'factura digital
-                    YT = New Facturacion
-                    If YT.Docs_DigfactureCOL(Etipol, nrft, ImpresoraGlobal, ImpresoraAsignada, det_Pago, Obji, ElSubTotal, ElGranTotal, prdes, Tot_Desc, prRec, Tot_Recargo,
-                                             Cond_pago, ClienteDig, cii, diri, tili, icorreo, itipocon, FechaEmite, FechaVence, Elvendedor, ElTransporte, LaCajasBul,
-                                             ValordePagos, TotalPagado, ElmensajeExtra, PedNum, b1a, b2a, b3a, bea, i1a, i2a, i3a, i4a, Coduuid, Elmotivo, AdjuntaFile, NdocAfecta, NfechaAfecta) Then BRSA = True
+                    If Digital() Then BRSA = True
 
                 Else 'Impresora pos u otro tipo
                     YT = New Facturacion
@@ -516,10 +512,7 @@ Partial Module modMaster
 
                 ElseIf Q = 2 Then
                     'factura digital
-                    YT = New Facturacion
-                    If YT.Docs_DigfactureCOL(Etipol, nrft, ImpresoraGlobal, ImpresoraAsignada, det_Pago, Obji, ElSubTotal, ElGranTotal, prdes, Tot_Desc, prRec, Tot_Recargo,
-                                             Cond_pago, ClienteDig, cii, diri, tili, icorreo, itipocon, FechaEmite, FechaVence, Elvendedor, ElTransporte, LaCajasBul,
-                                             ValordePagos, TotalPagado, ElmensajeExtra, PedNum, b1a, b2a, b3a, bea, i1a, i2a, i3a, i4a, Coduuid, Elmotivo, AdjuntaFile, NdocAfecta, NfechaAfecta) Then BRSA = True
+                    If Digital() Then BRSA = True
 
                 Else 'Impresora pos u otro tipo
                     YT = New Facturacion

@@ -1,4 +1,4 @@
-﻿' Stand-ins, on loopback, for the servers that JalvaFen calls and that can't be had here (README):
+' Stand-ins, on loopback, for the servers that JalvaFen calls and that can't be had here (README):
 ' the electronic-invoicing web service (FacturaServicio.vb), the licence server (LicenciaServicio.vb)
 ' and the card-terminal agent (VposAgente.vb). Usage:
 '   mono JalvaFen.Servers.exe [--datos DIR] [--programa DIR] [--folios N] [--smtp HOST:PORT]

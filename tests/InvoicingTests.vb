@@ -1,4 +1,4 @@
-﻿Imports System.Linq
+Imports System.Linq
 Imports System.Windows.Forms
 
 ''' <summary>
@@ -86,59 +86,31 @@ Public Class InvoicingTests
     ''' box its first button.
     ''' </summary>
     Private Shared Function Respondiendo(ByVal accion As Action, ByVal enPagos As Action(Of Pagos), ByVal responde As Func(Of Form, Boolean)) As List(Of String)
-        Dim titulos As New List(Of String)
-        Dim vueltas As Integer = 0
         Dim conCliente As Boolean = False
-        Dim ocupado As Boolean = False
-        Dim reloj As New Timer With {.Interval = 300}
-        AddHandler reloj.Tick,
-            Sub()
-                If ocupado Then Exit Sub
-                Dim arriba As Form = Nothing
-                For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                    If f.Modal AndAlso Not f.IsDisposed Then arriba = f
-                Next
-                If arriba Is Nothing Then Exit Sub
-                vueltas += 1
-                If vueltas > 40 Then arriba.Close() : Exit Sub
-                ocupado = True
-                Try
-                    If responde IsNot Nothing AndAlso responde(arriba) Then Exit Sub
-                    If TypeOf arriba Is checkpaid Then
-                        Dim cp As checkpaid = CType(arriba, checkpaid)
-                        cp.BeginInvoke(New MethodInvoker(Sub() cp.Button1.PerformClick()))
-                    ElseIf TypeOf arriba Is Pagos Then
-                        Dim p As Pagos = CType(arriba, Pagos)
-                        If Not conCliente Then
-                            conCliente = True
-                            p.lblidcl.Text = "0" : p.txtrifcaja.Text = "12345678" : p.txtnombrecaja.Text = "ANA PEREZ" : p.txtdircaja.Text = "CARACAS"
-                            p.txttelcaja.Text = "0212-5551234" : p.txtemail.Text = "ana@cliente.test" : If p.cmbcontribuye.Items.Count > 0 Then p.cmbcontribuye.Text = p.cmbcontribuye.Items(0).ToString
-                            If enPagos IsNot Nothing Then p.BeginInvoke(New MethodInvoker(Sub() enPagos(p))) : Exit Sub
-                        End If
-                        If CDbl(p.lblcash.Text) = 0 Then
-                            p.BeginInvoke(New MethodInvoker(Sub() p.btncash.PerformClick()))
-                        Else
-                            p.BeginInvoke(New MethodInvoker(Sub() p.Button1.PerformClick()))
-                        End If
-                    Else
-                        titulos.Add(arriba.Text)
-                        Dim boton As Button = Nothing
-                        For Each c As Control In arriba.Controls
-                            If boton Is Nothing AndAlso TypeOf c Is Button Then boton = CType(c, Button)
-                        Next
-                        If boton Is Nothing Then arriba.Close() Else arriba.BeginInvoke(New MethodInvoker(Sub() boton.PerformClick()))
+        Return Responder(accion,
+            Function(arriba)
+                If responde IsNot Nothing AndAlso responde(arriba) Then Return True
+                If TypeOf arriba Is checkpaid Then
+                    Dim cp As checkpaid = CType(arriba, checkpaid)
+                    cp.BeginInvoke(New MethodInvoker(Sub() cp.Button1.PerformClick()))
+                ElseIf TypeOf arriba Is Pagos Then
+                    Dim p As Pagos = CType(arriba, Pagos)
+                    If Not conCliente Then
+                        conCliente = True
+                        p.lblidcl.Text = "0" : p.txtrifcaja.Text = "12345678" : p.txtnombrecaja.Text = "ANA PEREZ" : p.txtdircaja.Text = "CARACAS"
+                        p.txttelcaja.Text = "0212-5551234" : p.txtemail.Text = "ana@cliente.test" : If p.cmbcontribuye.Items.Count > 0 Then p.cmbcontribuye.Text = p.cmbcontribuye.Items(0).ToString
+                        If enPagos IsNot Nothing Then p.BeginInvoke(New MethodInvoker(Sub() enPagos(p))) : Return True
                     End If
-                Finally
-                    ocupado = False
-                End Try
-            End Sub
-        reloj.Start()
-        Try
-            accion()
-        Finally
-            reloj.Stop() : reloj.Dispose()
-        End Try
-        Return titulos
+                    If CDbl(p.lblcash.Text) = 0 Then
+                        p.BeginInvoke(New MethodInvoker(Sub() p.btncash.PerformClick()))
+                    Else
+                        p.BeginInvoke(New MethodInvoker(Sub() p.Button1.PerformClick()))
+                    End If
+                Else
+                    Return False
+                End If
+                Return True
+            End Function, 40)
     End Function
 
     Private Shared Function Diario(ByVal familia As String) As String

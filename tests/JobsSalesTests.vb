@@ -1,4 +1,4 @@
-﻿Imports System.Linq
+Imports System.Linq
 Imports System.Windows.Forms
 
 ''' <summary>
@@ -38,7 +38,7 @@ Public Class JobsSalesTests
             Function(f)
                 If TypeOf f Is ventas Then f.BeginInvoke(New MethodInvoker(Sub() CType(f, ventas).ToolStripButton3.PerformClick())) : Return True
                 Return False
-            End Function)
+            End Function, 40)
 
         Assert.Empty(avisos)
         Assert.Equal(3L, CLng(TestDb.Valor("select ncuenta from npide where nmesa = 3 and ntipoi = 0")))
@@ -71,7 +71,7 @@ Public Class JobsSalesTests
                     CType(f, pasword).cmbuser.Text = "cajero"
                     For Each c As Char In "clave1@" : CType(f, pasword).peticion(c) : Next
                     Return True
-                End Function)
+                End Function, 40)
         Finally
             v.Dispose()
         End Try
@@ -141,7 +141,7 @@ Public Class JobsSalesTests
                     visto = em.Text & "|" & em.ldoc.Text & "|" & em.lblcliente.Text & "|" & CDbl(em.lbltotal.Text) & "|" & em.db1.Rows.Count & "|" & em.db1.Item(1, 0).Value
                     em.BeginInvoke(New MethodInvoker(Sub() em.Close()))
                     Return True
-                End Function)
+                End Function, 40)
             Assert.Empty(avisos)
         Finally
             c.Dispose()
@@ -165,10 +165,10 @@ Public Class JobsSalesTests
             Assert.Equal({"8", "X9"}, {c.db1.Item(1, 0).Value, c.db1.Item(1, 1).Value})
             Assert.Equal(Format(total + 40, "0.00"), c.lblsaldoinf.Text)
 
-            Dim avisos As List(Of String) = Responder(Sub() c.ModificaciónAvanzadaToolStripMenuItem.PerformClick())
+            Dim avisos As List(Of String) = Responder(Sub() c.ModificaciónAvanzadaToolStripMenuItem.PerformClick(), , 40)
             c.db1.ClearSelection() : c.db1.Rows(1).Selected = True
             GetType(Control).GetMethod("OnMouseUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c.db1, {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
-            avisos.AddRange(Responder(Sub() c.cmdelimirafila.PerformClick()))
+            avisos.AddRange(Responder(Sub() c.cmdelimirafila.PerformClick(), , 40))
 
             Assert.Equal({"Clientes", "¡Eliminar Registro!", "¡Eliminar Registro!"}, avisos.ToArray())
             Assert.Equal("8", CStr(TestDb.Valor("select group_concat(ljdoc) from lugarprod where ljid = 5")))

@@ -1,4 +1,4 @@
-﻿Imports System.Windows.Forms
+Imports System.Windows.Forms
 
 ''' <summary>
 ''' The sale, payment, customer and supplier forms, each opened as the program opens it, filled as

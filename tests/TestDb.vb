@@ -1,4 +1,4 @@
-﻿Imports System.Linq
+Imports System.Linq
 Imports System.Windows.Forms
 Imports MySql.Data.MySqlClient
 
@@ -142,10 +142,10 @@ Module TestDb
     ''' <summary>
     ''' Runs accion while a timer answers each modal window on top as a user would: responde
     ''' handles the ones it knows (returning True); any other takes its OK or Yes button, or its
-    ''' first one. A window still open after 80 rounds is closed, so that no test hangs. Returns
-    ''' the titles of the windows answered by their button.
+    ''' first one. A window still open after vueltasMax rounds is closed, so that no test hangs.
+    ''' Returns the titles of the windows answered by their button.
     ''' </summary>
-    Friend Function Responder(ByVal accion As Action, Optional ByVal responde As Func(Of Form, Boolean) = Nothing) As List(Of String)
+    Friend Function Responder(ByVal accion As Action, Optional ByVal responde As Func(Of Form, Boolean) = Nothing, Optional ByVal vueltasMax As Integer = 80) As List(Of String)
         Dim titulos As New List(Of String)
         Dim ocupado As Boolean = False
         Dim vueltas As Integer = 0
@@ -159,7 +159,7 @@ Module TestDb
                 Next
                 If arriba Is Nothing Then Exit Sub
                 vueltas += 1
-                If vueltas > 80 Then arriba.Close() : Exit Sub
+                If vueltas > vueltasMax Then arriba.Close() : Exit Sub
                 ocupado = True
                 Try
                     If responde IsNot Nothing AndAlso responde(arriba) Then Exit Sub

@@ -27,6 +27,7 @@ Public Class Libros
     Private Sub Generar(ByVal aviso As Integer)
         Dim desde As String = Format(date1.Value.Month, "00") & "/" & date1.Value.Year
         Dim hasta As String = desde
+        UpdateTasasIva(desde)
         lbldondeE.Text = Dev_Mes(date1.Value.Month) & "-" & date1.Value.Year
         If cmbmoving.Text = "Año" Then
             desde = "01/" & date1.Value.Year

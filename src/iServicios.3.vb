@@ -59,7 +59,7 @@ Partial Public Class iServicios
         If ConectaLe(Ser_localHost, User_root, Password_root, DBGlobal) = False Then Exit Sub
         myData = New DataTable
         myCommand.Connection = CoN
-        myCommand.CommandText = "select scode, sdescribe, sdepartamento, scosto, sventa1, sventa2, sventa3, sventa4, smedida, siva, scmd, ssalidasx, stotalsalidas, stotalsalidas2, shoy, stotalhoy FROM servicios Order By sdescribe ASC"
+        myCommand.CommandText = "select scode, sdescribe, sdepartamento, sgarantia, sextras, scosto, sventa1, sventa2, sventa3, sventa4, smedida, siva, scmd, ssalidasx, stotalsalidas, stotalsalidas2, shoy, stotalhoy FROM servicios Order By sdescribe ASC"
         myAdapter.SelectCommand = myCommand
         Try
             myAdapter.Fill(myData)

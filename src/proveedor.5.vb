@@ -96,7 +96,7 @@ Partial Public Class proveedor
         ' themselves are changed, so the user sees the replacement.
         txtdescribe.Text = Replace(txtdescribe.Text, "'", "´")
         txtdir.Text = Replace(txtdir.Text, "'", "´")
-        Dim saveSQL, save_sucu As String
+        Dim saveSQL, save_sucu, nuevoid As String
         If Pcrea = 0 Then
             ' The RIF is trimmed, uppercased and stripped of hyphens before storing, so "j-123-4"
             ' is saved as "J1234". The balance goes through CDbl and then has "," replaced by ".",
@@ -118,6 +118,7 @@ Partial Public Class proveedor
                            "'" & MySqlHelper.EscapeString(txtbancod.Text) & "', " & _
                            "" & Replace(CDbl(lbldeuda.Text), ",", ".") & ", 0);") = True Then
                 MsgBox("¡Proveedor creado satisfactoriamente!", MsgBoxStyle.Information, "Proveedores")
+                nuevoid = LeerSql("select max(sproid) from proveedores where srif = @p0;", Replace(Trim(txtrif.Text.ToUpper), "-", "")).Rows(0)(0).ToString
                 If SucurRed = True Then
                     ' The statement replicated to branches must stay identical to the local
                     ' INSERT, and it is keyed by the same normalised RIF.
@@ -182,7 +183,8 @@ Partial Public Class proveedor
             End If
         End If
         ' Reset order after a successful save: leave create/edit mode, clear and lock the fields,
-        ' reload the full list, and return to the first tab.
+        ' reload the full list, and return to the first tab; a new supplier is then loaded by its
+        ' id, as picking it from the list does, so that the form's actions work on it.
         Pcrea = 0
         cmdsaLVAR.Enabled = False
         cmdcancel.Enabled = False
@@ -190,6 +192,7 @@ Partial Public Class proveedor
         Call BloqCtrl(True)
         ListaProveedores("")
         TabControl1.SelectTab(0)
+        If nuevoid <> Nothing AndAlso FindProvee(nuevoid, 0) Then TabControl1.SelectTab(1)
     End Sub
 
     Private Sub ToolStripButton7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton7.Click

@@ -1,0 +1,90 @@
+Imports System.Linq
+Imports System.Windows.Forms
+
+''' <summary>
+''' Issue 16, items 5 to 8: a supplier deleted straight after it is saved, the full list of
+''' services printed, the receiver of a transfer stored, and the VAT books asking the rate of the
+''' month's sales that have none.
+''' </summary>
+<Collection("Base de datos")>
+Public Class BackOfficeFaultsTests
+    Implements IDisposable
+
+    Private Shared ReadOnly Formas As Global.JalvaFen.My.MyProject.MyForms = Global.JalvaFen.My.MyProject.Forms
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        WhitoutSafe = False : ltrue = False
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If f IsNot Formas.main AndAlso Not f.IsDisposed Then f.Dispose()
+        Next
+    End Sub
+
+    ''' <summary>A new company on 14/12/2026 with an administrator online who passes the gates.</summary>
+    Private Shared Sub Empezar(ByVal nbase As String)
+        TestDb.Preparar("d3restaurant_i16b_" & nbase)
+        Formas.main.lblfecaja.Text = "14/12/2026" : Formas.main.lblhora.Text = "10:00:00"
+        Quien_es = "251111111111111111111111111" : Quien_esDiario = "25" : UserOnline = "master"
+        WhitoutSafe = True : exOpera = False
+    End Sub
+
+    <Fact>
+    Public Sub Proveedor_EliminarTrasGuardarloLoBorra()
+        Empezar("prov")
+        Dim p As New proveedor
+        p.lblaccion.Text = "0"
+        Responder(Sub()
+                      p.Show()
+                      p.ToolStripButton1.PerformClick()
+                      p.txtdescribe.Text = "DISTRIBUIDORA SOL" : p.txtrif.Text = "J-301"
+                      p.cmdsaLVAR.PerformClick()
+                  End Sub)
+        Assert.Equal(1L, CLng(Valor("select count(*) from proveedores where srif = 'J301'")))
+        Responder(Sub() p.ToolStripButton7.PerformClick())
+        Assert.Equal(0L, CLng(Valor("select count(*) from proveedores where srif = 'J301'")))
+    End Sub
+
+    <Fact>
+    Public Sub Servicios_ListadoCompletoSeImprime()
+        Empezar("serv")
+        Sql("INSERT INTO servicios(scode, sdescribe, sextras, sgarantia, sventa1, smedida, siva) VALUES('S9', 'LAVADO', 'CERA', '30 DIAS', 5, 'UNI', 'EXENTO');")
+        Seguridad(34, "")
+        Dim desde As Date = Now
+        Dim avisos As List(Of String) = Responder(Sub() Formas.iServicios.ListadoCompletoDeInventarioToolStripMenuItem.PerformClick())
+        Assert.DoesNotContain("Error de impresora", avisos)
+        ' The page lists the service with its extras and warranty, in a PDF of the default queue.
+        Dim hecho As String = Nothing
+        For intento As Integer = 1 To 60
+            hecho = Directory.GetFiles(Pdfs, "*.pdf").Where(Function(f) File.GetLastWriteTime(f) >= desde.AddSeconds(-1)).Select(Function(f) Texto(f)).FirstOrDefault(Function(t) t.Contains("LAVADO"))
+            If hecho IsNot Nothing Then Exit For
+            Threading.Thread.Sleep(500)
+        Next
+        Assert.Contains("CERA", hecho)
+        Assert.Contains("30 DIAS", hecho)
+    End Sub
+
+    <Fact>
+    Public Sub Traslados_GuardaQuienRecibe()
+        Empezar("tras")
+        Sql("INSERT INTO productos(pcode, pdescribe, pmedida, pden, piva, pexiste, pcosto, pventa1, pdeposito1, pdeposito2, pdeposito3) VALUES('P1', 'Harina', 'UNI', 0, 'IVA1', 10, 5, 8, 0, 0, 0);")
+        Dim f As New Traslados()
+        f.Show()
+        Responder(Sub() f.cmdnewtr.PerformClick())
+        f.TXTE1.Text = "Juan" : f.CMBE2.Text = "Traslado entre depositos" : f.txte5.Text = "Pedro"
+        f.cmbe4.SelectedIndex = 0 : f.cmbe7.SelectedIndex = 1
+        f.te1.Text = "P1" : f.Find_Ajuste("P1", True)
+        f.txtc1.Text = "4"
+        Responder(Sub() f.cmdagrg.PerformClick())
+        Responder(Sub() f.cmdpr.PerformClick())
+        Assert.Equal("master|Pedro", CStr(Valor("select concat(trfirma, '|', trvacio) from traslado where trtipo = 'TRLO'")))
+    End Sub
+
+    <Fact>
+    Public Sub Libros_PidenLaTasaDeLasVentasDelMesSinElla()
+        Empezar("libr")
+        Sql("INSERT INTO ventas(fpedid, ftipo, fdate, ftotal, fvaliv1) VALUES (1, 'FCT', '14/12/2026', 116, NULL);")
+        ' The rates are asked before the books are made; the dialog is applied as it opens, with the company's rates.
+        Dim avisos As List(Of String) = Responder(Sub() Formas.main.LibroResumenDeIvaToolStripMenuItem.PerformClick())
+        Assert.Contains("Tasas de " & IVApais.ToString & " No detectadas", avisos)
+        Assert.Equal(CDbl(Iva1), CDbl(Valor("select fvaliv1 from ventas where fpedid = 1")))
+    End Sub
+End Class

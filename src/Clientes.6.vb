@@ -315,7 +315,7 @@ Partial Public Class Clientes
             Me.date1.Text = main.lblfecaja.Text
             Me.date2.Text = Me.date1.Text
         ElseIf cmbmoving.Text = "AYER" Then
-            Me.date1.Text = DateAdd(DateInterval.Day, -1, CDate(main.lblfecaja.Text)).ToString
+            Me.date1.Text = DateAdd(DateInterval.Day, -1, CDate(main.lblfecaja.Text))
             Me.date2.Text = Me.date1.Text
         ElseIf cmbmoving.Text = "MES ACTUAL" Then
             Me.date1.Text = main.lblfecaja.Text
@@ -323,7 +323,7 @@ Partial Public Class Clientes
         ElseIf cmbmoving.Text = "MES ANTERIOR" Then
             ' DateAdd by month clamps the day, so day 31 becomes day 30 when the previous month
             ' has 30 days.
-            Me.date1.Text = DateAdd(DateInterval.Month, -1, CDate(main.lblfecaja.Text)).ToString
+            Me.date1.Text = DateAdd(DateInterval.Month, -1, CDate(main.lblfecaja.Text))
             Me.date2.Text = Me.date1.Text
         End If
     End Sub

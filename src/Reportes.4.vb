@@ -99,7 +99,7 @@ Partial Public Class Reportes
             date2.Text = date1.Text
         ElseIf cmbmoving.Text = "AYER" Then
             ' The label text is parsed as a date with the current culture's format.
-            date1.Text = DateAdd(DateInterval.Day, -1, CType(main.lblfecaja.Text, Date)).ToString
+            date1.Text = DateAdd(DateInterval.Day, -1, CType(main.lblfecaja.Text, Date))
             date2.Text = date1.Text
 
         ElseIf cmbmoving.Text = "EL DIA" Then
@@ -114,7 +114,7 @@ Partial Public Class Reportes
             date2.Text = date1.Text
 
         ElseIf cmbmoving.Text = "MES ANTERIOR" Then
-            date1.Text = DateAdd(DateInterval.Month, -1, CType(main.lblfecaja.Text, Date)).ToString
+            date1.Text = DateAdd(DateInterval.Month, -1, CType(main.lblfecaja.Text, Date))
             date2.Text = date1.Text
         ElseIf cmbmoving.Text = "MES" Then
             date2.Text = date1.Text
@@ -124,7 +124,7 @@ Partial Public Class Reportes
             date1.Text = main.lblfecaja.Text
             date2.Text = date1.Text
         ElseIf cmbmoving.Text = "AÑO ANTERIOR" Then
-            date1.Text = DateAdd(DateInterval.Year, -1, CType(main.lblfecaja.Text, Date)).ToString
+            date1.Text = DateAdd(DateInterval.Year, -1, CType(main.lblfecaja.Text, Date))
             date2.Text = date1.Text
 
         ElseIf cmbmoving.Text = "POR RANGO" Then
@@ -132,7 +132,7 @@ Partial Public Class Reportes
             date2.Enabled = True
             ' Moves back Day - 1 days to reach the first of the month. For example, the 17th minus
             ' 16 days gives the 1st.
-            date1.Text = DateAdd(DateInterval.Day, -(Val(CType(main.lblfecaja.Text, Date).Day) - 1), CType(main.lblfecaja.Text, Date)).ToString
+            date1.Text = DateAdd(DateInterval.Day, -(Val(CType(main.lblfecaja.Text, Date).Day) - 1), CType(main.lblfecaja.Text, Date))
             date2.Text = main.lblfecaja.Text
             date1.Focus()
         End If

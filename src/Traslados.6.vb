@@ -226,7 +226,7 @@ Partial Public Class Traslados
             Me.date2.Text = Me.date1.Text
         ElseIf Me.cmbmoving.Text = "AYER" Then
             ' "AYER" is the cash date minus one day, so a cash date of the 15th gives the 14th.
-            Me.date1.Text = DateAdd(DateInterval.Day, -1, CDate(main.lblfecaja.Text)).ToString
+            Me.date1.Text = DateAdd(DateInterval.Day, -1, CDate(main.lblfecaja.Text))
             Me.date2.Text = Me.date1.Text
         ElseIf Me.cmbmoving.Text = "EL DIA" Then
             Me.date2.Text = Me.date1.Text
@@ -239,7 +239,7 @@ Partial Public Class Traslados
             Me.date2.Text = Me.date1.Text
         ElseIf Me.cmbmoving.Text = "MES ANTERIOR" Then
             ' One month back from the cash date, for example 31 March becomes 29 or 28 February.
-            Me.date1.Text = DateAdd(DateInterval.Month, -1, CDate(main.lblfecaja.Text)).ToString
+            Me.date1.Text = DateAdd(DateInterval.Month, -1, CDate(main.lblfecaja.Text))
             Me.date2.Text = Me.date1.Text
         ElseIf Me.cmbmoving.Text = "MES" Then
             Me.date2.Text = Me.date1.Text
@@ -249,7 +249,7 @@ Partial Public Class Traslados
             Me.date1.Text = main.lblfecaja.Text
             Me.date2.Text = Me.date1.Text
         ElseIf Me.cmbmoving.Text = "AÑO ANTERIOR" Then
-            Me.date1.Text = DateAdd(DateInterval.Year, -1, CDate(main.lblfecaja.Text)).ToString
+            Me.date1.Text = DateAdd(DateInterval.Year, -1, CDate(main.lblfecaja.Text))
             Me.date2.Text = Me.date1.Text
         ElseIf Me.cmbmoving.Text = "POR RANGO" Then
             Me.date1.Enabled = False

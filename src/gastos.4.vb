@@ -20,7 +20,7 @@ Partial Public Class gastos
 
         lblcompran.Text = Dbcompra(0, slrow).Value.ToString.ToUpper
 
-        txtemite.Text = Dbcompra(1, slrow).Value.ToString
+        txtemite.Text = Dbcompra(1, slrow).Value
         txtaplica.Text = Dbcompra(21, slrow).Value
         txtvence.Text = Dbcompra(7, slrow).Value
 

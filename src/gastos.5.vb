@@ -51,7 +51,7 @@ Partial Public Class gastos
             date1.Text = main.lblfecaja.Text
             date2.Text = date1.Text
         ElseIf cmbmoving.Text = "AYER" Then
-            date1.Text = DateAdd(DateInterval.Day, -1, CDate(main.lblfecaja.Text)).ToString
+            date1.Text = DateAdd(DateInterval.Day, -1, CDate(main.lblfecaja.Text))
             date2.Text = date1.Text
         ElseIf cmbmoving.Text = "EL DIA" Then
             ' Single-date periods collapse the range so date2 always equals date1.
@@ -61,7 +61,7 @@ Partial Public Class gastos
             date1.Text = main.lblfecaja.Text
             date2.Text = date1.Text
         ElseIf cmbmoving.Text = "MES ANTERIOR" Then
-            date1.Text = DateAdd(DateInterval.Month, -1, CDate(main.lblfecaja.Text)).ToString
+            date1.Text = DateAdd(DateInterval.Month, -1, CDate(main.lblfecaja.Text))
             date2.Text = date1.Text
         ElseIf cmbmoving.Text = "MES" Then
             date2.Text = date1.Text
@@ -70,7 +70,7 @@ Partial Public Class gastos
             date1.Text = main.lblfecaja.Text
             date2.Text = date1.Text
         ElseIf cmbmoving.Text = "AÑO ANTERIOR" Then
-            date1.Text = DateAdd(DateInterval.Year, -1, CDate(main.lblfecaja.Text)).ToString
+            date1.Text = DateAdd(DateInterval.Year, -1, CDate(main.lblfecaja.Text))
             date2.Text = date1.Text
         ElseIf cmbmoving.Text = "POR RANGO" Then
             date1.Enabled = True

@@ -12,7 +12,7 @@ Partial Public Class Produce
         ' chosen month, 3 current year, 4 previous year, 5 chosen year.
         Dim filtro As Int16
         If donde = "Del Mes anterior" Then
-            date1.Text = DateAdd(DateInterval.Month, -1, CDate(main.lblfecaja.Text)).ToString
+            date1.Text = DateAdd(DateInterval.Month, -1, CDate(main.lblfecaja.Text))
             filtro = 1
         ElseIf donde = "Del Mes específico" Then
             ' For a chosen month or year the picker is enabled and focused, so later changes
@@ -25,7 +25,7 @@ Partial Public Class Produce
             filtro = 3
 
         ElseIf donde = "Del Año anterior" Then
-            date1.Text = DateAdd(DateInterval.Year, -1, CDate(main.lblfecaja.Text)).ToString
+            date1.Text = DateAdd(DateInterval.Year, -1, CDate(main.lblfecaja.Text))
             filtro = 4
         ElseIf donde = "Del Año específico" Then
             filtro = 5

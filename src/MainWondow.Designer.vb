@@ -47,6 +47,7 @@ Partial Class main
     Public WithEvents lblsuc As Windows.Forms.Label
     Friend WithEvents BandejaDeComandaOnlineToolStripMenuItem As Windows.Forms.ToolStripMenuItem
     Friend WithEvents PublicidadAleatoriaToolStripMenuItem As Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuActivoToolStripMenuItem As Windows.Forms.ToolStripMenuItem
     Friend WithEvents EmpleadosToolStripMenuItem1 As Windows.Forms.ToolStripMenuItem
     Public WithEvents mnuctas As Windows.Forms.ToolStripMenuItem
     Public WithEvents mnuclientes As Windows.Forms.ToolStripMenuItem

@@ -149,6 +149,11 @@ Public Class conffiscal
         tx1.Focus() : btnaplica.Tag = "1"
     End Sub
 
+    Private Sub ToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem1.Click
+        EstablecerParametrosEncabezadosToolStripMenuItem_Click(sender, e)
+        btnaplica.Tag = "2"
+    End Sub
+
 
     Private Sub btnaplica_Click(sender As Object, e As EventArgs) Handles btnaplica.Click
         Dim xClass As New fiscales()

@@ -328,6 +328,10 @@ Partial Public Class main
         Publicidad.Show()
     End Sub
 
+    Private Sub MenuActivoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuActivoToolStripMenuItem.Click
+        pantalla.Show()
+    End Sub
+
     Private Sub EmpleadosToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EmpleadosToolStripMenuItem1.Click
         Seguro(70, "") 'para administrar empleados y sus bonos a comiciones y salarios
     End Sub

@@ -94,6 +94,7 @@ Partial Class main
         Me.mnuetiquetas22 = New System.Windows.Forms.ToolStripMenuItem
         Me.ColocarUnMensajeDeRecordatorioToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.PublicidadAleatoriaToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.MenuActivoToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.CuponesDeDescuentoToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.BandejaDeComandaOnlineToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.CalculadoraToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
@@ -677,7 +678,7 @@ Partial Class main
         '
         'mnumisce
         '
-        Me.mnumisce.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnucheqdep, Me.mnusendcorreo, Me.mnuetiquetas22, Me.ColocarUnMensajeDeRecordatorioToolStripMenuItem, Me.PublicidadAleatoriaToolStripMenuItem, Me.CuponesDeDescuentoToolStripMenuItem, Me.BandejaDeComandaOnlineToolStripMenuItem, Me.CalculadoraToolStripMenuItem})
+        Me.mnumisce.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnucheqdep, Me.mnusendcorreo, Me.mnuetiquetas22, Me.ColocarUnMensajeDeRecordatorioToolStripMenuItem, Me.PublicidadAleatoriaToolStripMenuItem, Me.MenuActivoToolStripMenuItem, Me.CuponesDeDescuentoToolStripMenuItem, Me.BandejaDeComandaOnlineToolStripMenuItem, Me.CalculadoraToolStripMenuItem})
         Me.mnumisce.Name = "mnumisce"
         Me.mnumisce.Size = New System.Drawing.Size(84, 20)
         Me.mnumisce.Text = "&Misceláneos"
@@ -711,6 +712,12 @@ Partial Class main
         Me.PublicidadAleatoriaToolStripMenuItem.Name = "PublicidadAleatoriaToolStripMenuItem"
         Me.PublicidadAleatoriaToolStripMenuItem.Size = New System.Drawing.Size(259, 22)
         Me.PublicidadAleatoriaToolStripMenuItem.Text = "Publicidad por Pantalla"
+        '
+        'MenuActivoToolStripMenuItem
+        '
+        Me.MenuActivoToolStripMenuItem.Name = "MenuActivoToolStripMenuItem"
+        Me.MenuActivoToolStripMenuItem.Size = New System.Drawing.Size(259, 22)
+        Me.MenuActivoToolStripMenuItem.Text = "Menú Activo"
         '
         'CuponesDeDescuentoToolStripMenuItem
         '

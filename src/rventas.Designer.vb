@@ -26,6 +26,7 @@ Partial Class rventas
         Me.ArchivoToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnurep_ventas = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnudocumentos = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuseriales = New System.Windows.Forms.ToolStripMenuItem()
         Me.SalirToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.lblopcione = New System.Windows.Forms.Label()
         Me.Label1 = New System.Windows.Forms.Label()
@@ -120,7 +121,7 @@ Partial Class rventas
         '
         'ArchivoToolStripMenuItem
         '
-        Me.ArchivoToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnurep_ventas, Me.mnudocumentos, Me.SalirToolStripMenuItem})
+        Me.ArchivoToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnurep_ventas, Me.mnudocumentos, Me.mnuseriales, Me.SalirToolStripMenuItem})
         Me.ArchivoToolStripMenuItem.Name = "ArchivoToolStripMenuItem"
         Me.ArchivoToolStripMenuItem.Size = New System.Drawing.Size(60, 20)
         Me.ArchivoToolStripMenuItem.Text = "&Archivo"
@@ -138,6 +139,12 @@ Partial Class rventas
         Me.mnudocumentos.Name = "mnudocumentos"
         Me.mnudocumentos.Size = New System.Drawing.Size(240, 22)
         Me.mnudocumentos.Text = "Imprimir Listado de Documentos"
+        '
+        'mnuseriales
+        '
+        Me.mnuseriales.Name = "mnuseriales"
+        Me.mnuseriales.Size = New System.Drawing.Size(240, 22)
+        Me.mnuseriales.Text = "Encontrar Seriales / Productos"
         '
         'SalirToolStripMenuItem
         '
@@ -925,6 +932,7 @@ Partial Class rventas
     Friend WithEvents ArchivoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnurep_ventas As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnudocumentos As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuseriales As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents SalirToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents lblopcione As System.Windows.Forms.Label
     Friend WithEvents Label1 As System.Windows.Forms.Label

@@ -239,6 +239,10 @@ Public Class rventas
         imprimirAqui(0, True)
     End Sub
 
+    Private Sub mnuseriales_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuseriales.Click
+        FindSerial.ShowDialog()
+    End Sub
+
     Private Sub SalirToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalirToolStripMenuItem.Click
         Me.Close()
         Me.Dispose()

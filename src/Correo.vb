@@ -43,8 +43,8 @@ Public Class Correo
         End If
 
         para = Replace(para, " ", "")
-        ' MailMessage and Bcc.Add take comma-separated lists, so semicolons are converted.
-        para = Replace(para, ";", ",")
+        ' MailMessage and Bcc.Add take comma-separated lists, so semicolons are converted (a trailing one dropped).
+        para = Replace(para, ";", ",").Trim(","c)
         msgoculto = Replace(msgoculto, " ", "")
         msgoculto = Replace(msgoculto, ";", ",")
         If para = "" Then

@@ -215,6 +215,7 @@ Partial Public Class compras
             txtotr2.Text = Dbcompra.Item(35, slrow).Value
             txtprovee2.Text = Dbcompra.Item(36, slrow).Value
             lblid2.Text = Val(Dbcompra.Item(37, slrow).Value)
+            sumarImporta()
 
         End If
 

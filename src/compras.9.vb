@@ -81,7 +81,7 @@ Partial Public Class compras
                     desc1 = CDbl(lblpr2.Text)
                     ' Column 27 multiplies the quantity in column 0, e.g. 3 packs times 12 gives
                     ' 36 units.
-                    costoReal = calcularcostoReal(db3(5, f).Value, db3(3, f).Value, CDbl(db3(0, f).Value) * CDbl(db3(27, f).Value))
+                    costoReal = calcularcostoReal(db3(6, f).Value, db3(3, f).Value, CDbl(db3(0, f).Value) * CDbl(db3(27, f).Value))
                     ' Decimals are written with a dot because CDbl to text uses the culture's
                     ' separator, e.g. 12,5 becomes 12.5. MySQL assigns SET columns left to right,
                     ' so pcostosalen sees the updated ptotalentradas and pentradasx. When their

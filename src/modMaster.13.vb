@@ -580,9 +580,45 @@ Partial Module modMaster
 
     End Function
 
+    ''' <summary>
+    ''' The name that the tax authority's public taxpayer look-up holds for the RIF dd (written as
+    ''' the customer's file keeps it, without dots or hyphens), or "" when the RIF is not
+    ''' registered or the service can't be reached.
+    ''' </summary>
     Friend Function ConsultarSeniat(ByVal dd As String) As String
 
-        Return ""
+        Dim catch33 As WebRequest = WebRequest.Create("http://contribuyente.seniat.gob.ve/getContribuyente/getrif?rif=" & UCase(Replace(Replace(Trim(dd), ".", ""), "-", "")))
+
+        Try
+
+            ' The response is let go on every way out, so that look-ups do not use up the connections.
+            Using res As WebResponse = catch33.GetResponse
+                Dim xMlRead As XmlTextReader = New XmlTextReader(res.GetResponseStream())
+                xMlRead.DtdProcessing = DtdProcessing.Ignore
+                Dim XmlSeria As String = ""
+
+                ' The answer is <rmln:Rif><rmln:Nombre>NAME</rmln:Nombre>...</rmln:Rif>.
+                Do While (xMlRead.Read())
+
+                    Select Case xMlRead.NodeType
+
+                        Case XmlNodeType.Element
+                            XmlSeria = xMlRead.LocalName
+
+                        Case XmlNodeType.Text
+                            If XmlSeria = "Nombre" Then Return Trim(xMlRead.Value)
+
+                    End Select
+
+                Loop
+            End Using
+
+            Return ""
+
+        Catch ex As Exception
+
+            Return ""
+        End Try
 
     End Function
 

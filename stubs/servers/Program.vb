@@ -1,6 +1,6 @@
 ' Stand-ins, on loopback, for the servers that JalvaFen calls and that can't be had here (README):
-' the electronic-invoicing web service (FacturaServicio.vb), the licence server (LicenciaServicio.vb)
-' and the card-terminal agent (VposAgente.vb). Usage:
+' the electronic-invoicing web service (FacturaServicio.vb), the licence server (LicenciaServicio.vb),
+' the card-terminal agent (VposAgente.vb) and the tax authority's taxpayer look-up (SeniatServicio.vb). Usage:
 '   mono JalvaFen.Servers.exe [--datos DIR] [--programa DIR] [--folios N] [--smtp HOST:PORT]
 ' --datos: where the stand-ins keep what they are sent (default ./servers-data);
 ' --programa: the folder the program runs in, where the agent lays its vouchers (default --datos);
@@ -32,6 +32,7 @@ Module Program
         Servir(AddressOf FacturaServicio.Atender, "http://localhost:8088/")
         Servir(AddressOf LicenciaServicio.Atender, "http://licencias.example:8080/consola/", "http://licencias2.example:8080/consola/", "http://localhost:8080/consola/")
         Servir(AddressOf VposAgente.Atender, "http://localhost:8085/vpos/")
+        Servir(AddressOf SeniatServicio.Atender, "http://contribuyente.seniat.gob.ve:80/getContribuyente/")
         Console.WriteLine("JalvaFen stand-ins listening; data in " & Datos)
         Threading.Thread.Sleep(Threading.Timeout.Infinite)
     End Sub

@@ -1,13 +1,13 @@
 #!/bin/bash
 # Starts, on this machine, what JalvaFen calls outside itself (README, "Servers and stand-ins"):
 #  - /etc/hosts entries that point the host names the code calls (licence servers, update/news
-#    pages, default SMTP servers) at 127.0.0.1;
+#    pages, default SMTP servers, the tax authority's taxpayer look-up) at 127.0.0.1;
 #  - mysqldump.exe / MySql.exe: Debian's mariadb-client under the names backup.vb runs, in
 #    /opt/jalvafen/mysql (eLoad.ini PATH3 = /opt/jalvafen/mysql or /opt/jalvafen/mysql/);
 #  - CUPS with a cups-pdf queue "PDF" as the default printer (PDFs land in ~/PDF);
 #  - an SMTP sink (python3-aiosmtpd) on 127.0.0.1:25 and :587, keeping mail in $DATA/maildir;
 #  - the stand-ins of stubs/servers (e-invoicing service :8088, licence server :8080, card-terminal
-#    agent :8085), keeping what they are sent in $DATA.
+#    agent :8085, taxpayer look-up :80), keeping what they are sent in $DATA.
 # Usage: stubs/servers/start.sh [PROGRAM_DIR]   (the folder JalvaFen.exe runs in; default
 # src/bin/Debug/net48; the card-terminal agent lays its vouchers there). Safe to run again.
 set -e
@@ -21,7 +21,8 @@ pkg() { dpkg -s "$1" >/dev/null 2>&1 || { apt-get update -qq && DEBIAN_FRONTEND=
 
 # Host names the code calls.
 for h in licencias.example licencias2.example www.softwarerest.example www.softwarehouse.example \
-         www.vendor.example updates.vendor.example www.posvendor.example mail.cantv.net smpt.gmail.com; do
+         www.vendor.example updates.vendor.example www.posvendor.example mail.cantv.net smpt.gmail.com \
+         contribuyente.seniat.gob.ve; do
   grep -qE "^127\.0\.0\.1[[:space:]]+$h\$" /etc/hosts || echo "127.0.0.1 $h" >> /etc/hosts
 done
 

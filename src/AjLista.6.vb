@@ -65,6 +65,7 @@ Partial Public Class AjLista
         filaImpresa = 0
         paginaImpresa = 1
         Dim documento As New PrintDocument
+        ControladorImpresion.Usar(documento)
         AddHandler documento.PrintPage, AddressOf Imprime_Ajustes
         Try
             If dialogo Then

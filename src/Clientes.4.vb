@@ -144,6 +144,7 @@ Partial Public Class Clientes
             Dim ppvPrintPreview As New PrintPreviewDialog
             Dim pdPrintDialog As New PrintDialog
             Dim pdPrintRecord As New Printing.PrintDocument
+            ControladorImpresion.Usar(pdPrintRecord)
 
             pdPrintDialog.UseEXDialog = True
 

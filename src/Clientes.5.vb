@@ -9,6 +9,7 @@ Partial Public Class Clientes
         Try
 
             Dim docImprimir As New Printing.PrintDocument
+            ControladorImpresion.Usar(docImprimir)
 
             Dim PageSettings As New Printing.PageSettings
             Dim VistaP As New PrintPreviewDialog

@@ -200,6 +200,7 @@ Partial Public Class Facturacion
         ' This is the index of the last grid row, e.g. 5 rows give 4. An empty grid gives -1.
         maximoTotal = Val(objtt.Rows.Count) - 1
         Dim Impresor As New PrintDocument
+        ControladorImpresion.Usar(Impresor)
         Try
             ' Each Print call raises PrintPage, which OrdendeEntrega1 handles using the fields set
             ' above.

@@ -96,6 +96,7 @@ Partial Public Class Facturacion
         ' Index of the last grid row, so a grid with 5 rows gives 4.
         maximoTotal = objtt.Rows.Count - 1
         Dim Pd As New Printing.PrintDocument
+        ControladorImpresion.Usar(Pd)
 
         If chupe = False Then
             Try
@@ -378,6 +379,7 @@ Partial Public Class Facturacion
 
         Try
             Dim Pd As New Printing.PrintDocument
+            ControladorImpresion.Usar(Pd)
             Dim Pconf As New Printing.PageSettings
             Dim Vista_preliminar As New PrintPreviewDialog()
             Dim pd2 As New PrintDialog

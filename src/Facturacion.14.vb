@@ -86,6 +86,7 @@ Partial Public Class Facturacion
         VarIstrD.Append(DETPAGO)
         Try
             Dim CapturaTicketPrint As New System.Drawing.Printing.PrintDocument 'lo hace un obj de printdoc
+            ControladorImpresion.Usar(CapturaTicketPrint)
             AddHandler CapturaTicketPrint.PrintPage, AddressOf ReciboPosV
 
             ' When the printer name is not accepted, the document keeps the system default
@@ -234,6 +235,7 @@ Partial Public Class Facturacion
         ' Print and ShowDialog raise PrintPage synchronously, so all the fields above must be set
         ' before either runs.
         Dim CapturaTicketPrint As New System.Drawing.Printing.PrintDocument
+        ControladorImpresion.Usar(CapturaTicketPrint)
         If chupe = False Then
             Try
 

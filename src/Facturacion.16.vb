@@ -189,6 +189,7 @@ Partial Public Class Facturacion
         Dim pDocument As Printing.PrintDocument
         Dim DialogoImpresion As New PrintDialog
         pDocument = New Printing.PrintDocument
+        ControladorImpresion.Usar(pDocument)
         Dim Principio As Boolean
 
         ' aleCMD is the station number. CommandAFull prints only rows whose column 10 matches it.

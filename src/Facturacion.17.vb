@@ -319,6 +319,7 @@ Partial Public Class Facturacion
 
 
         Dim myDocAM As PrintDocument = New PrintDocument()
+        ControladorImpresion.Usar(myDocAM)
 
         Try
 

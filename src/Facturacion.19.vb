@@ -184,6 +184,7 @@ Partial Public Class Facturacion
         mensajeNuevo1.Append(detalles)
         montoApagar1 = Totalapagar
         Dim pr As New Printing.PrintDocument
+        ControladorImpresion.Usar(pr)
 
         Try
 
@@ -323,6 +324,7 @@ Partial Public Class Facturacion
         cajasbulticos1.Append(ndoc)
         montoApagar1 = Totalpropina
         Dim pr As New Printing.PrintDocument
+        ControladorImpresion.Usar(pr)
         Try
             AddHandler pr.PrintPage, AddressOf Propina_PRT
             If ValPrinter(ImpresoraAsignada) Then

@@ -189,6 +189,7 @@ Partial Public Class Facturacion
         Select Case CodCiudad
             Case "Forma Libre Estandar"
                 Dim prn As PrintDocument = New PrintDocument()
+                ControladorImpresion.Usar(prn)
 
                 ' chupe False sends the invoice to the printer. True shows a preview, which never
                 ' takes or gives back a number.
@@ -254,6 +255,7 @@ Partial Public Class Facturacion
 
             Case "Ticket Extendido"
                 Dim prn As PrintDocument = New PrintDocument()
+                ControladorImpresion.Usar(prn)
                 ' tipoTicket is 0 for the plain and 40-character tickets and 1 for the
                 ' 30-character one. The SF 40 and SF 30 cases attach the same handlers and differ
                 ' only in this value.
@@ -326,6 +328,7 @@ Partial Public Class Facturacion
 
             Case "Ticket Extendido SF 40 Car"
                 Dim prn As PrintDocument = New PrintDocument()
+                ControladorImpresion.Usar(prn)
                 tipoTicket = 0
                 If chupe = False Then
                     Try
@@ -392,6 +395,7 @@ Partial Public Class Facturacion
                 End If
             Case "Ticket Extendido SF 30 Car"
                 Dim prn As PrintDocument = New PrintDocument()
+                ControladorImpresion.Usar(prn)
                 tipoTicket = 1
                 If chupe = False Then
                     Try

@@ -319,6 +319,7 @@ Partial Public Class Facturacion
     Friend Function GavetaByPrinter(ByVal nombreprinter As String) As Boolean
 
         Dim printDocument As New PrintDocument()
+        ControladorImpresion.Usar(printDocument)
 
         Try
 

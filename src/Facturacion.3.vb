@@ -179,6 +179,7 @@ Partial Public Class Facturacion
         ' A new PrintDocument is made on each call, so handlers added below never pile up across
         ' calls.
         Dim Prt1 As New System.Drawing.Printing.PrintDocument
+        ControladorImpresion.Usar(Prt1)
 
         Select Case ImpresoraGlobal
 

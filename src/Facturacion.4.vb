@@ -178,6 +178,7 @@ Partial Public Class Facturacion
         maximoTotal = objtt.Rows.Count - 1
 
         Dim x As New PrintDocument()
+        ControladorImpresion.Usar(x)
 
         Dim Y As String = ImpresoraGlobal
         ' The match is on the exact format text. Any other value falls to Case Else, and the

@@ -214,6 +214,7 @@ Public Class FindSerial
         PAGE1 = 1
         ItemsImpresos = 0
         Dim docu As New PrintDocument
+        ControladorImpresion.Usar(docu)
         Try
             docu.DefaultPageSettings = pd
             pdet.Document = docu

@@ -215,6 +215,7 @@ Public Class RepFPagos
         Dim ppreview = New PrintPreviewDialog
         Dim pdi As New PrintDialog
         Dim pdx = New PrintDocument
+        ControladorImpresion.Usar(pdx)
         pdi.UseEXDialog = True
         Dim reslt As DialogResult
 

@@ -96,6 +96,7 @@ Partial Public Class Traslados
         Try
             Dim pd As New System.Drawing.Printing.PageSettings
             Dim pdoc As New System.Drawing.Printing.PrintDocument
+            ControladorImpresion.Usar(pdoc)
             Dim ppd As Windows.Forms.PrintDialog = New Windows.Forms.PrintDialog
             ppd.UseEXDialog = True
             pdoc.DefaultPageSettings = pd

@@ -168,6 +168,7 @@ Partial Public Class Traslados
         filaOrden = 0
         Try
             Dim pdoc As New PrintDocument
+            ControladorImpresion.Usar(pdoc)
             AddHandler pdoc.PrintPage, AddressOf Imprime_Orden
             pdoc.Print()
         Catch ex As Exception

@@ -128,6 +128,7 @@ Partial Public Class compras
         ' A new PrintDocument per call means each AddHandler attaches the page handler exactly
         ' once.
         Dim pdCuadre1 As New Printing.PrintDocument
+        ControladorImpresion.Usar(pdCuadre1)
         ' Page numbers restart at 1 for each print or preview; ImpLbcompras increments Page1 on
         ' each page that continues.
         Page1 = 1

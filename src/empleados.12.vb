@@ -11,6 +11,7 @@ Partial Public Class empleados
     Private Sub Print_Recibo(ByVal iNorma As Boolean)
         Dim instancia As New Printing.PageSettings
         Dim print As New Printing.PrintDocument
+        ControladorImpresion.Usar(print)
         print.DefaultPageSettings = instancia
         Try
             ' page1 is reset to 1 before every print or preview.

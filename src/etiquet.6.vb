@@ -144,6 +144,7 @@ Partial Public Class etiquet
         Dim PrintPreview As New PrintPreviewDialog
         Dim PrintDlg As New PrintDialog
         Dim pd10 As New PrintDocument
+        ControladorImpresion.Usar(pd10)
         PrintDlg.UseEXDialog = True
 
         ' Counters are reset before each job because the page handlers run once per page and keep

@@ -54,6 +54,7 @@ Public Class OpcionPrint
         mcurr_tot = mcurr_tot1
 
         docToPrint = New System.Drawing.Printing.PrintDocument
+        ControladorImpresion.Usar(docToPrint)
         docToPrint.DefaultPageSettings = pagedetails
         printDialog.Document = docToPrint
         '********************** Para que se instale un Tamaño de Papel diferente
@@ -270,6 +271,7 @@ Public Class OpcionPrint
         ' 2.
         mtotales = MisDatos1
         docToPrint = New System.Drawing.Printing.PrintDocument
+        ControladorImpresion.Usar(docToPrint)
         docToPrint.DefaultPageSettings = pagedetails
         printDialog.Document = docToPrint
 

@@ -188,6 +188,7 @@ Partial Public Class proveedor
         Dim pagina1 As New Drawing.Printing.PageSettings
         Dim Cuadro As New PrintDialog
         Dim Doc_a_Imprimir As New Drawing.Printing.PrintDocument
+        ControladorImpresion.Usar(Doc_a_Imprimir)
         'Asignar las propiedades del cuadro de dialogo de impresion.
         Cuadro.UseEXDialog = True
         Dim respuestadialogo As DialogResult

@@ -64,7 +64,7 @@ Public Class Devolucion
             MsgBox("¡Esta factura ya tiene una Nota de Crédito o Anulación aplicada!", MsgBoxStyle.Exclamation, "Devoluciones")
             Return False
         End If
-        If Not MostrarMyDoducumento(db1.Item(0, fila).Value, "FCT", db1.Item(1, fila).Value, True) Then
+        If Not MostrarMyDoducumento(db1.Item(8, fila).Value, "FCT", db1.Item(1, fila).Value, False) Then
             MsgBox("¡Imposible mostrar la Factura seleccionada!", MsgBoxStyle.Exclamation, "Datos no encontrados")
             Return False
         End If
@@ -84,12 +84,13 @@ Public Class Devolucion
     Friend Function PrepararNota() As Boolean
         If dblineas.Rows.Count = 0 Then Return False
         Dim algo As Boolean = False
+        Dim quitar As New List(Of Integer)
         For i As Integer = dblineas.Rows.Count - 1 To 0 Step -1
             Dim vendido As Double = CDbl(dblineas.Item(0, i).Value)
             Dim vuelve As Double = 0
             If IsNumeric(dblineas.Item(4, i).Value) Then vuelve = Math.Min(CDbl(dblineas.Item(4, i).Value), vendido)
             If vuelve <= 0 Or vendido <= 0 Then
-                Emisiones.db1.Rows.RemoveAt(i)
+                quitar.Add(i)
             Else
                 algo = True
                 Dim parte As Double = vuelve / vendido
@@ -99,6 +100,7 @@ Public Class Devolucion
             End If
         Next
         If Not algo Then Return False
+        For Each q As Integer In quitar : Emisiones.db1.Rows.RemoveAt(q) : Next
         Emisiones.autosumaEmisiones()
         Return True
     End Function

@@ -226,7 +226,7 @@ Partial Module modMaster
             ' while the other has the file open.
             FileOpen(1, dir, OpenMode.Output)
 
-            For ybot = 0 To ent - 1
+            For ybot = 0 To ent
                 ' Each line is "index~amount~detail", encrypted with key "1520".
                 ' PayProtocolDetails_open decrypts with the same key and splits on "~", so the key
                 ' and the separator must match there. A "~" inside a detail would shift the

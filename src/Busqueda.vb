@@ -7,7 +7,8 @@ Public Class Busqueda
     ''' <summary>
     ''' Product search. lblllamada names the caller and decides where the chosen product goes
     ''' (Agregar, Enter or double-click): into the caller's search box and its own lookup, into its
-    ''' grid, or into the label the caller reads after the dialog. "General" only browses. A Tag of
+    ''' grid, or into the label the caller reads after the dialog. "General" adds it to the sale
+    ''' (main's "General" only browses, its Agregar off). A Tag of
     ''' "28" comes from the stock screens and shows the cost column. Column widths (0 hides a column)
     ''' and the search criterion are kept in B1S1LI.DAT, which ConfBusqueda edits.
     ''' </summary>
@@ -195,6 +196,9 @@ Public Class Busqueda
             Case "Traslados"
                 Traslados.te1.Text = code
                 Traslados.Find_Ajuste(code, True)
+            Case "General"
+                ventas.txtsearch.Text = code
+                If ventas.BuscaporinVentas(code) Then ventas.txtcant.Text = nucant.Value : ventas.EmuleTxtCant()
             Case Else
                 Return False
         End Select

@@ -173,9 +173,9 @@ Partial Public Class Facturacion
         ItemsActuales = 0
         CorX = 0
         Cory = 20
-        ' The handler reads the grid through objtt. maximoTotal is not set here and must already
-        ' hold the last row index.
+        ' The handler reads the grid through objtt, up to its last row index maximoTotal.
         objtt = Obji
+        maximoTotal = objtt.Rows.Count - 1
         ' Setting Length to 0 empties the reused StringBuilder so the previous ticket's text does
         ' not carry over.
         FechaEmite1.Length = 0

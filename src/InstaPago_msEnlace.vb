@@ -301,10 +301,10 @@ Public Class InstaPago_msEnlace
                 If LbldCont > 0 Then errmsg += "Continuando proceso con "
                 If TOP > 1 Then MsgBox(errmsg & CStr(LbldCont + 1) & "/" & CStr(TOP) & " Tarjetas " & tartp, vbInformation + vbOKOnly, "Operación en Proceso")
                 gsres = ""
-                ' With a cash advance, the row amount minus the advance goes out as
-                ' montoTransaccion and the advance as montoAvanceRetiro. A row of 150 with an
-                ' advance of 100 sends 50 and 100.
-                If LavanceEfe > 0 Then agamt = CDbl(vec1(1)) - LavanceEfe : formaterror = 0 : gsres = Me.Retiro_Efectivo(agamt, LavanceEfe, lacedul) Else gsres = Compra_Tarjetas(CDbl(vec1(1)), lacedul)
+                ' With a cash advance, the first row sent while none is approved carries it: the
+                ' row amount minus the advance goes out as montoTransaccion and the advance as
+                ' montoAvanceRetiro. A row of 150 with an advance of 100 sends 50 and 100.
+                If LavanceEfe > 0 And cerror = 0 Then agamt = CDbl(vec1(1)) - LavanceEfe : formaterror = 0 : gsres = Me.Retiro_Efectivo(agamt, LavanceEfe, lacedul) Else gsres = Compra_Tarjetas(CDbl(vec1(1)), lacedul)
                 sotresp = Split(gsres, "|")
                 If sotresp(0) = "200" Then
                     ' cerror counts rows that end up approved, both those approved now and those

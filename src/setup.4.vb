@@ -21,6 +21,8 @@ Partial Public Class setup
         Dim Nfile As String
         Nfile = RGlobaL & Empfolder & "Data\" & YoSoy & "_con.ini"
         Dim myfile As Short = FreeFile()
+        ' Without a file the station has every payment method, as CONF_LOCAL_open gives it.
+        LLenarLosMedios("111111111111", "111111111111")
         Try
             FileOpen(myfile, Nfile, OpenMode.Input)
             Do Until EOF(myfile)

@@ -1,0 +1,116 @@
+Imports System.Linq
+Imports System.Windows.Forms
+
+''' <summary>
+''' Issue 15, items 1 to 4: the delivery note, the sale's list search, the first save of the
+''' station settings and a cash withdrawal paid with several card lines.
+''' </summary>
+<Collection("Base de datos")>
+Public Class SalesFaultsTests
+    Implements IDisposable
+
+    Private Shared ReadOnly Formas As Global.JalvaFen.My.MyProject.MyForms = Global.JalvaFen.My.MyProject.Forms
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        WhitoutSafe = False : YesVpos = 0
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If f IsNot Formas.main AndAlso Not f.IsDisposed Then f.Dispose()
+        Next
+    End Sub
+
+    ''' <summary>A fresh company with P1 and P2 on an open day, the built-in master at work.</summary>
+    Private Shared Sub Empresa(ByVal nbase As String)
+        EmpresaConProducto(nbase)
+        TestDb.Valor("insert into productos (pcode, pdescribe, pdepartamento, pden, piva, pcosto, pexiste, pcomprometido, psalidasx, ptotalsalidas, phoy, ptotalhoy, pventa1, pmedida) " &
+                     "values ('P2', 'REFRESCO', 'BAR', 0, 'IVA1', 1, 10, 0, 0, 0, 0, 0, 3, 'UNI')")
+        Formas.main.lblestado.Text = "Iniciado"
+        Quien_es = "25" & New String("1"c, 25) : Quien_esDiario = "25" : UserOnline = "master"
+        WhitoutSafe = True
+    End Sub
+
+    ''' <summary>
+    ''' Item 1: delivery 1 with P1 x1 and P2 x2, printed from the Delivery window on the PDF queue:
+    ''' the note lists both lines.
+    ''' </summary>
+    <Fact>
+    Public Sub NotaDeDelivery_ListaTodasLasLineas()
+        Empresa("d3restaurant_i15a_1")
+        AddProdenPlaces(1, 3, 0, 1, "P1", "PLATO", 10, 10, "IVA1", "UNI", "COCINA", 0, 4, 0, "0", "", "", "", YoSoy, "", 0, 0)
+        AddProdenPlaces(1, 3, 0, 2, "P2", "REFRESCO", 3, 6, "IVA1", "UNI", "BAR", 0, 2, 0, "0", "", "", "", YoSoy, "", 0, 0)
+        Assert.True(AbrirCuentaV(True, "D", 1, 0))
+        IMPPrefactura.Length = 0 : IMPPrefactura.Append("PDF")
+        Dim antes As String() = Directory.GetFiles(Pdfs, "*.pdf")
+        Dim d As Delivery = Formas.Delivery
+        d.Tag = "ANA I15A|V1|CALLE 1|JOSE|||0414"
+        d.Hacer(0)
+        Manejar(d, "btnprint_Click")
+        Dim nota As String = Nothing
+        For i As Integer = 1 To 60
+            nota = Directory.GetFiles(Pdfs, "*.pdf").Except(antes).Select(Function(f) Texto(f)).FirstOrDefault(Function(t) t.Contains("ANA I15A"))
+            If nota IsNot Nothing Then Exit For
+            Threading.Thread.Sleep(500)
+        Next
+        Assert.Contains("1-PLATO", nota)
+        Assert.Contains("2-REFRESCO", nota)
+    End Sub
+
+    ''' <summary>
+    ''' Item 2: the sale's list search (Buscar), P2 picked with a quantity of 2 and Agregar: the
+    ''' sale gets the line.
+    ''' </summary>
+    <Fact>
+    Public Sub BusquedaPorLista_AgregaElProductoALaVenta()
+        Empresa("d3restaurant_i15a_2")
+        Dim v As ventas = Formas.ventas
+        v.lbltipo.Text = "Rapida" : v.lbltable.Text = "0"
+        AbrirCuentaV(True, "R", 0, 0)
+        Responder(Sub() v.mnubuscarlista.PerformClick(),
+                  Function(f)
+                      If Not TypeOf f Is Busqueda Then Return False
+                      Dim b As Busqueda = CType(f, Busqueda)
+                      b.BeginInvoke(New MethodInvoker(Sub()
+                                                          b.db1.CurrentCell = b.db1.Rows.Cast(Of DataGridViewRow)().First(Function(r) r.Cells(0).Value = "P2").Cells(0)
+                                                          b.nucant.Value = 2
+                                                          b.btnadd.PerformClick()
+                                                      End Sub))
+                      Return True
+                  End Function, 40)
+        Assert.Equal("P2", v.dbcuenta.Item(1, 0).Value)
+        Assert.Equal(2.0, Num("select lcant from npedido where lcode = 'P2' and ltipoi = 2"))
+    End Sub
+
+    ''' <summary>
+    ''' Item 3: Avanzados › Configuración saved on a station with no station file keeps every
+    ''' payment medium on.
+    ''' </summary>
+    <Fact>
+    Public Sub Configuracion_PrimerGuardarConservaLosMedios()
+        Empresa("d3restaurant_i15a_3")
+        Dim s As setup = Formas.setup
+        AlMostrar(s, Sub()
+                         s.tlmodif.PerformClick()
+                         s.txtnameenpresa.Text = "DEMO" : s.txtrifempresa.Text = "DEMO"
+                         s.tlsave.PerformClick()
+                     End Sub, Sub() Seguridad(1, ""))
+        CONF_LOCAL_open()
+        Assert.Equal("111111111111|111111111111", LosMediosCobros.ToString & "|" & LosMediosPagos.ToString)
+    End Sub
+
+    ''' <summary>
+    ''' Item 4: a withdrawal of 5 paid with three debit lines (10, 5 and 10,88) at the card
+    ''' terminal: one line carries the withdrawal, the other two are purchases.
+    ''' </summary>
+    <Fact>
+    Public Sub RetiroConTresTarjetas_LlegaUnaVezAlTerminal()
+        Empresa("d3restaurant_i15a_4")
+        YesVpos = 1
+        Dim diario As String = "/tmp/jalvafen-servers/vpos/transacciones.txt"
+        Dim antes As Integer = If(File.Exists(diario), File.ReadAllLines(diario).Length, 0)
+        Dim tarjetas As New Label With {.Text = "Débito*10,00**Por Aprobar*|Débito*5,00**Por Aprobar*|Débito*10,88**Por Aprobar*|"}
+        Dim cobro As Boolean
+        Responder(Sub() cobro = New MchSePotocols().LeerCardsVposN(YesVpos, tarjetas, 0, "15150004", 5))
+        Assert.True(cobro)
+        Dim nuevas = File.ReadAllLines(diario).Skip(antes).Select(Function(l) l.Split("|"c)).Where(Function(c) c(4) = "15150004").ToList()
+        Assert.Equal({"avanceRetiro 500 500", "tarjeta 500 ", "tarjeta 1088 "}, nuevas.Select(Function(c) c(1) & " " & c(2) & " " & c(3)).ToArray())
+    End Sub
+End Class

@@ -44,10 +44,9 @@ Public Class Delivery
                 End If
                 Me.Close()
                 If lmet = 1 Then
-                    If ifXFormIsOpen("ventas") = False Then ventas.ShowDialog()
+                    ' The caller opens ventas once this dialog has returned.
+                    If ifXFormIsOpen("ventas") = False Then Me.DialogResult = DialogResult.OK
                 End If
-                ' Disposed only after ventas closes: under Mono a modal dialog disposed before
-                ' another opens never returns to its caller.
                 Me.Dispose()
 
             End If

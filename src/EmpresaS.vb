@@ -215,9 +215,11 @@ Public Class EmpresaS
             Me.Visible = True
         Else
             Me.Close()
-            Me.Dispose()
+            ' Disposed only after ConfRut closes: under Mono a modal window disposed in its own
+            ' handler waits for a quit message that the next dialog takes.
             ConfRut.Text = "Agregar Nueva Empresa"
             ConfRut.ShowDialog()
+            Me.Dispose()
 
 
         End If

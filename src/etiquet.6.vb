@@ -171,6 +171,8 @@ Partial Public Class etiquet
                     ' on one document.
                     If (result = Windows.Forms.DialogResult.OK) Then
                         AddHandler pd10.PrintPage, AddressOf rs1
+                        ' Printed without Mono's progress window, which stays among the open forms.
+                        pd10.PrintController = New StandardPrintController
                         pd10.Print()
                     End If
                 Else
@@ -199,6 +201,7 @@ Partial Public Class etiquet
                     Dim result As DialogResult = PrintDlg.ShowDialog()
                     If (result = Windows.Forms.DialogResult.OK) Then
                         AddHandler pd10.PrintPage, AddressOf rs2
+                        pd10.PrintController = New StandardPrintController
                         pd10.Print()
                     End If
                 Else
@@ -226,6 +229,7 @@ Partial Public Class etiquet
                     Dim result As DialogResult = PrintDlg.ShowDialog()
                     If (result = Windows.Forms.DialogResult.OK) Then
                         AddHandler pd10.PrintPage, AddressOf rs3
+                        pd10.PrintController = New StandardPrintController
                         pd10.Print()
                     End If
                 Else
@@ -261,6 +265,7 @@ Partial Public Class etiquet
                     If (result = Windows.Forms.DialogResult.OK) Then
 
                         AddHandler pd10.PrintPage, AddressOf Term1
+                        pd10.PrintController = New StandardPrintController
                         pd10.Print()
 
                     End If

@@ -241,7 +241,7 @@ Partial Public Class main
                         Dim resul As Boolean = AbrirCuentaV(True, "D", InuMber, 0)
                         If resul = False Then
                             Delivery.lblestatus.Text = "Nuevo"
-                            Delivery.ShowDialog()
+                            If Delivery.ShowDialog() = DialogResult.OK Then ventas.ShowDialog()
                         Else
                             ventas.ShowDialog()
                         End If

@@ -174,7 +174,7 @@ Module modMaster
         If Req Then
             pasword.Tag = CodEA
             pasword.lblpasw.Tag = edescribe
-            pasword.ShowDialog()
+            If pasword.ShowDialog() = DialogResult.OK Then Seguridad(CodEA, edescribe)
         Else
             Seguridad(CodEA, edescribe)
         End If

@@ -33,8 +33,9 @@ Public Class pasword
             End If
             CN_Close(CoN)
             If log Then
+                ' Seguro opens the function once this dialog has returned.
+                Me.DialogResult = DialogResult.OK
                 Me.Close()
-                Seguridad(Val(Me.Tag), lblpasw.Tag)
                 Me.Dispose()
             Else
                 lblpasw.Text = "Usuario o Clave Incorrecta"

@@ -269,7 +269,7 @@ Public Class JobsDayTests
         Responder(
             Sub()
                 d.lblestatus.Text = "Nuevo"
-                d.ShowDialog()
+                If d.ShowDialog() = DialogResult.OK Then v.ShowDialog()
             End Sub,
             Function(f)
                 abiertas.Add(f.Name)

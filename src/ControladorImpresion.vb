@@ -9,9 +9,13 @@
 Public Class ControladorImpresion
     Inherits Printing.StandardPrintController
 
-    ''' <summary>Under Mono, documento prints through this controller; on Windows nothing changes.</summary>
+    ''' <summary>
+    ''' Under Mono, documento prints through this controller, set as each printing begins: Mono's print
+    ''' dialog wraps the controller in a progress window that is only hidden afterwards and stays among
+    ''' the open forms. A preview keeps its own controller; on Windows nothing changes.
+    ''' </summary>
     Public Shared Sub Usar(ByVal documento As Printing.PrintDocument)
-        If Type.GetType("Mono.Runtime") IsNot Nothing Then documento.PrintController = New ControladorImpresion
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then AddHandler documento.BeginPrint, Sub() If Not documento.PrintController.IsPreview Then documento.PrintController = New ControladorImpresion
     End Sub
 
     Public Overrides Sub OnStartPrint(ByVal document As Printing.PrintDocument, ByVal e As Printing.PrintEventArgs)

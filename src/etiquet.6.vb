@@ -172,8 +172,6 @@ Partial Public Class etiquet
                     ' on one document.
                     If (result = Windows.Forms.DialogResult.OK) Then
                         AddHandler pd10.PrintPage, AddressOf rs1
-                        ' Printed without Mono's progress window, which stays among the open forms.
-                        pd10.PrintController = New StandardPrintController
                         pd10.Print()
                     End If
                 Else
@@ -202,7 +200,6 @@ Partial Public Class etiquet
                     Dim result As DialogResult = PrintDlg.ShowDialog()
                     If (result = Windows.Forms.DialogResult.OK) Then
                         AddHandler pd10.PrintPage, AddressOf rs2
-                        pd10.PrintController = New StandardPrintController
                         pd10.Print()
                     End If
                 Else
@@ -230,7 +227,6 @@ Partial Public Class etiquet
                     Dim result As DialogResult = PrintDlg.ShowDialog()
                     If (result = Windows.Forms.DialogResult.OK) Then
                         AddHandler pd10.PrintPage, AddressOf rs3
-                        pd10.PrintController = New StandardPrintController
                         pd10.Print()
                     End If
                 Else
@@ -266,7 +262,6 @@ Partial Public Class etiquet
                     If (result = Windows.Forms.DialogResult.OK) Then
 
                         AddHandler pd10.PrintPage, AddressOf Term1
-                        pd10.PrintController = New StandardPrintController
                         pd10.Print()
 
                     End If

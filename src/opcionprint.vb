@@ -72,9 +72,6 @@ Public Class OpcionPrint
                     ' The handler is attached only after OK. A cancelled dialog prints nothing and
                     ' still returns True.
                     AddHandler docToPrint.PrintPage, AddressOf ToPrintStaff
-                    ' Under Mono the print dialog's OK adds a progress window that is only hidden
-                    ' after printing and stays among the open forms; the page goes without it.
-                    docToPrint.PrintController = New StandardPrintController
                     docToPrint.Print()
                 End If
             Else

@@ -12,11 +12,12 @@ Public Class ControladorImpresion
     ''' <summary>
     ''' Under Mono, documento prints through this controller, set as each printing begins: Mono's print
     ''' dialog wraps the controller in a progress window that is only hidden afterwards and stays among
-    ''' the open forms. A preview keeps its own controller; on Windows nothing changes.
+    ''' the open forms. A preview keeps its own controller; on Windows nothing changes. Returns documento.
     ''' </summary>
-    Public Shared Sub Usar(ByVal documento As Printing.PrintDocument)
+    Public Shared Function Usar(ByVal documento As Printing.PrintDocument) As Printing.PrintDocument
         If Type.GetType("Mono.Runtime") IsNot Nothing Then AddHandler documento.BeginPrint, Sub() If Not documento.PrintController.IsPreview Then documento.PrintController = New ControladorImpresion
-    End Sub
+        Return documento
+    End Function
 
     Public Overrides Sub OnStartPrint(ByVal document As Printing.PrintDocument, ByVal e As Printing.PrintEventArgs)
         ' The page's Graphics takes its resolution from the page settings when it is made; the

@@ -88,7 +88,6 @@ Partial Public Class iServicios
                     ' routine once more per page.
                     RemoveHandler imprimedoc.PrintPage, AddressOf Imprimirhacer
                     AddHandler imprimedoc.PrintPage, AddressOf Imprimirhacer
-                    ControladorImpresion.Usar(imprimedoc)
                     imprimedoc.Print()
 
                 End If

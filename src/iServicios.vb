@@ -109,7 +109,7 @@ Partial Public Class iServicios
     ''' Field initializers run before the body of Sub New. These objects therefore exist before
     ''' InitializeComponent, and each form instance gets its own.
     ''' </summary>
-    Private imprimedoc As New PrintDocument
+    Private imprimedoc As PrintDocument = ControladorImpresion.Usar(New PrintDocument)
     ''' <summary>
     ''' These counters are fields, so they start at zero for each form instance and keep their
     ''' values from one call to the next. Any pass that relies on them starting fresh has to set

@@ -14,9 +14,7 @@ Public Class BackOfficeFaultsTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         WhitoutSafe = False : ltrue = False
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If f IsNot Formas.main AndAlso Not f.IsDisposed Then f.Dispose()
-        Next
+        CerrarVentanas()
     End Sub
 
     ''' <summary>A new company on 14/12/2026 with an administrator online who passes the gates.</summary>
@@ -52,12 +50,7 @@ Public Class BackOfficeFaultsTests
         Dim avisos As List(Of String) = Responder(Sub() Formas.iServicios.ListadoCompletoDeInventarioToolStripMenuItem.PerformClick())
         Assert.DoesNotContain("Error de impresora", avisos)
         ' The page lists the service with its extras and warranty, in a PDF of the default queue.
-        Dim hecho As String = Nothing
-        For intento As Integer = 1 To 60
-            hecho = Directory.GetFiles(Pdfs, "*.pdf").Where(Function(f) File.GetLastWriteTime(f) >= desde.AddSeconds(-1)).Select(Function(f) Texto(f)).FirstOrDefault(Function(t) t.Contains("LAVADO"))
-            If hecho IsNot Nothing Then Exit For
-            Threading.Thread.Sleep(500)
-        Next
+        Dim hecho As String = PdfCon(desde, "LAVADO")
         Assert.Contains("CERA", hecho)
         Assert.Contains("30 DIAS", hecho)
     End Sub

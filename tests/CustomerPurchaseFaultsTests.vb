@@ -16,9 +16,7 @@ Public Class CustomerPurchaseFaultsTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         MyCodeCountry = Pais : WhitoutSafe = False
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If f IsNot Formas.main AndAlso Not f.IsDisposed Then f.Dispose()
-        Next
+        CerrarVentanas()
     End Sub
 
     ''' <summary>A new company, today open, with the master online and product P1.</summary>

@@ -19,9 +19,7 @@ Public Class JobsBackOfficeTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         WhitoutSafe = False : ltrue = False : ldemo = False : Pfiscal = False : hDisvBool = False
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If f IsNot Formas.main AndAlso Not f.IsDisposed Then f.Dispose()
-        Next
+        CerrarVentanas()
     End Sub
 
     ''' <summary>

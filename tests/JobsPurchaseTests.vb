@@ -10,9 +10,7 @@ Public Class JobsPurchaseTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         WhitoutSafe = False : ltrue = False : IsAgenteIva = False
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If f IsNot JalvaFen.My.MyProject.Forms.main AndAlso Not f.IsDisposed Then f.Dispose()
-        Next
+        CerrarVentanas()
     End Sub
 
     ''' <summary>

@@ -7,21 +7,6 @@ Imports System.Text.RegularExpressions
 <Collection("Base de datos")>
 Public Class PrintScaleTests
 
-    ''' <summary>The words of the PDF printed since desde that holds texto, as pdftotext -bbox places them.</summary>
-    Private Shared Function Cajas(ByVal desde As Date, ByVal texto As String) As String
-        For intento As Integer = 1 To 60
-            For Each pdf As String In Directory.GetFiles(Pdfs, "*.pdf").Where(Function(f) File.GetLastWriteTime(f) >= desde.AddSeconds(-1))
-                Dim p As New Diagnostics.ProcessStartInfo("pdftotext", "-bbox """ & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True}
-                Using proc As Diagnostics.Process = Diagnostics.Process.Start(p)
-                    Dim salida As String = proc.StandardOutput.ReadToEnd()
-                    If salida.Contains(texto) Then Return salida
-                End Using
-            Next
-            Threading.Thread.Sleep(500)
-        Next
-        Return ""
-    End Function
-
     ''' <summary>
     ''' Cheques › Impresora Normal: the cheque ends its amount at 675 hundredths of an inch, so on
     ''' the A4 page of the PDF queue it ends at 486 points, not past the page's 595.
@@ -34,7 +19,7 @@ Public Class PrintScaleTests
         ch.txtmontocheq.Text = "1234,56" : ch.txtnombre.Text = "PROVEEDOR ESCALA"
         Responder(Sub() Manejar(ch, "ImpresoraNormalToolStripMenuItem_Click"))
         ch.Dispose()
-        Dim pagina As String = Cajas(desde, "ESCALA")
+        Dim pagina As String = If(PdfCon(desde, "ESCALA", "-bbox"), "")
         Dim monto As Match = Regex.Match(pagina, "xMax=""([\d.]+)""[^>]*>1\.234,56<")
         Assert.True(monto.Success, pagina)
         Assert.InRange(Double.Parse(monto.Groups(1).Value, Globalization.CultureInfo.InvariantCulture), 480.0, 492.0)

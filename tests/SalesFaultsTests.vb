@@ -13,9 +13,7 @@ Public Class SalesFaultsTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         WhitoutSafe = False : YesVpos = 0
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If f IsNot Formas.main AndAlso Not f.IsDisposed Then f.Dispose()
-        Next
+        CerrarVentanas()
     End Sub
 
     ''' <summary>A fresh company with P1 and P2 on an open day, the built-in master at work.</summary>
@@ -39,17 +37,12 @@ Public Class SalesFaultsTests
         AddProdenPlaces(1, 3, 0, 2, "P2", "REFRESCO", 3, 6, "IVA1", "UNI", "BAR", 0, 2, 0, "0", "", "", "", YoSoy, "", 0, 0)
         Assert.True(AbrirCuentaV(True, "D", 1, 0))
         IMPPrefactura.Length = 0 : IMPPrefactura.Append("PDF")
-        Dim antes As String() = Directory.GetFiles(Pdfs, "*.pdf")
+        Dim desde As Date = Now
         Dim d As Delivery = Formas.Delivery
         d.Tag = "ANA I15A|V1|CALLE 1|JOSE|||0414"
         d.Hacer(0)
         Manejar(d, "btnprint_Click")
-        Dim nota As String = Nothing
-        For i As Integer = 1 To 60
-            nota = Directory.GetFiles(Pdfs, "*.pdf").Except(antes).Select(Function(f) Texto(f)).FirstOrDefault(Function(t) t.Contains("ANA I15A"))
-            If nota IsNot Nothing Then Exit For
-            Threading.Thread.Sleep(500)
-        Next
+        Dim nota As String = PdfCon(desde, "ANA I15A")
         Assert.Contains("1-PLATO", nota)
         Assert.Contains("2-REFRESCO", nota)
     End Sub

@@ -260,6 +260,13 @@ Module TestDb
         Return titulos
     End Function
 
+    ''' <summary>Disposes every window that a test left open, but the main one.</summary>
+    Friend Sub CerrarVentanas()
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If f IsNot JalvaFen.My.MyProject.Forms.main AndAlso Not f.IsDisposed Then f.Dispose()
+        Next
+    End Sub
+
     ''' <summary>The number of PDF files that the printer queue has made.</summary>
     Friend Function CuentaPdf() As Integer
         Return If(Directory.Exists(Pdfs), Directory.GetFiles(Pdfs, "*.pdf").Length, 0)
@@ -277,9 +284,22 @@ Module TestDb
         Return Nothing
     End Function
 
-    ''' <summary>The text of a PDF file, as pdftotext lays it out.</summary>
-    Friend Function Texto(ByVal pdf As String) As String
-        Dim p As New Diagnostics.ProcessStartInfo("pdftotext", "-layout """ & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True}
+    ''' <summary>
+    ''' The text of the first PDF that the queue makes from desde on and that holds texto, as
+    ''' pdftotext gives it with opcion; Nothing when none comes within 30 seconds.
+    ''' </summary>
+    Friend Function PdfCon(ByVal desde As Date, ByVal texto As String, Optional ByVal opcion As String = "-layout") As String
+        For intento As Integer = 1 To 60
+            Dim hecho As String = Directory.GetFiles(Pdfs, "*.pdf").Where(Function(f) File.GetLastWriteTime(f) >= desde.AddSeconds(-1)).Select(Function(f) TestDb.Texto(f, opcion)).FirstOrDefault(Function(t) t.Contains(texto))
+            If hecho IsNot Nothing Then Return hecho
+            Threading.Thread.Sleep(500)
+        Next
+        Return Nothing
+    End Function
+
+    ''' <summary>The text of a PDF file, as pdftotext lays it out (or as opcion gives it, -bbox for the words' places).</summary>
+    Friend Function Texto(ByVal pdf As String, Optional ByVal opcion As String = "-layout") As String
+        Dim p As New Diagnostics.ProcessStartInfo("pdftotext", opcion & " """ & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True}
         Using proc As Diagnostics.Process = Diagnostics.Process.Start(p)
             Dim salida As String = proc.StandardOutput.ReadToEnd()
             proc.WaitForExit()

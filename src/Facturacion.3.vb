@@ -20,6 +20,8 @@ Partial Public Class Facturacion
     Function NCDMake(ByVal nrft As Integer, ByVal ImpresoraGlobal As String, ByVal ImpresoraAsignada As String, ByVal det_Pago As String, ByVal Obji As Object, ByVal SubTotal As Double, ByVal MontoApagar As Double, _
                      ByVal prdes As Double, ByVal Tot_Desc As Double, ByVal prRec As Double, ByVal Tot_Recargo As Double, ByVal Cond_pago As Boolean, ByVal clinti As String, _
                      ByVal cii As String, ByVal diri As String, ByVal tili As String, ByVal icorreo As String, ByVal FechaEmite As String, ByVal FechaVence As String, ByVal HoraEmision As String, ByVal vendedor As String, ByVal comopague As String, ByVal Mipago As Double, ByVal mensajeNuevo As String, ByVal PedNum As String, ByVal b1a As Double, ByVal b2a As Double, ByVal b3a As Double, ByVal b4a As Double, ByVal bea As Double, ByVal i1a As Double, ByVal i2a As Double, ByVal i3a As Double, ByVal i4a As Double, ByVal NdocAfectado As String, ByVal fechafect As String, ByVal chupe As Boolean) As Boolean
+        ' The print handlers title the page as a credit note for 1, as NDBMake sets 2.
+        eTipoDoc = 1
 
 
         ' If the "LE" settings for this output can't be opened, the "LE" defaults are loaded

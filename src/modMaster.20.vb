@@ -428,7 +428,7 @@ Partial Module modMaster
                     YTF = New fiscales
                     PFNerror = False
 
-                    Call YTF.Get_FuncionesPF(ImpresoraGlobal, 0)
+                    Call YTF.Get_FuncionesPF(ImpresoraGlobal, Etipol)
 
                     ' Credit and debit notes on a fiscal printer stop if the printer date differs
                     ' from today or communication failed. Invoices skip both checks.
@@ -479,7 +479,7 @@ Partial Module modMaster
                     YTF = New fiscales
                     PFNerror = False
 
-                    Call YTF.Get_FuncionesPF(ImpresoraGlobal, 0)
+                    Call YTF.Get_FuncionesPF(ImpresoraGlobal, Etipol)
 
                     If YTF.Get_fechayhoraPF(ImpFact.ToString) = False Then
 

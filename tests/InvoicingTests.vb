@@ -338,6 +338,19 @@ Public Class InvoicingTests
     End Sub
 
     ''' <summary>
+    ''' On paper (Forma Libre Estandar) the credit note's page is titled as a credit note linked to
+    ''' its invoice, not as an invoice.
+    ''' </summary>
+    <Fact>
+    Public Sub NotaDeCreditoEnPapel_SeTitulaVinculadaASuFactura()
+        Dim desde As Date = Now
+        Notas("d3restaurant_invnotaspapel", "Forma Libre Estandar")
+        Dim credito As String = TestDb.PdfCon(desde, "Nota de Crédito")
+        Assert.NotNull(credito)
+        Assert.Contains("Vinculada a la FACTURA 21", credito)
+    End Sub
+
+    ''' <summary>
     ''' J74: with the fiscal printer as pre-invoice printer, Delivery › Imprimir prints the delivery
     ''' note of the order on screen, and Cheques › Slip Impresora Fiscal prints the cheque.
     ''' </summary>

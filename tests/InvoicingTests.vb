@@ -306,6 +306,8 @@ Public Class InvoicingTests
     <Fact>
     Public Sub NotasFiscales_LleganALaImpresoraConSuFactura()
         Dim antes As Integer = Diario("TfhkaNet").Length
+        ' Numbers left by notes of earlier tests would stand in for ones the printer never gave.
+        NCreditoGeneral = "" : NDebitogeneral = ""
         ' The SRP-812 of the same family prints both notes; the SRP-350 has no debit note.
         Assert.DoesNotContain("Error al imprimir factura", Notas("d3restaurant_invnotas", "Impresora Fiscal BIXOLON SRP-812"))
         Dim nuevo As String = Diario("TfhkaNet").Substring(antes)
@@ -317,6 +319,9 @@ Public Class InvoicingTests
         Assert.Contains("||3,000||", credito)
         Assert.Contains("PLATO", credito)
         Assert.Contains("CreditNote", credito)
+        ' Each note's row keeps the number the printer closed it with.
+        Assert.StartsWith("DebitNote " & Format(Val(TestDb.Valor("select fnumero from ventas where ftipo = 'NDB'")), "00000000") & " ", credito)
+        Assert.Contains("CreditNote " & Format(Val(TestDb.Valor("select fnumero from ventas where ftipo = 'NCD'")), "00000000") & " ", credito)
     End Sub
 
     ''' <summary>

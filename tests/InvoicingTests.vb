@@ -285,13 +285,8 @@ Public Class InvoicingTests
             Assert.True(ok, String.Join(";", avisos))
 
             Assert.True(MostrarMyDoducumento("21", "FCT", Today.ToString("dd/MM/yyyy"), True))
-            Dim em As Emisiones = Formas.Emisiones
-            AddHandler em.Shown, Sub() em.BeginInvoke(Sub()
-                                                          em.r2.PerformClick()
-                                                          em.btnnota.PerformClick()
-                                                          If Not em.IsDisposed Then em.Close()
-                                                      End Sub)
-            avisos.AddRange(Respondiendo(Sub() em.ShowDialog(), Nothing, Nothing))
+            TestDb.ProcesarNotaAlMostrar()
+            avisos.AddRange(Respondiendo(Sub() Formas.Emisiones.ShowDialog(), Nothing, Nothing))
         Finally
             Pfiscal = False : UsandoDfacture = False : MyCodeCountry = 862
         End Try

@@ -105,13 +105,8 @@ Public Class PaymentFaultsTests
         Empresa("d3restaurant_i15b_dev2")
         Factura(5, "FISCAL", "09:00")
         Factura(6, "LIBRE", "10:00")
-        Dim em As Emisiones = Formas.Emisiones
         Dim d As Devolucion = Formas.Devolucion
-        AddHandler em.Shown, Sub() em.BeginInvoke(Sub()
-                                                      em.r2.PerformClick()
-                                                      em.btnnota.PerformClick()
-                                                      If Not em.IsDisposed Then em.Close()
-                                                  End Sub)
+        TestDb.ProcesarNotaAlMostrar()
         AlMostrar(d, Sub()
                          d.db1.CurrentCell = d.db1(0, 1)
                          d.btnabrir.PerformClick()

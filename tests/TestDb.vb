@@ -63,6 +63,19 @@ Module TestDb
     End Function
 
     ''' <summary>
+    ''' The next time Emisiones shows, its note is processed as the user does: Devolver monto pagado,
+    ''' Procesar, and the window closes.
+    ''' </summary>
+    Friend Sub ProcesarNotaAlMostrar()
+        Dim em As Emisiones = JalvaFen.My.MyProject.Forms.Emisiones
+        AddHandler em.Shown, Sub() em.BeginInvoke(Sub()
+                                                      em.r2.PerformClick()
+                                                      em.btnnota.PerformClick()
+                                                      If Not em.IsDisposed Then em.Close()
+                                                  End Sub)
+    End Sub
+
+    ''' <summary>
     ''' A fresh company with product P1 (10 a unit, 10 in stock) and an open day.
     ''' </summary>
     Friend Sub EmpresaConProducto(ByVal nbase As String)

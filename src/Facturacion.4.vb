@@ -351,16 +351,16 @@ Partial Public Class Facturacion
                 Try
 
                     If nrft = 0 Then
-                        NCreditoGeneral = AumentarNumbers("c")
+                        NDebitogeneral = AumentarNumbers("c")
                     Else
-                        NCreditoGeneral = Val(nrft)
+                        NDebitogeneral = Val(nrft)
                     End If
 
                     Dim xXml As New Xml_docs
                     ' The XML file uses the same NDB prefix and the same counter "c" as the PDF
                     ' branch.
-                    If xXml.XmlDocFiscal(RGlobaL & Empfolder & "Clientes\NDB" & NCreditoGeneral & ".xml",
-                                        NCreditoGeneral, NControlft, 2, objtt, montoSub,
+                    If xXml.XmlDocFiscal(RGlobaL & Empfolder & "Clientes\NDB" & NDebitogeneral & ".xml",
+                                        NDebitogeneral, NControlft, 2, objtt, montoSub,
                                         montoApagar1, prdes1, Tot_Desc, prRec1,
                                         Tot_Recargo1, Cond_pago1.ToString, clinti1.ToString,
                                          cii1.ToString, diri1.ToString, tili1.ToString, FechaEmite1.ToString,

@@ -2,6 +2,7 @@ Partial Public Class Pagos
     Inherits Form
 
     Private Sub RegresarAVentasToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RegresarAVentasToolStripMenuItem.Click
+        ventas.PorIrme = 1
         Me.Close()
         Me.Dispose()
     End Sub

@@ -257,13 +257,15 @@ Partial Public Class ventas
 
 #Region "Delivery"
     ''' <summary>
-    ''' The delivery has left: the order is locked until its delivery is confirmed, and the place is
-    ''' kept as dispatched (state 5).
+    ''' The delivery has been handed over: the lock that Listo set is lifted and the account is
+    ''' emptied as Listo empties it, so that Salir frees the place.
     ''' </summary>
     Friend Sub ConfirmarDespacho()
-        Isdelivery = True
-        lblncliente.Tag = "BL-FCT-DEL"
-        main.EN_Uso_delivery(CShort(Val(lbltable.Text)), 5, CStr(lblmesname.Tag), lblmesname.Text)
+        Isdelivery = False
+        lblncliente.Tag = ""
+        dbcuenta.Rows.Clear()
+        GuardarDatosMesas(CShort(Val(lbltable.Text)), CInt(Val(lblcuenta.Text)) - 1)
+        GetTotCuentasV(lbltipo.Text, CInt(Val(lbltable.Text)))
     End Sub
 #End Region
 
@@ -273,7 +275,8 @@ Partial Public Class ventas
     ''' step 1 the stock of the lines moves from committed to sold, step 2 the lines are kept
     ''' under the order number, step 3 a sale on credit becomes a debt of the customer, step 4 the
     ''' sale is written to VENTAS with its payments and the cash and bank reports, and last the
-    ''' account is emptied. The customer is the one chosen in Pagos.
+    ''' account is emptied, or a Delivery is locked until ConfirmarDespacho. The customer is the
+    ''' one chosen in Pagos.
     ''' </summary>
     Friend Sub Listo(ByVal objA As DataGridView, ByVal ftipo As String, ByVal efectivo As Double, ByVal tdebito As Double, ByVal tcredito As Double,
                      ByVal cheque As Double, ByVal otros As Double, ByVal saldofav As Double, ByVal porcobrar As Double, ByVal reteniva As Double,
@@ -356,8 +359,14 @@ Partial Public Class ventas
         ' Paso 5: la comanda que se envia al facturar
         If cmdalfact = True Then EstructurarComanda(True)
 
-        ' Paso Final: la cuenta queda vacia
-        objA.Rows.Clear()
+        ' Paso Final: la cuenta queda vacia; un Delivery guarda sus lineas, bloqueado hasta que se
+        ' confirme su despacho (Salir lo registra Despachado, estado 5)
+        If lbltipo.Text = "Delivery" Then
+            Isdelivery = True
+            lblncliente.Tag = "BL-FCT-DEL"
+        Else
+            objA.Rows.Clear()
+        End If
         lblretiroefec.Text = 0
         lblpropinaV.Text = 0
         GuardarDatosMesas(CShort(Val(lbltable.Text)), CInt(Val(lblcuenta.Text)) - 1)

@@ -45,6 +45,41 @@ Public Class JobsSalesTests
     End Sub
 
     ''' <summary>
+    ''' Issue 24 item 2: table 3 with 2 of P1, Facturar, Regresar in Pagos and Salir: the table is
+    ''' left "Por Desocuparse" (npide state 2); opened again, a product added and Salir: busy (1).
+    ''' </summary>
+    <Fact>
+    Public Sub RegresarDePagos_LaMesaQuedaPorDesocuparse()
+        Empresa("d3restaurant_h24b")
+        Formas.ventas.Dispose()
+        Dim m As main = Formas.main
+        m.CrearMesasYBarras()
+        Dim mesas As Button() = CType(GetType(main).GetField("Nupud", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(m), Button())
+        Dim estados As New List(Of Long)
+        For Each facturar As Boolean In {True, False}
+            Dim avisos As List(Of String) = Responder(
+                Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(mesas(3), {EventArgs.Empty}),
+                Function(f)
+                    If TypeOf f Is Pagos Then f.BeginInvoke(New MethodInvoker(Sub() CType(f, Pagos).Button2.PerformClick())) : Return True
+                    If Not TypeOf f Is ventas Then Return False
+                    Dim v As ventas = CType(f, ventas)
+                    v.BeginInvoke(New MethodInvoker(Sub()
+                                                        v.txtsearch.Text = "P1" : Teclea(v.txtsearch, ChrW(13))
+                                                        Teclea(v.cmbprecio, ChrW(13))
+                                                        v.txtcant.Text = "2" : Teclea(v.txtcant, ChrW(13))
+                                                        If facturar Then v.FacturarToolStripMenuItem.PerformClick()
+                                                        v.SalirToolStripMenuItem.PerformClick()
+                                                    End Sub))
+                    Return True
+                End Function, 40)
+            Assert.Empty(avisos)
+            estados.Add(CLng(TestDb.Valor("select ncuenta from npide where nmesa = 3 and ntipoi = 0")))
+        Next
+
+        Assert.Equal({2L, 1L}, estados.ToArray())
+    End Sub
+
+    ''' <summary>
     ''' J12: a quick-sale account with 2 of P1 taken as own consumption: the stock leaves the
     ''' shelf, an own-consumption transfer (AUTC) is recorded and the account is
     ''' emptied.

@@ -351,6 +351,37 @@ Public Class InvoicingTests
     End Sub
 
     ''' <summary>
+    ''' In XML, each debit note from Clientes › Nota de Débito takes the debit-note number: two in a
+    ''' row each say their own number, keep it in ventas and leave NDB&lt;n&gt;.xml.
+    ''' </summary>
+    <Fact>
+    Public Sub NotasDeDebitoEnXml_CadaUnaConSuNumero()
+        TestDb.Preparar("d3restaurant_h24cndbxml")
+        Formas.main.lblfecaja.Text = Today.ToString("dd/MM/yyyy") : Formas.main.lblhora.Text = "10:00:00"
+        Estacion("Documento Virtual en XML")
+        TestDb.Valor("insert into clientes (cid, crif, cnombre, cdeuda) values (4, '40', 'COMERCIAL SOL', 0)")
+        ' Numbers left by notes of earlier tests would stand in for the ones these notes take.
+        NCreditoGeneral = "" : NDebitogeneral = ""
+        For numero As Integer = 1 To 2
+            Dim n As Ndebito = Formas.Ndebito
+            n.Show()
+            n.lblidcl.Text = "4" : n.txtnombre.Text = "COMERCIAL SOL" : n.txtrif.Text = "40"
+            Assert.True(n.AgregarLinea("Intereses de mora", 100, "IVA1"))
+            ' The texts of the message boxes; Mono's keeps its text in msgbox_text.
+            Dim textos As New List(Of String)
+            Responder(Sub() n.btnemitir.PerformClick(),
+                      Function(f)
+                          textos.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(f)))
+                          Return False
+                      End Function)
+            n.Dispose()
+            Assert.Contains("¡Nota de Débito # " & numero & " emitida satisfactoriamente!", textos)
+            Assert.True(File.Exists(RGlobaL & Empfolder & "Clientes\NDB" & numero & ".xml"), "NDB" & numero & ".xml")
+        Next
+        Assert.Equal("1,2", CStr(TestDb.Valor("select group_concat(fnumero order by fpedid) from ventas where ftipo = 'NDB'")))
+    End Sub
+
+    ''' <summary>
     ''' J74: with the fiscal printer as pre-invoice printer, Delivery › Imprimir prints the delivery
     ''' note of the order on screen, and Cheques › Slip Impresora Fiscal prints the cheque.
     ''' </summary>

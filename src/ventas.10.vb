@@ -235,7 +235,7 @@ Partial Public Class ventas
     End Sub
 
     Private Sub tlquitar1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tlquitar1.Click
-        If inEdit = True Or dbcuenta.CurrentRow Is Nothing Then Exit Sub
+        If inEdit = True Or Isdelivery = True Or dbcuenta.CurrentRow Is Nothing Then Exit Sub
         slrow = dbcuenta.CurrentRow.Index
         QuantRemove.Text = "Quitar uno o varios productos"
         QuantRemove.lblmax.Text = dbcuenta.Item(0, slrow).Value
@@ -245,7 +245,7 @@ Partial Public Class ventas
     End Sub
 
     Private Sub QuitarTodosLosProductosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QuitarTodosLosProductosToolStripMenuItem.Click
-        If inEdit = True Or dbcuenta.RowCount = 0 Then Exit Sub
+        If inEdit = True Or Isdelivery = True Or dbcuenta.RowCount = 0 Then Exit Sub
         If MsgBox("¿Desea quitar todos los productos de esta cuenta?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Quitar Todos los Productos") = vbNo Then Exit Sub
         For r As Integer = dbcuenta.RowCount - 1 To 0 Step -1
             slrow = r
@@ -254,7 +254,7 @@ Partial Public Class ventas
     End Sub
 
     Private Sub tlmov1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tlmov1.Click, tlmov2.Click, tlmov3.Click, tlmov4.Click, tlmov5.Click, tlmov6.Click, tlmov7.Click, tlmov8.Click, tlmov9.Click, tlmov10.Click
-        If inEdit = True Or dbcuenta.CurrentRow Is Nothing Then Exit Sub
+        If inEdit = True Or Isdelivery = True Or dbcuenta.CurrentRow Is Nothing Then Exit Sub
         Dim destino As Integer = Val(Mid(CType(sender, ToolStripMenuItem).Name, 6))
         If destino = Val(lblcuenta.Text) Then Exit Sub
         slrow = dbcuenta.CurrentRow.Index

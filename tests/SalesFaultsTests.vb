@@ -3,7 +3,8 @@ Imports System.Windows.Forms
 
 ''' <summary>
 ''' Issue 15, items 1 to 4: the delivery note, the sale's list search, the first save of the
-''' station settings and a cash withdrawal paid with several card lines.
+''' station settings and a cash withdrawal paid with several card lines. Issue 24, item 1: the lock
+''' of an invoiced delivery until its dispatch is confirmed.
 ''' </summary>
 <Collection("Base de datos")>
 Public Class SalesFaultsTests
@@ -45,6 +46,70 @@ Public Class SalesFaultsTests
         Dim nota As String = PdfCon(desde, "ANA I15A")
         Assert.Contains("1-PLATO", nota)
         Assert.Contains("2-REFRESCO", nota)
+    End Sub
+
+    ''' <summary>
+    ''' Issue 24 item 1: delivery 1 with P1, invoiced from ventas › Facturar and paid cash, keeps its
+    ''' line and Salir records it dispatched (npide 5); reopened, Facturar and a product are refused and
+    ''' Quitar Todo leaves the line, until its Delivery button › Despachado › Sí, after which Salir
+    ''' frees the place.
+    ''' </summary>
+    <Fact>
+    Public Sub DeliveryFacturado_QuedaBloqueadoHastaConfirmarElDespacho()
+        Empresa("d3restaurant_h24a")
+        ImpFact.Length = 0 : ImpFact.Append("Documento Virtual en PDF") : Pfiscal = False
+        Assert.Equal(1, New stock().Set_Comprometer("P1", 1, 0))
+        AddProdenPlaces(1, 3, 0, 1, "P1", "PLATO", 10, 10, "IVA1", "UNI", "COCINA", 0, 4, 0, "0", "", "", "", YoSoy, "", 0, 0)
+        Dim estado As Func(Of Object) = Function() TestDb.Valor("select ifnull(max(ncuenta), 0) from npide where ntipoi = 3 and nmesa = 1")
+        Dim v As ventas = Formas.ventas
+        v.lbltipo.Text = "Delivery" : v.lbltable.Text = "1" : v.lblmesname.Text = ""
+        Assert.True(AbrirCuentaV(True, "D", 1, 0))
+        v.lblmesname.Tag = "ANA H24A|V1|CALLE 1|JOSE|||0414"
+        Responder(Sub()
+                      v.Show()
+                      v.FacturarToolStripMenuItem.PerformClick()
+                  End Sub,
+            Function(f)
+                If TypeOf f Is checkpaid Then
+                    f.BeginInvoke(New MethodInvoker(Sub() CType(f, checkpaid).Button1.PerformClick()))
+                ElseIf TypeOf f Is Pagos Then
+                    Dim p As Pagos = CType(f, Pagos)
+                    p.txtrifcaja.Text = "12345678" : p.txtnombrecaja.Text = "ANA H24A"
+                    Dim boton As Button = If(CDbl(p.lblcash.Text) = 0, p.btncash, p.Button1)
+                    p.BeginInvoke(New MethodInvoker(Sub() boton.PerformClick()))
+                Else
+                    Return False
+                End If
+                Return True
+            End Function, 40)
+        Assert.Equal(1L, CLng(TestDb.Valor("select count(*) from ventas where ftipo = 'FCT'")))
+        v.Close()
+        Assert.Equal(5L, CLng(estado()))
+
+        v = Formas.ventas
+        v.lbltipo.Text = "Delivery" : v.lbltable.Text = "1" : v.lblmesname.Text = ""
+        Assert.True(AbrirCuentaV(True, "D", 1, 0))
+        Dim avisos As List(Of String) = Responder(Sub()
+                                                      v.Show()
+                                                      v.FacturarToolStripMenuItem.PerformClick()
+                                                      v.txtsearch.Text = "P1" : Teclea(v.txtsearch, ChrW(13))
+                                                      v.tlquitartodo.PerformClick()
+                                                  End Sub, , 40)
+        Assert.Equal({"Esperando Confirmación de Entrega", "Esperando Confirmación de Entrega"}, avisos.ToArray())
+        Assert.Equal(1, v.dbcuenta.RowCount)
+        Dim despacho As String = ""
+        avisos = Responder(Sub() v.tldelivery.PerformClick(),
+            Function(f)
+                If Not TypeOf f Is Delivery OrElse despacho <> "" Then Return False
+                Dim d As Delivery = CType(f, Delivery)
+                despacho = d.lblestatus.Text & "|" & d.btnOk.Text
+                d.BeginInvoke(New MethodInvoker(Sub() d.btnOk.PerformClick()))
+                Return True
+            End Function, 40)
+        Assert.Equal("Despachado y Bloqueado|Despachado", despacho)
+        Assert.Equal({"Confirmación de Despacho"}, avisos.ToArray())
+        v.Close()
+        Assert.Equal(0L, CLng(estado()))
     End Sub
 
     ''' <summary>

@@ -215,7 +215,7 @@ Partial Public Class ventas
     End Sub
 
     Private Sub tlcontorno_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tlcontorno.Click
-        If inEdit = True Or dbcuenta.CurrentRow Is Nothing Then Exit Sub
+        If inEdit = True Or Isdelivery = True Or dbcuenta.CurrentRow Is Nothing Then Exit Sub
         slrow = dbcuenta.CurrentRow.Index
         lblcontorno.Text = ""
         contornosI.Tag = "4"

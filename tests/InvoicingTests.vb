@@ -356,7 +356,7 @@ Public Class InvoicingTests
     ''' </summary>
     <Fact>
     Public Sub NotasDeDebitoEnXml_CadaUnaConSuNumero()
-        TestDb.Preparar("d3restaurant_h24cndbxml")
+        TestDb.Preparar("d3restaurant_invndbxml")
         Formas.main.lblfecaja.Text = Today.ToString("dd/MM/yyyy") : Formas.main.lblhora.Text = "10:00:00"
         Estacion("Documento Virtual en XML")
         TestDb.Valor("insert into clientes (cid, crif, cnombre, cdeuda) values (4, '40', 'COMERCIAL SOL', 0)")

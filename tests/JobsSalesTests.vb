@@ -50,7 +50,7 @@ Public Class JobsSalesTests
     ''' </summary>
     <Fact>
     Public Sub RegresarDePagos_LaMesaQuedaPorDesocuparse()
-        Empresa("d3restaurant_h24b")
+        Empresa("d3restaurant_ventporirme")
         Formas.ventas.Dispose()
         Dim m As main = Formas.main
         m.CrearMesasYBarras()

@@ -56,7 +56,7 @@ Public Class SalesFaultsTests
     ''' </summary>
     <Fact>
     Public Sub DeliveryFacturado_QuedaBloqueadoHastaConfirmarElDespacho()
-        Empresa("d3restaurant_h24a")
+        Empresa("d3restaurant_ventdespacho")
         ImpFact.Length = 0 : ImpFact.Append("Documento Virtual en PDF") : Pfiscal = False
         Assert.Equal(1, New stock().Set_Comprometer("P1", 1, 0))
         AddProdenPlaces(1, 3, 0, 1, "P1", "PLATO", 10, 10, "IVA1", "UNI", "COCINA", 0, 4, 0, "0", "", "", "", YoSoy, "", 0, 0)
@@ -64,7 +64,7 @@ Public Class SalesFaultsTests
         Dim v As ventas = Formas.ventas
         v.lbltipo.Text = "Delivery" : v.lbltable.Text = "1" : v.lblmesname.Text = ""
         Assert.True(AbrirCuentaV(True, "D", 1, 0))
-        v.lblmesname.Tag = "ANA H24A|V1|CALLE 1|JOSE|||0414"
+        v.lblmesname.Tag = "ANA DIAZ|V1|CALLE 1|JOSE|||0414"
         Responder(Sub()
                       v.Show()
                       v.FacturarToolStripMenuItem.PerformClick()
@@ -74,7 +74,7 @@ Public Class SalesFaultsTests
                     f.BeginInvoke(New MethodInvoker(Sub() CType(f, checkpaid).Button1.PerformClick()))
                 ElseIf TypeOf f Is Pagos Then
                     Dim p As Pagos = CType(f, Pagos)
-                    p.txtrifcaja.Text = "12345678" : p.txtnombrecaja.Text = "ANA H24A"
+                    p.txtrifcaja.Text = "12345678" : p.txtnombrecaja.Text = "ANA DIAZ"
                     Dim boton As Button = If(CDbl(p.lblcash.Text) = 0, p.btncash, p.Button1)
                     p.BeginInvoke(New MethodInvoker(Sub() boton.PerformClick()))
                 Else

@@ -80,39 +80,6 @@ Public Class InvoicingTests
         End Try
     End Function
 
-    ''' <summary>
-    ''' Runs accion while a timer answers the modal window on top: responde first; checkpaid takes
-    ''' the amount it shows; Pagos gets the customer (and enPagos), cash, then Facturar; a message
-    ''' box its first button.
-    ''' </summary>
-    Private Shared Function Respondiendo(ByVal accion As Action, ByVal enPagos As Action(Of Pagos), ByVal responde As Func(Of Form, Boolean)) As List(Of String)
-        Dim conCliente As Boolean = False
-        Return Responder(accion,
-            Function(arriba)
-                If responde IsNot Nothing AndAlso responde(arriba) Then Return True
-                If TypeOf arriba Is checkpaid Then
-                    Dim cp As checkpaid = CType(arriba, checkpaid)
-                    cp.BeginInvoke(New MethodInvoker(Sub() cp.Button1.PerformClick()))
-                ElseIf TypeOf arriba Is Pagos Then
-                    Dim p As Pagos = CType(arriba, Pagos)
-                    If Not conCliente Then
-                        conCliente = True
-                        p.lblidcl.Text = "0" : p.txtrifcaja.Text = "12345678" : p.txtnombrecaja.Text = "ANA PEREZ" : p.txtdircaja.Text = "CARACAS"
-                        p.txttelcaja.Text = "0212-5551234" : p.txtemail.Text = "ana@cliente.test" : If p.cmbcontribuye.Items.Count > 0 Then p.cmbcontribuye.Text = p.cmbcontribuye.Items(0).ToString
-                        If enPagos IsNot Nothing Then p.BeginInvoke(New MethodInvoker(Sub() enPagos(p))) : Return True
-                    End If
-                    If CDbl(p.lblcash.Text) = 0 Then
-                        p.BeginInvoke(New MethodInvoker(Sub() p.btncash.PerformClick()))
-                    Else
-                        p.BeginInvoke(New MethodInvoker(Sub() p.Button1.PerformClick()))
-                    End If
-                Else
-                    Return False
-                End If
-                Return True
-            End Function, 40)
-    End Function
-
     Private Shared Function Diario(ByVal familia As String) As String
         Dim f As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, familia & ".journal.txt")
         Return If(File.Exists(f), File.ReadAllText(f), "")

@@ -22,6 +22,18 @@ Public Class JobsSalesTests
         WhitoutSafe = True : exOpera = False : UsuarioDiario = "" : ObligaMes = False
     End Sub
 
+    ''' <summary>The table buttons of main's map, made with no sale screen open.</summary>
+    Private Shared Function Mesas() As Button()
+        Formas.ventas.Dispose()
+        Formas.main.CrearMesasYBarras()
+        Return CType(GetType(main).GetField("Nupud", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Formas.main), Button())
+    End Function
+
+    ''' <summary>Clicks a table button as the user does, answering the windows it opens with responde.</summary>
+    Private Shared Function Clic(ByVal mesa As Button, ByVal responde As Func(Of Form, Boolean)) As List(Of String)
+        Return Responder(Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(mesa, {EventArgs.Empty}), responde, 40)
+    End Function
+
     ''' <summary>
     ''' J11: table 3 is clicked in the main window, the sale screen opens on it empty and Reservar
     ''' closes it: the place is kept as reserved (npide state 3), the state that main's ARojos paints.
@@ -29,16 +41,11 @@ Public Class JobsSalesTests
     <Fact>
     Public Sub ReservarLugar_LaMesaQuedaReservada()
         Empresa("d3restaurant_js11")
-        Formas.ventas.Dispose()
-        Dim m As main = Formas.main
-        m.CrearMesasYBarras()
-        Dim mesas As Button() = CType(GetType(main).GetField("Nupud", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(m), Button())
-        Dim avisos As List(Of String) = Responder(
-            Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(mesas(3), {EventArgs.Empty}),
+        Dim avisos As List(Of String) = Clic(Mesas()(3),
             Function(f)
                 If TypeOf f Is ventas Then f.BeginInvoke(New MethodInvoker(Sub() CType(f, ventas).ToolStripButton3.PerformClick())) : Return True
                 Return False
-            End Function, 40)
+            End Function)
 
         Assert.Empty(avisos)
         Assert.Equal(3L, CLng(TestDb.Valor("select ncuenta from npide where nmesa = 3 and ntipoi = 0")))
@@ -51,14 +58,10 @@ Public Class JobsSalesTests
     <Fact>
     Public Sub RegresarDePagos_LaMesaQuedaPorDesocuparse()
         Empresa("d3restaurant_ventporirme")
-        Formas.ventas.Dispose()
-        Dim m As main = Formas.main
-        m.CrearMesasYBarras()
-        Dim mesas As Button() = CType(GetType(main).GetField("Nupud", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(m), Button())
+        Dim mesa3 As Button = Mesas()(3)
         Dim estados As New List(Of Long)
         For Each facturar As Boolean In {True, False}
-            Dim avisos As List(Of String) = Responder(
-                Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(mesas(3), {EventArgs.Empty}),
+            Dim avisos As List(Of String) = Clic(mesa3,
                 Function(f)
                     If TypeOf f Is Pagos Then f.BeginInvoke(New MethodInvoker(Sub() CType(f, Pagos).Button2.PerformClick())) : Return True
                     If Not TypeOf f Is ventas Then Return False
@@ -71,7 +74,7 @@ Public Class JobsSalesTests
                                                         v.SalirToolStripMenuItem.PerformClick()
                                                     End Sub))
                     Return True
-                End Function, 40)
+                End Function)
             Assert.Empty(avisos)
             estados.Add(CLng(TestDb.Valor("select ncuenta from npide where nmesa = 3 and ntipoi = 0")))
         Next

@@ -36,25 +36,18 @@ Public Class PaymentFaultsTests
         Formas.ventas.lbltipo.Text = "Rapida" : Formas.ventas.lbltable.Text = "0"
         AbrirCuentaV(True, "R", 0, 0)
         Dim v As ventas = Formas.ventas
-        Responder(Sub()
-                      v.Show()
-                      v.FacturarToolStripMenuItem.PerformClick()
-                  End Sub,
+        Respondiendo(Sub()
+                         v.Show()
+                         v.FacturarToolStripMenuItem.PerformClick()
+                     End Sub,
+            Sub(p)
+                p.rbmultiple.Checked = True
+                p.btnretislr.PerformClick()
+            End Sub,
             Function(f)
-                If TypeOf f Is checkpaid Then
-                    Dim cp As checkpaid = CType(f, checkpaid)
-                    If CDbl(cp.txtc1.Text) = 0 Then cp.txtc1.Text = "2"
-                    cp.BeginInvoke(New MethodInvoker(Sub() cp.Button1.PerformClick()))
-                ElseIf TypeOf f Is Pagos Then
-                    Dim p As Pagos = CType(f, Pagos)
-                    p.txtrifcaja.Text = "12345678" : p.txtnombrecaja.Text = "ANA PEREZ" : p.rbmultiple.Checked = True
-                    Dim boton As Button = If(CDbl(p.lblretenislr.Text) = 0, p.btnretislr, If(CDbl(p.lblcash.Text) = 0, p.btncash, p.Button1))
-                    p.BeginInvoke(New MethodInvoker(Sub() boton.PerformClick()))
-                Else
-                    Return False
-                End If
-                Return True
-            End Function, 40)
+                If TypeOf f Is checkpaid AndAlso CDbl(CType(f, checkpaid).txtc1.Text) = 0 Then CType(f, checkpaid).txtc1.Text = "2"
+                Return False
+            End Function)
         v.Dispose()
         Assert.True(MostrarMyDoducumento(TestDb.Valor("select fnumero from ventas"), "FCT", "14/12/2026", True))
         Dim medios As New List(Of String)

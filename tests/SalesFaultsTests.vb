@@ -65,23 +65,10 @@ Public Class SalesFaultsTests
         v.lbltipo.Text = "Delivery" : v.lbltable.Text = "1" : v.lblmesname.Text = ""
         Assert.True(AbrirCuentaV(True, "D", 1, 0))
         v.lblmesname.Tag = "ANA DIAZ|V1|CALLE 1|JOSE|||0414"
-        Responder(Sub()
-                      v.Show()
-                      v.FacturarToolStripMenuItem.PerformClick()
-                  End Sub,
-            Function(f)
-                If TypeOf f Is checkpaid Then
-                    f.BeginInvoke(New MethodInvoker(Sub() CType(f, checkpaid).Button1.PerformClick()))
-                ElseIf TypeOf f Is Pagos Then
-                    Dim p As Pagos = CType(f, Pagos)
-                    p.txtrifcaja.Text = "12345678" : p.txtnombrecaja.Text = "ANA DIAZ"
-                    Dim boton As Button = If(CDbl(p.lblcash.Text) = 0, p.btncash, p.Button1)
-                    p.BeginInvoke(New MethodInvoker(Sub() boton.PerformClick()))
-                Else
-                    Return False
-                End If
-                Return True
-            End Function, 40)
+        Respondiendo(Sub()
+                         v.Show()
+                         v.FacturarToolStripMenuItem.PerformClick()
+                     End Sub, Nothing, Nothing)
         Assert.Equal(1L, CLng(TestDb.Valor("select count(*) from ventas where ftipo = 'FCT'")))
         v.Close()
         Assert.Equal(5L, CLng(estado()))

@@ -17,7 +17,7 @@ Partial Public Class AjLista
                                 "pexiste, pdeposito1, pdeposito2, pdeposito3, pcomprometido, " & _
                                 "pproduce, pagotado, pden, pcostosalen, pmoneydif " & _
                                 "FROM productos WHERE pden <> 1 order by pdescribe asc;"
-        ' Any failure below is swallowed without a message, and rows added before it stay in the
+        ' Any failure below is logged and shown in a message, and rows added before it stay in the
         ' grid.
         Try
             ' Create the DataAdapter & DataTable
@@ -51,6 +51,8 @@ Partial Public Class AjLista
 
         Catch ex As Exception
             CN_Close(CoN)
+            Errores_locales(Err.Number, ex.Message, "Cargando Ajuste de Inventarios")
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Cargando Ajuste de Inventarios")
         Finally
             CN_Close(CoN)
         End Try
@@ -260,6 +262,8 @@ Partial Public Class AjLista
             End If
         Catch ex As Exception
             FileClose(1)
+            Errores_locales(Err.Number, ex.Message, "Abriendo Ajuste de Inventarios")
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Abriendo Ajuste de Inventarios")
         Finally
             ' y cierra el archvo
             FileClose(1)

@@ -99,6 +99,8 @@ Partial Public Class AjLista
             Sumar_AjustesHistoricos()
         Catch ex As Exception
             FileClose(1)
+            Sumar_AjustesHistoricos()
+            MsgBox("¡No se pudo leer todo el archivo histórico!", vbExclamation, "Histórico")
             Exit Sub
         Finally
             FileClose(1)
@@ -107,8 +109,8 @@ Partial Public Class AjLista
     End Sub
     ''' <summary>
     ''' Recolours every row of db1, writes the derived columns 19, 23 and 24, and refreshes the
-    ''' summary labels. Any failed conversion (for example an empty cell in 17, 18, 20 or 22) lands
-    ''' in the empty Catch. The rest of the rows and all the labels are then left unchanged.
+    ''' summary labels. Any failed conversion (for example an empty cell in 17, 18, 20 or 22) ends
+    ''' that row's pass in the empty inner Catch. The rest of the rows and the labels are still processed.
     ''' </summary>
     Friend Sub Corregir(ByVal yes As Boolean)
         Dim ntlex As Integer
@@ -118,13 +120,14 @@ Partial Public Class AjLista
         Dim Textotal As Double
         Dim ttexfalta As Double
         Dim ttexsobra As Double
-        Pb1.Maximum = db1.Rows.Count - 1
+        Pb1.Maximum = Math.Max(0, db1.Rows.Count - 1)
         Dim total As Double
         Dim ajust As Double
         Try
             Dim sl As Integer = 0
             For sl = 0 To db1.Rows.Count - 1
                 Pb1.Value = sl
+                Try
                 If CDbl(db1(18, sl).Value) <> 0 Then
                     db1(0, sl).Style.ForeColor = Color.Red
                     db1(1, sl).Style.ForeColor = Color.Red
@@ -210,8 +213,8 @@ Partial Public Class AjLista
                     db1(0, sl).Style.BackColor = Color.Yellow
                     db1(1, sl).Style.BackColor = Color.Yellow
                 ElseIf CStr(db1(36, sl).Value) = "0" And CStr(db1(37, sl).Value) = "YES" Then
-                    db1(0, sl).Style.BackColor = Color.White
-                    db1(1, sl).Style.BackColor = Color.White
+                    db1(0, sl).Style.BackColor = Color.Green
+                    db1(1, sl).Style.BackColor = Color.Green
                 End If
 
                 ' Each running total is rounded to 3 decimals at every step, not only at the end.
@@ -243,6 +246,8 @@ Partial Public Class AjLista
                 db1(5, sl).Style.BackColor = Color.LightGreen
                 db1(8, sl).Style.BackColor = Color.LightGreen
                 db1(11, sl).Style.BackColor = Color.LightGreen
+                Catch exRow As Exception
+                End Try
             Next
             lblexttotal.Text = Textotal
             lblmarcados.Text = ntlex
@@ -285,6 +290,7 @@ Partial Public Class AjLista
         slrow = db1.CurrentRow.Index
     End Sub
     Friend Sub serieOpcionesBUsqueda()
+        If slrow < 0 OrElse slrow >= db1.Rows.Count Then Exit Sub
         ' Rows whose column 1 text is blue are refused before the dialog is filled.
         If db1.Item(1, slrow).Style.ForeColor = Color.Blue Then
             MsgBox("¡Este registro ya fué modificado!", vbExclamation, "Modificar")

@@ -48,9 +48,12 @@ Partial Public Class AjLista
                 If forma.ShowDialog = Windows.Forms.DialogResult.OK Then
                     If ExportarReporteS(db1, "Listado de Inventario para Ajustar", forma.FileName, "") Then
                         MsgBox("¡Exportado Satisfactoriamente!", MsgBoxStyle.Exclamation, "Exportado Listado")
+                    Else
+                        MsgBox("Imposible Exportar archivo", MsgBoxStyle.Critical, "Exportado Listado")
                     End If
                 End If
             Catch ex As Exception
+                MsgBox(ex.Message, MsgBoxStyle.Critical, "Exportado Listado")
             End Try
             Exit Sub
         End If
@@ -70,9 +73,12 @@ Partial Public Class AjLista
                                          e1.Text & vbTab & e2.Text & vbTab & e3.Text & vbTab & e4.Text & vbTab & e5.Text &
                                          vbTab & e6.Text & vbTab & e7.Text & vbTab & e8.Text) Then
                     MsgBox("¡Exportado Satisfactoriamente!", MsgBoxStyle.Exclamation, "Exportado Listado")
+                Else
+                    MsgBox("Imposible Exportar archivo", MsgBoxStyle.Critical, "Exportado Listado")
                 End If
             End If
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Exportado Listado")
         End Try
     End Sub
 

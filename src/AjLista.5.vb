@@ -29,7 +29,7 @@ Partial Public Class AjLista
         Dim susgrailin As String
         For i As Integer = 0 To db1.RowCount - 1
 
-            If db1.Rows(i).Cells(0).Style.ForeColor = Color.Red Then
+            If db1.Rows(i).Cells(0).Style.ForeColor = Color.Red Or CStr(db1.Rows(i).Cells(37).Value) = "ERROR" Then
                 unsobranteAJ = 0
                 getit = 0
                 ' The sign of cell 18 picks the branch. A negative value becomes an entry (-3
@@ -44,6 +44,7 @@ Partial Public Class AjLista
                 ' does not apply that row twice. Rows left with "ERROR" are tried again.
                 If CStr(db1.Rows(i).Cells(37).Value) <> "YES" Then
                     enc = 0
+                    seterror = False
                     Try
                         If getit > 0 Then
                             ' CDbl turns into text with the current culture's decimal separator,
@@ -82,9 +83,11 @@ Partial Public Class AjLista
                             End If
                         End If
                     Catch ex As Exception
-                        ' Any exception leaves enc at 0, so the row falls into the ERROR branch
-                        ' below.
+                        ' An exception before the product UPDATE succeeds leaves enc at 0, so the
+                        ' row falls into the ERROR branch below. After a successful UPDATE the row
+                        ' counts as applied, so pressing the button again does not repeat it.
                         If enc = 0 Then
+                            If seterror = True Then enc = 1
                         End If
                     End Try
                     If enc = 1 Then
@@ -98,12 +101,11 @@ Partial Public Class AjLista
                         ' In db2 the entry and adjustment quantities and their totals sit in
                         ' separate columns, and only the pair for this row's branch is non-zero.
                         If getit > 0 Then
-                            ' Math.Round with no digit count rounds the line total to a whole
-                            ' number, with .5 going to the even neighbour. This differs from the
-                            ' decRen rounding sent to the database.
-                            db2.Rows.Add(db1.Rows(i).Cells(0).Value, db1.Rows(i).Cells(1).Value, db1.Rows(i).Cells(25).Value, db1.Rows(i).Cells(26).Value, db1.Rows(i).Cells(27).Value, db1.Rows(i).Cells(28).Value, db1.Rows(i).Cells(20).Value, db1.Rows(i).Cells(21).Value, db1.Rows(i).Cells(17).Value, 0, getit, db1.Rows(i).Cells(19).Value, db1.Rows(i).Cells(22).Value, 0, Math.Round(getit * CDbl(db1.Rows(i).Cells(21).Value)), db1.Rows(i).Cells(24).Value, db1.Rows(i).Cells(29).Value, db1.Rows(i).Cells(30).Value, db1.Rows(i).Cells(31).Value, db1.Rows(i).Cells(32).Value, db1.Rows(i).Cells(33).Value)
+                            ' Math.Round rounds the line total to decRen digits, the same
+                            ' rounding sent to the database.
+                            db2.Rows.Add(db1.Rows(i).Cells(0).Value, db1.Rows(i).Cells(1).Value, db1.Rows(i).Cells(25).Value, db1.Rows(i).Cells(26).Value, db1.Rows(i).Cells(27).Value, db1.Rows(i).Cells(28).Value, db1.Rows(i).Cells(20).Value, db1.Rows(i).Cells(21).Value, db1.Rows(i).Cells(17).Value, 0, getit, db1.Rows(i).Cells(19).Value, db1.Rows(i).Cells(22).Value, 0, Math.Round(getit * CDbl(db1.Rows(i).Cells(21).Value), decRen), db1.Rows(i).Cells(24).Value, db1.Rows(i).Cells(29).Value, db1.Rows(i).Cells(30).Value, db1.Rows(i).Cells(31).Value, db1.Rows(i).Cells(32).Value, db1.Rows(i).Cells(33).Value)
                         Else
-                            db2.Rows.Add(db1.Rows(i).Cells(0).Value, db1.Rows(i).Cells(1).Value, db1.Rows(i).Cells(25).Value, db1.Rows(i).Cells(26).Value, db1.Rows(i).Cells(27).Value, db1.Rows(i).Cells(28).Value, db1.Rows(i).Cells(20).Value, db1.Rows(i).Cells(21).Value, db1.Rows(i).Cells(17).Value, unsobranteAJ, 0, db1.Rows(i).Cells(19).Value, db1.Rows(i).Cells(22).Value, Math.Round(unsobranteAJ * CDbl(db1.Rows(i).Cells(21).Value)), 0, db1.Rows(i).Cells(24).Value, db1.Rows(i).Cells(29).Value, db1.Rows(i).Cells(30).Value, db1.Rows(i).Cells(31).Value, db1.Rows(i).Cells(32).Value, db1.Rows(i).Cells(33).Value)
+                            db2.Rows.Add(db1.Rows(i).Cells(0).Value, db1.Rows(i).Cells(1).Value, db1.Rows(i).Cells(25).Value, db1.Rows(i).Cells(26).Value, db1.Rows(i).Cells(27).Value, db1.Rows(i).Cells(28).Value, db1.Rows(i).Cells(20).Value, db1.Rows(i).Cells(21).Value, db1.Rows(i).Cells(17).Value, unsobranteAJ, 0, db1.Rows(i).Cells(19).Value, db1.Rows(i).Cells(22).Value, Math.Round(unsobranteAJ * CDbl(db1.Rows(i).Cells(21).Value), decRen), 0, db1.Rows(i).Cells(24).Value, db1.Rows(i).Cells(29).Value, db1.Rows(i).Cells(30).Value, db1.Rows(i).Cells(31).Value, db1.Rows(i).Cells(32).Value, db1.Rows(i).Cells(33).Value)
                         End If
                         exex = exex + 1
                     Else
@@ -194,6 +196,8 @@ Partial Public Class AjLista
                 End Try
             End If
         Else
+            lblmarcados.Text = Val(lblmarcados.Text) - exex
+            lblchnprices.Text = Val(lblchnprices.Text) - falta
             MsgBox("No se realizaron todos los Ajustes, están marcados en Rojo con la etiqueta de ERROR", MsgBoxStyle.Exclamation, "Surgieron " & sobra & " Errores en los Ajustes al Inventario")
         End If
 

@@ -12,8 +12,6 @@ Public Class AjustIva
 
         End If
 
-        Me.Text = "Tasas de " + IVApais.ToString + " No detectadas"
-
         l1.Text = IVApais.ToString + " 1"
         l2.Text = IVApais.ToString + " 2"
         l3.Text = IVApais.ToString + " 3"

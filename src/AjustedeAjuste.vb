@@ -80,7 +80,7 @@ Public Class AjustedeAjuste
         ' The row background shows whether prices were edited in this dialog.
         If Val(lblpricesch.Text) = 0 Then
             AjLista.db1.Item(0, slrow).Style.BackColor = Color.White
-            AjLista.db1.Item(2, slrow).Style.BackColor = Color.White
+            AjLista.db1.Item(1, slrow).Style.BackColor = Color.White
         Else
             AjLista.db1.Item(0, slrow).Style.BackColor = Color.Yellow
             AjLista.db1.Item(1, slrow).Style.BackColor = Color.Yellow

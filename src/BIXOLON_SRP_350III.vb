@@ -83,7 +83,7 @@ Partial Public Class Bixolon
                     ' keeps the line number at two digits.
                     Reg = Impr_thfka.SendCmd("i" & Format(KK, "00") & Left(diri, CMD_1))
                     ' Characters 41–80 of the address go on a second numbered line.
-                    If Len(diri) > CMD_1 + 1 Then
+                    If Len(diri) > CMD_1 Then
                         KK += 1
                         Reg = Impr_thfka.SendCmd("i" & Format(KK, "00") & Mid(diri, CMD_1 + 1, CMD_1))
                     End If
@@ -168,8 +168,8 @@ Partial Public Class Bixolon
                     ' description (up to 120 characters, passed through Reemp).
                     subtot = iva & prec & Cantidad & Microsoft.VisualBasic.Left(Reemp(td), MaxCantDesc)
                     Reintentos1 = 0
-                    Reg = Impr_thfka.SendCmd(subtot)
                     Do
+                        Reg = Impr_thfka.SendCmd(subtot)
                         Thread.Sleep(50)
                         Reintentos1 = Reintentos1 + 1
                     Loop While Not (Reg Or Reintentos1 = 15)
@@ -181,6 +181,7 @@ Partial Public Class Bixolon
                         ReadStatus = BIO_GetReadStatus()
                         ReadStatus = BIO_StatusEstado()
                         BIO_CancelTR()
+                        Return False
                     End If
 
                 End If
@@ -215,7 +216,7 @@ Partial Public Class Bixolon
                 rs = Format(CDbl(prRec), "00.00")
                 ff = Format(Tot_Recargo, IdBsFormat)
                 cn = Format(1, "00000.000")
-                Reg = Impr_thfka.SendCmd(" " & Replace(ff, ",", "") & Replace(cn, ",", "") & "SERVICIO (" & rs & " %)")
+                Reg = Impr_thfka.SendCmd(" " & Replace(Replace(ff, ",", ""), ".", "") & Replace(Replace(cn, ",", ""), ".", "") & "SERVICIO (" & rs & " %)")
                 Thread.Sleep(50)
             End If
 
@@ -242,7 +243,7 @@ Partial Public Class Bixolon
             ' culture, 5 becomes "p-0500". A failure cancels the document.
             If prdes > 0 Then
                 td = Format(CDbl(prdes), "00.00")
-                Reg = Impr_thfka.SendCmd("p-" & Replace(td, ",", ""))
+                Reg = Impr_thfka.SendCmd("p-" & Replace(Replace(td, ",", ""), ".", ""))
                 Thread.Sleep(50)
                 If Not Reg Then
                     BIO_CancelTR()
@@ -251,7 +252,7 @@ Partial Public Class Bixolon
             End If
 
             ' Footer lines use their own counter KK1, starting again at i01.
-            If (mensajeNuevo.Length > 2) Then
+            If Len(nota1) > 2 Then
                 KK1 += 1
                 Reg = Impr_thfka.SendCmd("i" & Format(KK1, "00") & Microsoft.VisualBasic.Left(nota1, CMD_1))
             End If
@@ -260,7 +261,7 @@ Partial Public Class Bixolon
             If (FisMsgDynamic.Length > 2) Then
                 KK1 += 1
                 Reg = Impr_thfka.SendCmd("i" & Format(KK1, "00") & Microsoft.VisualBasic.Left(FisMsgDynamic.ToString, CMD_1))
-                If (FisMsgDynamic.Length > (CMD_1 + 1)) Then
+                If (FisMsgDynamic.Length > CMD_1) Then
                     KK1 += 1
                     Reg = Impr_thfka.SendCmd("i" & Format(KK1, "00") & Mid(FisMsgDynamic.ToString, CMD_1 + 1, CMD_1))
                 End If
@@ -399,7 +400,7 @@ Partial Public Class Bixolon
             If diri <> vbNullString Then
                 KK += 1
                 Reg = Impr_thfka.SendCmd("i" & Format(KK, "00") & Microsoft.VisualBasic.Left(diri, CMD_1))
-                If Len(diri) > CMD_1 + 1 Then
+                If Len(diri) > CMD_1 Then
                     KK += 1
                     Reg = Impr_thfka.SendCmd("i" & Format(KK, "00") & Mid(diri, CMD_1 + 1, CMD_1))
                 End If
@@ -453,8 +454,8 @@ Partial Public Class Bixolon
 
                     Reintentos1 = 0
 
-                    Reg = Impr_thfka.SendCmd(subtot)
                     Do
+                        Reg = Impr_thfka.SendCmd(subtot)
                         Thread.Sleep(50)
                         Reintentos1 = Reintentos1 + 1
                     Loop While Not (Reg Or Reintentos1 = 15)
@@ -464,6 +465,7 @@ Partial Public Class Bixolon
                         ReadStatus = BIO_GetReadStatus()
                         ReadStatus = BIO_StatusEstado()
                         BIO_CancelTR()
+                        Return False
                     End If
 
                 End If
@@ -479,7 +481,7 @@ Partial Public Class Bixolon
                 ff = Format(Tot_Recargo, IdBsFormat)
                 cn = Format(1, "00000.000")
                 ' The service charge goes out as an exempt credit line, "d0", with quantity 1.
-                Reg = Impr_thfka.SendCmd("d0" & Replace(ff, ",", "") & Replace(cn, ",", "") & "SERVICIO (" & rs & " %)")
+                Reg = Impr_thfka.SendCmd("d0" & Replace(Replace(ff, ",", ""), ".", "") & Replace(Replace(cn, ",", ""), ".", "") & "SERVICIO (" & rs & " %)")
                 Thread.Sleep(50)
             End If
 
@@ -503,7 +505,7 @@ Partial Public Class Bixolon
 
             If prdes > 0 Then
                 td = Format(CDbl(prdes), "00.00")
-                Reg = Impr_thfka.SendCmd("p-" & Replace(td, ",", ""))
+                Reg = Impr_thfka.SendCmd("p-" & Replace(Replace(td, ",", ""), ".", ""))
                 Thread.Sleep(50)
                 If Reg = False Then
                     BIO_CancelTR()

@@ -23,6 +23,7 @@ Partial Public Class BMC
         Dim MontoFinal As Integer
         Dim res As Long
 
+        PFNerror = False
         If BMC_ReadStatus() Then PFNerror = True
         Threading.Thread.Sleep(400)
         If PFNerror Then
@@ -69,10 +70,10 @@ Partial Public Class BMC
                                           & Microsoft.VisualBasic.Replace(iva1, ",", "") _
                                           & Microsoft.VisualBasic.Left(Obj(1, x).Value.ToString & " - " & Obj(2, x).Value.ToString.ToUpper(), 18) & vbCrLf)
                         If fis3 Then
-                            If CStr(Obj(1, x).Value.ToString & "-" & Obj(2, x).Value).Length > 18 Then
-                                ' The continuation starts at 17 minus the code length because the
+                            If CStr(Obj(1, x).Value.ToString & " - " & Obj(2, x).Value).Length > 18 Then
+                                ' The continuation starts at 16 minus the code length (at least 1) because the
                                 ' code and " - " take part of the 18 characters on the first line.
-                                MiComanda.Append(("@" & Microsoft.VisualBasic.Mid(CStr(Obj(2, x).Value), 17 - Obj(1, x).Value.Length, 32) & vbCrLf))
+                                MiComanda.Append(("@" & Microsoft.VisualBasic.Mid(CStr(Obj(2, x).Value), Math.Max(1, 16 - Obj(1, x).Value.ToString.Length), 32) & vbCrLf))
                             End If
                         End If
                     Else
@@ -81,7 +82,7 @@ Partial Public Class BMC
                                           & Microsoft.VisualBasic.Left(Obj(2, x).Value.ToString.ToUpper(), 18) & vbCrLf)
                         If fis3 Then
                             If CStr(Obj(2, x).Value).Length > 18 Then
-                                MiComanda.Append(("@" & Microsoft.VisualBasic.Mid(CStr(Obj(2, x).Value), 18, 32) & vbCrLf))
+                                MiComanda.Append(("@" & Microsoft.VisualBasic.Mid(CStr(Obj(2, x).Value), 19, 32) & vbCrLf))
                             End If
                         End If
                     End If
@@ -145,7 +146,7 @@ Partial Public Class BMC
                 PrintLine(1, "i" & Format(NumLin, "00") & " " & Microsoft.VisualBasic.Left(diri, 30))
             End If
 
-            If diri <> Nothing And diri.Length > 31 Then
+            If diri <> Nothing And diri.Length > 30 Then
                 NumLin = NumLin + 1
                 PrintLine(1, "i" & Format(NumLin, "00") & " " & Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Mid(diri, 31, 30), 30))
             End If
@@ -297,7 +298,7 @@ Partial Public Class BMC
                 PrintLine(1, "i" & Format(NumLin, "00") & " " & Microsoft.VisualBasic.Left(diri, 30))
             End If
 
-            If diri <> Nothing And diri.Length > 31 Then
+            If diri <> Nothing And diri.Length > 30 Then
                 NumLin = NumLin + 1
                 PrintLine(1, "i" & Format(NumLin, "00") & " " & Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Mid(diri, 31, 30), 30))
             End If

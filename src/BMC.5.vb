@@ -121,9 +121,9 @@ Partial Public Class BMC
                         ' With fis3, a description cut at 18 characters continues on an "@" line
                         ' of up to 32 more characters.
                         If fis3 Then
-                            If CStr(dgvDetalles.Item(1, linea).Value.ToString() + "-" & dgvDetalles.Item(2, linea).Value).Length > 18 Then
+                            If CStr(dgvDetalles.Item(1, linea).Value.ToString() + " - " & dgvDetalles.Item(2, linea).Value).Length > 18 Then
                                 resultado.Append("@" _
-                                                 & VB.Mid(CStr(dgvDetalles.Item(2, linea).Value), 17 - dgvDetalles.Item(1, linea).Value.Length, 32) _
+                                                 & VB.Mid(CStr(dgvDetalles.Item(2, linea).Value), Math.Max(1, 16 - dgvDetalles.Item(1, linea).Value.ToString().Length), 32) _
                                                  & vbNewLine)
                             End If
                         End If
@@ -136,7 +136,7 @@ Partial Public Class BMC
                         If fis3 Then
                             If CStr(dgvDetalles.Item(2, linea).Value).Length > 18 Then
                                 resultado.Append("@" _
-                                                 & VB.Mid(CStr(dgvDetalles.Item(2, linea).Value), 18, 32) _
+                                                 & VB.Mid(CStr(dgvDetalles.Item(2, linea).Value), 19, 32) _
                                                  & vbNewLine)
                             End If
                         End If
@@ -205,7 +205,7 @@ Partial Public Class BMC
             End If
             ' For the same reason, diri must not be Nothing here. The second address line starts
             ' at character 31.
-            If diri <> Nothing And diri.Length > 31 Then
+            If diri <> Nothing And diri.Length > 30 Then
                 indiceCmd += 1
                 PrintLine(1, "i" & Format(indiceCmd, "00") & " " & VB.Left(Mid(diri, 31, 30), 30))
             End If
@@ -423,7 +423,7 @@ Partial Public Class BMC
                 IndiceCmd += 1
                 PrintLine(1, "i" & Format(IndiceCmd, "00") & " " & VB.Left(diri, 30))
             End If
-            If diri <> Nothing And diri.Length > 31 Then
+            If diri <> Nothing And diri.Length > 30 Then
                 IndiceCmd += 1
                 PrintLine(1, "i" & Format(IndiceCmd, "00") & " " & VB.Left(Mid(diri, 31, 30), 30))
             End If
@@ -548,7 +548,7 @@ Partial Public Class BMC
         If respuesta Then
             ' elMensajel must not be Nothing here.
             If elMensajel.Length > 40 Then
-                respuesta = SendCmd(num, num1, "PH93" & Mid(mensajeFac.ToString, 41, 40))
+                respuesta = SendCmd(num, num1, "PH93" & Mid(elMensajel, 41, 40))
             End If
             Return True
         Else

@@ -9,15 +9,15 @@ Partial Public Class BMC
         Dim g1, g2, g3 As String
         ' Where the decimal separator is a comma, removing it leaves four digits, so 16 becomes
         ' "1600". The command for 16, 8 and 0 is then "PT01600008000000".
-        g1 = Replace(Format(t1, "00.00"), ",", "")
-        g2 = Replace(Format(t2, "00.00"), ",", "")
-        g3 = Replace(Format(t3, "00.00"), ",", "")
+        g1 = Replace(Replace(Format(t1, "00.00"), ",", ""), ".", "")
+        g2 = Replace(Replace(Format(t2, "00.00"), ",", ""), ".", "")
+        g3 = Replace(Replace(Format(t3, "00.00"), ",", ""), ".", "")
 
         Dim Resp As Boolean = False
         Dim status, lError As Long
         status = 0
         lError = 0
-        Resp = Resp = SendCmd(status, lError, "PT" & 0 & g1 & 0 & g2 & 0 & g3)
+        Resp = SendCmd(status, lError, "PT" & 0 & g1 & 0 & g2 & 0 & g3)
 
         If Resp Then
             Return True
@@ -41,7 +41,7 @@ Partial Public Class BMC
         Dim status, lError As Long
         status = 0
         lError = 0
-        Resp = Resp = SendCmd(status, lError, "PG" & cfecha)
+        Resp = SendCmd(status, lError, "PG" & cfecha)
 
         If Resp Then
             Resp = Resp = SendCmd(status, lError, "PF" & chora)
@@ -59,7 +59,7 @@ Partial Public Class BMC
         lError = 0
         ' Each header is cut to 40 characters. Only this first command decides whether PH02 to
         ' PH08 are sent.
-        Resp = Resp = SendCmd(status, lError, "PH01" & Left(t1, 40))
+        Resp = SendCmd(status, lError, "PH01" & Left(t1, 40))
         If Resp Then
             Resp = Resp = SendCmd(status, lError, "PH02" & Left(t2, 40))
             Resp = Resp = SendCmd(status, lError, "PH03" & Left(t3, 40))
@@ -82,7 +82,7 @@ Partial Public Class BMC
         status = 0
         lError = 0
         ' Footer lines use PH91 to PH98 in the same way the headers use PH01 to PH08.
-        Resp = Resp = SendCmd(status, lError, "PH91" & Left(t1, 40))
+        Resp = SendCmd(status, lError, "PH91" & Left(t1, 40))
         If Resp Then
             Resp = Resp = SendCmd(status, lError, "PH92" & Left(t2, 40))
             Resp = Resp = SendCmd(status, lError, "PH93" & Left(t3, 40))
@@ -112,10 +112,9 @@ Partial Public Class BMC
                 auk = "F"
             End If
         End If
-        ' This compares the strings, not numbers, so both bounds need the same digit count for the
-        ' check to follow numeric order.
-        If desde <= hasta Then
-            Resp = SendCmd(status, lError, "R" & auk & Format(desde, "00000000") & Format(hasta, "0000000"))
+        ' The bounds are compared as numbers.
+        If Val(desde) <= Val(hasta) Then
+            Resp = SendCmd(status, lError, "R" & auk & Format(Val(desde), "00000000") & Format(Val(hasta), "00000000"))
             Return Resp
         Else
             Return False
@@ -228,9 +227,9 @@ Partial Public Class BMC
 
                 SendCmd(status, lError, "800" & " No valido como factura ")
                 SendCmd(status, lError, "800" & "Cliente " & StrDup(isizes - 9, "_"))
-                ' The underline is shortened by the label length minus 3, so a longer IDpais gives
-                ' a shorter line.
-                SendCmd(status, lError, "800" & IDpais.ToString & " " & StrDup(isizes - (IDpais.Length - 3), "_"))
+                ' The underline is shortened by the label length plus the space, so the line is
+                ' isizes wide.
+                SendCmd(status, lError, "800" & IDpais.ToString & " " & StrDup(isizes - (IDpais.Length + 1), "_"))
 
 
                 SendCmd(status, lError, "800" & "  ")                                        'Texto 1 
@@ -271,7 +270,7 @@ Partial Public Class BMC
             ' "|"-separated fields. Fewer fields throw and cancel the slip.
             Dim datos() As String = Split(detalles, "|")
 
-            Resp = Resp = SendCmd(status, lError, "80¡" & Left(":: DELIVERY - DESPACHO A DOMICILIO ::", isizes))
+            Resp = SendCmd(status, lError, "80¡" & Left(":: DELIVERY - DESPACHO A DOMICILIO ::", isizes))
             If Resp = False Then
                 BMC_Delivery = False : Exit Function
             Else
@@ -288,7 +287,7 @@ Partial Public Class BMC
                 ' "Recibe: " takes 8 columns, so a name longer than isizes - 8 continues on a
                 ' second line.
                 If datos(0).Length > isizes - 8 Then
-                    Resp = SendCmd(status, lError, "800" & Mid(datos(0), isizes - 8, isizes))
+                    Resp = SendCmd(status, lError, "800" & Mid(datos(0), isizes - 7, isizes))
                 End If
 
 
@@ -297,11 +296,11 @@ Partial Public Class BMC
                 ' "Despachar en: " takes 14 columns. The address may run to a third line, and text
                 ' past that line is not printed.
                 If datos(2).Length > isizes - 14 Then
-                    Resp = SendCmd(status, lError, "800" & Mid(datos(2), isizes - 14, isizes))
+                    Resp = SendCmd(status, lError, "800" & Mid(datos(2), isizes - 13, isizes))
                 End If
 
                 If datos(2).Length > (isizes - 14) + isizes Then
-                    Resp = SendCmd(status, lError, "800" & Mid(datos(2), (isizes - 14) + isizes, isizes))
+                    Resp = SendCmd(status, lError, "800" & Mid(datos(2), (isizes - 14) + isizes + 1, isizes))
                 End If
 
 

@@ -125,7 +125,7 @@ Partial Public Class BMC
     End Sub
     Sub BMC_Upload()
         Dim ll_retorno_bl As Boolean : Dim llCmd As String = "S1" : Dim LL_originate As String = RLocaL + "Others\X_Report.asc" : Dim lPfstatus As Integer : Dim lPlerror As Integer
-        ll_retorno_bl = UploadReportCmd(lPfstatus, lPlerror, llCmd, LL_originate)
+        ll_retorno_bl = UploadStatusCmd(lPfstatus, lPlerror, llCmd, LL_originate)
         If Not ll_retorno_bl Then PFNerror = True
     End Sub
     Sub BMC_Z_Report()
@@ -136,7 +136,7 @@ Partial Public Class BMC
     Function BMC_Report_NuZeta(ByVal zeta1 As String, ByVal zeta2 As String, ByVal cmdoRDEN As String) As Boolean
         ' The command carries each number as "00" plus four digits. For example, 12 and 15 give
         ' cmdoRDEN & "000012000015".
-        zeta1 = Format(zeta1, "0000") : zeta2 = Format(zeta2, "0000")
+        zeta1 = Format(Val(zeta1), "0000") : zeta2 = Format(Val(zeta2), "0000")
         Dim llCmd As String = cmdoRDEN & "00" & zeta1 & "00" & zeta2 : Dim lPfstatus As Long : Dim lPlerror As Long : Dim ll_retorno_bl As Boolean
         ' The serial in the file name keeps reports from different printers apart.
         Dim LL_originate As String = RLocaL + "Others\Z_Report" & SerialMaquinaN.ToString & ".ASC"

@@ -408,6 +408,7 @@ Public Class BalStreCon
         ' right after, so a second click cannot remove another row through a stale index.
         db1.Rows.RemoveAt(slrow)
         btndevol1.Enabled = False
+        tlcrearacc.Enabled = False
     End Sub
 #End Region
     Private Sub BalanzaEnListadoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BalanzaEnListadoToolStripMenuItem.Click
@@ -430,6 +431,7 @@ Public Class BalStreCon
         grpbalanza.Enabled = True
 
         db2.Rows.RemoveAt(slrow)
+        tleditbal.Enabled = False
         cmbbalanzanumber.Focus()
     End Sub
 
@@ -460,9 +462,10 @@ Public Class BalStreCon
 
         For codg As Integer = 0 To db1.Rows.Count - 1
             If db1.Item(0, codg).Value <> "" Then
-                ' Get_datos_bycode also returns "" when the connection or the query fails. In that
-                ' case every row is marked as a deleted product and loses its code.
+                ' Get_datos_bycode returns Nothing when the connection or the query fails. In that
+                ' case the refresh stops and the remaining rows keep their codes.
                 Dim readTextLine As String = Get_datos_bycode(db1.Item(0, codg).Value)
+                If readTextLine Is Nothing Then Exit For
 
                 If readTextLine = "" Then
                     db1.Item(0, codg).Value = "?"
@@ -489,10 +492,11 @@ Public Class BalStreCon
 
     ''' <summary>
     ''' Returns "description|department|department id|price|" for a KG product with this code. It
-    ''' returns "" when the product is not found, the connection fails or the query throws.
+    ''' returns "" when the product is not found, and Nothing when the connection fails or the
+    ''' query throws.
     ''' </summary>
     Private Function Get_datos_bycode(ByVal bfind As String) As String
-        If ConectaLe(Ser_localHost, User_root, Password_root, DBGlobal) = False Then Return ""
+        If ConectaLe(Ser_localHost, User_root, Password_root, DBGlobal) = False Then Return Nothing
         myData = New DataTable
         myCommand.Connection = CoN
         ' The pmedida filter makes products that are no longer sold by KG count as missing, the
@@ -521,7 +525,7 @@ Public Class BalStreCon
 
         Catch ex As Exception
             CN_Close(CoN)
-            Return ""
+            Return Nothing
         End Try
     End Function
 
@@ -532,6 +536,7 @@ Public Class BalStreCon
         For codg As Integer = 0 To dbhotkey.Rows.Count - 1
             If CStr(dbhotkey.Item(0, codg).Value) <> "" Then
                 Dim readTextLine As String = Get_datos_bycode(dbhotkey.Item(0, codg).Value)
+                If readTextLine Is Nothing Then Exit For
 
                 If readTextLine = "" Then
                     dbhotkey.Item(0, codg).Value = "?"

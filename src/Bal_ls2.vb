@@ -164,17 +164,17 @@ Public Class Bal_ls2
             CerrarConex(ipadd)
             Return False
         End If
-        ret = PBusClearPLUData()    'borrar plus de la balanza
         numart = dbobject.RowCount
         ' ReDim takes the upper bound, so the cluster holds numart + 1 entries and the last one
         ' keeps default values.
         ReDim PPLUCluster(numart)
+        Try
         For i = 0 To numart - 1
             vcoda = dbobject(0, i).Value
             vdesart = CType(dbobject(1, i).Value, String).ToUpper
             ' Format uses the current culture; with a comma decimal separator 12.5 becomes
             ' "12,50", then "1250", so the price is sent in hundredths.
-            vprice = Replace(Format(CDbl(dbobject(4, i).Value), "0.00"), ",", "")
+            vprice = Replace(Replace(Format(CDbl(dbobject(4, i).Value), "0.00"), ",", ""), ".", "")
             vdepart = Val(dbobject(3, i).Value)
             PPLUCluster(i).Name = vdesart
             PPLUCluster(i).UnitPrice = Integer.Parse(vprice)
@@ -187,6 +187,11 @@ Public Class Bal_ls2
             PPLUCluster(i).ShlefTime = Integer.Parse("30")
             PPLUCluster(i).MultiLabel = Integer.Parse("64")
         Next
+        Catch ex As Exception
+            CerrarConex(ipadd)
+            Return False
+        End Try
+        ret = PBusClearPLUData()    'borrar plus de la balanza
 
         ' The clear result is checked only after the grid is read; on failure the connection is
         ' closed before any transfer.
@@ -228,7 +233,7 @@ Public Class Bal_ls2
             ' rows.
             If ret >= 0 Then
                 dbobject.Rows.Clear()
-                For i As Integer = 0 To UBound(keyset) - 1
+                For i As Integer = 0 To UBound(keyset)
                     ' Zero or negative keys are skipped; each added row raises ret, so two loaded
                     ' keys give True even if the close fails.
                     If Val(keyset(i)) > 0 Then

@@ -313,6 +313,9 @@ Public Class BalanceEmpresa
         Call Seguro(101, "Modificar Saldo " & txtsaldox.Text & " " & txtsaldox.Tag)
         Call preparartodo()
         previusvalue = GetSaldoEfectivoReal(txtsaldox.Tag)
+        If lecturaFallida = True Then
+            Exit Sub
+        End If
         txtsaldox.Text = previusvalue
 
         If HRespA = False Then
@@ -326,12 +329,15 @@ Public Class BalanceEmpresa
         txtsaldox.Focus()
     End Sub
     Dim previusvalue As Double = 0
+    Dim lecturaFallida As Boolean = False
     ''' <summary>
     ''' Any code other than E2 or E3 returns the cash value. On a failed connection or an exception
-    ''' it returns Nothing, which a Double receives as 0.
+    ''' it returns Nothing, which a Double receives as 0, and sets lecturaFallida.
     ''' </summary>
     Function GetSaldoEfectivoReal(ByVal ecod As String) As Double
+        lecturaFallida = False
         If Not ConectaLe(Ser_localHost, User_root, Password_root, DBGlobal) Then
+            lecturaFallida = True
             Return Nothing
         End If
         myData = New DataTable
@@ -360,6 +366,7 @@ Public Class BalanceEmpresa
             Return efec
         Catch ex As Exception
             CN_Close(CoN)
+            lecturaFallida = True
             Return Nothing
         End Try
     End Function

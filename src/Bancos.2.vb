@@ -179,6 +179,8 @@ Partial Public Class Bancos
                     Return True
                 End If
             Catch ex As Exception
+                Localclear()
+                CN_Close(CoN)
                 Return False
             End Try
         End If

@@ -172,7 +172,7 @@ Partial Public Class Bancos
         If lug = 0 Then
             ' Going back stops once the shown month is 24 months before the cash date. For
             ' example, with a cash date in March 2024, February 2022 is never reached.
-            Dim newdate As Date = DateAdd(DateInterval.Month, -24, mdate)
+            Dim newdate As Date = DateAdd(DateInterval.Month, -24, ndate)
             ndate = newdate.ToString
             If mdate.Month = ndate.Month And ndate.Year = mdate.Year Then Exit Function
             newdate = DateAdd(DateInterval.Month, -1, mdate)

@@ -104,7 +104,7 @@ Partial Public Class Bancos
         If majorMes = False Then
             ' The amount goes through the current culture when turned into text, so a comma
             ' decimal is swapped for the point SQL expects. Example: 12,5 becomes 12.5.
-            If CrearVarios("update banco set btotal = btotal " & ldato(3) & Replace(canti, ",", ".") & " where bid ='" & Val(lblidcuenta.Text) & "';") = False Then
+            If CrearVarios("update banco set btotal = btotal " & If(ldato(3) = "+", "-", "+") & Replace(canti, ",", ".") & " where bid ='" & Val(lblidcuenta.Text) & "';") = False Then
                 MsgBox("Imposible Modificar este Registro", MsgBoxStyle.Exclamation, "Error al Modificar")
                 Exit Sub
             End If

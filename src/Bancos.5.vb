@@ -97,6 +97,7 @@ Partial Public Class Bancos
                 End If
             End If
         Catch ex As Exception
+            MsgBox("Imposible Exportar archivo" + vbCrLf + ex.Message, MsgBoxStyle.Exclamation, "Exportar")
         End Try
 
     End Sub
@@ -118,6 +119,7 @@ Partial Public Class Bancos
                 End If
             End If
         Catch ex As Exception
+            MsgBox("Imposible Exportar archivo" + vbCrLf + ex.Message, MsgBoxStyle.Exclamation, "Exportar")
         End Try
     End Sub
     Private Sub Bancos_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown

@@ -1578,7 +1578,7 @@ Public Class Bematechm
 
             If FisMsgDynamic.Length > 2 Then
                 mymsg.Append(Strings.Left(FisMsgDynamic.ToString, 38)) ' as detpago
-                If FisMsgDynamic.Length > 39 Then
+                If FisMsgDynamic.Length > 38 Then
                     mymsg.Append(Mid(FisMsgDynamic.ToString, 39, 38))  ' as detpago
                 End If
             End If
@@ -2499,7 +2499,7 @@ Public Class Bematechm
             End If
 
 
-            mymsg.Append(" TOTAL " & efor(0) & Mone.ToString & " " & efor(6))
+            mymsg.Append(" TOTAL " & efor(0) & Mone.ToString & " " & efor(5))
 
             Dim cdie As String
             cdie = mymsg.ToString
@@ -2684,11 +2684,11 @@ Public Class Bematechm
             ' the address. Longer addresses continue on up to two more lines of up to isizes
             ' characters, and text past those is not printed.
             If (datosdep(2).Length > (isizes - 14)) Then
-                mymsg.Append((Mid(datosdep(2), (isizes - 14), isizes)) & vbCrLf)
+                mymsg.Append((Mid(datosdep(2), (isizes - 14) + 1, isizes)) & vbCrLf)
             End If
 
             If (datosdep(2).Length > (isizes - 14 + isizes)) Then
-                mymsg.Append((Mid(datosdep(2), (isizes - 14 + isizes), isizes)) & vbCrLf)
+                mymsg.Append((Mid(datosdep(2), (isizes - 14 + isizes) + 1, isizes)) & vbCrLf)
             End If
 
             mymsg.Append(Strings.Left("[- Productos Despachados en Pedido -]", isizes) & vbCrLf)
@@ -2767,13 +2767,13 @@ Public Class Bematechm
             mymsg.Length = 0
 
             mymsg.Append(Strings.Left(":: RECIBI PROPINA ::", isizes) & vbCrLf)
-            mymsg.Append(StrDup(isizes, "-"))
-            mymsg.Append(Strings.Left(" Fecha: " & fechaemite, isizes))
-            mymsg.Append(Strings.Left("  Hora: " & Format(TimeOfDay(), ("hh:mm tt")), isizes))
-            mymsg.Append(Strings.Left("Recibe: " & nmeson, isizes))
-            mymsg.Append(StrDup(isizes, "-"))
-            mymsg.Append(Strings.Left("Total Propina " & Mone.ToString & " " & Totalpropina, isizes))
-            mymsg.Append(Strings.Left("Por documento # " & ndoc, isizes))
+            mymsg.Append(StrDup(isizes, "-") & vbCrLf)
+            mymsg.Append(Strings.Left(" Fecha: " & fechaemite, isizes) & vbCrLf)
+            mymsg.Append(Strings.Left("  Hora: " & Format(TimeOfDay(), ("hh:mm tt")), isizes) & vbCrLf)
+            mymsg.Append(Strings.Left("Recibe: " & nmeson, isizes) & vbCrLf)
+            mymsg.Append(StrDup(isizes, "-") & vbCrLf)
+            mymsg.Append(Strings.Left("Total Propina " & Mone.ToString & " " & Totalpropina, isizes) & vbCrLf)
+            mymsg.Append(Strings.Left("Por documento # " & ndoc, isizes) & vbCrLf)
             mymsg.Append("  ")
             mymsg.Append("  ")
 

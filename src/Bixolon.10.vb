@@ -80,8 +80,8 @@ Partial Public Class Bixolon
                     Return False
                 End If
                 ' The continuation starts at character 41 and prints at most 40 more characters.
-                ' It is sent only when the name has 42 or more characters.
-                If clinti.Length > LimiteCaracter + 1 Then
+                ' It is sent only when the name has 41 or more characters.
+                If clinti.Length > LimiteCaracter Then
                     Result = Impr_thfka.SendCmd("i00" & Mid(UCase(clinti), LimiteCaracter + 1, LimiteCaracter))
                 End If
                 If diri <> vbNullString Then
@@ -89,7 +89,7 @@ Partial Public Class Bixolon
                     ' always two digits, for example 3 becomes "i03".
                     IntCarLin += 1
                     Result = Impr_thfka.SendCmd("i" & Format(IntCarLin, "00") & Left(diri, LimiteCaracter))
-                    If diri.Length > LimiteCaracter + 1 Then
+                    If diri.Length > LimiteCaracter Then
                         IntCarLin += 1
                         Result = Impr_thfka.SendCmd("i" & Format(IntCarLin, "00") & Mid(diri, LimiteCaracter + 1, LimiteCaracter))
                     End If
@@ -175,18 +175,21 @@ Partial Public Class Bixolon
                     IntNumLin = 0
 
                     result = Impr_thfka.SendCmd(ComandoaEnviar)
-                    ' On success the loop sleeps once. When the send returned False it sleeps 15
-                    ' times (750 ms) and then reads the status and cancels. Either way the item
-                    ' loop goes on to the next row.
+                    ' On success the loop sleeps once. When the send returned False the item is
+                    ' sent again after each of up to 15 sleeps; if it still fails this reads the
+                    ' status, cancels and returns False. On success the item loop goes on to the
+                    ' next row.
                     Do
                         System.Threading.Thread.Sleep(50)
                         IntNumLin += 1
+                        If Not result Then result = Impr_thfka.SendCmd(ComandoaEnviar)
                     Loop Until result Or IntNumLin = 15
                     If (IntNumLin = 15) And (Not result) Then
                         TotalWorkBs = PrecioU
                         BIO_GetReadStatus()
                         BIO_StatusEstado()
                         BIO_CancelTR()
+                        Return False
 
                     End If
 
@@ -258,7 +261,7 @@ Partial Public Class Bixolon
                 End If
             End If
 
-            If mensajeNuevo.Length > 2 Then
+            If Len(nota1) > 2 Then
                 ' InL is a separate counter from IntCarLin, so these trailing lines number again
                 ' from 01.
                 InL += 1
@@ -270,7 +273,7 @@ Partial Public Class Bixolon
                 result = Impr_thfka.SendCmd("i" & Format(InL, "00") & Left(FisMsgDynamic.ToString, LimiteCaracter))
 
                 ' The dynamic message takes at most two lines of 40 characters.
-                If FisMsgDynamic.Length > LimiteCaracter + 1 Then
+                If FisMsgDynamic.Length > LimiteCaracter Then
                     InL += 1
                     result = Impr_thfka.SendCmd("i" & Format(InL, "00") & Mid(FisMsgDynamic.ToString, LimiteCaracter + 1, LimiteCaracter))
                 End If
@@ -422,7 +425,7 @@ Partial Public Class Bixolon
             If diri <> vbNullString Then
                 IntCarLin += 1
                 result = Impr_thfka.SendCmd("i" & Format(IntCarLin, "00") & Left(diri, LimiteCaracter))
-                If diri.Length > LimiteCaracter + 1 Then
+                If diri.Length > LimiteCaracter Then
                     IntCarLin += 1
                     result = Impr_thfka.SendCmd("i" & Format(IntCarLin, "00") & Mid(diri, LimiteCaracter + 1, LimiteCaracter))
                 End If
@@ -477,12 +480,14 @@ Partial Public Class Bixolon
                     Do
                         System.Threading.Thread.Sleep(50)
                         IntNumLin += 1
+                        If Not result Then result = Impr_thfka.SendCmd(ComandoaEnviar)
                     Loop Until result Or IntNumLin = 15
                     If (IntNumLin = 15) And (Not result) Then
                         TotalWorkBs = PrecioU
                         BIO_GetReadStatus()
                         BIO_StatusEstado()
                         BIO_CancelTR()
+                        Return False
 
                     End If
 

@@ -64,7 +64,7 @@ Partial Public Class Bixolon
             End If
             ' Keeps the first 6 and the last 2 characters: "ABCDEFGHIJ" becomes "ABCDEFIJ". A
             ' value of 8 characters or fewer comes out unchanged.
-            intResultado = Impr_thfka.SendCmd("iD*" & Left(nota2, 6) & Right(nota2, 2))
+            intResultado = Impr_thfka.SendCmd("iD*" & If(Len(nota2) > 8, Left(nota2, 6) & Right(nota2, 2), nota2))
             If intResultado = False Then
                 PFNerror = True
             End If
@@ -76,9 +76,9 @@ Partial Public Class Bixolon
                 ' Header lines are numbered with two digits, "i01", "i02" and so on. msg starts at
                 ' 0 and counts up across the address and phone lines.
                 intResultado = Impr_thfka.SendCmd("i" & Format(msg, "00") & Left(diri, stcadCliente))
-                ' Addresses over 41 characters continue on the next numbered line with characters
+                ' Addresses over 40 characters continue on the next numbered line with characters
                 ' 41 to 80. Anything beyond 80 is not printed.
-                If diri.Length > (stcadCliente + 1) Then
+                If diri.Length > stcadCliente Then
                     msg += 1
                     intResultado = Impr_thfka.SendCmd("i" & Format(msg, "00") & Mid(diri, stcadCliente + 1, stcadCliente))
                 End If
@@ -137,11 +137,12 @@ Partial Public Class Bixolon
                     Dim strComando As String = "G" & recargo & Iva & iFormtMonto & "||" & strmontobase & "||" & Left(Reemp(CbnComentarios), stcad)
                     totalc = 0
                     intResultado = Impr_thfka.SendCmd(strComando)
-                    ' A successful send sleeps once (50 ms) and leaves the loop. A failed send
-                    ' sleeps 15 times (750 ms), and totalc ends at 15.
+                    ' A successful send sleeps once (50 ms) and leaves the loop. A failed send is
+                    ' repeated after each sleep; if it still fails, totalc ends at 15.
                     Do
                         System.Threading.Thread.Sleep(50)
                         totalc += 1
+                        If intResultado = False Then intResultado = Impr_thfka.SendCmd(strComando)
                     Loop While Not (intResultado = True Or totalc = 15)
 
                     ' Reads as (totalc = 15) = True. On a failed item it keeps that line's amount
@@ -152,6 +153,7 @@ Partial Public Class Bixolon
                         BIO_GetReadStatus()
                         BIO_StatusEstado()
                         BIO_CancelTR()
+                        Return False
                     End If
                 End If
 #End Region
@@ -318,13 +320,13 @@ Partial Public Class Bixolon
                     Return False
                 End If
                 ' Name characters 41 to 80 go on line "i00" in upper case.
-                If clinti.Length > (stcadCliente + 1) Then
+                If clinti.Length > stcadCliente Then
                     intResultado = Impr_thfka.SendCmd("i00" & Mid(UCase(clinti), stcadCliente + 1, stcadCliente))
                 End If
                 If diri <> Nothing Then
                     msg += 1
                     intResultado = Impr_thfka.SendCmd("i" & Format(msg, "00") & Left(diri, stcadCliente))
-                    If diri.Length > (stcadCliente + 1) Then
+                    If diri.Length > stcadCliente Then
                         msg += 1
                         intResultado = Impr_thfka.SendCmd("i" & Format(msg, "00") & Mid(diri, stcadCliente + 1, stcadCliente))
                     End If
@@ -404,6 +406,7 @@ Partial Public Class Bixolon
                     Do
                         System.Threading.Thread.Sleep(50)
                         totalc = totalc + 1
+                        If intResultado = False Then intResultado = Impr_thfka.SendCmd(strComando)
                     Loop While Not (intResultado = True Or totalc = 15)
 
                     If totalc = 15 = True And intResultado = False Then
@@ -411,6 +414,7 @@ Partial Public Class Bixolon
                         BIO_GetReadStatus()
                         BIO_StatusEstado()
                         BIO_CancelTR()
+                        Return False
                     End If
                 End If
                 If fis3 And CbnComentarios.Length > stcad Then
@@ -472,7 +476,7 @@ Partial Public Class Bixolon
                 End If
             End If
 
-            If mensajeNuevo.Length > 2 Then
+            If Len(nota1) > 2 Then
                 coment += 1
                 intResultado = Impr_thfka.SendCmd("i" & Format(coment, "00") & Left(nota1, stcadCliente))
             End If
@@ -481,7 +485,7 @@ Partial Public Class Bixolon
             If FisMsgDynamic.Length > 2 Then
                 coment += 1
                 intResultado = Impr_thfka.SendCmd("i" & Format(coment, "00") & Left(FisMsgDynamic.ToString, stcadCliente))
-                If FisMsgDynamic.Length > (stcadCliente + 1) Then
+                If FisMsgDynamic.Length > stcadCliente Then
                     coment += 1
                     intResultado = Impr_thfka.SendCmd("i" & Format(coment, "00") & Mid(FisMsgDynamic.ToString, stcadCliente + 1, stcadCliente))
                 End If

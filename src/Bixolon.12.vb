@@ -107,7 +107,7 @@ Partial Public Class Bixolon
             If diri <> vbNullString Then
                 npagExt1 = npagExt1 + 1
                 verifica = impr_thfka.SendCmd("i" & VB.Format(npagExt1, "00") & VB.Left(diri, n))
-                If diri.Length > n + 1 Then
+                If diri.Length > n Then
                     npagExt1 = npagExt1 + 1
                     verifica = impr_thfka.SendCmd("i" & VB.Format(npagExt1, "00") & VB.Mid(diri, n + 1, n))
                 End If
@@ -168,6 +168,7 @@ Partial Public Class Bixolon
                     Do
                         System.Threading.Thread.Sleep(50)
                         intentos = intentos + 1
+                        If verifica = False Then verifica = impr_thfka.SendCmd(cant)
                     Loop Until verifica = True Or intentos = 15
                     If intentos = 15 And verifica = False Then
                         ' Keeps the amount of the item that failed, price times quantity.
@@ -175,6 +176,7 @@ Partial Public Class Bixolon
                         BIO_GetReadStatus()
                         BIO_StatusEstado()
                         BIO_CancelTR()
+                        Return Nothing
                     End If
                 End If
 
@@ -394,7 +396,7 @@ Partial Public Class Bixolon
             If diri <> vbNullString Then
                 npagExt1 = npagExt1 + 1
                 verifica = impr_thfka.SendCmd("i" & VB.Format(npagExt1, "00") & VB.Left(diri, n))
-                If diri.Length > n + 1 Then
+                If diri.Length > n Then
                     npagExt1 = npagExt1 + 1
                     verifica = impr_thfka.SendCmd("i" & VB.Format(npagExt1, "00") & VB.Mid(diri, n + 1, n))
                 End If
@@ -445,12 +447,14 @@ Partial Public Class Bixolon
                     Do
                         System.Threading.Thread.Sleep(50)
                         intentos = intentos + 1
+                        If verifica = False Then verifica = impr_thfka.SendCmd(cant)
                     Loop Until verifica = True Or intentos = 15
                     If intentos = 15 And verifica = False Then
                         TotalWorkBs = vTotal
                         BIO_GetReadStatus()
                         BIO_StatusEstado()
                         BIO_CancelTR()
+                        Return Nothing
                     End If
                 End If
 

@@ -79,16 +79,16 @@ Partial Public Class Bixolon
                     Star7000_Legal = False
                     Exit Function
                 End If
-                ' A name longer than 41 characters continues on a second line from character 41,
+                ' A name longer than 40 characters continues on a second line from character 41,
                 ' so a 60-character name prints as 40 plus 20.
-                If clinti.Length > (numlineafis + 1) Then
+                If clinti.Length > numlineafis Then
                     retornoFun = Impr_thfka.SendCmd("i00" & Microsoft.VisualBasic.Mid(UCase(clinti), (numlineafis + 1), numlineafis))
                 End If
 
                 If diri <> Nothing Then
                     acu_line = acu_line + 1
                     retornoFun = Impr_thfka.SendCmd("i" & Format(acu_line, "00") & Microsoft.VisualBasic.Left(diri, numlineafis))
-                    If diri.Length > (numlineafis + 1) Then
+                    If diri.Length > numlineafis Then
                         acu_line = acu_line + 1
                         retornoFun = Impr_thfka.SendCmd("i" & Format(acu_line, "00") & Microsoft.VisualBasic.Mid(diri, (numlineafis + 1), numlineafis))
                     End If
@@ -175,12 +175,15 @@ Partial Public Class Bixolon
                     Do
                         Threading.Thread.Sleep(50)
                         iii = iii + 1
+                        If Neto = False Then Neto = Impr_thfka.SendCmd(linea)
                     Loop Until Neto Or iii = 15
                     If iii = 15 And Neto = False Then
                         TotalWorkBs = PrecUnit
                         BIO_GetReadStatus()
                         BIO_StatusEstado()
                         BIO_CancelTR()
+                        Star7000_Legal = False
+                        Exit Function
                     End If
                 End If
                 ' A description longer than 120 characters gets a second text line from character
@@ -220,6 +223,11 @@ Partial Public Class Bixolon
                 GranTot = "G" & descripcion & "0" & itbmsdes & "||" & itbmsdes2 & "||" & Microsoft.VisualBasic.Left(Reemp("SERVICIO (" & percent & " %)"), carac)
                 Neto = Impr_thfka.SendCmd(GranTot)
                 Threading.Thread.Sleep(90)
+                If Neto = False Then
+                    BIO_CancelTR()
+                    Star7000_Legal = False
+                    Exit Function
+                End If
             End If
             ' Every item line and the service charge must be sent before this. The discount,
             ' closing notes and payment follow it, and a false return cancels the document.
@@ -257,7 +265,7 @@ Partial Public Class Bixolon
             '*******************************************************************
             'DATOS LEGALES 2
             '*******************************************************************
-            If mensajeNuevo.Length > 2 Then
+            If Len(nota1) > 2 Then
                 ' Closing note lines are numbered from 01 again, using a counter separate from
                 ' acu_line.
                 acu_line_comments = acu_line_comments + 1
@@ -269,7 +277,7 @@ Partial Public Class Bixolon
             If FisMsgDynamic.Length > 2 Then
                 acu_line_comments = acu_line_comments + 1
                 retornoFun = Impr_thfka.SendCmd("i" & Format(acu_line_comments, "00") & Microsoft.VisualBasic.Left(FisMsgDynamic.ToString(), numlineafis))
-                If FisMsgDynamic.Length > (numlineafis + 1) Then
+                If FisMsgDynamic.Length > numlineafis Then
                     acu_line_comments = acu_line_comments + 1
                     retornoFun = Impr_thfka.SendCmd("i" & Format(acu_line_comments, "00") & Microsoft.VisualBasic.Mid(FisMsgDynamic.ToString(), (numlineafis + 1), numlineafis))
                 End If
@@ -414,7 +422,7 @@ Partial Public Class Bixolon
             If diri <> Nothing Then
                 acu_line = acu_line + 1
                 retornoFun = Impr_thfka.SendCmd("i" & Format(acu_line, "00") & Microsoft.VisualBasic.Left(diri, numlineafis))
-                If diri.Length > (numlineafis + 1) Then
+                If diri.Length > numlineafis Then
                     acu_line = acu_line + 1
                     retornoFun = Impr_thfka.SendCmd("i" & Format(acu_line, "00") & Microsoft.VisualBasic.Mid(diri, (numlineafis + 1), numlineafis))
                 End If
@@ -460,12 +468,15 @@ Partial Public Class Bixolon
                     Do
                         Threading.Thread.Sleep(50)
                         iii = iii + 1
+                        If Neto = False Then Neto = Impr_thfka.SendCmd(linea)
                     Loop Until Neto Or iii = 15
                     If iii = 15 And Neto = False Then
                         TotalWorkBs = PrecUnit
                         BIO_GetReadStatus()
                         BIO_StatusEstado()
                         BIO_CancelTR()
+                        Star7000_LegNotaCr = False
+                        Exit Function
                     End If
                 End If
                 If fis3 = True And detegro.Length > carac Then

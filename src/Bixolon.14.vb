@@ -71,7 +71,7 @@ Partial Public Class Bixolon
                 ' A second name line carries characters 41–80, upper-cased, for example of a
                 ' 60-character name. It is sent as line "00", and ln is not advanced, so the
                 ' address still starts at 01.
-                If clinti.Length > CarNom + 1 Then
+                If clinti.Length > CarNom Then
                     pase = Impr_thfka.SendCmd("i00" & Mid(UCase(clinti), CarNom + 1, CarNom))
 
                 End If
@@ -82,7 +82,7 @@ Partial Public Class Bixolon
                     ' with two digits.
                     pase = Impr_thfka.SendCmd("i" & Format(ln, "00") & Left(diri, CarNom))
 
-                    If diri.Length > CarNom + 1 Then
+                    If diri.Length > CarNom Then
                         ln = ln + 1
                         pase = Impr_thfka.SendCmd("i" & Format(ln, "00") & Mid(diri, CarNom + 1, CarNom))
                     End If
@@ -168,20 +168,20 @@ Partial Public Class Bixolon
                     'GF+00093000023.990000000001000Bollo Nacional|Monto Bs.:|93,00||0000000100|||6177-0,34279604,5|64,5|00,00|2006,78|535,00
                     Dim l As Integer = 0
                     pase = Impr_thfka.SendCmd(comandostring)
-                    ' SendCmd is not called again inside the loop. With pase True this waits 50 ms
-                    ' once; with pase False it waits 15 × 50 = 750 ms.
+                    ' With pase True this waits 50 ms once; with pase False the item is sent again
+                    ' every 50 ms, up to 15 passes.
                     Do
                         Thread.Sleep(50)
                         l = l + 1
+                        If Not pase Then pase = Impr_thfka.SendCmd(comandostring)
                     Loop Until pase Or l = 15
-                    ' After the cancel, the function does not return here, and the remaining rows
-                    ' are still sent.
+                    ' After the cancel, the function returns and the remaining rows are not sent.
                     If l = 15 And Not pase Then
                         TotalWorkBs = MontoBolivares
                         BIO_GetReadStatus()
                         BIO_StatusEstado()
                         BIO_CancelTR()
-
+                        Return False
                     End If
                 End If
 
@@ -278,7 +278,7 @@ Partial Public Class Bixolon
 
             ' Footer lines have their own counter, lnPie, which starts at 01 independently of the
             ' header.
-            If mensajeNuevo.Length > 2 Then
+            If Len(nota1) > 2 Then
                 lnPie = lnPie + 1
                 pase = Impr_thfka.SendCmd("i" & Format(lnPie, "00") & Left(nota1, CarNom))
             End If
@@ -288,7 +288,7 @@ Partial Public Class Bixolon
             If FisMsgDynamic.Length > 2 Then
                 lnPie = lnPie + 1
                 pase = Impr_thfka.SendCmd("i" & Format(lnPie, "00") & Left(FisMsgDynamic.ToString, CarNom))
-                If FisMsgDynamic.Length > CarNom + 1 Then
+                If FisMsgDynamic.Length > CarNom Then
                     lnPie = lnPie + 1
                     pase = Impr_thfka.SendCmd("i" & Format(lnPie, "00") & Mid(FisMsgDynamic.ToString, CarNom + 1, CarNom))
                 End If
@@ -423,7 +423,7 @@ Partial Public Class Bixolon
                 ln = ln + 1
                 pase = Impr_thfka.SendCmd("i" & Format(ln, "00") & Left(diri, CarNom))
 
-                If diri.Length > CarNom + 1 Then
+                If diri.Length > CarNom Then
                     ln = ln + 1
                     pase = Impr_thfka.SendCmd("i" & Format(ln, "00") & Mid(diri, CarNom + 1, CarNom))
                 End If
@@ -477,13 +477,14 @@ Partial Public Class Bixolon
                     Do
                         Thread.Sleep(50)
                         l = l + 1
+                        If Not pase Then pase = Impr_thfka.SendCmd(comandostring)
                     Loop Until pase Or l = 15
                     If l = 15 And Not pase Then
                         TotalWorkBs = MontoBolivares
                         BIO_GetReadStatus()
                         BIO_StatusEstado()
                         BIO_CancelTR()
-
+                        Return False
                     End If
                 End If
 

@@ -58,7 +58,7 @@ Partial Public Class Bixolon
                 ' 85-character address sends characters 1-40 and 41-80; anything past 80 is not
                 ' sent.
                 xTmSG += 1 : impr_thfka.SendCmd("i" & Format(xTmSG, "00") & Left(diri, TmSG))
-                If diri.Length > TmSG + 1 Then xTmSG += 1 : impr_thfka.SendCmd("i" & Format(xTmSG, "00") & Mid(diri, TmSG + 1, TmSG))
+                If diri.Length > TmSG Then xTmSG += 1 : impr_thfka.SendCmd("i" & Format(xTmSG, "00") & Mid(diri, TmSG + 1, TmSG))
             End If
             If tili <> Nothing Then xTmSG += 1 : impr_thfka.SendCmd("i" & Format(xTmSG, "00") & Left("Tlf: " & tili, TmSG))
             Thread.Sleep(50)
@@ -100,14 +100,16 @@ Partial Public Class Bixolon
 
                     Dim ic As Integer = 0
                     okCmd = impr_thfka.SendCmd(strCMD)
-                    ' Stops after 15 passes of 50 ms (about 750 ms); on failure the status is read
-                    ' and the transaction cancelled.
-                    Do : Thread.Sleep(50) : ic += 1 : Loop Until okCmd Or ic = 15
+                    ' A failed item is sent again every 50 ms, up to 15 passes; if it still fails
+                    ' the status is read and the transaction cancelled.
+                    Do : Thread.Sleep(50) : ic += 1 : If Not okCmd Then okCmd = impr_thfka.SendCmd(strCMD)
+                    Loop Until okCmd Or ic = 15
                     If ic = 15 And Not okCmd Then
                         TotalWorkBs = TotArt
                         BIO_GetReadStatus()
                         BIO_StatusEstado()
                         BIO_CancelTR()
+                        BIO_80LegNotaDebito = False : Exit Function
                     End If
                 End If
 
@@ -240,7 +242,7 @@ Partial Public Class Bixolon
                 If clinti.Length > 34 Then impr_thfka.SendCmd("i00" & Mid(UCase(clinti), 35, TmSG))
                 If diri <> Nothing Then
                     xTmSG += 1 : impr_thfka.SendCmd("i" & Format(xTmSG, "00") & Left(diri, TmSG))
-                    If diri.Length > TmSG + 1 Then xTmSG += 1 : impr_thfka.SendCmd("i" & Format(xTmSG, "00") & Mid(diri, TmSG + 1, TmSG))
+                    If diri.Length > TmSG Then xTmSG += 1 : impr_thfka.SendCmd("i" & Format(xTmSG, "00") & Mid(diri, TmSG + 1, TmSG))
                 End If
                 If tili <> Nothing Then xTmSG += 1 : impr_thfka.SendCmd("i" & Format(xTmSG, "00") & Left("Tlf: " & tili, TmSG))
             End If
@@ -297,12 +299,14 @@ Partial Public Class Bixolon
 
                     Dim ic As Integer = 0
                     okCmd = impr_thfka.SendCmd(strCMD)
-                    Do : Thread.Sleep(50) : ic += 1 : Loop Until okCmd Or ic = 15
+                    Do : Thread.Sleep(50) : ic += 1 : If Not okCmd Then okCmd = impr_thfka.SendCmd(strCMD)
+                    Loop Until okCmd Or ic = 15
                     If ic = 15 And Not okCmd Then
                         TotalWorkBs = TotArt
                         BIO_GetReadStatus()
                         BIO_StatusEstado()
                         BIO_CancelTR()
+                        ACLPP9_Legal = False : Exit Function
                     End If
                 End If
 
@@ -356,7 +360,7 @@ Partial Public Class Bixolon
                 If Not okCmd Then BIO_CancelTR() : ACLPP9_Legal = False : Exit Function
             End If
 
-            If mensajeNuevo.Length > 2 Then
+            If Len(nota1) > 2 Then
                 xMsg += 1
                 impr_thfka.SendCmd("i" & Format(xMsg, "00") & Left(nota1, TmSG))
             End If
@@ -365,7 +369,7 @@ Partial Public Class Bixolon
                 xMsg += 1
                 impr_thfka.SendCmd("i" & Format(xMsg, "00") & Left(FisMsgDynamic.ToString, TmSG))
                 ' Longer dynamic messages get a second line with characters 49-96.
-                If FisMsgDynamic.Length > TmSG + 1 Then
+                If FisMsgDynamic.Length > TmSG Then
                     xMsg += 1
                     impr_thfka.SendCmd("i" & Format(xMsg, "00") & Mid(FisMsgDynamic.ToString, TmSG + 1, TmSG))
                 End If

@@ -85,7 +85,7 @@ Partial Public Class Bixolon
             If diri <> Nothing Then
                 Linea1 += 1
                 Stato = Impr_thfka.SendCmd("i" & Format(Linea1, "00") & Microsoft.VisualBasic.Left(diri, Linea))
-                If diri.Length > Linea + 1 Then
+                If diri.Length > Linea Then
                     Linea1 += 1
                     Stato = Impr_thfka.SendCmd("i" & Format(Linea1, "00") & Mid(diri, Linea + 1, Linea))
                 End If
@@ -138,11 +138,12 @@ Partial Public Class Bixolon
                     strCmd = "G" & TipoDoc & impuesto & cant & "||" & Total & "||" & Microsoft.VisualBasic.Left(Reemp(Descri), LineaDesc)
                     Dim veces As Integer = 0
                     Stato = Impr_thfka.SendCmd(strCmd)
-                    ' The command is sent once. After a successful send the loop exits following
-                    ' one 50 ms pause; otherwise it waits 15 × 50 ms = 750 ms.
+                    ' After a successful send the loop exits following one 50 ms pause; otherwise
+                    ' the command is sent again every 50 ms, up to 15 passes.
                     Do
                         System.Threading.Thread.Sleep(50)
                         veces += 1
+                        If Stato = False Then Stato = Impr_thfka.SendCmd(strCmd)
                     Loop Until Stato Or veces = 15
                     ' After the full wait without success, the line total goes to TotalWorkBs,
                     ' both status calls are read, and the document is cancelled.
@@ -152,6 +153,8 @@ Partial Public Class Bixolon
                         BIO_StatusEstado()
 
                         BIO_CancelTR()
+                        PFNerror = True
+                        Return False
                     End If
                 End If
 
@@ -338,7 +341,7 @@ Partial Public Class Bixolon
             If diri <> Nothing Then
                 Linea1 += 1
                 Stato = Impr_thfka.SendCmd("i" & Format(Linea1, "00") & Microsoft.VisualBasic.Left(diri, Linea))
-                If diri.Length > Linea + 1 Then
+                If diri.Length > Linea Then
                     Linea1 += 1
                     Stato = Impr_thfka.SendCmd("i" & Format(Linea1, "00") & Mid(diri, Linea + 1, Linea))
                 End If
@@ -384,6 +387,7 @@ Partial Public Class Bixolon
                     Do
                         System.Threading.Thread.Sleep(50)
                         veces += 1
+                        If Stato = False Then Stato = Impr_thfka.SendCmd(strCmd)
                     Loop Until Stato Or veces = 15
                     If veces = 15 And Stato = False Then
                         TotalWorkBs = PrecioTot
@@ -391,6 +395,8 @@ Partial Public Class Bixolon
                         BIO_StatusEstado()
 
                         BIO_CancelTR()
+                        PFNerror = True
+                        Return False
                     End If
                 End If
 

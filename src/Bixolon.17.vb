@@ -66,13 +66,13 @@ Partial Public Class Bixolon
                 If salida = False Then BIO_CancelTR() : Return False
                 salida = Impr_thfka.SendCmd("iS*" & Left(clinti, longdesc - 13))
                 If salida = False Then BIO_CancelTR() : Return False
-                If clinti.Length > longdesc - 13 + 1 Then salida = Impr_thfka.SendCmd("i00" & Mid(UCase(clinti), longdesc - 13 + 1, longdesc))
+                If clinti.Length > longdesc - 13 Then salida = Impr_thfka.SendCmd("i00" & Mid(UCase(clinti), longdesc - 13 + 1, longdesc))
                 If diri <> Nothing Then
                     ' i1 starts at 0, so the first customer line is numbered 01. An address longer
-                    ' than 41 characters is split at character 41 onto a second line.
+                    ' than 40 characters is split at character 41 onto a second line.
                     i1 += 1
                     salida = Impr_thfka.SendCmd("i" & Format(i1, "00") & Left(diri, longdesc))
-                    If diri.Length > longdesc + 1 Then
+                    If diri.Length > longdesc Then
                         i1 += 1
                         salida = Impr_thfka.SendCmd("i" & Format(i1, "00") & Mid(diri, longdesc + 1, longdesc))
                     End If
@@ -130,20 +130,21 @@ Partial Public Class Bixolon
                     texto = "G" & punto & iva & preBase & "||" & Qtty & "||" & _
                     Left(Reemp(textLine), largoimpun)
 
-                    ' SendCmd runs once and salida does not change inside the loop, so a failed
-                    ' send waits 15 × 50 = 750 ms, then reads the printer status and cancels, and
-                    ' the row loop goes on with the next row.
+                    ' A failed send is repeated every 50 ms, up to 15 passes. If it still fails,
+                    ' this reads the printer status, cancels and returns False.
                     Dim contador As Integer = 0
                     salida = Impr_thfka.SendCmd(texto)
                     Do
                         System.Threading.Thread.Sleep(50)
                         contador += 1
+                        If salida = False Then salida = Impr_thfka.SendCmd(texto)
                     Loop Until salida Or contador = 15
                     If contador = 15 And salida = False Then
                         TotalWorkBs = cantTot
                         BIO_GetReadStatus()
                         BIO_StatusEstado()
                         BIO_CancelTR()
+                        Return False
                     End If
                 End If
 
@@ -246,7 +247,7 @@ Partial Public Class Bixolon
                 i2 += 1
                 salida = Impr_thfka.SendCmd("i" & Format(i2, "00") & Left(orden, longdesc))
             End If
-            If mensajeNuevo.Length > 2 Then
+            If Len(nota1) > 2 Then
                 i2 += 1
                 salida = Impr_thfka.SendCmd("i" & Format(i2, "00") & Left(nota1, longdesc))
             End If
@@ -254,9 +255,9 @@ Partial Public Class Bixolon
             If FisMsgDynamic.Length > 2 Then
                 i2 += 1
                 salida = Impr_thfka.SendCmd("i" & Format(i2, "00") & Left(FisMsgDynamic.ToString, longdesc))
-                ' Text beyond 41 characters continues on the next footer line, for up to 40 more
+                ' Text beyond 40 characters continues on the next footer line, for up to 40 more
                 ' characters.
-                If FisMsgDynamic.Length > longdesc + 1 Then
+                If FisMsgDynamic.Length > longdesc Then
                     i2 += 1
                     salida = Impr_thfka.SendCmd("i" & Format(i2, "00") & Mid(FisMsgDynamic.ToString, longdesc + 1, longdesc))
                 End If
@@ -366,7 +367,7 @@ Partial Public Class Bixolon
 
             salida = Impr_thfka.SendCmd("iS*" & Left(clinti, longdesc - 13))
             If salida = False Then BIO_CancelTR() : Return False
-            If clinti.Length > longdesc - 13 + 1 Then salida = Impr_thfka.SendCmd("i00" & Mid(UCase(clinti), longdesc - 13 + 1, longdesc))
+            If clinti.Length > longdesc - 13 Then salida = Impr_thfka.SendCmd("i00" & Mid(UCase(clinti), longdesc - 13 + 1, longdesc))
 
             If serialprt1 = "" Then
                 serialprt1 = "N/A"
@@ -440,12 +441,14 @@ Partial Public Class Bixolon
                     Do
                         System.Threading.Thread.Sleep(50)
                         contador += 1
+                        If salida = False Then salida = Impr_thfka.SendCmd(texto)
                     Loop Until salida Or contador = 15
                     If contador = 15 And salida = False Then
                         TotalWorkBs = cantTot
                         BIO_GetReadStatus()
                         BIO_StatusEstado()
                         BIO_CancelTR()
+                        Return False
                     End If
                 End If
 

@@ -48,7 +48,7 @@ Partial Public Class Bixolon
         Try
             CantCol = 40
 
-            If clinti <> Nothing And cii <> Nothing Then
+            If clinti IsNot Nothing And cii IsNot Nothing Then
                 If clinti = "" Then clinti = "No Aplica"
                 If cii = "" Then cii = "No Aplica"
             End If
@@ -111,11 +111,12 @@ Partial Public Class Bixolon
                     ' "GD+12.00||10.500||" plus the description.
                     Tas = "G" & dP1 & Exento & d5 & "||" & d2d2 & "||" & Strings.Left(modMaster.Reemp(d41), CarFact)
                     Res = Impr_thfka.SendCmd(Tas)
-                    ' Res is not updated inside this loop, so a success passes after one 50 ms
-                    ' pause and a failure waits 15 pauses (about 750 ms) before the cancel below.
+                    ' A success passes after one 50 ms pause; a failure is sent again after each
+                    ' pause, up to 15, before the cancel below.
                     Do
                         System.Threading.Thread.Sleep(50)
                         n += 1
+                        If Not Res Then Res = Impr_thfka.SendCmd(Tas)
                     Loop While Not (Res Or n = 15)
                     If n = 15 And (Not Res) Then
                         TotalWorkBs = d42
@@ -123,6 +124,7 @@ Partial Public Class Bixolon
                         BIO_GetReadStatus()
                         BIO_StatusEstado()
                         BIO_CancelTR()
+                        Return False
                     End If
 
                 End If

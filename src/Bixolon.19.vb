@@ -136,6 +136,7 @@ Partial Public Class Bixolon
                     Do
                         System.Threading.Thread.Sleep(50)
                         tries = tries + 1
+                        If CiCliente = False Then CiCliente = Impr_thfka.SendCmd(ItemIngre)
                     Loop While (CiCliente = False And tries <> 15)
                     If tries = 15 And CiCliente = False Then
                         ' TotalWorkBs is written only here, with the row value price × quantity,
@@ -144,6 +145,8 @@ Partial Public Class Bixolon
                         BIO_GetReadStatus()
                         BIO_StatusEstado()
                         BIO_CancelTR()
+                        Tas_Legal = False
+                        Exit Function
                     End If
                 End If
                 ' With fis3, characters 119 to 236 of the description are printed on an extra "@"
@@ -469,12 +472,15 @@ Partial Public Class Bixolon
                     Do
                         System.Threading.Thread.Sleep(50)
                         tries = tries + 1
+                        If CiCliente = False Then CiCliente = Impr_thfka.SendCmd(ItemIngre)
                     Loop While (CiCliente = False And tries <> 15)
                     If tries = 15 And CiCliente = False Then
                         TotalWorkBs = CantidadProdPara
                         BIO_GetReadStatus()
                         BIO_StatusEstado()
                         BIO_CancelTR()
+                        Tas_LegNotaCr = False
+                        Exit Function
                     End If
                 End If
                 If fis3 = True And DescProd.Length > C_MAXNCAR Then

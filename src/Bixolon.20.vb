@@ -436,20 +436,20 @@ Partial Public Class Bixolon
             Impr_thfka.SendCmd("800" & Left("  Hora: " & Format(TimeOfDay, "hh:mm tt"), isizes))
             Impr_thfka.SendCmd("800" & Left("Recibe: " & pedido(0), isizes))
 
-            ' Mid is 1-based. With isizes 40 the second line starts at character 32 of the
+            ' Mid is 1-based. With isizes 40 the second line starts at character 33 of the
             ' recipient and takes up to 40 characters.
             If (pedido(0)).Length() > (isizes - 8) Then
-                Impr_thfka.SendCmd("800" & Mid(pedido(0), isizes - 8, isizes))
+                Impr_thfka.SendCmd("800" & Mid(pedido(0), isizes - 7, isizes))
             End If
 
             Impr_thfka.SendCmd("800" & Left("Despachar en: " & pedido(2), isizes))
             ' The address can take up to three lines. With isizes 40 the extra lines start at
-            ' characters 26 and 66.
+            ' characters 27 and 67.
             If (pedido(2)).Length() > (isizes - 14) Then
-                Impr_thfka.SendCmd("800" & Mid(pedido(2), isizes - 14, isizes))
+                Impr_thfka.SendCmd("800" & Mid(pedido(2), isizes - 13, isizes))
             End If
             If (pedido(2)).Length() > ((isizes - 14) + isizes) Then
-                Impr_thfka.SendCmd("800" & Mid(pedido(2), (isizes - 14) + isizes, isizes))
+                Impr_thfka.SendCmd("800" & Mid(pedido(2), (isizes - 13) + isizes, isizes))
             End If
 
             Impr_thfka.SendCmd("800" & StrDup(isizes, "-"))

@@ -252,10 +252,10 @@ Partial Public Class Bixolon
 
             End If
         End If
-        ' Only when more than one payment command failed is their combined amount resent as a
-        ' single 204. A single failure falls through to True. If the resend fails, the method
-        ' still returns True once more than three commands had failed.
-        If Acumpagos > 1 And acumpagosmixtos > 0 Then
+        ' When any payment command failed, their combined amount is resent as a single 204.
+        ' If the resend fails, the method returns False. Failures after the accepted amounts
+        ' already covered the total are those the printer gives once it has closed the document.
+        If Acumpagos > 0 And acumpagosmixtos > 0 And Math.Round(Math.Max(Pagosmixtos, MontoPagado) - acumpagosmixtos, 2) < MontoPagado Then
             strMedio = "204" & Replace(Format(acumpagosmixtos, "0000000000.00"), ",", "")
             Respuesta = Impr_thfka.SendCmd(strMedio)
             Threading.Thread.Sleep(150)
@@ -263,7 +263,7 @@ Partial Public Class Bixolon
                 Return True
             Else
                 If Acumpagos > 3 Then
-                    Return True
+                    Return False
                 Else
                     Return False
                 End If

@@ -49,7 +49,7 @@ Partial Public Class Bixolon
                 End If
 
 
-                If IsNumeric(Opedido.Item(16, ite).Value) Then dpord = CDbl(Opedido.Item(16, ite).Value)
+                If IsNumeric(Opedido.Item(16, ite).Value) Then dpord = CDbl(Opedido.Item(16, ite).Value) Else dpord = 0
                 ' The unit price is reduced by the item discount percent. For example, 10.00 at 15
                 ' gives 8.50, and quantity 3 gives a line total of 25.50.
                 prmie = CDbl(Opedido.Item(3, ite).Value) - (CDbl(Opedido.Item(3, ite).Value) * dpord / 100)
@@ -148,9 +148,9 @@ Partial Public Class Bixolon
         Else
             cad = "F"c
         End If
-        ' The range check compares the two texts, not their numbers. Each bound is sent as 7
+        ' The range check compares the numeric values of the two texts. Each bound is sent as 7
         ' zero-padded digits, so "123" becomes "0000123".
-        If desde <= hasta Then BIO_Auditoria = Impr_thfka.SendCmd("R" & cad & Format(Val(desde), "0000000") & Format(Val(hasta), "0000000")) Else BIO_Auditoria = False
+        If Val(desde) <= Val(hasta) Then BIO_Auditoria = Impr_thfka.SendCmd("R" & cad & Format(Val(desde), "0000000") & Format(Val(hasta), "0000000")) Else BIO_Auditoria = False
     End Function
 
 End Class

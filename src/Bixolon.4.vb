@@ -40,11 +40,11 @@ Partial Public Class Bixolon
             ' "CLIENTE: " takes 9 columns, so the first line holds isizes - 9 characters of the
             ' name. The rest starts at the next character, uppercased. With isizes 40, characters
             ' 1-31 and then 32-71 are printed, and anything further is dropped.
-            If clinti <> Nothing And clinti.Length > isizes - 9 Then Impr_thfka.SendCmd("800" & Microsoft.VisualBasic.Mid(UCase(clinti), isizes - 9 + 1, isizes))
+            If clinti <> Nothing AndAlso clinti.Length > isizes - 9 Then Impr_thfka.SendCmd("800" & Microsoft.VisualBasic.Mid(UCase(clinti), isizes - 9 + 1, isizes))
             If cii <> Nothing Then Impr_thfka.SendCmd("800" & Microsoft.VisualBasic.Left(IDpais.ToString & ": " & cii, isizes))
             If diri <> Nothing Then Impr_thfka.SendCmd("800" & Microsoft.VisualBasic.Left(diri, isizes))
             ' The address gets at most two lines, 2 * isizes characters in total.
-            If diri <> Nothing And diri.Length > isizes Then Impr_thfka.SendCmd("800" & Microsoft.VisualBasic.Mid(diri, isizes + 1, isizes))
+            If diri <> Nothing AndAlso diri.Length > isizes Then Impr_thfka.SendCmd("800" & Microsoft.VisualBasic.Mid(diri, isizes + 1, isizes))
             If tili <> Nothing Then Impr_thfka.SendCmd("800" & Microsoft.VisualBasic.Left("Tlf: " & tili, isizes))
 
             nomax = ""

@@ -58,8 +58,8 @@ Partial Public Class Bixolon
                 ' continue on the next header line from character 32.
                 coun = Impr_thfka.SendCmd("i" & Format(k, "00") & Left("CLIENTE: " & Left(UCase(clinti), sizz - 9), sizz)) 'NOMBRE CLIENTE
                 If (coun = False) Then BIO_CancelTR() : Return (False)
-                ' Only names longer than 32 characters get a second line.
-                If (clinti.Length > (sizz - 9) + 1) Then
+                ' Only names longer than 31 characters get a second line.
+                If (clinti.Length > (sizz - 9)) Then
                     k += 1
                     coun = Impr_thfka.SendCmd("i" & Format(k, "00") & Mid(UCase(clinti), (sizz - 9) + 1, sizz)) 'NOMBRE CLIENTE
                 End If
@@ -68,7 +68,7 @@ Partial Public Class Bixolon
                     coun = Impr_thfka.SendCmd("i" & Format(k, "00") & Left(diri, sizz)) 'Direccion Cliente
                     ' Addresses print in 40-character pieces, the second piece starting at
                     ' character 41.
-                    If (diri.Length > (sizz) + 1) Then
+                    If (diri.Length > (sizz)) Then
                         k += 1
                         coun = Impr_thfka.SendCmd("i" & Format(k, "00") & Mid(diri, (sizz) + 1, sizz)) 'Direccion Cliente
                     End If
@@ -143,18 +143,20 @@ Partial Public Class Bixolon
                     SendStr1 = Caso & precioBs & pric & Left(Reemp(codigo), DesLonMax)
                     c = 0
                     coun = Impr_thfka.SendCmd(SendStr1)
-                    ' After a failed item command this waits about 750 ms (15 × 50 ms). It then
-                    ' keeps the line amount in TotalWorkBs, reads the status and cancels the
-                    ' document.
+                    ' A failed item command is sent again every 50 ms, up to 15 passes. If it
+                    ' still fails, this keeps the line amount in TotalWorkBs, reads the status and
+                    ' cancels the document.
                     Do
                         System.Threading.Thread.Sleep(50)
                         c = c + 1
+                        If coun = False Then coun = Impr_thfka.SendCmd(SendStr1)
                     Loop Until coun = True Or c = 15
                     If c = 15 And coun = False Then
                         TotalWorkBs = subt
                         BIO_GetReadStatus()
                         BIO_StatusEstado()
                         BIO_CancelTR()
+                        Return (False)
                     End If
                 End If
                 ' With fis3 set, text past 26 characters prints as one extra comment line of up to
@@ -184,7 +186,7 @@ Partial Public Class Bixolon
                 MontoTotalBs = Format(Tot_Recargo, IdBsFormat)
                 pric = Format(CDbl(1), "00000.000")
                 ' The invoice sends a leading space, which is the exempt tax code.
-                coun = Impr_thfka.SendCmd(" " & Replace(MontoTotalBs, ",", "") & Replace(pric, ",", "") & "SERVICIO (" & tpimp & " %)")
+                coun = Impr_thfka.SendCmd(" " & Replace(Replace(MontoTotalBs, ",", ""), ".", "") & Replace(Replace(pric, ",", ""), ".", "") & "SERVICIO (" & tpimp & " %)")
                 System.Threading.Thread.Sleep(80)
             End If
 
@@ -197,13 +199,13 @@ Partial Public Class Bixolon
             ' Only the percentage prdes is sent, and the printer works out the amount.
             If prdes > 0 Then
                 prs = CDbl(prdes) : tpimp = Format(CDbl(prs), "00.00")
-                coun = Impr_thfka.SendCmd("p-" & Replace(tpimp, ",", ""))
+                coun = Impr_thfka.SendCmd("p-" & Replace(Replace(tpimp, ",", ""), ".", ""))
                 System.Threading.Thread.Sleep(50)
                 If coun = False Then BIO_CancelTR() : Return (False)
             End If
 
             '////////////////////////Mensaje a pie de Factura, ejemplo. Resgistrado Servicio Tecnico
-            If mensajeNuevo.Length > 2 Then
+            If nota1 <> Nothing Then
                 ' Footer lines count from 01 again with Fk, separate from the header counter k.
                 Fk += 1
                 coun = Impr_thfka.SendCmd("i" & Format(Fk, "00") & Left(nota1, sizz)) 'S.T. 276
@@ -212,9 +214,9 @@ Partial Public Class Bixolon
                 Fk += 1
                 coun = Impr_thfka.SendCmd("i" & Format(Fk, "00") & Left(FisMsgDynamic.ToString, sizz)) 'S.T. 276
 
-                ' Dynamic messages longer than 41 characters get a second footer line from
+                ' Dynamic messages longer than 40 characters get a second footer line from
                 ' character 41.
-                If FisMsgDynamic.Length > (sizz) + 1 Then
+                If FisMsgDynamic.Length > (sizz) Then
                     Fk += 1
                     coun = Impr_thfka.SendCmd("i" & Format(Fk, "00") & Mid(FisMsgDynamic.ToString, (sizz) + 1, sizz))
                 End If
@@ -288,14 +290,14 @@ Partial Public Class Bixolon
                 k += 1
                 coun = Impr_thfka.SendCmd("i" & Format(k, "00") & Left("CLIENTE: " & Left(UCase(clinti), sizz - 9), sizz)) 'NOMBRE CLIENTE
                 If (coun = False) Then BIO_CancelTR() : Return (False)
-                If (clinti.Length > (sizz - 9) + 1) Then
+                If (clinti.Length > (sizz - 9)) Then
                     k += 1
                     coun = Impr_thfka.SendCmd("i" & Format(k, "00") & Mid(UCase(clinti), (sizz - 9) + 1, sizz)) 'NOMBRE CLIENTE
                 End If
                 If (diri <> Nothing) Then
                     k += 1
                     coun = Impr_thfka.SendCmd("i" & Format(k, "00") & Left(diri, sizz)) 'Direccion Cliente
-                    If (diri.Length > (sizz) + 1) Then
+                    If (diri.Length > (sizz)) Then
                         k += 1
                         coun = Impr_thfka.SendCmd("i" & Format(k, "00") & Mid(diri, (sizz) + 1, sizz))
                     End If
@@ -345,12 +347,14 @@ Partial Public Class Bixolon
                     Do
                         System.Threading.Thread.Sleep(50)
                         c = c + 1
+                        If coun = False Then coun = Impr_thfka.SendCmd(SendStr1)
                     Loop Until coun = True Or c = 15
                     If c = 15 And coun = False Then
                         TotalWorkBs = subt
                         BIO_GetReadStatus()
                         BIO_StatusEstado()
                         BIO_CancelTR()
+                        Return (False)
                     End If
                 End If
                 If fis3 = True And codigo.Length > DesLonMax Then coun = Impr_thfka.SendCmd("@" & Mid(codigo, DesLonMax + 1, DesLonMax))
@@ -360,7 +364,7 @@ Partial Public Class Bixolon
                 MontoTotalBs = Format(Tot_Recargo, IdBsFormat)
                 pric = Format(CDbl(1), "00000.000")
                 ' "d0" marks the service charge as an exempt credit note line.
-                coun = Impr_thfka.SendCmd("d0" & Replace(MontoTotalBs, ",", "") & Replace(pric, ",", "") & "SERVICIO (" & tpimp & " %)")
+                coun = Impr_thfka.SendCmd("d0" & Replace(Replace(MontoTotalBs, ",", ""), ".", "") & Replace(Replace(pric, ",", ""), ".", "") & "SERVICIO (" & tpimp & " %)")
                 System.Threading.Thread.Sleep(80)
             End If
             coun = Impr_thfka.SendCmd("3")
@@ -369,7 +373,7 @@ Partial Public Class Bixolon
 
             If prdes > 0 Then
                 prs = CDbl(prdes) : tpimp = Format(CDbl(prs), "00.00")
-                coun = Impr_thfka.SendCmd("p-" & Replace(tpimp, ",", ""))
+                coun = Impr_thfka.SendCmd("p-" & Replace(Replace(tpimp, ",", ""), ".", ""))
                 System.Threading.Thread.Sleep(50)
                 If coun = False Then BIO_CancelTR() : Return (False)
             End If

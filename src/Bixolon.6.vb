@@ -65,9 +65,9 @@ Partial Public Class Bixolon
                     Return False
                 End If
 
-                ' A name longer than 23 characters continues on the next header line, starting at
+                ' A name longer than 22 characters continues on the next header line, starting at
                 ' character 23, up to 31 more characters.
-                If clinti.Length > (Lmar - 9) + 1 Then
+                If clinti.Length > (Lmar - 9) Then
                     i += 1
                     datax = Impr_thfka.SendCmd("i" & Format(i, "00") & Mid(UCase(clinti), (Lmar - 9) + 1, Lmar))
                 End If
@@ -82,9 +82,9 @@ Partial Public Class Bixolon
                 If diri <> Nothing Then
                     i += 1
                     datax = Impr_thfka.SendCmd("i" & Format(i, "00") & Left(diri, Lmar))
-                    ' Addresses longer than 32 characters continue on a second header line from
+                    ' Addresses longer than 31 characters continue on a second header line from
                     ' character 32.
-                    If diri.Length > (Lmar + 1) Then
+                    If diri.Length > Lmar Then
                         i += 1
                         datax = Impr_thfka.SendCmd("i" & Format(i, "00") & Mid(diri, Lmar + 1, Lmar))
                     End If
@@ -189,11 +189,12 @@ Partial Public Class Bixolon
                     'la impresion se asegura que llege a fluiscal
                     datax = Impr_thfka.SendCmd(PrecioU)
 
-                    ' Waits up to 15 × 50 ms = 750 ms while the send result is false, and leaves
-                    ' the loop at once when the item was accepted.
+                    ' Sends the item again every 50 ms, up to 15 passes, while the send result is
+                    ' false, and leaves the loop at once when the item was accepted.
                     Do
                         Thread.Sleep(50)
                         j1 += 1
+                        If Not datax Then datax = Impr_thfka.SendCmd(PrecioU)
                     Loop While Not (datax Or j1 = 15)
 
                     ' After the wait runs out, the line total is kept in TotalWorkBs, the printer
@@ -203,6 +204,7 @@ Partial Public Class Bixolon
                         BIO_GetReadStatus()
                         BIO_StatusEstado()
                         BIO_CancelTR()
+                        Return False
                     End If
 
                 End If
@@ -238,13 +240,13 @@ Partial Public Class Bixolon
 
                 Porct = Format(CDbl(prRec), "00.00")
                 linea2 = Format(CDbl(Tot_Recargo), IdBsFormat)
-                ' Only commas are stripped here, unlike the item lines.
+                ' Both separators are stripped here, as in the item lines.
                 cifr = Format(1, "00000.000")
 
                 ' The service charge is sent as an item with quantity fixed at 1, so the whole
                 ' charge is the price. The percentage only shows in the text, e.g. prRec 10 prints
                 ' "SERVICIO (10.00 %)" with the culture's decimal sign.
-                datax = Impr_thfka.SendCmd(" " & Replace(linea2, ",", "", 1, -1, CompareMethod.Binary) & Replace(cifr, ",", "", 1, -1, CompareMethod.Binary) & "SERVICIO (" & Porct & " %)")
+                datax = Impr_thfka.SendCmd(" " & Replace(Replace(linea2, ",", "", 1, -1, CompareMethod.Binary), ".", "", 1, -1, CompareMethod.Binary) & Replace(Replace(cifr, ",", "", 1, -1, CompareMethod.Binary), ".", "", 1, -1, CompareMethod.Binary) & "SERVICIO (" & Porct & " %)")
                 Thread.Sleep(50)
             End If
 
@@ -270,9 +272,9 @@ Partial Public Class Bixolon
 
                 Dim PorctDesc As String
                 PorctDesc = Format(CDbl(prdes), "00.00")
-                ' The discount is sent after the "3" command and before payment. Commas are
-                ' stripped, so under a comma-decimal culture 5 % is sent as "p-0500".
-                datax = Impr_thfka.SendCmd("p-" & Replace(PorctDesc, ",", "", 1, -1, CompareMethod.Binary))
+                ' The discount is sent after the "3" command and before payment. Both separators
+                ' are stripped, so 5 % is sent as "p-0500".
+                datax = Impr_thfka.SendCmd("p-" & Replace(Replace(PorctDesc, ",", "", 1, -1, CompareMethod.Binary), ".", "", 1, -1, CompareMethod.Binary))
                 Thread.Sleep(50)
                 If Not datax Then
                     '***************
@@ -287,7 +289,7 @@ Partial Public Class Bixolon
             '               PRINTS MESSAGES AT THE END
             '*******************************************************
 
-            If mensajeNuevo.Length > 2 Then
+            If nota1.Length > 2 Then
                 ' Footer lines keep their own counter, j, so they start again at "i01".
                 j += 1
                 datax = Impr_thfka.SendCmd("i" & Format(j, "00") & Left(nota1, Lmar))
@@ -297,9 +299,9 @@ Partial Public Class Bixolon
                 j += 1
                 datax = Impr_thfka.SendCmd("i" & Format(j, "00") & Left(FisMsgDynamic.ToString, Lmar))
 
-                ' FisMsgDynamic longer than 32 characters goes on two footer lines of up to 31
+                ' FisMsgDynamic longer than 31 characters goes on two footer lines of up to 31
                 ' characters each.
-                If FisMsgDynamic.Length > (Lmar + 1) Then
+                If FisMsgDynamic.Length > Lmar Then
                     j += 1
                     datax = Impr_thfka.SendCmd("i" & Format(j, "00") & Mid(FisMsgDynamic.ToString, Lmar + 1, Lmar))
                 End If
@@ -396,22 +398,22 @@ Partial Public Class Bixolon
                     Return False
                 End If
 
-                If clinti.Length > (Lmar - 9) + 1 Then
+                If clinti.Length > (Lmar - 9) Then
                     i += 1
                     datax = Impr_thfka.SendCmd("i" & Format(i, "00") & Mid(UCase(clinti), (Lmar - 9) + 1, Lmar))
                 End If
 
+                i = CShort(i + 1)
                 datax = Impr_thfka.SendCmd("i" & Format(i, "00") & Left(IDpais.ToString & ": " & cii, Lmar - 9))
                 If Not datax Then
                     BIO_CancelTR()
                     Return False
                 End If
-                i = CShort(i + 1)
 
                 If diri <> Nothing Then
                     i += 1
                     datax = Impr_thfka.SendCmd("i" & Format(i, "00") & Left(diri, Lmar))
-                    If diri.Length > (Lmar + 1) Then
+                    If diri.Length > Lmar Then
                         i += 1
                         datax = Impr_thfka.SendCmd("i" & Format(i, "00") & Mid(diri, Lmar + 1, Lmar))
                     End If
@@ -487,6 +489,7 @@ Partial Public Class Bixolon
                     Do
                         Thread.Sleep(50)
                         j1 += 1
+                        If Not datax Then datax = Impr_thfka.SendCmd(PrecioU)
                     Loop While Not (datax Or j1 = 15)
 
                     If j1 = 15 And Not datax Then
@@ -494,6 +497,7 @@ Partial Public Class Bixolon
                         BIO_GetReadStatus()
                         BIO_StatusEstado()
                         BIO_CancelTR()
+                        Return False
                     End If
 
                 End If
@@ -512,7 +516,7 @@ Partial Public Class Bixolon
                 linea2s = Format(CDbl(Tot_Recargo), IdBsFormat)
                 cifr = Format(1, "00000.000")
 
-                datax = Impr_thfka.SendCmd("d " & Replace(linea2s, ",", "", 1, -1, CompareMethod.Binary) & Replace(cifr, ",", "", 1, -1, CompareMethod.Binary) & "SERVICIO (" & Porct & " %)")
+                datax = Impr_thfka.SendCmd("d " & Replace(Replace(linea2s, ",", "", 1, -1, CompareMethod.Binary), ".", "", 1, -1, CompareMethod.Binary) & Replace(Replace(cifr, ",", "", 1, -1, CompareMethod.Binary), ".", "", 1, -1, CompareMethod.Binary) & "SERVICIO (" & Porct & " %)")
                 Thread.Sleep(50)
             End If
 
@@ -538,7 +542,7 @@ Partial Public Class Bixolon
 
                 Dim PorctDesc As String
                 PorctDesc = Format(CDbl(prdes), "00.00")
-                datax = Impr_thfka.SendCmd("p-" & Replace(PorctDesc, ",", "", 1, -1, CompareMethod.Binary))
+                datax = Impr_thfka.SendCmd("p-" & Replace(Replace(PorctDesc, ",", "", 1, -1, CompareMethod.Binary), ".", "", 1, -1, CompareMethod.Binary))
                 Thread.Sleep(50)
                 If Not datax Then
                     '***************

@@ -86,7 +86,7 @@ Partial Public Class Bixolon
                     ' 56-character line.
                     iResp = Impr_thfka.SendCmd("i" + Format(strdato, "00") + Left("CLIENTE: " + Left(UCase(clinti), MaxWidth2 - 9), MaxWidth2))
                     If Not iResp Then BIO_CancelTR() : Return False
-                    If clinti.Length > (MaxWidth2 - 9) + 1 Then
+                    If clinti.Length > (MaxWidth2 - 9) Then
                         strdato += 1
                         ' Mid is 1-based: the second line starts at character 48 of the name.
                         iResp = Impr_thfka.SendCmd("i" + Format(strdato, "00") + Mid(UCase(clinti), (MaxWidth2 - 9) + 1, MaxWidth2))
@@ -94,7 +94,7 @@ Partial Public Class Bixolon
                     If (diri <> Nothing) Then
                         strdato += 1
                         iResp = Impr_thfka.SendCmd("i" + Format(strdato, "00") + Left(diri, MaxWidth2))
-                        If diri.Length > MaxWidth2 + 1 Then
+                        If diri.Length > MaxWidth2 Then
                             strdato += 1
                             iResp = Impr_thfka.SendCmd("i" + Format(strdato, "00") + Mid(diri, MaxWidth2 + 1, MaxWidth2))
                         End If
@@ -182,13 +182,13 @@ Partial Public Class Bixolon
 
 
                         Dim resendato As Integer = 0
-                        ' SendCmd is called once. iResp does not change inside the loop, so a
-                        ' refused line waits 15 × 50 ms = 750 ms and then cancels, and an accepted
-                        ' line still waits 50 ms.
+                        ' A refused line is sent again every 50 ms, up to 15 passes, and then
+                        ' cancels; an accepted line still waits 50 ms.
                         iResp = Impr_thfka.SendCmd(strLine)
                         Do
                             Threading.Thread.Sleep(50)
                             resendato += 1
+                            If Not iResp Then iResp = Impr_thfka.SendCmd(strLine)
                         Loop Until iResp Or resendato = 15
                         If resendato = 15 And Not iResp Then
 
@@ -235,7 +235,7 @@ Partial Public Class Bixolon
                     Tot_recs = Format(CDbl(Tot_Recargo), IdBsFormat)
                     Cant1 = Format(1, "00000.000")
 
-                    iResp = Impr_thfka.SendCmd(" " + Replace(Tot_recs, ",", "", , , CompareMethod.Binary) + Replace(Cant1, ",", "", , , CompareMethod.Binary) + "SERVICIO (" + vPrcRec + " %)")
+                    iResp = Impr_thfka.SendCmd(" " + Replace(Replace(Tot_recs, ",", "", , , CompareMethod.Binary), ".", "", , , CompareMethod.Binary) + Replace(Replace(Cant1, ",", "", , , CompareMethod.Binary), ".", "", , , CompareMethod.Binary) + "SERVICIO (" + vPrcRec + " %)")
                     Threading.Thread.Sleep(50)
                 End If
                 ' Total must follow all item lines; the discount and payment commands are only
@@ -248,12 +248,12 @@ Partial Public Class Bixolon
                     ' prdes is sent with two decimals, e.g. 5 becomes "05.00".
                     mondes = Format(CDbl(prdes), "00.00")
 
-                    Response = Impr_thfka.SendCmd("p" + "-" + Replace(mondes, ",", "", , , CompareMethod.Binary))
+                    Response = Impr_thfka.SendCmd("p" + "-" + Replace(Replace(mondes, ",", "", , , CompareMethod.Binary), ".", "", , , CompareMethod.Binary))
                     Threading.Thread.Sleep(50)
                     If Not Response Then BIO_CancelTR() : Return False
 
                 End If
-                If mensajeNuevo.Length > 2 Then
+                If Len(nota1) > 2 Then
                     ' Cont1 starts at 0, so this line is numbered 01 whatever header numbering was
                     ' used.
                     Cont1 += 1
@@ -369,14 +369,14 @@ Partial Public Class Bixolon
                     strdato += 1
                     iResp = Impr_thfka.SendCmd("i" + Format(strdato, "00") + Left("CLIENTE: " + Left(UCase(clinti), MaxWidth2 - 9), MaxWidth2))
                     If Not iResp Then BIO_CancelTR() : Return False
-                    If clinti.Length > (MaxWidth2 - 9) + 1 Then
+                    If clinti.Length > (MaxWidth2 - 9) Then
                         strdato += 1
                         iResp = Impr_thfka.SendCmd("i" + Format(strdato, "00") + Mid(UCase(clinti), (MaxWidth2 - 9) + 1, MaxWidth2))
                     End If
                     If (diri <> Nothing) Then
                         strdato += 1
                         iResp = Impr_thfka.SendCmd("i" + Format(strdato, "00") + Left(diri, MaxWidth2))
-                        If diri.Length > MaxWidth2 + 1 Then
+                        If diri.Length > MaxWidth2 Then
                             strdato += 1
                             iResp = Impr_thfka.SendCmd("i" + Format(strdato, "00") + Mid(diri, MaxWidth2 + 1, MaxWidth2))
                         End If
@@ -443,6 +443,7 @@ Partial Public Class Bixolon
                         Do
                             Threading.Thread.Sleep(50)
                             resendato += 1
+                            If Not iResp Then iResp = Impr_thfka.SendCmd(strLine)
                         Loop Until iResp Or resendato = 15
                         If resendato = 15 And Not iResp Then
 
@@ -467,7 +468,7 @@ Partial Public Class Bixolon
                     Cant1 = Format(1, "00000.000")
 
                     ' "d0" sends the service charge as an exempt credit line.
-                    iResp = Impr_thfka.SendCmd("d0" + Replace(Tot_recs, ",", "", , , CompareMethod.Binary) + Replace(Cant1, ",", "", , , CompareMethod.Binary) + "SERVICIO (" + vPrcRec + " %)")
+                    iResp = Impr_thfka.SendCmd("d0" + Replace(Replace(Tot_recs, ",", "", , , CompareMethod.Binary), ".", "", , , CompareMethod.Binary) + Replace(Replace(Cant1, ",", "", , , CompareMethod.Binary), ".", "", , , CompareMethod.Binary) + "SERVICIO (" + vPrcRec + " %)")
                     Threading.Thread.Sleep(50)
                 End If
                 Response = Impr_thfka.SendCmd("3") 'Total
@@ -477,7 +478,7 @@ Partial Public Class Bixolon
                 If prdes > 0 Then             ' DESCUENTO
                     mondes = Format(CDbl(prdes), "00.00")
 
-                    Response = Impr_thfka.SendCmd("p" + "-" + Replace(mondes, ",", "", , , CompareMethod.Binary))
+                    Response = Impr_thfka.SendCmd("p" + "-" + Replace(Replace(mondes, ",", "", , , CompareMethod.Binary), ".", "", , , CompareMethod.Binary))
                     Threading.Thread.Sleep(50)
                     If Not Response Then BIO_CancelTR() : Return False
 

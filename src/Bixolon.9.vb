@@ -84,7 +84,7 @@ Partial Public Class Bixolon
                 End If
                 ' The first name line holds "CLIENTE: " plus 47 characters, 56 in all. The second
                 ' line starts at character 48.
-                If clinti.Length > (LetLinea - 9 + 1) Then
+                If clinti.Length > (LetLinea - 9) Then
                     j += 1
                     errorSend = Impr_thfka.SendCmd("i" & Format(j, "00") & Mid(UCase(clinti), LetLinea - 9 + 1, LetLinea))
                 End If
@@ -95,7 +95,7 @@ Partial Public Class Bixolon
                     errorSend = Impr_thfka.SendCmd("i" & Format(j, "00") & Left(diri, LetLinea))
                     ' A second address line carries characters 57 to 112. Anything past that is
                     ' not printed.
-                    If diri.Length > LetLinea + 1 Then
+                    If diri.Length > LetLinea Then
                         j += 1
                         errorSend = Impr_thfka.SendCmd("i" & Format(j, "00") & Mid(diri, LetLinea + 1, LetLinea))
                     End If
@@ -187,16 +187,18 @@ Partial Public Class Bixolon
                     errorSend = Impr_thfka.SendCmd(LineaMerc)
                     Do
                         Thread.Sleep(50)
+                        If Not errorSend Then errorSend = Impr_thfka.SendCmd(LineaMerc)
                         Reintento += 1
                     Loop Until errorSend = True Or Reintento = 15
                     If Reintento = 15 And errorSend = False Then
                         ' After 15 waits without success, the line total is kept in TotalWorkBs,
-                        ' the status is read and the document is cancelled. The loop still
-                        ' continues with the next row.
+                        ' the status is read and the document is cancelled. The call then
+                        ' returns False.
                         TotalWorkBs = Multiplicar
                         BIO_GetReadStatus()
                         BIO_StatusEstado()
                         BIO_CancelTR()
+                        Return False
                     End If
                 End If
                 ' With fis3, a description longer than 116 characters continues on one "@" line
@@ -227,8 +229,8 @@ Partial Public Class Bixolon
                 RecPer = Format(CDbl(prRec), "00.00")
                 RecMont = Format(Tot_Recargo, IdBsFormat)
                 RecTextPrint = Format(1, "00000.000")
-                errorSend = Impr_thfka.SendCmd(" " & Replace(RecMont, ",", "") & _
-                              Replace(RecTextPrint, ",", "") & "SERVICIO (" & RecPer & " %)")
+                errorSend = Impr_thfka.SendCmd(" " & Replace(Replace(RecMont, ",", ""), ".", "") & _
+                              Replace(Replace(RecTextPrint, ",", ""), ".", "") & "SERVICIO (" & RecPer & " %)")
                 Thread.Sleep(50)
             End If
 
@@ -251,11 +253,11 @@ Partial Public Class Bixolon
                 End If
             End If
 
-            ' prdes is a percentage. For example, 5 formats as "05.00", and only commas are
-            ' removed before sending.
+            ' prdes is a percentage. For example, 5 formats as "05.00", and the decimal
+            ' mark is removed before sending.
             If prdes > 0.0 Then
                 Dim valorDescuento = Format(CDbl(prdes), "00.00")
-                errorSend = Impr_thfka.SendCmd("p-" & Replace(valorDescuento, ",", ""))
+                errorSend = Impr_thfka.SendCmd("p-" & Replace(Replace(valorDescuento, ",", ""), ".", ""))
                 Thread.Sleep(50)
                 If Not errorSend Then
                     BIO_CancelTR()
@@ -263,9 +265,9 @@ Partial Public Class Bixolon
                 End If
             End If
 
-            ' nota1 is printed only when mensajeNuevo is longer than 2 characters. j2 numbers
+            ' nota1 is printed only when it is longer than 2 characters. j2 numbers
             ' these trailing lines from 01, separate from the header count j.
-            If (mensajeNuevo.Length > 2) Then
+            If (Len(nota1) > 2) Then
                 j2 += 1
                 errorSend = Impr_thfka.SendCmd("i" & Format(j2, "00") & Left(nota1, LetLinea))
             End If
@@ -273,7 +275,7 @@ Partial Public Class Bixolon
             If (FisMsgDynamic.Length > 2) Then
                 j2 += 1
                 errorSend = Impr_thfka.SendCmd("i" & Format(j2, "00") & Left(FisMsgDynamic.ToString, LetLinea))
-                If (FisMsgDynamic.Length > LetLinea + 1) Then
+                If (FisMsgDynamic.Length > LetLinea) Then
                     j2 += 1
                     errorSend = Impr_thfka.SendCmd("i" & Format(j2, "00") & Mid(FisMsgDynamic.ToString, LetLinea + 1, LetLinea))
                 End If
@@ -378,7 +380,7 @@ Partial Public Class Bixolon
                     BIO_CancelTR()
                     Return False
                 End If
-                If clinti.Length > (LetLinea - 9 + 1) Then
+                If clinti.Length > (LetLinea - 9) Then
                     j += 1
                     errorSend = Impr_thfka.SendCmd("i" & Format(j, "00") & Mid(UCase(clinti), LetLinea - 9 + 1, LetLinea))
                 End If
@@ -387,7 +389,7 @@ Partial Public Class Bixolon
                 If diri <> Nothing Then
                     j += 1
                     errorSend = Impr_thfka.SendCmd("i" & Format(j, "00") & Left(diri, LetLinea))
-                    If diri.Length > LetLinea + 1 Then
+                    If diri.Length > LetLinea Then
                         j += 1
                         errorSend = Impr_thfka.SendCmd("i" & Format(j, "00") & Mid(diri, LetLinea + 1, LetLinea))
                     End If
@@ -452,6 +454,7 @@ Partial Public Class Bixolon
                     errorSend = Impr_thfka.SendCmd(LineaMerc)
                     Do
                         Thread.Sleep(50)
+                        If Not errorSend Then errorSend = Impr_thfka.SendCmd(LineaMerc)
                         Reintento += 1
                     Loop Until errorSend = True Or Reintento = 15
                     If Reintento = 15 And errorSend = False Then
@@ -459,6 +462,7 @@ Partial Public Class Bixolon
                         BIO_GetReadStatus()
                         BIO_StatusEstado()
                         BIO_CancelTR()
+                        Return False
                     End If
                 End If
                 If fis3 = True And xDescrip.Length > nLetras Then
@@ -471,7 +475,7 @@ Partial Public Class Bixolon
                 RecMont = Format(Tot_Recargo, IdBsFormat)
                 RecTextPrint = Format(1, "00000.000")
                 ' The service charge is returned as an exempt credit item ("d0") with quantity 1.
-                errorSend = Impr_thfka.SendCmd("d0" & Replace(RecMont, ",", "") & Replace(RecTextPrint, ",", "") & "SERVICIO (" & RecPer & " %)")
+                errorSend = Impr_thfka.SendCmd("d0" & Replace(Replace(RecMont, ",", ""), ".", "") & Replace(Replace(RecTextPrint, ",", ""), ".", "") & "SERVICIO (" & RecPer & " %)")
                 Thread.Sleep(50)
             End If
 
@@ -498,7 +502,7 @@ Partial Public Class Bixolon
 
             If prdes > 0.0 Then
                 Dim valorDescuento = Format(CDbl(prdes), "00.00")
-                errorSend = Impr_thfka.SendCmd("p-" & Replace(valorDescuento, ",", ""))
+                errorSend = Impr_thfka.SendCmd("p-" & Replace(Replace(valorDescuento, ",", ""), ".", ""))
                 Thread.Sleep(50)
                 If Not errorSend Then
                     BIO_CancelTR()

@@ -12,6 +12,7 @@ Partial Public Class Bixolon
 
     Dim IdBsFormat As String = "00000000.00"
     Dim SItamPapel, vlflag21 As Integer
+    Dim enCierreXBuffer As Boolean
     '========================******/ Subrutinas Y funciones Del Codigo /******=========================================
 
     Friend Sub BIO_OpenPort()
@@ -182,6 +183,8 @@ Partial Public Class Bixolon
                     Return False
                 End If
             Catch ex As Exception
+                BIO_GetReadStatus()
+                Return False
             End Try
         End If
 
@@ -218,6 +221,8 @@ Partial Public Class Bixolon
                     Return False
                 End If
             Catch ex As Exception
+                BIO_GetReadStatus()
+                Return False
             End Try
 
         End If
@@ -316,8 +321,15 @@ Partial Public Class Bixolon
             Return True
         ElseIf lerror = "70" Then
             MsgBox("¡El Buffer de la impresora esta lleno! ", vbExclamation, "Buffer lleno (70)")
-            ' A full buffer is answered by printing an X report.
-            BIO_CierreX()
+            ' A full buffer is answered by printing an X report, unless one is already in progress.
+            If Not enCierreXBuffer Then
+                enCierreXBuffer = True
+                Try
+                    BIO_CierreX()
+                Finally
+                    enCierreXBuffer = False
+                End Try
+            End If
             Return True
         ElseIf lerror = "80" Then
             MsgBox("Posibles Fallas" & vbCrLf & _
@@ -399,7 +411,7 @@ Partial Public Class Bixolon
         If emsg Then
             ' A second 40-character line is sent only when the message is longer than 40.
             If elMensajel.Length > 40 Then
-                CType(Impr_thfka, TfhkaNet.IF.TfhkaCommon).SendCmd("PH93" & Mid(mensajeFac.ToString, 41, 40))
+                CType(Impr_thfka, TfhkaNet.IF.TfhkaCommon).SendCmd("PH93" & Mid(elMensajel, 41, 40))
             End If
             Return True
         Else

@@ -97,7 +97,7 @@ Partial Public Class Bixolon
                     End If
                     ' The continuation starts at character 32, right after the 31 already printed,
                     ' and carries up to 40 more.
-                    If clinti.Length > longCli - 9 + 1 Then
+                    If clinti.Length > longCli - 9 Then
 
                         l = l + 1
                         ret = Impr_thfka.SendCmd("i" & Format(l, "00") & Microsoft.VisualBasic.Mid(UCase(clinti), longCli - 9 + 1, longCli))
@@ -107,7 +107,7 @@ Partial Public Class Bixolon
                         l = l + 1
                         ret = Impr_thfka.SendCmd("i" & Format(l, "00") & Microsoft.VisualBasic.Left(linea, longCli))
                         ' A second address line is sent only on the letter form.
-                        If linea.Length > longCli + 1 And SItamPapel = 0 Then
+                        If linea.Length > longCli And SItamPapel = 0 Then
                             l = l + 1
                             ret = Impr_thfka.SendCmd("i" & Format(l, "00") & Microsoft.VisualBasic.Mid(linea, longCli + 1, longCli))
                         End If
@@ -172,19 +172,21 @@ Partial Public Class Bixolon
                             retorno = Impr_thfka.SendCmd(linea)
 
                             ' Each pass waits 50 ms. A successful send ends it after one pass;
-                            ' otherwise it runs 15 passes, about 750 ms.
+                            ' otherwise the line is sent again on each pass, up to 15 passes.
                             Do
                                 Thread.Sleep(50)
                                 contador = contador + 1
+                                If retorno = False Then retorno = Impr_thfka.SendCmd(linea)
                             Loop While (retorno = False) And (contador <> 15)
 
-                            ' Cancelling here does not leave the item loop. The remaining rows are
-                            ' still sent.
+                            ' Cancelling here also ends the function, so no further rows are
+                            ' sent.
                             If (contador = 15) And (retorno = False) Then
                                 TotalWorkBs = Monto_Item
                                 Novedad = BIO_GetReadStatus()
                                 Novedad = BIO_StatusEstado()
                                 BIO_CancelTR()
+                                Return False
                             End If
                         End If
                         ' With fis3, characters 106-210 of a long description go on an "@" line
@@ -201,7 +203,7 @@ Partial Public Class Bixolon
                         strDescuento = Format(CDbl(prRec), "00.00")
                         strMensaje = Format(Tot_Recargo, IdBsFormat)
                         strNumPieza = Format(1, "00000.000")
-                        retorno = Impr_thfka.SendCmd(" " & Replace(strMensaje, ",", "") & Replace(strNumPieza, ",", "") & "SERVICIO (" & strDescuento & " %)")
+                        retorno = Impr_thfka.SendCmd(" " & Replace(Replace(strMensaje, ",", ""), ".", "") & Replace(Replace(strNumPieza, ",", ""), ".", "") & "SERVICIO (" & strDescuento & " %)")
                         Thread.Sleep(50)
                     End If
 
@@ -226,10 +228,10 @@ Partial Public Class Bixolon
                         End If
 
                         If prdes > 0 Then
-                            ' Only the comma is stripped. For example, 5 becomes "05.00" and is
-                            ' sent as "p-05.00" where the decimal mark is a dot.
+                            ' The decimal mark is stripped. For example, 5 becomes "05.00" and is
+                            ' sent as "p-0500".
                             strDescuento = Format(CDbl(prdes), "00.00")
-                            retorno = Impr_thfka.SendCmd("p-" & Replace(strDescuento, ",", ""))
+                            retorno = Impr_thfka.SendCmd("p-" & Replace(Replace(strDescuento, ",", ""), ".", ""))
                             Thread.Sleep(50)
                             If Not retorno Then  'impresora sigue imprimiendo
                                 BIO_CancelTR()
@@ -238,7 +240,7 @@ Partial Public Class Bixolon
                         End If
                         If prRec > 0 Then
                             strRecargo = Format(CDbl(prRec), "00.00")
-                            retorno = Impr_thfka.SendCmd("p+" & Replace(strRecargo, ",", ""))
+                            retorno = Impr_thfka.SendCmd("p+" & Replace(Replace(strRecargo, ",", ""), ".", ""))
                             Thread.Sleep(50)
                             If Not retorno Then  'impresora sigue imprimiendo
                                 BIO_CancelTR()
@@ -265,9 +267,9 @@ Partial Public Class Bixolon
 
                         If FisMsgDynamic.Length > 2 Then
                             m = m + 1 : retorno = Impr_thfka.SendCmd("i" & Format(m, "00") & Microsoft.VisualBasic.Left(FisMsgDynamic.ToString, longCli))
-                            ' A second line is sent only when the text is longer than 41
+                            ' A second line is sent only when the text is longer than 40
                             ' characters. It starts at character 41.
-                            If FisMsgDynamic.Length > longCli + 1 Then
+                            If FisMsgDynamic.Length > longCli Then
                                 m = m + 1 : retorno = Impr_thfka.SendCmd("i" & Format(m, "00") & Microsoft.VisualBasic.Mid(FisMsgDynamic.ToString, longCli + 1, longCli))
                             End If
                         End If
@@ -396,7 +398,7 @@ Partial Public Class Bixolon
                         BIO_CancelTR()
                         Return False
                     End If
-                    If clinti.Length > longCli - 9 + 1 Then
+                    If clinti.Length > longCli - 9 Then
 
                         l = l + 1
                         ret = Impr_thfka.SendCmd("i" & Format(l, "00") & Microsoft.VisualBasic.Mid(UCase(clinti), longCli - 9 + 1, longCli))
@@ -405,7 +407,7 @@ Partial Public Class Bixolon
                         linea = diri & " " & tili
                         l = l + 1
                         ret = Impr_thfka.SendCmd("i" & Format(l, "00") & Microsoft.VisualBasic.Left(linea, longCli))
-                        If linea.Length > longCli + 1 And SItamPapel = 0 Then
+                        If linea.Length > longCli And SItamPapel = 0 Then
                             l = l + 1
                             ret = Impr_thfka.SendCmd("i" & Format(l, "00") & Microsoft.VisualBasic.Mid(linea, longCli + 1, longCli))
                         End If
@@ -479,6 +481,7 @@ Partial Public Class Bixolon
                             Do
                                 Thread.Sleep(50)
                                 contador = contador + 1
+                                If retorno = False Then retorno = Impr_thfka.SendCmd(linea)
                             Loop While (retorno = False) And (contador <> 15)
 
                             If (contador = 15) And (retorno = False) Then
@@ -486,6 +489,7 @@ Partial Public Class Bixolon
                                 Novedad = BIO_GetReadStatus()
                                 Novedad = BIO_StatusEstado()
                                 BIO_CancelTR()
+                                Return False
                             End If
                         End If
                     Next
@@ -495,7 +499,7 @@ Partial Public Class Bixolon
                         strMensaje = Format(Tot_Recargo, IdBsFormat)
                         strNumPieza = Format(1, "00000.000")
                         ' The service charge uses the credit note item prefix "d0" and is exempt.
-                        retorno = Impr_thfka.SendCmd("d0" & Replace(strMensaje, ",", "") & Replace(strNumPieza, ",", "") & "SERVICIO (" & strDescuento & " %)")
+                        retorno = Impr_thfka.SendCmd("d0" & Replace(Replace(strMensaje, ",", ""), ".", "") & Replace(Replace(strNumPieza, ",", ""), ".", "") & "SERVICIO (" & strDescuento & " %)")
                         Thread.Sleep(50)
                     End If
 
@@ -510,7 +514,7 @@ Partial Public Class Bixolon
                         ' or FisMsgDynamic lines.
                         If prdes > 0 Then
                             strDescuento = Format(CDbl(prdes), "00.00")
-                            retorno = Impr_thfka.SendCmd("p-" & Replace(strDescuento, ",", ""))
+                            retorno = Impr_thfka.SendCmd("p-" & Replace(Replace(strDescuento, ",", ""), ".", ""))
                             Thread.Sleep(50)
 
                             If Not retorno Then  'impresora sigue imprimiendo

@@ -132,6 +132,7 @@ Public Class Chequeq
                 FileOpen(1, RGlobaL & Empfolder & "Servicios\lst_cheq.fic", OpenMode.Append)
                 PrintLine(1, h1)
                 FileClose(1)
+                txtnombre.Items.Add(h1.ToUpper)
                 Add_cheqName = True
             Catch ex As Exception
                 FileClose(1)

@@ -5,7 +5,9 @@ Partial Public Class Clientes
     Private Sub SalirToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalirToolStripMenuItem.Click
         ' Close raises FormClosing, which cancels it while cmdsalvar is enabled.
         Me.Close()
-        Me.Dispose()
+        If cmdsalvar.Enabled = False Then
+            Me.Dispose()
+        End If
     End Sub
 
     ''' <summary>

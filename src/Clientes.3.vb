@@ -198,6 +198,9 @@ Partial Public Class Clientes
 
     Catch ex As Exception
       CN_Close(CoN)
+      mi_cargaClientes(False)
+      lblinforma.Text = ""
+      MsgBox(ex.Message, MsgBoxStyle.Critical, "Clientes")
       Return False
     End Try
 
@@ -496,9 +499,11 @@ Partial Public Class Clientes
       sumadeudas()
       dbpagohis.Rows.Clear()
     Catch ex As Exception
+      db1.Rows.Clear()
       sumadeudas()
       dbpagohis.Rows.Clear()
       CN_Close(CoN)
+      MsgBox(ex.Message, MsgBoxStyle.Critical, "Clientes")
 
     End Try
 

@@ -61,6 +61,7 @@ Partial Public Class Clientes
             End If
         Catch ex As Exception
             ' Any failure reports False, the same result as finding no payments.
+            CN_Close(CoN)
             Return False
         End Try
     End Function
@@ -203,7 +204,9 @@ Partial Public Class Clientes
 
         If My.Computer.FileSystem.FileExists(RGlobaL & Empfolder & "Servicios\logo.jpg") Then
             ' The logo is drawn only when the file exists, at a fixed size of 100 by 100.
-            ev.Graphics.DrawImage(Image.FromFile(RGlobaL & Empfolder & "Servicios\logo.jpg"), ev.MarginBounds.Width + 70, leftMargin, 100, 100)
+            Using logo As Image = Image.FromFile(RGlobaL & Empfolder & "Servicios\logo.jpg")
+                ev.Graphics.DrawImage(logo, ev.MarginBounds.Width + 70, leftMargin, 100, 100)
+            End Using
         End If
 
         ev.Graphics.DrawString(NombreEmpresa.ToString, fuent, Brushes.DarkBlue, leftMAo, leftMargin)
@@ -277,8 +280,12 @@ Partial Public Class Clientes
             yPos += (fuentdetalle.GetHeight(ev.Graphics)) + 5
             ev.Graphics.DrawString("Total Deuda " & Mone.ToString, (New Font("Arial", 12, FontStyle.Regular)), Brushes.Black, ev.MarginBounds.Width + 160, yPos, myRight)
             yPos += (fuentdetalle.GetHeight(ev.Graphics)) + 5
-            ' The printed total is the current text of txtdeuda, not a sum of the listed rows.
-            ev.Graphics.DrawString(txtdeuda.Text, (New Font("Arial", 12, FontStyle.Bold)), Brushes.Black, ev.MarginBounds.Width + 160, yPos, myRight)
+            ' The printed total is the sum of the debt of the listed rows.
+            Dim totDeuda As Double = 0
+            For k As Integer = 0 To maximoTotal
+                totDeuda += CDbl(Reemplazardecimales(myData.Rows(k).Item("cdeuda").ToString))
+            Next
+            ev.Graphics.DrawString(Math.Round(totDeuda, decTot).ToString, (New Font("Arial", 12, FontStyle.Bold)), Brushes.Black, ev.MarginBounds.Width + 160, yPos, myRight)
             yPos += (fuentdetalle.GetHeight(ev.Graphics)) + 10
             ev.Graphics.DrawString("Sistemas DordaBex - Restaurant  Versión 1.0.49 - 23MR20 Soluciones Profesionales en Software Administrativo Comercial y Especializado.  Visitenos en www.software-rest.example", (New Font("Arial", 6, FontStyle.Regular)), Brushes.Black, leftMAo, ev.MarginBounds.Bottom + 20)
 

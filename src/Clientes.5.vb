@@ -45,6 +45,7 @@ Partial Public Class Clientes
             End If
 
         Catch ex As Exception
+            ItemsImpresos = 0 : page1 = 1
             MsgBox("Ha ocurrido un error al imprimir", vbCritical, "Error de impresora")
         End Try
     End Sub
@@ -200,6 +201,7 @@ Partial Public Class Clientes
             ' Rows are read by ItemsImpresos, so the grid must not be re-sorted or reloaded while
             ' a print job runs, or later pages print other rows.
             Do
+                fuente0.Dispose()
                 fuente0 = New Drawing.Font("Arial", 08, FontStyle.Regular)
                 ' Left cuts the cell text to 10, 80 and 18 characters so it stays inside the
                 ' 100-unit column spacing.
@@ -225,7 +227,7 @@ Partial Public Class Clientes
         '=======================================
         'Datos de continuacion
         '=======================================
-        If ItemsImpresos >= maximoTotal Then
+        If ItemsImpresos > maximoTotal Then
             ' Last page: the total debt is printed once, under the "Pagado" column edge, and the
             ' counter is reset so a later print starts again from row 0.
             AltoDetalle = AltoDetalle + fuente0.GetHeight(ev.Graphics) + 5
@@ -250,6 +252,8 @@ Partial Public Class Clientes
             ' Asks for another PrintPage call, which goes on from ItemsImpresos and the new page1.
             ev.HasMorePages = True
         End If
+        fuente0.Dispose()
+        fuente.Dispose()
     End Sub
 
 End Class

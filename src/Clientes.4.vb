@@ -338,6 +338,7 @@ Partial Public Class Clientes
                     MsgBox("¡Exportado satisfactoriamente!", MsgBoxStyle.Information, "Exportar")
                 Catch ex As Exception
                     Errores_locales(Err.Number, ex.Message, "Exportar informe desde Clientes")
+                    MsgBox("¡Imposible exportar información!", MsgBoxStyle.Exclamation, "Exportar")
                 Finally
                     ' The file is closed in every case, including after an error partway through
                     ' writing.

@@ -11,7 +11,9 @@ Partial Public Class Clientes
     Private Sub Imprime_Aviso(ByVal sender As System.Object, ByVal ev As System.Drawing.Printing.PrintPageEventArgs)
         '' Pruebas Visuales' ''
         Dim tfont As New Font("Arial", 12, FontStyle.Bold)
-        Dim font As New Font("Arial", 8, FontStyle.Bold)
+        Dim fBold As New Font("Arial", 8, FontStyle.Bold)
+        Dim fRegular As New Font("Arial", 8, FontStyle.Regular)
+        Dim font As Font = fBold
         Dim boundsF As Single
         Dim lBounds As Single
         ' Both origins are pulled 70 units up and left of the margin, so every offset below counts
@@ -38,42 +40,42 @@ Partial Public Class Clientes
         ' the values (starting at +160). Its 145-unit length covers the client field rows below.
         ev.Graphics.DrawLine(Pens.Gray, lBounds + 155, boundsF, lBounds + 155, boundsF + 145)
 
-        font = New Font("Arial", 8, FontStyle.Bold)
+        font = fBold
         ev.Graphics.DrawString("ID Cliente:", font, Brushes.Gray, lBounds + 150, boundsF, sformat)
-        font = New Font("Arial", 8, FontStyle.Regular)
+        font = fRegular
         ev.Graphics.DrawString(UCase(Me.lblidcl.Text), font, Brushes.Black, lBounds + 160, boundsF)
         boundsF += font.GetHeight(ev.Graphics) + 2
-        font = New Font("Arial", 8, FontStyle.Bold)
+        font = fBold
         ev.Graphics.DrawString(modMaster.IDpais.ToString & " Cliente:", font, Brushes.Gray, lBounds + 150, boundsF, sformat)
-        font = New Font("Arial", 8, FontStyle.Regular)
+        font = fRegular
         ev.Graphics.DrawString(UCase(Me.txtrif.Text), font, Brushes.Black, lBounds + 160, boundsF)
         boundsF += font.GetHeight(ev.Graphics) + 2
-        font = New Font("Arial", 8, FontStyle.Bold)
+        font = fBold
         ev.Graphics.DrawString("Nombre del Cliente:", font, Brushes.Gray, lBounds + 150, boundsF, sformat)
-        font = New Font("Arial", 8, FontStyle.Regular)
+        font = fRegular
         ev.Graphics.DrawString(UCase(Me.txtnombre.Text), font, Brushes.Black, lBounds + 160, boundsF)
         boundsF += font.GetHeight(ev.Graphics) + 2
-        font = New Font("Arial", 8, FontStyle.Bold)
+        font = fBold
         ev.Graphics.DrawString("Dirección:", font, Brushes.Gray, lBounds + 150, boundsF, sformat)
-        font = New Font("Arial", 8, FontStyle.Regular)
+        font = fRegular
         ' The address gets a two-line-high box so long text wraps instead of running off. The y
         ' position then advances by two lines to match.
         objeto = New Rectangle(lBounds + 160, boundsF, ev.MarginBounds.Width - lBounds, font.GetHeight(ev.Graphics) * 2)
         ev.Graphics.DrawString(UCase(Me.txtdir.Text), font, Brushes.Black, objeto)
         boundsF += (font.GetHeight(ev.Graphics) * 2) + 2
-        font = New Font("Arial", 8, FontStyle.Bold)
+        font = fBold
         ev.Graphics.DrawString("Telefono:", font, Brushes.Gray, lBounds + 150, boundsF, sformat)
-        font = New Font("Arial", 8, FontStyle.Regular)
+        font = fRegular
         ev.Graphics.DrawString(UCase(Me.txttel.Text), font, Brushes.Black, lBounds + 160, boundsF)
         boundsF += font.GetHeight(ev.Graphics) + 2
-        font = New Font("Arial", 8, FontStyle.Bold)
+        font = fBold
         ev.Graphics.DrawString("Correo E:", font, Brushes.Gray, lBounds + 150, boundsF, sformat)
-        font = New Font("Arial", 8, FontStyle.Regular)
+        font = fRegular
         ev.Graphics.DrawString(UCase(Me.txtemail.Text), font, Brushes.Black, lBounds + 160, boundsF)
         boundsF += font.GetHeight(ev.Graphics) + 2
-        font = New Font("Arial", 8, FontStyle.Bold)
+        font = fBold
         ev.Graphics.DrawString("Grupo de Cliente:", font, Brushes.Gray, lBounds + 150, boundsF, sformat)
-        font = New Font("Arial", 8, FontStyle.Regular)
+        font = fRegular
         Dim line As String
         ' The group is tested by its id box, but the salesperson below is tested by its name box.
         If Me.txtidgrupo.Text = "" Then
@@ -83,9 +85,9 @@ Partial Public Class Clientes
         End If
         ev.Graphics.DrawString(UCase(line), font, Brushes.Black, lBounds + 160, boundsF)
         boundsF += font.GetHeight(ev.Graphics) + 2
-        font = New Font("Arial", 8, FontStyle.Bold)
+        font = fBold
         ev.Graphics.DrawString("Vendedor Asignado:", font, Brushes.Gray, lBounds + 150, boundsF, sformat)
-        font = New Font("Arial", 8, FontStyle.Regular)
+        font = fRegular
         If Me.txtvenden.Text = "" Then
             line = "No asignado"
         Else
@@ -93,16 +95,16 @@ Partial Public Class Clientes
         End If
         ev.Graphics.DrawString(UCase(line), font, Brushes.Black, lBounds + 160, boundsF)
         boundsF += font.GetHeight(ev.Graphics) + 2
-        font = New Font("Arial", 8, FontStyle.Bold)
+        font = fBold
         ev.Graphics.DrawString("Responsable:", font, Brushes.Gray, lBounds + 150, boundsF, sformat)
-        font = New Font("Arial", 8, FontStyle.Regular)
+        font = fRegular
         ev.Graphics.DrawString(UCase(Me.txtobserva.Text), font, Brushes.Black, lBounds + 160, boundsF)
         boundsF += font.GetHeight(ev.Graphics) + 2
         objet = New Rectangle(lBounds, boundsF, ev.MarginBounds.Width + 160, 20)
         ev.Graphics.DrawString("Detalles de Documentos", tfont, Brushes.Blue, objet, sf)
         boundsF += tfont.GetHeight(ev.Graphics) + 10
 
-        font = New Font("Arial", 8, FontStyle.Bold)
+        font = fBold
         ev.Graphics.DrawString("Doc.", font, Brushes.Black, lBounds, boundsF)
         ev.Graphics.DrawString("Emitido", font, Brushes.Black, lBounds + 100, boundsF)
         ev.Graphics.DrawString("Vence", font, Brushes.Black, lBounds + 200, boundsF)
@@ -111,8 +113,9 @@ Partial Public Class Clientes
         ev.Graphics.DrawString("A favor " & Mone.ToString, font, Brushes.Black, ev.MarginBounds.Width + 80, boundsF, sformat)
         ev.Graphics.DrawString("Pagado " & Mone.ToString, font, Brushes.Black, ev.MarginBounds.Width + 160, boundsF, sformat)
         boundsF += font.GetHeight(ev.Graphics) + 5
+        If ItemsImpresos <= maximoTotal Then
         Do
-            font = New Font("Arial", 8, FontStyle.Regular)
+            font = fRegular
             ' Cell text is cut to 10, 80 and 18 characters so it does not spill into the next
             ' column.
             ev.Graphics.DrawString(Strings.Left(dbcontrolintegral.Item(1, ItemsImpresos).Value, 10), font, Brushes.Black, lBounds, boundsF)
@@ -137,9 +140,10 @@ Partial Public Class Clientes
             ItemsImpresos += 1
             boundsF += font.GetHeight(ev.Graphics)
         Loop Until boundsF >= ev.MarginBounds.Bottom Or ItemsImpresos >= maximoTotal + 1
+        End If
         ' Final page: print the total and footer, then reset ItemsImpresos to 0 so a later print
         ' job starts again from the first row.
-        If ItemsImpresos >= maximoTotal Then
+        If ItemsImpresos > maximoTotal Then
             boundsF += font.GetHeight(ev.Graphics)
             ' The total comes from the txtdeuda box, not from adding up the printed rows.
             ev.Graphics.DrawString("Aviso de Cobro Total por " & Mone.ToString & "      " & My_Formati(Me.txtdeuda.Text, decRen, 1), New Font("Arial", 12, FontStyle.Bold), Brushes.Black, ev.MarginBounds.Width + 150, boundsF, sformat)
@@ -161,6 +165,9 @@ Partial Public Class Clientes
             ev.HasMorePages = True
 
         End If
+        tfont.Dispose()
+        fBold.Dispose()
+        fRegular.Dispose()
 
     End Sub
     Private Sub AvisoDeCobroToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AvisoDeCobroToolStripMenuItem.Click
@@ -193,6 +200,7 @@ Partial Public Class Clientes
                 Me.ListaExporta(Ruta.FileName)
             End If
         Catch ex As Exception
+            MsgBox(ex.Message, 48 + 0, "Exportar")
         End Try
     End Sub
     ''''nuevo rango de deudas a Cliente
@@ -374,6 +382,7 @@ Partial Public Class Clientes
                 End If
             End If
         Catch ex As Exception
+            MsgBox(ex.Message, 48 + 0, "Exportar")
         End Try
     End Sub
 End Class

@@ -217,6 +217,7 @@ Partial Public Class Clientes
                 Return False
             End If
         Catch ex As Exception
+            Call CN_Close(CoN)
             Return False
         End Try
 
@@ -366,17 +367,19 @@ Partial Public Class Clientes
 
         ' At least one row is printed on each page, even when topMargin is already past the bottom
         ' margin.
+        Dim rowFont As New Font("Arial", 7)
+        Dim rowFont8 As New Font("Arial", 8)
         Do
-            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(dbg1.Item(0, ItemsImpresos).Value, 12), New Font("Arial", 7), Brushes.Black, 20, topMargin)
-            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(dbg1.Item(1, ItemsImpresos).Value, 5), New Font("Arial", 7), Brushes.Black, 100, topMargin)
-            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(dbg1.Item(2, ItemsImpresos).Value, 8), New Font("Arial", 7), Brushes.Black, 200, topMargin)
-            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(dbg1.Item(3, ItemsImpresos).Value, 20), New Font("Arial", 7), Brushes.Black, 300, topMargin)
-            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(dbg1.Item(4, ItemsImpresos).Value, 8), New Font("Arial", 7), Brushes.Black, 400, topMargin)
-            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(dbg1.Item(5, ItemsImpresos).Value, 10), New Font("Arial", 7), Brushes.Black, 500, topMargin)
+            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(dbg1.Item(0, ItemsImpresos).Value, 12), rowFont, Brushes.Black, 20, topMargin)
+            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(dbg1.Item(1, ItemsImpresos).Value, 5), rowFont, Brushes.Black, 100, topMargin)
+            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(dbg1.Item(2, ItemsImpresos).Value, 8), rowFont, Brushes.Black, 200, topMargin)
+            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(dbg1.Item(3, ItemsImpresos).Value, 20), rowFont, Brushes.Black, 300, topMargin)
+            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(dbg1.Item(4, ItemsImpresos).Value, 8), rowFont, Brushes.Black, 400, topMargin)
+            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(dbg1.Item(5, ItemsImpresos).Value, 10), rowFont, Brushes.Black, 500, topMargin)
             ' CDbl needs every total cell to hold numeric text. The figure is right-aligned at
             ' x=700 under its header.
-            ev.Graphics.DrawString(Format(CDbl(dbg1.Item(6, ItemsImpresos).Value), "0.00"), New Font("Arial", 8), Brushes.Black, 700, topMargin, centerFormat)
-            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(dbg1.Item(9, ItemsImpresos).Value, 10), New Font("Arial", 7), Brushes.Black, 720, topMargin)
+            ev.Graphics.DrawString(Format(CDbl(dbg1.Item(6, ItemsImpresos).Value), "0.00"), rowFont8, Brushes.Black, 700, topMargin, centerFormat)
+            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(dbg1.Item(9, ItemsImpresos).Value, 10), rowFont, Brushes.Black, 720, topMargin)
 
             ItemsImpresos = ItemsImpresos + 1
 
@@ -386,6 +389,8 @@ Partial Public Class Clientes
             topMargin = topMargin + ln
 
         Loop While topMargin < ev.MarginBounds.Bottom AndAlso ItemsImpresos < maximoTotal + 1
+        rowFont.Dispose()
+        rowFont8.Dispose()
 
         ' The totals only go on the page where the last row was printed. Otherwise the page ends
         ' with a continuation note.

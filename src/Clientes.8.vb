@@ -75,6 +75,7 @@ Partial Public Class Clientes
 
         drawFormatC.Alignment = StringAlignment.Center
         drawFormat.Alignment = StringAlignment.Far
+        fuente8B.Dispose()
         fuente8B = New Font("Arial", 24, FontStyle.Bold)
 
         marginY = 40
@@ -83,11 +84,13 @@ Partial Public Class Clientes
         ev.Graphics.DrawString("ENTREGA / DESPACHO ", fuente8B, System.Drawing.Brushes.Black, 20, marginY)
         marginY = marginY + fuente8B.GetHeight(ev.Graphics) + 5
 
+        fuente8B.Dispose()
         fuente8B = New Font("Arial", 16, FontStyle.Bold)
 
         ev.Graphics.DrawString("ENVIA: ", fuente8B, System.Drawing.Brushes.Black, 20, marginY)
         marginY = marginY + fuente8B.GetHeight(ev.Graphics) + 5
 
+        fuente8B.Dispose()
         fuente8B = New Font("Arial", 12, FontStyle.Regular)
 
         ev.Graphics.DrawString(NombreEmpresa.ToString + " " + RifEmpresa.ToString, fuente8B, System.Drawing.Brushes.Black, marginX, marginY)
@@ -100,12 +103,14 @@ Partial Public Class Clientes
         ev.Graphics.DrawString(DirEmpresa.ToString, fuente8B, System.Drawing.Brushes.Black, rect1)
 
         marginY = marginY + (fuente8B.GetHeight(ev.Graphics) * 3) + 2
+        fuente8B.Dispose()
         fuente8B = New Font("Arial", 16, FontStyle.Bold)
 
         ev.Graphics.DrawString("RECIBE: ", fuente8B, System.Drawing.Brushes.Black, 20, marginY)
         marginY = marginY + fuente8B.GetHeight(ev.Graphics) + 5
 
 
+        fuente8B.Dispose()
         fuente8B = New Font("Arial", 12, FontStyle.Regular)
 
         ev.Graphics.DrawString(txtnombre.Text.ToUpper + ", " + txtrif.Text, fuente8B, System.Drawing.Brushes.Black, marginX, marginY)
@@ -125,6 +130,10 @@ Partial Public Class Clientes
         marginY = marginY + fuente8B.GetHeight(ev.Graphics) + 2
         rect1 = New Rectangle(marginX, marginY, ev.MarginBounds.Width, fuente8B.GetHeight(ev.Graphics) * 3)
         ev.Graphics.DrawString(txtdir.Text, fuente8B, System.Drawing.Brushes.Black, rect1)
+        fuente12B.Dispose()
+        fuente8B.Dispose()
+        drawFormat.Dispose()
+        drawFormatC.Dispose()
 
 
         ev.HasMorePages = False
@@ -151,6 +160,7 @@ Partial Public Class Clientes
         marginY = marginY + fuente12B.GetHeight(ev.Graphics) + 70
 
 
+        fuente8B.Dispose()
         fuente8B = New Font("Arial", 8, FontStyle.Regular)
         ev.Graphics.DrawString(Date.Now.ToString("dd \de MMMM \del yyyy "), fuente8B, System.Drawing.Brushes.Black, ev.MarginBounds.Width + 160, marginY, drawFormat)
 
@@ -162,12 +172,21 @@ Partial Public Class Clientes
         marginY = marginY + fuente12B.GetHeight(ev.Graphics) + 60
         Dim elparr As String = "        Por medio de la presente, damos referencia de: " + UCase(txtnombre.Text + ", " + txtrif.Text) + ", según dirección: " + txtdir.Text + ", Teléfono: " + txttel.Text + ". Quién ha mantenido una relación comercial con nuestra empresa  desde  la fecha " + txtdesdef.Text + " hasta la presente fecha, durante este periodo ha cumplido cabalmente con las responsabilidades contraídas, por lo que calificamos la relación comercial como: Muy Satisfactoria." + vbCrLf + vbCrLf + vbCrLf + vbCrLf + vbCrLf + vbCrLf + vbCrLf + "Referencia que se expide a solicitud de la parte a la fecha de su presentación."
         mybloque = New Rectangle(marginX, marginY, ev.MarginBounds.Width + 80, 500)
-        ev.Graphics.DrawString(elparr, New Font("Arial", 12, FontStyle.Regular), System.Drawing.Brushes.Black, mybloque, drawFormatC)
+        Using fuenteP As New Font("Arial", 12, FontStyle.Regular)
+            ev.Graphics.DrawString(elparr, fuenteP, System.Drawing.Brushes.Black, mybloque, drawFormatC)
+        End Using
 
         marginY = marginY + 550
         mybloque = New Rectangle(marginX, marginY, ev.MarginBounds.Width + 80, 40)
 
-        ev.Graphics.DrawString("_________________________________________" + vbCrLf + NombreEmpresa.ToString + vbCrLf + RifEmpresa.ToString, New Font("Arial", 10, FontStyle.Regular), System.Drawing.Brushes.Black, mybloque, drawFormatC)
+        Using fuenteF As New Font("Arial", 10, FontStyle.Regular)
+            ev.Graphics.DrawString("_________________________________________" + vbCrLf + NombreEmpresa.ToString + vbCrLf + RifEmpresa.ToString, fuenteF, System.Drawing.Brushes.Black, mybloque, drawFormatC)
+        End Using
+        fuente12B.Dispose()
+        fuente8B.Dispose()
+        drawFormat.Dispose()
+        drawFormatC.Dispose()
+        drawFormatL.Dispose()
 
         ev.HasMorePages = False
 

@@ -127,9 +127,10 @@ Partial Public Class Clientes
                 Return True
             End If
             CN_Close(CoN)
-            cmdexport.Enabled = False
+            btnexporthis.Enabled = False
             Return False
         Catch ex As Exception
+            CN_Close(CoN)
             Return False
         End Try
     End Function

@@ -124,7 +124,7 @@ Public Class Comand1
     End Sub
 
     Private Sub db1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles db1.KeyPress
-        If db1.Rows.Count < 1 Then Exit Sub
+        If db1.Rows.Count < 1 OrElse slrow >= db1.Rows.Count Then Exit Sub
         If e.KeyChar = Chr(13) Then proceder()
 
     End Sub

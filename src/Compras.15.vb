@@ -245,9 +245,10 @@ Partial Public Class compras
         S.Filter = "Archivo de Excel (*.xls) |*.xls| Archivo de texto delimitado por tabulaciones (*.txt) |*.txt"
         Try
             If S.ShowDialog = Windows.Forms.DialogResult.OK Then
-                If ExportarReporteS(dbComprasNuevoF, "Productos Incluidos en Documento " + lblfact1.Text + " de fecha " + lblfecha1.Text, S.FileName, "") = True Then MsgBox("¡Reporte Exportado Satisfactoriamente!", MsgBoxStyle.Information, "Reporte Satisfactorio")
+                If ExportarReporteS(dbComprasNuevoF, "Productos Incluidos en Documento " + lblfact1.Text + " de fecha " + lblfecha1.Text, S.FileName, "") = True Then MsgBox("¡Reporte Exportado Satisfactoriamente!", MsgBoxStyle.Information, "Reporte Satisfactorio") Else MsgBox("¡No se pudo exportar el reporte!", MsgBoxStyle.Critical, "Error al Exportar")
             End If
         Catch ex As Exception
+            MsgBox("¡No se pudo exportar el reporte!" + vbNewLine + ex.Message, MsgBoxStyle.Critical, "Error al Exportar")
         End Try
     End Sub
 
@@ -264,9 +265,10 @@ Partial Public Class compras
             If S.ShowDialog = Windows.Forms.DialogResult.OK Then
                 ' The sixteen tabs put the grand total under the seventeenth column of the
                 ' tab-delimited footer.
-                If ExportarReporteS(Dbcompra, "Listado Historico de Compras " + cmbmoving.Text + ",desde " + date1.Text + " hasta " + date2.Text, S.FileName, "Totales" + StrDup(16, Chr(9)) + lbtotalg.Text) = True Then MsgBox("¡Reporte Exportado Satisfactoriamente!", MsgBoxStyle.Information, "Reporte Satisfactorio")
+                If ExportarReporteS(Dbcompra, "Listado Historico de Compras " + cmbmoving.Text + ",desde " + date1.Text + " hasta " + date2.Text, S.FileName, "Totales" + StrDup(16, Chr(9)) + lbtotalg.Text) = True Then MsgBox("¡Reporte Exportado Satisfactoriamente!", MsgBoxStyle.Information, "Reporte Satisfactorio") Else MsgBox("¡No se pudo exportar el reporte!", MsgBoxStyle.Critical, "Error al Exportar")
             End If
         Catch ex As Exception
+            MsgBox("¡No se pudo exportar el reporte!" + vbNewLine + ex.Message, MsgBoxStyle.Critical, "Error al Exportar")
         End Try
     End Sub
 
@@ -333,9 +335,10 @@ Partial Public Class compras
             S.Filter = "Archivo de Excel (*.xls) |*.xls| Archivo de texto delimitado por tabulaciones (*.txt) |*.txt"
             Try
                 If S.ShowDialog = Windows.Forms.DialogResult.OK Then
-                    If ExportarReporteS(dbComprasProductos, "Productos Incluidos en Historico de Compras (" + cmbmoving.Text + ")", S.FileName, "") = True Then MsgBox("¡Reporte Exportado Satisfactoriamente!", MsgBoxStyle.Information, "Reporte Satisfactorio")
+                    If ExportarReporteS(dbComprasProductos, "Productos Incluidos en Historico de Compras (" + cmbmoving.Text + ")", S.FileName, "") = True Then MsgBox("¡Reporte Exportado Satisfactoriamente!", MsgBoxStyle.Information, "Reporte Satisfactorio") Else MsgBox("¡No se pudo exportar el reporte!", MsgBoxStyle.Critical, "Error al Exportar")
                 End If
             Catch ex As Exception
+                MsgBox("¡No se pudo exportar el reporte!" + vbNewLine + ex.Message, MsgBoxStyle.Critical, "Error al Exportar")
             End Try
         End If
     End Sub

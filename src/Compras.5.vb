@@ -102,6 +102,7 @@ Partial Public Class compras
             SQL2 = "buy_fechaa =@fecha1"
             SqlFecha1 = fecha1
         End If
+        tl1.Text = ""
         ' A criterion of 0 lists only "Sin Aplicar" and 1 lists only "Aplicada". Anything else
         ' applies no status filter.
         Select Case MyCriterio1
@@ -124,7 +125,6 @@ Partial Public Class compras
         Dbcompra.Columns.Item(6).Width = 80
         Dbcompra.Columns.Item(7).Width = 70
         Dbcompra.Columns.Item(8).Width = 200
-        tl1.Text = ""
         pb1.Value = 0
         ' If the connection fails, the function leaves with the new columns in place and the
         ' existing rows untouched.
@@ -170,11 +170,12 @@ Partial Public Class compras
                 pb1.Value = 0
             End If
             ' SumarHistoricos runs only after a load with no error. Any exception closes the
-            ' connection and is otherwise dropped, which can leave the grid partly filled.
+            ' connection and is shown to the user; the grid can still be left partly filled.
             CN_Close(CoN)
             SumarHistoricos()
         Catch mEx As Exception
             CN_Close(CoN)
+            MsgBox(mEx.Message)
         End Try
     End Function
 

@@ -74,7 +74,12 @@ Public Class ConfBusqueda
                 db1.Item(2, ff).Value = 100
             End If
         Next
-        Local_Cierra()
+        Try
+            Local_Cierra()
+        Catch ex As Exception
+            MsgBox(ex.Message, vbCritical, "Error")
+            Exit Sub
+        End Try
         MsgBox("¡Configuración Almacenada Satisfactoriamente!", vbInformation, "Configuración Almacenada")
         Busqueda.Local_inicia()
     End Sub
@@ -89,7 +94,7 @@ Public Class ConfBusqueda
             PrintLine(1, "#|" + CStr(predef) + soplin)
             FileClose(1)
         Catch ex As Exception
-            Exit Sub
+            Throw
         Finally
             FileClose(1)
         End Try

@@ -76,9 +76,9 @@ Public Class Corregir
             aFecha = eformatTime(txtemite.Text)
             Dim bFecha As Date
             bFecha = eformatTime(txtaplica.Text)
-            ' Only the month numbers are compared; the year of either date does not enter this
+            ' Year and month are compared together; the day of either date does not enter this
             ' check.
-            If bFecha.Month < aFecha.Month Then
+            If (bFecha.Year * 12 + bFecha.Month) < (aFecha.Year * 12 + aFecha.Month) Then
                 ' An application month earlier than the issue month needs a second Yes to go on;
                 ' answering No leaves the record unchanged.
                 MsgBox("¡El Mes (Fecha)de Aplicación de esta compra es menor al mes(Periodo) en curso!", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "Fecha de Registro: " & txtaplica.Value & " Fecha de Hoy: " & main.lblfecaja.Text)
@@ -88,7 +88,7 @@ Public Class Corregir
                     txtaplica.Focus()
                     Exit Sub
                 End If
-            ElseIf bFecha.Month > aFecha.Month Then
+            ElseIf (bFecha.Year * 12 + bFecha.Month) > (aFecha.Year * 12 + aFecha.Month) Then
                 If EF_fechas(txtaplica.Text) = True Then
                     ' Forces the application date to the first of its month; month 3 of year Y
                     ' becomes "03/01/Y" or "01/03/Y", the order chosen by EF_fechas.

@@ -55,7 +55,7 @@ Public Class Correo
         ccuerpo += loadMail(RGlobaL & Empfolder + "Servicios\", 1)
 
         Try
-            Dim m As New MailMessage(de, para, asunto, ccuerpo)
+            Using m As New MailMessage(de, para, asunto, ccuerpo)
             m.Bcc.Clear()
             m.IsBodyHtml = True
             If msgoculto <> "" Then m.Bcc.Add(msgoculto)
@@ -65,11 +65,13 @@ Public Class Correo
                 m.Attachments.Add(att) 'añadimos el adjunto al email
             End If
 
-            Dim s As New SmtpClient(servidor, puerto)
+            Using s As New SmtpClient(servidor, puerto)
             s.EnableSsl = (SSL <> 0)
             s.Credentials = New NetworkCredential(usuario, clave)
             s.Send(m)
             Return True
+            End Using
+            End Using
         Catch ex As Exception
             Errores_locales(Err.Number, ex.Message, "Al enviar correo electronico")
             Return False

@@ -121,7 +121,7 @@ Public Class CuentaCont
         ' editar is 0 for a new account (insert) and 1 for renaming the one in Lblid (update).
         If editar = 0 Then
             cc = CrearVarios("INSERT INTO cucontable(ccdescribe, ccsub, ccfecha) VALUES('" _
-                     + MySqlHelper.EscapeString(txtgasto.Text) + " ',0,'" + main.lblfecaja.Text + "');")
+                     + MySqlHelper.EscapeString(txtgasto.Text) + "',0,'" + main.lblfecaja.Text + "');")
             If cc = True Then MsgBox("¡Cuenta Creada satisfactoriamente!", MsgBoxStyle.Information,
                                      "Cuentas de Gastos")
         Else

@@ -58,13 +58,14 @@ Public Class CuponOferta
             End Using
 
             newBmp.Save(UBICACIONsAVED, System.Drawing.Imaging.ImageFormat.Jpeg)
-            b.Dispose()
-            Graphic.Dispose()
-            newBmp.Dispose()
             Return True
         Catch ex As Exception
             MsgBox(ex.Message)
             Return False
+        Finally
+            b.Dispose()
+            Graphic.Dispose()
+            newBmp.Dispose()
         End Try
 
     End Function
@@ -217,6 +218,8 @@ Public Class CuponOferta
                     CrearImageCode(250, 250, RGlobaL & Empfolder & "Clientes\" & lblidpro.Text & ".jpg", txtcodig.Text, txtnamepr.Text)
                     MsgBox("Cupón (" & txtcodig.Text & ") Creado Satisfactoriamente", MsgBoxStyle.Information, "Cupón Nuevo Creado")
 
+                Else
+                    Exit Sub
                 End If
             Else
 
@@ -245,8 +248,8 @@ Public Class CuponOferta
 
                 End If
             End If
-            ' After a failed insert lblidpro is still 0, so this lookup finds no row and clears
-            ' the fields.
+            ' A failed insert returns before this point, so the entered coupon stays in the
+            ' form.
             FindPromoting(lblidpro.Text, 0)
             RadioButton1.Checked = True
             ListarCupones(1)
@@ -270,6 +273,7 @@ Public Class CuponOferta
             myCommand.ExecuteNonQuery()
             Return True
         Catch ex As Exception
+            MsgBox(ex.Message)
             Return False
         Finally
             myCommand.Parameters.Clear()
@@ -459,6 +463,7 @@ Public Class CuponOferta
 
             myAdapter.Fill(myData)
             myCommand.Parameters.Clear()
+            If pbcupon.Image IsNot Nothing Then pbcupon.Image.Dispose()
             pbcupon.Image = Nothing
             tlcopypict.Enabled = False
             If myData.Rows.Count > 0 Then

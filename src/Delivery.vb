@@ -12,8 +12,8 @@ Public Class Delivery
 
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
         listaClientes.chkopcion.Text = "Agregar Resultados a Delivery"
-        listaClientes.TextBox1.Focus()
         listaClientes.Show()
+        listaClientes.TextBox1.Focus()
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles btnOk.Click

@@ -51,6 +51,8 @@ Public Class DfactureCOL
 
         If xres = True Then
 
+            CerrarCliente(Me.serviceArchivos)
+            CerrarCliente(Me.serviceClient)
             If MyEnviroFCT = 0 Then
                 'DEV
                 Me.serviceArchivos = New JalvaFen.ServiceDemoEnviarArchivo.ServiceClient()
@@ -67,6 +69,15 @@ Public Class DfactureCOL
 
 
     End Function
+
+    Private Sub CerrarCliente(ByVal cliente As System.ServiceModel.ICommunicationObject)
+        If cliente Is Nothing Then Return
+        Try
+            cliente.Close()
+        Catch ex As Exception
+            cliente.Abort()
+        End Try
+    End Sub
 
     Public Function FacturarcDig(ByVal tipofct As Integer, ByVal nrft As Integer, AdjuntosXX As String, det_Pago As String,
                                  ByVal Obji As Object, ByVal SubTotal As Double, ByVal MontoApagar As Double,
@@ -183,7 +194,7 @@ Public Class DfactureCOL
                 If nspc = 1 Then
                     Flz = lznew2(0) & "|" & lznew2(1)
                 ElseIf nspc = 2 Then
-                    Flz = lznew2(0) & "|" & lznew2(1) & lznew2(2)
+                    Flz = lznew2(0) & "|" & lznew2(1) & " " & lznew2(2)
                 ElseIf nspc = 3 Then
                     Flz = lznew2(0) & " " & lznew2(1) & "|" & lznew2(2) & " " & lznew2(3)
                 ElseIf nspc = 4 Then
@@ -345,7 +356,7 @@ Public Class DfactureCOL
         Dim Grilla As System.Windows.Forms.DataGridView
         Grilla = Obji
         Dim Larzenz As JalvaFen.ServiceDemoAdjuntos.FacturaDetalle
-        InstanciaFcK.detalleDeFactura = New JalvaFen.ServiceDemoAdjuntos.FacturaDetalle(Grilla.Rows.Count) {}
+        InstanciaFcK.detalleDeFactura = New JalvaFen.ServiceDemoAdjuntos.FacturaDetalle(Grilla.Rows.Count - 1) {}
 
         Dim stringipo As String = ""
         Dim i As Integer = 0
@@ -455,19 +466,19 @@ Public Class DfactureCOL
 
         Dim Cuenta As Integer = 0
 
-        If i1 > 0 Then
+        If b1 > 0 Then
             Cuenta = Cuenta + 1 ' Estado Iva Ree
         End If
 
-        If True Then ' Estado Iva Ree
+        If b2 > 0 Then ' Estado Iva Ree
             Cuenta = Cuenta + 1 ' Estado Iva Ree
         End If
 
-        If i3 > 0 Then ' Estado Iva Ree
+        If b3 > 0 Then ' Estado Iva Ree
             Cuenta = Cuenta + 1 ' Estado Iva Ree
         End If
 
-        If i4 > 0 Then ' Estado Iva Ree
+        If b4 > 0 Then ' Estado Iva Ree
             Cuenta = Cuenta + 1 ' Estado Iva Ree
         End If
 
@@ -475,10 +486,9 @@ Public Class DfactureCOL
             Cuenta = Cuenta + 1 ' Estado Iva Ree
         End If
 
-        ' Sizing counts i1, i3, i4 and bex above zero plus one slot unconditionally, while the
-        ' blocks below fill on b1, b2, b3, b4 and bex above zero. VB takes Cuenta as the upper
-        ' bound, so the array holds Cuenta + 1 slots, and any slot not filled stays Nothing.
-        InstanciaFcK.impuestosGenerales = New JalvaFen.ServiceDemoAdjuntos.FacturaImpuestos(Cuenta) {}
+        ' Sizing counts b1, b2, b3, b4 and bex above zero, the same conditions the blocks below
+        ' fill on. The upper bound Cuenta - 1 makes the length equal the count.
+        InstanciaFcK.impuestosGenerales = New JalvaFen.ServiceDemoAdjuntos.FacturaImpuestos(Cuenta - 1) {}
 
         Dim aume As Integer = 0
 
@@ -748,14 +758,15 @@ Public Class DfactureCOL
 
                 If file.Exists Then
 
-                    Dim r As New System.IO.BinaryReader(file.OpenRead())
-                    Me.anexByte = r.ReadBytes(CInt(file.Length))
+                    Using r As New System.IO.BinaryReader(file.OpenRead())
+                        Me.anexByte = r.ReadBytes(CInt(file.Length))
+                    End Using
                     Me.uploadAttachment = New JalvaFen.ServiceDemoEnviarArchivo.uploadAttachment()
                     Me.uploadAttachment.archivo = Me.anexByte 'Bytes del archivo que se va a enviar
                     Me.uploadAttachment.numeroDocumento = docInfo.consecutivoDocumento 'Numero de Documento al cual se va  a anexar el archivo
-                    ' The name drops the last four characters, so a dot and three-letter extension
-                    ' is expected, e.g. "acta.pdf" gives "acta" with formato "pdf".
-                    Me.uploadAttachment.nombre = file.Name.Substring(0, file.Name.Length - 4)
+                    ' The name drops the extension and its dot, e.g. "acta.pdf" gives "acta" with
+                    ' formato "pdf".
+                    Me.uploadAttachment.nombre = System.IO.Path.GetFileNameWithoutExtension(file.Name)
                     Me.uploadAttachment.formato = file.Extension.Substring(1) 'Formato del Archivo
                     Me.uploadAttachment.tokenEmpresa = Me.tokenEmpresa
                     Me.uploadAttachment.tokenPassword = Me.tokenAuthorizacion

@@ -35,6 +35,7 @@ Partial Public Class Emisiones
                     If IsNumeric(db1.Item(3, ar).Value) = True Then Des = db1.Item(3, ar).Value
                 End If
             End If
+            total = 0
             If IsNumeric(db1.Item(4, ar).Value) = True Then
                 'TOTAL FINAL
                 total = db1.Item(4, ar).Value

@@ -34,7 +34,7 @@ Public Class Entradasinv
         End If
     End Sub
     Private Sub txtdeposito1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtdeposito1.KeyPress
-        If invent.cmbuni.Text <> "UNI" And e.KeyChar = "." Or invent.cmbuni.Text <> "UNI" And e.KeyChar = "," Then
+        If invent.cmbuni.Text = "UNI" And e.KeyChar = "." Or invent.cmbuni.Text = "UNI" And e.KeyChar = "," Then
             e.KeyChar = ChrW(0)
         End If
         If e.KeyChar = "." Or e.KeyChar = "," Then
@@ -52,7 +52,7 @@ Public Class Entradasinv
 
     End Sub
     Private Sub txtdeposito2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtdeposito2.KeyPress
-        If invent.cmbuni.Text <> "UNI" And e.KeyChar = "." Or invent.cmbuni.Text <> "UNI" And e.KeyChar = "," Then
+        If invent.cmbuni.Text = "UNI" And e.KeyChar = "." Or invent.cmbuni.Text = "UNI" And e.KeyChar = "," Then
             e.KeyChar = ChrW(0)
         End If
         If e.KeyChar = "." Or e.KeyChar = "," Then
@@ -69,7 +69,7 @@ Public Class Entradasinv
 
     End Sub
     Private Sub txtdeposito3_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtdeposito3.KeyPress
-        If invent.cmbuni.Text <> "UNI" And e.KeyChar = "." Or invent.cmbuni.Text <> "UNI" And e.KeyChar = "," Then
+        If invent.cmbuni.Text = "UNI" And e.KeyChar = "." Or invent.cmbuni.Text = "UNI" And e.KeyChar = "," Then
             e.KeyChar = ChrW(0)
         End If
         If e.KeyChar = "." Or e.KeyChar = "," Then

@@ -1106,6 +1106,7 @@ Partial Public Class Epson_Arg
 
         Dim sIva As String
         Dim precioU As Double
+        Try
         For x As Integer = 0 To dgl.Rows.Count - 1
             If dgl.Item(5, x).Value = "EXENTO" Then
                 sIva = "0000"
@@ -1285,6 +1286,11 @@ Partial Public Class Epson_Arg
         End If
 
         Return False
+        Catch ex As Exception
+            MsgBox("Ocurrió un Error durante la facturación, ¡Se cancelará la Impresión!", MsgBoxStyle.Critical, "Error al facturar")
+            FI_CancelDoc(1)
+            Return False
+        End Try
 
     End Function
 
@@ -1493,6 +1499,7 @@ Partial Public Class Epson_Arg
             If lstatus Then lstatus = main.ComEPA.AddDataField("")
 
             If lstatus Then lstatus = main.ComEPA.SendCommand()
+            DelayMax()
             If FI_CHECK_RETORNO() = True Then
                 FI_CancelDoc(2)
                 PFNerror = True
@@ -1692,16 +1699,16 @@ Partial Public Class Epson_Arg
             ' "Recibe: " takes 8 characters, so a receiver longer than isizes - 8 continues on a
             ' second line.
             If Arre(0).Length > (isizes - 8) Then
-                If lstatus Then lstatus = FI_ItemDNF(0, Mid(Arre(0), (isizes - 8), isizes))
+                If lstatus Then lstatus = FI_ItemDNF(0, Mid(Arre(0), (isizes - 7), isizes))
             End If
             If lstatus Then lstatus = FI_ItemDNF(0, Left("Despachar en: " & Arre(2), isizes))
             ' "Despachar en: " takes 14 characters, so the address can run to a second line and,
             ' past isizes - 14 + isizes, to a third.
             If Arre(2).Length > ((isizes - 14)) Then
-                If lstatus Then lstatus = FI_ItemDNF(0, Mid(Arre(2), (isizes - 14), isizes))
+                If lstatus Then lstatus = FI_ItemDNF(0, Mid(Arre(2), (isizes - 13), isizes))
             End If
             If Arre(2).Length > ((isizes - 14) + isizes) Then
-                If lstatus Then lstatus = FI_ItemDNF(0, Mid(Arre(2), (isizes - 14) + isizes, isizes))
+                If lstatus Then lstatus = FI_ItemDNF(0, Mid(Arre(2), (isizes - 13) + isizes, isizes))
             End If
             If lstatus Then lstatus = FI_ItemDNF(0, StrDup(isizes, "-"))
             If lstatus Then lstatus = FI_ItemDNF(0, Left("[- Productos Despachados en Pedido -]", isizes))
@@ -1792,6 +1799,7 @@ Partial Public Class Epson_Arg
             If lstatus Then lstatus = FI_ItemDNF(0, Left("Por documento # " & ndoc, isizes))
 
             If lstatus Then lstatus = FI_ItemDNF(0, "  ")
+            If lstatus = False Then Return False
             ldescr = Chr(14) & Chr(6)
             lcoZ = Chr(0) & Chr(1)
             If lstatus Then lstatus = main.ComEPA.AddDataField(ldescr)
@@ -2072,7 +2080,7 @@ Partial Public Class Epson_Arg
             DelayMax()
             If FI_CHECK_RETORNO() = True Then
                 EPA_MyEstadoFiscal()
-                FI_CancelDoc(0)
+                FI_CancelDoc(3)
                 Return False
             End If
             Arre = Split(detmon, vbTab)

@@ -259,14 +259,16 @@ Partial Public Class Epson_Chi
                 main.ComEPA.SendCommand()
                 DelayMax()
                 FI_CHECK_RETORNO()
-                ' Field 1 of the reply must be numeric: CDbl throws on an empty or non-numeric
-                ' reply. Example: ibruto "500" and field 1 "120" give 380, which is sent as the
+                ' An empty or non-numeric field 1 of the reply counts as 0. Example: ibruto "500"
+                ' and field 1 "120" give 380, which is sent as the
                 ' payment amount.
-                Dim subtimp As Double = Val(ibruto) - CDbl(main.ComEPA.GetExtraField(1))
+                Dim subfld As String = main.ComEPA.GetExtraField(1)
+                If Not IsNumeric(subfld) Then subfld = "0"
+                Dim subtimp As Double = Val(ibruto) - CDbl(subfld)
                 ' A difference of zero or less sends no payment command, and the document is
                 ' closed directly.
                 If subtimp > 0 Then ''exitoso
-                    Dim nusubt As String = CStr(Val(ibruto) - CDbl(main.ComEPA.GetExtraField(1)))
+                    Dim nusubt As String = CStr(Val(ibruto) - CDbl(subfld))
                     main.ComEPA.AddDataField(Chr(10) & Chr(5))
                     main.ComEPA.AddDataField(Chr(0) & Chr(0))
                     main.ComEPA.AddDataField("1")
@@ -571,7 +573,7 @@ Partial Public Class Epson_Chi
     ''' </summary>
     Private Function FI_Errores_retorno(ByRef eE As Short) As Boolean
         errorRetorno = 0
-        Dim MiMesaj As String = Format(Hex(eE), "0000")
+        Dim MiMesaj As String = Hex(eE).PadLeft(4, "0"c)
         Select Case MiMesaj
             Case "0001"
                 MsgBox("Error Interno", MsgBoxStyle.Exclamation, "Error " & MiMesaj & " - " & eE)
@@ -801,7 +803,6 @@ Partial Public Class Epson_Chi
                 pexito1 = True
             End If
             If pexito1 = False Then
-                EPA_CANCELREPORTE_AUTO(CStr(lcmd))
                 Return Nothing
             End If
             If Not CmdOrden = 2 And pexito1 = True Then Return True
@@ -874,7 +875,6 @@ Partial Public Class Epson_Chi
             If pret = True Then pret = main.ComEPA.SendCommand()
             DelayMax()
             If FI_CHECK_RETORNO() = True Then
-                EPA_CANCELREPORTE_AUTO(CStr(2))
                 pexito1 = Nothing
             Else
                 pexito1 = True
@@ -892,10 +892,10 @@ repline:
             If pret = True Then pret = main.ComEPA.SendCommand()
             DelayMax()
             lzeta = main.ComEPA.GetExtraField(2)
-            ' And binds tighter than Or. The command is resent while field 2 is not "N", or while
-            ' ReturnCode and PrinterStatus are both nonzero. There is no retry limit; DelayMax
+            ' The command is resent while it is sent and accepted and field 2 is not "N". An
+            ' error reply or a failed send ends the loop; DelayMax
             ' runs between tries.
-            If main.ComEPA.ReturnCode <> 0 And main.ComEPA.PrinterStatus <> 0 Or Not lzeta = "N" Then GoTo repline
+            If pret = True And main.ComEPA.ReturnCode = 0 And Not lzeta = "N" Then GoTo repline
             DelayMax()
             If FI_CHECK_RETORNO() = True Then
                 EPA_CANCELREPORTE_AUTO(CStr(1))
@@ -1070,15 +1070,15 @@ repline:
                     Return Nothing
                 End If
 
-                ' The discount command is sent only for a positive Tot_Desc. The amount is the
-                ' culture-formatted number with its commas removed.
+                ' The discount command is sent only for a positive Tot_Desc. The amount is
+                ' formatted with two decimals and its commas removed.
                 If Tot_Desc > 0 Then
                     ldat1 = Chr(10) & Chr(4)
                     If elmisgt = True Then elmisgt = main.ComEPA.AddDataField(ldat1)
                     ldat2 = Chr(0) & Chr(0)
                     If elmisgt = True Then elmisgt = main.ComEPA.AddDataField(ldat2)
                     If elmisgt = True Then elmisgt = main.ComEPA.AddDataField("Descuento " & prdes & " % ")
-                    If elmisgt = True Then elmisgt = main.ComEPA.AddDataField(Replace(Tot_Desc, ",", ""))
+                    If elmisgt = True Then elmisgt = main.ComEPA.AddDataField(Replace(Format(Tot_Desc, "0.00"), ",", ""))
                     If elmisgt = True Then elmisgt = main.ComEPA.SendCommand()
                     DelayMax()
                     If FI_CHECK_RETORNO() = True Then
@@ -1095,7 +1095,7 @@ repline:
                     ldat2 = Chr(0) & Chr(1)
                     If elmisgt = True Then elmisgt = main.ComEPA.AddDataField(ldat2)
                     If elmisgt = True Then elmisgt = main.ComEPA.AddDataField("SERVICIO (" & prRec & " % )")
-                    If elmisgt = True Then elmisgt = main.ComEPA.AddDataField(Replace(Tot_Recargo, ",", ""))
+                    If elmisgt = True Then elmisgt = main.ComEPA.AddDataField(Replace(Format(Tot_Recargo, "0.00"), ",", ""))
                     If elmisgt = True Then elmisgt = main.ComEPA.SendCommand()
                     DelayMax()
                     If FI_CHECK_RETORNO() = True Then
@@ -1406,15 +1406,15 @@ repline:
                 ' A receiver longer than the isizes - 8 characters left after "Recibe: " gets a
                 ' second line.
                 If MyPagos(0).Length > (isizes - 8) Then
-                    If ky1 = True Then ky1 = FI_ItemDNF(0, Mid(MyPagos(0), (isizes - 8), isizes))
+                    If ky1 = True Then ky1 = FI_ItemDNF(0, Mid(MyPagos(0), (isizes - 7), isizes))
                 End If
                 If ky1 = True Then ky1 = FI_ItemDNF(0, Left("Despachar en: " & MyPagos(2), isizes))
                 ' The address gets up to two more lines; 14 is the length of "Despachar en: ".
                 If MyPagos(2).Length > (isizes - 14) Then
-                    If ky1 = True Then ky1 = FI_ItemDNF(0, Mid(MyPagos(2), (isizes - 14), isizes))
+                    If ky1 = True Then ky1 = FI_ItemDNF(0, Mid(MyPagos(2), (isizes - 13), isizes))
                 End If
                 If MyPagos(2).Length > ((isizes - 14) + isizes) Then
-                    If ky1 = True Then ky1 = FI_ItemDNF(0, Mid(MyPagos(2), ((isizes - 14) + isizes), isizes))
+                    If ky1 = True Then ky1 = FI_ItemDNF(0, Mid(MyPagos(2), ((isizes - 13) + isizes), isizes))
                 End If
 
                 If ky1 = True Then ky1 = FI_ItemDNF(0, StrDup(isizes, "-"))
@@ -1508,6 +1508,7 @@ repline:
                 If ky1 = True Then ky1 = FI_ItemDNF(0, Left("Total Propina " & Mone.ToString & " " & Totalpropina, isizes))
                 If ky1 = True Then ky1 = FI_ItemDNF(0, Left("Por documento # " & ndoc, isizes))
                 If ky1 = True Then ky1 = FI_ItemDNF(0, "  ")
+                If ky1 = False Then Return Nothing
                 ldat1 = Chr(14) & Chr(6)
                 If ky1 = True Then ky1 = main.ComEPA.AddDataField(ldat1)
                 ldat2 = Chr(0) & Chr(1)
@@ -1561,7 +1562,7 @@ repline:
                 DelayMax()
                 If FI_CHECK_RETORNO() = True Then
                     EPA_MyEstadoFiscal()
-                    FI_CancelDoc(0)
+                    FI_CancelDoc(3)
                     Return Nothing
                 End If
                 CnEmrep = Split(detmon, vbTab)
@@ -1651,7 +1652,6 @@ repline:
                 End If
                 ccorreo = 0
                 If Not FI_ItemDNF(3, "            P E D I D O   #: " & npedido) = True Then ccorreo += 1
-                If Not FI_ItemDNF(0, " Fecha de Pedido: " & main.lblfecaja.Text) = True Then ccorreo += 1
                 If Not FI_ItemDNF(0, " Fecha de Pedido: " & main.lblfecaja.Text) = True Then ccorreo += 1
                 If Not FI_ItemDNF(0, "        Cliente: " & n2) = True Then ccorreo += 1
                 If Not FI_ItemDNF(0, "                 " & n3) = True Then ccorreo += 1

@@ -84,7 +84,7 @@ Partial Public Class Facturacion
 
         ' The address is clipped to a box that runs from e1 + 80 to e2 and is twice the tf1 font
         ' size tall. For example, with e1 = 20 and e2 = 780 the box is 680 wide.
-        rectf1 = New Rectangle(CInt(plantilla.e1.Value) + 80, Cory, Val(plantilla.e2.Value) - Val(CInt(plantilla.e1.Value) + 80), Val(plantilla.tf1.Value) * 2)
+        rectf1 = New Rectangle(CInt(plantilla.e1.Value) + 80, Cory + 100, Val(plantilla.e2.Value) - Val(CInt(plantilla.e1.Value) + 80), Val(plantilla.tf1.Value) * 2)
         ev.Graphics.DrawString(diri1.ToString(), New Font("Arial", CInt(Val(plantilla.tf1.Value))), Brushes.Black, rectf1, strFormat)
 
         If Transportes1.ToString() <> vbNullString Then
@@ -142,6 +142,7 @@ Partial Public Class Facturacion
         ' Runs once per page. ItemsImpresos is the index into objtt and carries across pages,
         ' while ItemsActuales counts only the rows used on this page. A page ends when maxItems
         ' rows are used or the items run out.
+        Dim fuenteItem As New Font("Arial", 8, FontStyle.Regular)
         While ItemsActuales < maxItems And ItemsImpresos <= maximoTotal
             ' The objtt columns differ by document type. For a sale, 0 is quantity, 1 code, 2
             ' description, 3 price, 4 subtotal and 5 tax code. For a transfer, 6 is quantity, 0
@@ -150,14 +151,14 @@ Partial Public Class Facturacion
                 ' A quantity of zero or less prints as a text-only line, with no quantity, price,
                 ' subtotal or tax column.
                 If CDbl(objtt(0, ItemsImpresos).Value) > 0 Then
-                    ev.Graphics.DrawString(CStr(objtt(0, ItemsImpresos).Value), New Font("Arial", 8, FontStyle.Regular), Brushes.Black, CSng(plantilla.c1.Value), Cory, textoformateado2)
+                    ev.Graphics.DrawString(CStr(objtt(0, ItemsImpresos).Value), fuenteItem, Brushes.Black, CSng(plantilla.c1.Value), Cory, textoformateado2)
                 End If
 
                 If plantilla.chk2.CheckState = CheckState.Checked Then
-                    ev.Graphics.DrawString(Microsoft.VisualBasic.Left(objtt(1, ItemsImpresos).Value, CInt(plantilla.nc2.Value)), New Font("Arial", 8, FontStyle.Regular), Brushes.Black, CSng(plantilla.c2.Value), Cory)
+                    ev.Graphics.DrawString(Microsoft.VisualBasic.Left(objtt(1, ItemsImpresos).Value, CInt(plantilla.nc2.Value)), fuenteItem, Brushes.Black, CSng(plantilla.c2.Value), Cory)
                 End If
 
-                ev.Graphics.DrawString(Microsoft.VisualBasic.Left(objtt(2, ItemsImpresos).Value, CInt(plantilla.nc3.Value)), New Font("Arial", 8, FontStyle.Regular), Brushes.Black, CSng(plantilla.c3.Value), Cory)
+                ev.Graphics.DrawString(Microsoft.VisualBasic.Left(objtt(2, ItemsImpresos).Value, CInt(plantilla.nc3.Value)), fuenteItem, Brushes.Black, CSng(plantilla.c3.Value), Cory)
                 ' A description longer than nc3 characters takes a second row, and that row counts
                 ' against maxItems. Only 2 × nc3 characters can show. For example, with nc3 = 40,
                 ' a 95-character description prints characters 1–40 and 41–80, and the rest is
@@ -165,47 +166,47 @@ Partial Public Class Facturacion
                 If Len(objtt(2, ItemsImpresos).Value) > CInt(plantilla.nc3.Value) Then
                     ItemsActuales += 1
                     Cory += 20
-                    ev.Graphics.DrawString(Mid(objtt(2, ItemsImpresos).Value, CInt(plantilla.nc3.Value) + 1, CInt(plantilla.nc3.Value)), New Font("Arial", 8, FontStyle.Regular), Brushes.Black, CSng(plantilla.c3.Value), Cory)
+                    ev.Graphics.DrawString(Mid(objtt(2, ItemsImpresos).Value, CInt(plantilla.nc3.Value) + 1, CInt(plantilla.nc3.Value)), fuenteItem, Brushes.Black, CSng(plantilla.c3.Value), Cory)
                 End If
                 If plantilla.chk4.CheckState = CheckState.Checked Then
-                    ev.Graphics.DrawString(CStr(objtt(7, ItemsImpresos).Value), New Font("Arial", 8, FontStyle.Regular), Brushes.Black, CSng(plantilla.c4.Value), Cory)
+                    ev.Graphics.DrawString(CStr(objtt(7, ItemsImpresos).Value), fuenteItem, Brushes.Black, CSng(plantilla.c4.Value), Cory)
                 End If
                 If CDbl(objtt(0, ItemsImpresos).Value) > 0 Then
-                    ev.Graphics.DrawString(modMaster.My_Formati(objtt(3, ItemsImpresos).Value, decTot, 1), New Font("Arial", 8, FontStyle.Regular), Brushes.Black, CSng(plantilla.c5.Value), Cory, textoformateado2)
-                    ev.Graphics.DrawString(modMaster.My_Formati(objtt(4, ItemsImpresos).Value, decTot, 1), New Font("Arial", 8, FontStyle.Regular), Brushes.Black, CSng(plantilla.c6.Value), Cory, textoformateado2)
+                    ev.Graphics.DrawString(modMaster.My_Formati(objtt(3, ItemsImpresos).Value, decTot, 1), fuenteItem, Brushes.Black, CSng(plantilla.c5.Value), Cory, textoformateado2)
+                    ev.Graphics.DrawString(modMaster.My_Formati(objtt(4, ItemsImpresos).Value, decTot, 1), fuenteItem, Brushes.Black, CSng(plantilla.c6.Value), Cory, textoformateado2)
                     If plantilla.chk7.CheckState = CheckState.Checked Then
                         ' Only the codes IVA1, IVA2 and IVA3 print a rate. Any other value,
                         ' including an empty one, prints "(E)".
                         If objtt(5, ItemsImpresos).Value = "IVA1" Then
-                            ev.Graphics.DrawString(CStr(modMaster.Iva1), New Font("Arial", 8, FontStyle.Regular), Brushes.Black, CSng(plantilla.c7.Value), Cory, textoformateado2)
+                            ev.Graphics.DrawString(CStr(modMaster.Iva1), fuenteItem, Brushes.Black, CSng(plantilla.c7.Value), Cory, textoformateado2)
                         ElseIf objtt(5, ItemsImpresos).Value = "IVA2" Then
-                            ev.Graphics.DrawString(CStr(modMaster.Iva2), New Font("Arial", 8, FontStyle.Regular), Brushes.Black, CSng(plantilla.c7.Value), Cory, textoformateado2)
+                            ev.Graphics.DrawString(CStr(modMaster.Iva2), fuenteItem, Brushes.Black, CSng(plantilla.c7.Value), Cory, textoformateado2)
                         ElseIf objtt(5, ItemsImpresos).Value = "IVA3" Then
-                            ev.Graphics.DrawString(CStr(modMaster.Iva3), New Font("Arial", 8, FontStyle.Regular), Brushes.Black, CSng(plantilla.c7.Value), Cory, textoformateado2)
+                            ev.Graphics.DrawString(CStr(modMaster.Iva3), fuenteItem, Brushes.Black, CSng(plantilla.c7.Value), Cory, textoformateado2)
 
                         Else
-                            ev.Graphics.DrawString("(E)", New Font("Arial", 8, FontStyle.Regular), Brushes.Black, CSng(plantilla.c7.Value), Cory, textoformateado2)
+                            ev.Graphics.DrawString("(E)", fuenteItem, Brushes.Black, CSng(plantilla.c7.Value), Cory, textoformateado2)
 
 
                         End If
                     End If
                 End If
             Else
-                ev.Graphics.DrawString(CStr(objtt(6, ItemsImpresos).Value), New Font("Arial", 8, FontStyle.Regular), Brushes.Black, CSng(plantilla.c1.Value), Cory, textoformateado2)
+                ev.Graphics.DrawString(CStr(objtt(6, ItemsImpresos).Value), fuenteItem, Brushes.Black, CSng(plantilla.c1.Value), Cory, textoformateado2)
                 If plantilla.chk2.CheckState = CheckState.Checked Then
-                    ev.Graphics.DrawString(Microsoft.VisualBasic.Left(objtt(0, ItemsImpresos).Value, CInt(plantilla.nc2.Value)), New Font("Arial", 8, FontStyle.Regular), Brushes.Black, CSng(plantilla.c2.Value), Cory)
+                    ev.Graphics.DrawString(Microsoft.VisualBasic.Left(objtt(0, ItemsImpresos).Value, CInt(plantilla.nc2.Value)), fuenteItem, Brushes.Black, CSng(plantilla.c2.Value), Cory)
                 End If
-                ev.Graphics.DrawString(Microsoft.VisualBasic.Left(objtt(1, ItemsImpresos).Value, CInt(plantilla.nc3.Value)), New Font("Arial", 8, FontStyle.Regular), Brushes.Black, CSng(plantilla.c3.Value), Cory)
+                ev.Graphics.DrawString(Microsoft.VisualBasic.Left(objtt(1, ItemsImpresos).Value, CInt(plantilla.nc3.Value)), fuenteItem, Brushes.Black, CSng(plantilla.c3.Value), Cory)
                 If Len(objtt(1, ItemsImpresos).Value) > CInt(plantilla.nc3.Value) Then
                     ItemsActuales += 1
                     Cory += 20
-                    ev.Graphics.DrawString(Mid(objtt(1, ItemsImpresos).Value, CInt(plantilla.nc3.Value) + 1, CInt(plantilla.nc3.Value)), New Font("Arial", 8, FontStyle.Regular), Brushes.Black, CSng(plantilla.c3.Value), Cory)
+                    ev.Graphics.DrawString(Mid(objtt(1, ItemsImpresos).Value, CInt(plantilla.nc3.Value) + 1, CInt(plantilla.nc3.Value)), fuenteItem, Brushes.Black, CSng(plantilla.c3.Value), Cory)
                 End If
                 If plantilla.chk4.CheckState = CheckState.Checked Then
-                    ev.Graphics.DrawString(CStr(objtt(7, ItemsImpresos).Value), New Font("Arial", 8, FontStyle.Regular), Brushes.Black, CSng(plantilla.c4.Value), Cory)
+                    ev.Graphics.DrawString(CStr(objtt(7, ItemsImpresos).Value), fuenteItem, Brushes.Black, CSng(plantilla.c4.Value), Cory)
                 End If
-                ev.Graphics.DrawString(modMaster.My_Formati(objtt(2, ItemsImpresos).Value, decTot, 1), New Font("Arial", 8, FontStyle.Regular), Brushes.Black, CSng(plantilla.c5.Value), Cory, textoformateado2)
-                ev.Graphics.DrawString(modMaster.My_Formati(objtt(3, ItemsImpresos).Value, decTot, 1), New Font("Arial", 8, FontStyle.Regular), Brushes.Black, CSng(plantilla.c6.Value), Cory, textoformateado2)
+                ev.Graphics.DrawString(modMaster.My_Formati(objtt(2, ItemsImpresos).Value, decTot, 1), fuenteItem, Brushes.Black, CSng(plantilla.c5.Value), Cory, textoformateado2)
+                ev.Graphics.DrawString(modMaster.My_Formati(objtt(3, ItemsImpresos).Value, decTot, 1), fuenteItem, Brushes.Black, CSng(plantilla.c6.Value), Cory, textoformateado2)
 
 
             End If
@@ -213,12 +214,13 @@ Partial Public Class Facturacion
             ItemsActuales += 1
             Cory += 20
         End While
+        fuenteItem.Dispose()
         ' The separator line has a fixed length from 20 to 800, whatever e2 is set to.
         ev.Graphics.DrawLine(Pens.Black, 20, Cory, 800, Cory)
         Cory += 20
         ' This is the last page once every item has been printed. Only that page gets the totals
         ' and messages, and every earlier page ends with HasMorePages set to True.
-        If ItemsImpresos >= maximoTotal Then
+        If ItemsImpresos > maximoTotal Then
             ' This pushes the totals down to where a full page would end, so they sit at the same
             ' height on every document. For example, with maxItems 20 and 12 rows used, Cory moves
             ' down 8 × 20 = 160.

@@ -130,8 +130,10 @@ Partial Public Class Facturacion
                 Vista_preliminar.ShowDialog()
             Catch ex As Exception
                 MessageBox.Show(ex.Message)
+                Return False
             End Try
         End If
+        Return True
     End Function
 
     ''' <summary>
@@ -220,6 +222,7 @@ Partial Public Class Facturacion
         ' tax percent, 4 price, 5 subtotal. The body runs before the exit test, so at least one
         ' row is always read.
         Do
+            objfont.Dispose()
             objfont = New Font("Arial", 8, FontStyle.Regular)
             CorX = 90
             ev.Graphics.DrawString(objtt.Item(0, ItemsImpresos).Value, objfont, Brushes.Black, CorX, Cory, objStringFormat)
@@ -245,6 +248,7 @@ Partial Public Class Facturacion
             CorX = CorX + 45
             ev.Graphics.DrawString(objtt.Item(3, ItemsImpresos).Value & " %", objfont, Brushes.Black, CorX, Cory, objStringFormat)
             ItemsImpresos = ItemsImpresos + 1
+            ItemsActuales = ItemsActuales + 1
 
             Cory = Cory + (objfont.GetHeight(ev.Graphics) + l1)
 
@@ -256,7 +260,7 @@ Partial Public Class Facturacion
 
         Loop
 
-        If (ItemsImpresos >= maximoTotal) Then
+        If (ItemsImpresos >= maximoTotal + 1) Then
             CorX = ev.MarginBounds.Left - 70
             ev.Graphics.DrawLine(Pens.Black, CorX, Cory, ev.MarginBounds.Width + 150, Cory)
             Cory = Cory + (objfont.GetHeight(ev.Graphics) / 2)
@@ -319,7 +323,7 @@ Partial Public Class Facturacion
             objfont = New Font("Arial", 8, FontStyle.Regular)
             ev.Graphics.DrawString("RETENIDO " + Mone.ToString, objfont, Brushes.Black, CorX, Cory)
             objfont = New Font("Arial", 9, FontStyle.Bold)
-            ev.Graphics.DrawString(My_Formati(montoApagar1, decTot, 1), objfont, Brushes.Black, ev.MarginBounds.Width + 150, Cory, objStringFormat)
+            ev.Graphics.DrawString(My_Formati(retIva + retIslr, decTot, 1), objfont, Brushes.Black, ev.MarginBounds.Width + 150, Cory, objStringFormat)
             Cory = Cory + (objfont.GetHeight(ev.Graphics) + 2)
 
             objfont = New Font("Arial", 12, FontStyle.Bold)
@@ -376,6 +380,7 @@ Partial Public Class Facturacion
 
         VarIstrD.Length = 0
         VarIstrD.Append(DETPAGO)
+        Dim numeroTomado As Boolean = False
 
         Try
             Dim Pd As New Printing.PrintDocument
@@ -391,16 +396,20 @@ Partial Public Class Facturacion
                 ' The number is assigned before Print starts, so it is already set while pages are
                 ' rendered.
                 NordenEntrega = AumentarNumbers("g"c)
+                numeroTomado = True
                 AddHandler Pd.PrintPage, AddressOf Me.RecibosHojaCarta
                 Pd.Print()
             End If
         Catch ex As Exception
-            ' If anything in the Try block throws, the "g" counter is decremented using the same
-            ' key as the increment.
-            DisminuirNumbers("g"c)
+            ' If anything in the Try block throws after the increment, the "g" counter is
+            ' decremented using the same key as the increment.
+            If numeroTomado Then
+                DisminuirNumbers("g"c)
+            End If
             MsgBox("No se puede imprimir" & ex.ToString, MsgBoxStyle.Critical, "Error de impresora")
             Return False
         End Try
+        Return True
     End Function
 #End Region
 

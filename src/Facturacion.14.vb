@@ -25,7 +25,9 @@ Partial Public Class Facturacion
         If My.Computer.FileSystem.FileExists(ModMaster.RGlobaL & ModMaster.Empfolder & "Servicios\logo.jpg") Then
             ' Drawn 100x100 at x=700, level with the company name. The logo is skipped when the
             ' file is missing.
-            ev.Graphics.DrawImage(System.Drawing.Image.FromFile(ModMaster.RGlobaL & ModMaster.Empfolder & "Servicios\logo.jpg"), 700, Cory, 100, 100)
+            Using logo As System.Drawing.Image = System.Drawing.Image.FromFile(ModMaster.RGlobaL & ModMaster.Empfolder & "Servicios\logo.jpg")
+                ev.Graphics.DrawImage(logo, 700, Cory, 100, 100)
+            End Using
         End If
 
         Cory = Cory + 20
@@ -94,8 +96,8 @@ Partial Public Class Facturacion
             If ValPrinter(ImpresoraAsignada) = True Then
                 CapturaTicketPrint.DefaultPageSettings.PrinterSettings.PrinterName = ImpresoraAsignada
             End If
-            ' Print raises PrintPage synchronously. Errors inside ReciboPosV are swallowed there,
-            ' so this returns True even when the file is missing or empty.
+            ' Print raises PrintPage synchronously, so errors inside ReciboPosV reach the Catch
+            ' below. This still returns True when the file is missing or empty.
             CapturaTicketPrint.Print()
 
 
@@ -132,6 +134,7 @@ Partial Public Class Facturacion
                 Loop
                 FileClose(1)
             Catch ex As Exception
+                Throw
             Finally
                 FileClose(1)
             End Try
@@ -142,13 +145,18 @@ Partial Public Class Facturacion
             ' it prints A, B and one blank line. A "|" inside a line splits it onto two printed
             ' lines.
             Dim dato() As String = Split(linefordotMatri.ToString & "|", "|")
+            ItfontDetalle.Dispose()
             ItfontDetalle = New Font("Consolas", 8, FontStyle.Regular)
+            Cory = 20
             For jj = 0 To UBound(dato) - 1
                 'recibe la cadena con la info y comienza a imprimirla
                 ev.Graphics.DrawString(Left(dato(jj), maxChar), ItfontDetalle, Drawing.Brushes.Black, 0, Cory)
                 Cory = Cory + alto
             Next jj
         Catch ex As Exception
+            Throw
+        Finally
+            ItfontDetalle.Dispose()
         End Try
         ev.HasMorePages = False
     End Sub
@@ -204,6 +212,8 @@ Partial Public Class Facturacion
         MontosPagos1.Length = 0
         MontosPagos1.Append(OtroLoco)
 
+        ' The buffer carries the template type ("Tipo 1" to "Tipo 3") that Presupuestos passes as
+        ' ImpresoraGlobal; FpresuPuesto draws the framed layout for "Tipo 3".
         mensajeNuevo1.Length = 0
         mensajeNuevo1.Append(ImpresoraGlobal)
 
@@ -243,6 +253,7 @@ Partial Public Class Facturacion
                     CapturaTicketPrint.DefaultPageSettings.PrinterSettings.PrinterName = ImpresoraAsignada
                     AddHandler CapturaTicketPrint.PrintPage, AddressOf FpresuPuesto
                     CapturaTicketPrint.Print()
+                    Return True
                 Else
                     Dim setupDialog2 As New PageSettings()
                     Dim impresora As New System.Windows.Forms.PrintPreviewDialog
@@ -257,6 +268,7 @@ Partial Public Class Facturacion
                         AddHandler CapturaTicketPrint.PrintPage, AddressOf FpresuPuesto
                         CapturaTicketPrint.DefaultPageSettings.Landscape = False
                         CapturaTicketPrint.Print()
+                        Return True
                     End If
                 End If
             Catch ex As Exception
@@ -275,6 +287,7 @@ Partial Public Class Facturacion
                 ' When chupe is True, the quote is shown in an on-screen preview instead of being
                 ' sent to a printer.
                 impresora.ShowDialog()
+                Return True
 
             Catch ex As Exception
                 MessageBox.Show(ex.Message)

@@ -137,7 +137,7 @@ Partial Public Class Facturacion
 
         ' ItemsActuales counts printed lines on this page, not items. The page is full when it
         ' reaches maxItems.
-        While Not ItemsActuales = maxItems
+        While ItemsActuales < maxItems
 
             ' ItemsImpresos is the row index into objtt and carries over between pages.
             If ItemsImpresos > maximoTotal Then
@@ -209,13 +209,13 @@ Partial Public Class Facturacion
 
         End While
 
-        ' Reaching maximoTotal means this is the last page, so totals are printed. Otherwise the
-        ' table is closed and another page is requested.
-        If ItemsImpresos >= maximoTotal Then
+        ' Passing maximoTotal (the last row index) means this is the last page, so totals are
+        ' printed. Otherwise the table is closed and another page is requested.
+        If ItemsImpresos > maximoTotal Then
 
             ' Skipping the unused lines keeps the totals at the same height whatever the item
             ' count. For example, with maxItems = 20 and 12 lines used, y moves down 8 × 15 = 120.
-            Cory += (maxItems - ItemsActuales) * 15
+            Cory += Max(0, maxItems - ItemsActuales) * 15
             If mensajeNuevo1.ToString = "Tipo 3" Then
                 ev.Graphics.DrawLine(Pens.Black, ev.MarginBounds.Left - 70, Cory, ev.MarginBounds.Width + 160, Cory)
                 ev.Graphics.DrawLine(Pens.Black, ev.MarginBounds.Left - 70, a, ev.MarginBounds.Left - 70, Cory)
@@ -349,7 +349,7 @@ Partial Public Class Facturacion
             End If
 
             If plantilla.chkmaxitems.CheckState = CheckState.Checked Then
-                ev.Graphics.DrawString("Items Impresos " & ItemsActuales & ",  Continua en la siguiente página ", New Font("Arial", 8, FontStyle.Bold), Brushes.Black, plantilla.e3.Value, Cory)
+                ev.Graphics.DrawString("Items Impresos " & ItemsImpresos & ",  Continua en la siguiente página ", New Font("Arial", 8, FontStyle.Bold), Brushes.Black, plantilla.e3.Value, Cory)
             End If
 
             ' Only the per-page line count is reset. ItemsImpresos is kept, so the next page

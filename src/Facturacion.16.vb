@@ -33,55 +33,58 @@ Partial Public Class Facturacion
         aFormato.Alignment = StringAlignment.Far
 
         Dim SaltoDeLinea As Integer = 20
+        Dim fuenteTitulo As New System.Drawing.Font("Lucida Sans Typewriter", 10, FontStyle.Regular)
+        Dim fuenteNormal As New System.Drawing.Font("Lucida Sans Typewriter", 8, FontStyle.Regular)
+        Dim fuenteNegrita As New System.Drawing.Font("Lucida Sans Typewriter", 8, FontStyle.Bold)
 
         ' The top margin comes from the template, in 20-pixel lines: a value of 3 starts printing
         ' at Y = 60.
         Cory = Convert.ToInt32(plantilla.t1.Value) * 20
 
-        ev.Graphics.DrawString("Pedido # " & PedNum1, New System.Drawing.Font("Lucida Sans Typewriter", 10, FontStyle.Regular), Brushes.Black, 280, Cory, aFormato)
+        ev.Graphics.DrawString("Pedido # " & PedNum1, fuenteTitulo, Brushes.Black, 280, Cory, aFormato)
         Cory = Cory + SaltoDeLinea
 
         ' The date is drawn 20 below Cory, and the following advance of 60 covers that offset plus
         ' blank space before the customer block.
-        ev.Graphics.DrawString("Fecha " & FechaEmite1.ToString, New System.Drawing.Font("Lucida Sans Typewriter", 8, FontStyle.Regular), Brushes.Black, 280, Cory + 20, aFormato)
+        ev.Graphics.DrawString("Fecha " & FechaEmite1.ToString, fuenteNormal, Brushes.Black, 280, Cory + 20, aFormato)
         Cory = Cory + 60
 
         If clinti1.ToString <> vbNullString Then
-            ev.Graphics.DrawString(ClienteSTR.ToString, New System.Drawing.Font("Lucida Sans Typewriter", 8, FontStyle.Bold), Brushes.Black, 0, Cory)
+            ev.Graphics.DrawString(ClienteSTR.ToString, fuenteNegrita, Brushes.Black, 0, Cory)
             Cory = Cory + SaltoDeLinea
-            ev.Graphics.DrawString(UCase(clinti1.ToString), New System.Drawing.Font("Lucida Sans Typewriter", 8, FontStyle.Regular), Brushes.Black, 0, Cory)
+            ev.Graphics.DrawString(UCase(clinti1.ToString), fuenteNormal, Brushes.Black, 0, Cory)
             Cory = Cory + SaltoDeLinea
-            ev.Graphics.DrawString(IDpais.ToString & ": " & UCase(cii1.ToString), New System.Drawing.Font("Lucida Sans Typewriter", 8, FontStyle.Regular), Brushes.Black, 0, Cory)
+            ev.Graphics.DrawString(IDpais.ToString & ": " & UCase(cii1.ToString), fuenteNormal, Brushes.Black, 0, Cory)
             Cory = Cory + SaltoDeLinea
             If diri1.ToString <> vbNullString Then
 
                 ' "DIRECCION: " takes 11 characters, and 28 more bring the line to 39, inside 40
                 ' columns. Characters from 29 onward go on one extra line of up to 40.
-                ev.Graphics.DrawString("DIRECCION: " & Left(diri1.ToString, 28), New System.Drawing.Font("Lucida Sans Typewriter", 8, FontStyle.Regular), Brushes.Black, 0, Cory)
+                ev.Graphics.DrawString("DIRECCION: " & Left(diri1.ToString, 28), fuenteNormal, Brushes.Black, 0, Cory)
                 Cory = Cory + SaltoDeLinea
                 If Len(diri1.ToString) > 28 Then
-                    ev.Graphics.DrawString(Mid(diri1.ToString, 29, 40), New System.Drawing.Font("Lucida Sans Typewriter", 8, FontStyle.Regular), Brushes.Black, 0, Cory)
+                    ev.Graphics.DrawString(Mid(diri1.ToString, 29, 40), fuenteNormal, Brushes.Black, 0, Cory)
                     Cory = Cory + SaltoDeLinea
                 End If
 
             End If
             If tili1.ToString <> vbNullString Then
                 ' "TELEFONO: " takes 10 characters, and 27 more bring the line to 37.
-                ev.Graphics.DrawString("TELEFONO: " & Left(tili1.ToString, 27), New System.Drawing.Font("Lucida Sans Typewriter", 8, FontStyle.Regular), Brushes.Black, 0, Cory)
+                ev.Graphics.DrawString("TELEFONO: " & Left(tili1.ToString, 27), fuenteNormal, Brushes.Black, 0, Cory)
                 Cory = Cory + SaltoDeLinea
             End If
         End If
 
         If mensajeNuevo1.ToString <> vbNullString Then
-            ev.Graphics.DrawString(Left(mensajeNuevo1.ToString, 50), New System.Drawing.Font("Lucida Sans Typewriter", 8, FontStyle.Regular), Brushes.Black, 0, Cory)
+            ev.Graphics.DrawString(Left(mensajeNuevo1.ToString, 50), fuenteNormal, Brushes.Black, 0, Cory)
             Cory = Cory + SaltoDeLinea
         End If
         If Vendedor1.ToString <> vbNullString Then
-            ev.Graphics.DrawString("Vendedor: " & Vendedor1.ToString, New System.Drawing.Font("Lucida Sans Typewriter", 8, FontStyle.Regular), Brushes.Black, 0, Cory)
+            ev.Graphics.DrawString("Vendedor: " & Vendedor1.ToString, fuenteNormal, Brushes.Black, 0, Cory)
             Cory = Cory + SaltoDeLinea
         End If
 
-        ev.Graphics.DrawString(StrDup(40, "-"), New System.Drawing.Font("Lucida Sans Typewriter", 8, FontStyle.Bold), Brushes.Black, 0, Cory)
+        ev.Graphics.DrawString(StrDup(40, "-"), fuenteNegrita, Brushes.Black, 0, Cory)
         Cory = Cory + SaltoDeLinea
 
         ' maximoTotal is the index of the last row and is included in the loop. ItemsImpresos is a
@@ -91,16 +94,16 @@ Partial Public Class Facturacion
 
             ' Quantity is right-aligned in 7 columns and price in 12. Right() keeps only the
             ' rightmost characters, so longer values lose their leading digits.
-            ev.Graphics.DrawString("Cant. " & Right(Space(7) & objtt.Item(0, ItemsImpresos).Value, 7) & " X  Precio " & Right(Space(12) & objtt.Item(3, ItemsImpresos).Value, 12), New System.Drawing.Font("Lucida Sans Typewriter", 8, FontStyle.Regular), Brushes.Black, 0, Cory)
+            ev.Graphics.DrawString("Cant. " & Right(Space(7) & objtt.Item(0, ItemsImpresos).Value, 7) & " X  Precio " & Right(Space(12) & objtt.Item(3, ItemsImpresos).Value, 12), fuenteNormal, Brushes.Black, 0, Cory)
             Cory = Cory + SaltoDeLinea
             ' The description is padded or cut to 27 characters, followed by a space and the
             ' amount in 12 columns, which makes 40 columns.
-            ev.Graphics.DrawString(Left(falla & Space(27), 27) & " " & Right(Space(12) & objtt.Item(4, ItemsImpresos).Value, 12), New System.Drawing.Font("Lucida Sans Typewriter", 8, FontStyle.Regular), Brushes.Black, 0, Cory)
+            ev.Graphics.DrawString(Left(falla & Space(27), 27) & " " & Right(Space(12) & objtt.Item(4, ItemsImpresos).Value, 12), fuenteNormal, Brushes.Black, 0, Cory)
             If falla.Length > 27 Then
                 Cory = Cory + SaltoDeLinea
                 ' Only characters 28 to 67 of the description get a second line. Anything after
                 ' that is not printed.
-                ev.Graphics.DrawString(Mid(falla, 28, 40), New System.Drawing.Font("Lucida Sans Typewriter", 8, FontStyle.Regular), Brushes.Black, 0, Cory)
+                ev.Graphics.DrawString(Mid(falla, 28, 40), fuenteNormal, Brushes.Black, 0, Cory)
             End If
             ItemsImpresos = ItemsImpresos + 1
             ItemsActuales += 1
@@ -111,64 +114,64 @@ Partial Public Class Facturacion
         ' loop finishes.
         If ItemsImpresos >= maximoTotal Then
 
-            ev.Graphics.DrawString(StrDup(40, "-"), New System.Drawing.Font("Lucida Sans Typewriter", 8, FontStyle.Bold), Brushes.Black, 0, Cory)
+            ev.Graphics.DrawString(StrDup(40, "-"), fuenteNegrita, Brushes.Black, 0, Cory)
 
             Cory = Cory + SaltoDeLinea
             ' Each totals line adds up to 40 columns. Here that is 16 for the label and 24 for the
             ' amount.
-            ev.Graphics.DrawString("     SUB TOTAL  " & Right(Space(24) & My_Formati(montoSub, decTot, 1), 24), New System.Drawing.Font("Lucida Sans Typewriter", 8, FontStyle.Regular), Brushes.Black, 0, Cory)
+            ev.Graphics.DrawString("     SUB TOTAL  " & Right(Space(24) & My_Formati(montoSub, decTot, 1), 24), fuenteNormal, Brushes.Black, 0, Cory)
 
             Cory = Cory + SaltoDeLinea
             ' The layout is 16 label, 4 percentage, 4 for " %  " and 16 amount.
-            ev.Graphics.DrawString("     DESCUENTOS " & Right(Space(4) & prdes1, 4) & " %  " & Right(Space(16) & My_Formati(Tot_Desc1, decTot, 1), 16), New System.Drawing.Font("Lucida Sans Typewriter", 8, FontStyle.Regular), Brushes.Black, 0, Cory)
+            ev.Graphics.DrawString("     DESCUENTOS " & Right(Space(4) & prdes1, 4) & " %  " & Right(Space(16) & My_Formati(Tot_Desc1, decTot, 1), 16), fuenteNormal, Brushes.Black, 0, Cory)
             Cory = Cory + SaltoDeLinea
-            ev.Graphics.DrawString("     RECARGOS   " & Right(Space(4) & prRec1, 4) & " %  " & Right(Space(16) & My_Formati(Tot_Recargo1, decTot, 1), 16), New System.Drawing.Font("Lucida Sans Typewriter", 8, FontStyle.Regular), Brushes.Black, 0, Cory)
+            ev.Graphics.DrawString("     RECARGOS   " & Right(Space(4) & prRec1, 4) & " %  " & Right(Space(16) & My_Formati(Tot_Recargo1, decTot, 1), 16), fuenteNormal, Brushes.Black, 0, Cory)
             Cory = Cory + SaltoDeLinea
             ' The exempt line and the taxable base and tax lines print only when their amounts are
             ' positive.
             If be > 0 Then
-                ev.Graphics.DrawString("     TOTAL EXENTO       " & Right(Space(16) & My_Formati(be, decTot, 1), 16), New System.Drawing.Font("Lucida Sans Typewriter", 8, FontStyle.Regular), Brushes.Black, 0, Cory)
+                ev.Graphics.DrawString("     TOTAL EXENTO       " & Right(Space(16) & My_Formati(be, decTot, 1), 16), fuenteNormal, Brushes.Black, 0, Cory)
                 Cory = Cory + SaltoDeLinea
             End If
             If b1 > 0 Then
 
                 ' The layout is 20 label, 4 rate, 4 separator and 12 amount.
-                ev.Graphics.DrawString("     BASE IMPONIBLE " & Right(Space(4) & Iva1, 4) & " %  " & Right(Space(12) & My_Formati(b1, decTot, 1), 12), New System.Drawing.Font("Lucida Sans Typewriter", 8, FontStyle.Regular), Brushes.Black, 0, Cory)
+                ev.Graphics.DrawString("     BASE IMPONIBLE " & Right(Space(4) & Iva1, 4) & " %  " & Right(Space(12) & My_Formati(b1, decTot, 1), 12), fuenteNormal, Brushes.Black, 0, Cory)
                 Cory = Cory + SaltoDeLinea
 
-                ev.Graphics.DrawString("     IVA   " & Right(Space(4) & Iva1, 4) & " %  " & Right(Space(21) & My_Formati(i1, decTot, 1), 21), New System.Drawing.Font("Lucida Sans Typewriter", 8, FontStyle.Regular), Brushes.Black, 0, Cory)
+                ev.Graphics.DrawString("     IVA   " & Right(Space(4) & Iva1, 4) & " %  " & Right(Space(21) & My_Formati(i1, decTot, 1), 21), fuenteNormal, Brushes.Black, 0, Cory)
                 Cory = Cory + SaltoDeLinea
             End If
 
-            ev.Graphics.DrawString("     TOTAL    " & Right(Space(26) & My_Formati(montoApagar1, decTot, 1), 26), New System.Drawing.Font("Lucida Sans Typewriter", 8, FontStyle.Regular), Brushes.Black, 0, Cory)
+            ev.Graphics.DrawString("     TOTAL    " & Right(Space(26) & My_Formati(montoApagar1, decTot, 1), 26), fuenteNormal, Brushes.Black, 0, Cory)
 
             Cory = Cory + SaltoDeLinea
             If plantilla.chktotal.CheckState = CheckState.Checked Then
 
-                ev.Graphics.DrawString("Son " & Mone.ToString & " " & Num2Text(montoApagar1), New System.Drawing.Font("Lucida Sans Typewriter", 8, FontStyle.Regular), Brushes.Black, 0, Cory)
+                ev.Graphics.DrawString("Son " & Mone.ToString & " " & Num2Text(montoApagar1), fuenteNormal, Brushes.Black, 0, Cory)
                 Cory = Cory + SaltoDeLinea
             End If
 
             ' The message printed near the top was cut to 50 characters. Here it prints in full
             ' and in bold, but only when the total-in-words option is checked.
             If plantilla.chktotal.CheckState = CheckState.Checked And mensajeNuevo1.ToString <> vbNullString Then
-                ev.Graphics.DrawString(mensajeNuevo1.ToString, New System.Drawing.Font("Lucida Sans Typewriter", 8, FontStyle.Bold), Brushes.Black, 0, Cory)
+                ev.Graphics.DrawString(mensajeNuevo1.ToString, fuenteNegrita, Brushes.Black, 0, Cory)
                 Cory = Cory + SaltoDeLinea
             End If
 
             If mensajeFac.ToString <> vbNullString Then
-                ev.Graphics.DrawString(mensajeFac.ToString, New System.Drawing.Font("Lucida Sans Typewriter", 8, FontStyle.Regular), Brushes.Black, 0, Cory)
+                ev.Graphics.DrawString(mensajeFac.ToString, fuenteNormal, Brushes.Black, 0, Cory)
             End If
 
             Cory = Cory + SaltoDeLinea
 
-            ev.Graphics.DrawString(vbCrLf, New System.Drawing.Font("Lucida Sans Typewriter", 8, FontStyle.Regular), Brushes.Black, 0, Cory)
+            ev.Graphics.DrawString(vbCrLf, fuenteNormal, Brushes.Black, 0, Cory)
             Cory = Cory + SaltoDeLinea
-            ev.Graphics.DrawString("Aprobado  ...................... ", New System.Drawing.Font("Lucida Sans Typewriter", 8, FontStyle.Regular), Brushes.Black, 0, Cory)
+            ev.Graphics.DrawString("Aprobado  ...................... ", fuenteNormal, Brushes.Black, 0, Cory)
             Cory = Cory + SaltoDeLinea
-            ev.Graphics.DrawString(vbCrLf, New System.Drawing.Font("Lucida Sans Typewriter", 8, FontStyle.Regular), Brushes.Black, 0, Cory)
+            ev.Graphics.DrawString(vbCrLf, fuenteNormal, Brushes.Black, 0, Cory)
             Cory = Cory + SaltoDeLinea
-            ev.Graphics.DrawString("-", New System.Drawing.Font("Lucida Sans Typewriter", 8, FontStyle.Regular), Brushes.Black, 0, Cory)
+            ev.Graphics.DrawString("-", fuenteNormal, Brushes.Black, 0, Cory)
 
             ' These counters are fields shared across print jobs, so they are reset here, before
             ' the job ends, to let the next job start at row 0.
@@ -178,6 +181,10 @@ Partial Public Class Facturacion
             Cory = 20
             ev.HasMorePages = False
         End If
+
+        fuenteTitulo.Dispose()
+        fuenteNormal.Dispose()
+        fuenteNegrita.Dispose()
 
     End Sub
 
@@ -255,9 +262,9 @@ Partial Public Class Facturacion
 
             Principio = True
         Catch ex As Exception
-            ' Any exception raised while setting up or printing steps counter "o" back and makes
-            ' the function return False.
-            DisminuirNumbers("o")
+            ' Any exception raised while setting up or printing steps counter "o" back when a new
+            ' number was taken from it, and makes the function return False.
+            If SinAumentarNumero = 0 Then DisminuirNumbers("o")
             Principio = False
         End Try
 
@@ -304,6 +311,7 @@ Partial Public Class Facturacion
 
         Cory = Cory + SaltoDeLinea
 
+        miFuente.Dispose()
         miFuente = New Font("Consolas", cant_lin_class(0), FontStyle.Bold)
         ev.Graphics.DrawString("PREPARAR ESTA ORDEN ", miFuente, Brushes.Black, 0, Cory)
 
@@ -312,6 +320,7 @@ Partial Public Class Facturacion
         ' The second advance leaves extra room under the larger bold heading.
         Cory = Cory + SaltoDeLinea
 
+        miFuente.Dispose()
         miFuente = New Font("Consolas", cant_lin_class(1), FontStyle.Regular)
         ev.Graphics.DrawString("Fecha: " & FechaEmite1.ToString & "   Hora: " & FechaVence1.ToString, miFuente, Brushes.Black, 0, Cory)
         Cory = Cory + SaltoDeLinea
@@ -357,6 +366,7 @@ Partial Public Class Facturacion
             ' print only on the ticket for their own station.
             If Val(objtt.Item(10, i).Value) <> 0 And objtt.Item(11, i).Value <> "i" Then
                 If Val(objtt.Item(10, i).Value) = aleCMD Then
+                    miFuente.Dispose()
                     miFuente = New Font("Consolas", cant_lin_class(1), FontStyle.Bold)
 
                     'CANTIDAD Y PRODUCTOS INVOLUCRADOS
@@ -379,6 +389,7 @@ Partial Public Class Facturacion
                         falla12 = Split(objtt.Item(12, i).Value, "|")
                         If falla12(0) <> "" Then
                             Cory = Cory + SaltoDeLinea
+                            miFuente.Dispose()
                             miFuente = New Font("Consolas", cant_lin_class(1), FontStyle.Regular)
                             ev.Graphics.DrawString("  *** " & Left("(" & falla12(0) & ")" & falla12(1), max_car), miFuente, Brushes.Black, 0, Cory)
 
@@ -393,6 +404,7 @@ Partial Public Class Facturacion
                         falla13 = Split(objtt.Item(13, i).Value, "|")
                         If falla13(0) <> "" Then
                             Cory = Cory + SaltoDeLinea
+                            miFuente.Dispose()
                             miFuente = New Font("Consolas", cant_lin_class(1), FontStyle.Regular)
                             ev.Graphics.DrawString("  *** " & Left("(" & falla13(0) & ")" & falla13(1), max_car), miFuente, Brushes.Black, 0, Cory)
 
@@ -407,6 +419,7 @@ Partial Public Class Facturacion
                         falla14 = Split(objtt.Item(14, i).Value, "|")
                         If falla14(0) <> "" Then
                             Cory = Cory + SaltoDeLinea
+                            miFuente.Dispose()
                             miFuente = New Font("Consolas", cant_lin_class(1), FontStyle.Regular)
                             ev.Graphics.DrawString("  *** " & Left("(" & falla14(0) & ")" & falla14(1), max_car), miFuente, Brushes.Black, 0, Cory)
 
@@ -430,10 +443,10 @@ Partial Public Class Facturacion
 
                             Cory = Cory + SaltoDeLinea
                             ev.Graphics.DrawString(Mid(var_largo, m + 1, max_car), miFuente, Brushes.Black, 0, Cory)
-                            ' Each line starts 30 characters after the previous one and shows up
-                            ' to max_car characters. A 70-character note prints lines starting at
-                            ' characters 1, 31 and 61.
-                            m = m + 30
+                            ' Each line starts max_car characters after the previous one and shows
+                            ' up to max_car characters. At 40 columns a 70-character note prints
+                            ' lines starting at characters 1 and 41.
+                            m = m + max_car
                         Loop While m < largo_punto
 
                     End If
@@ -470,6 +483,7 @@ Partial Public Class Facturacion
         Cory = Cory + SaltoDeLinea
 
         ev.Graphics.DrawString("-", miFuente, Brushes.Black, 0, Cory)
+        miFuente.Dispose()
 
         ' HasMorePages = False ends the job after this single page, however many items were drawn.
         CorX = 0

@@ -137,6 +137,7 @@ Partial Public Class Facturacion
         Cory = esp
 
         ev.HasMorePages = False
+        PrintFont.Dispose()
 
     End Sub
 
@@ -275,6 +276,7 @@ Partial Public Class Facturacion
         Cory = esp
 
         ev.HasMorePages = False
+        PrintFont.Dispose()
 
     End Sub
 
@@ -319,6 +321,7 @@ Partial Public Class Facturacion
 
 
         Dim myDocAM As PrintDocument = New PrintDocument()
+        Dim impreso As Boolean = False
         ControladorImpresion.Usar(myDocAM)
 
         Try
@@ -349,14 +352,15 @@ Partial Public Class Facturacion
                 End If
 
                 myDocAM.Print()
+                impreso = True
             Next I
 
             Return True
         Catch ex As Exception
-            ' On any exception the sequence number taken above is handed back. Both paths
-            ' return True, so the result does not show whether printing failed.
-            DisminuirNumbers("e"c)
-            Return True
+            ' On any exception the sequence number taken above is handed back, unless a copy
+            ' with it was already printed. False tells the caller that printing failed.
+            If Not impreso Then DisminuirNumbers("e"c)
+            Return False
         End Try
     End Function
 

@@ -184,6 +184,7 @@ Partial Public Class Facturacion
                 Dim rectangulo As Rectangle
                 ' From here on tFont is Arial 9, so the closing "-" also uses it when a message
                 ' was printed.
+                tFont.Dispose()
                 tFont = New System.Drawing.Font("Arial", 9, FontStyle.Regular)
 
                 porimprimir = mensajePre.ToString
@@ -204,6 +205,8 @@ Partial Public Class Facturacion
 
         End If
 
+        tFont.Dispose()
+        letra.Dispose()
     End Sub
 
     ''' <summary>
@@ -338,6 +341,7 @@ Partial Public Class Facturacion
 
                 Dim porimprimir As String
                 Dim rectangulo As Rectangle
+                tFont.Dispose()
                 tFont = New System.Drawing.Font("Arial", 9, FontStyle.Regular)
 
                 porimprimir = mensajePre.ToString
@@ -356,6 +360,8 @@ Partial Public Class Facturacion
 
         End If
 
+        tFont.Dispose()
+        letra.Dispose()
     End Sub
 
 

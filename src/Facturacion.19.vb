@@ -28,7 +28,7 @@ Partial Public Class Facturacion
             tamC = 204
         End If
         Cory = TituloFacturaTicket_Best(ev, Cory, CorX, tamL, tamC) 'ini vert y Hora
-        Headerfactura = New Font("Arial", 10, FontStyle.Bold)
+        Headerfactura.Dispose() : Headerfactura = New Font("Arial", 10, FontStyle.Bold)
         units = New Rectangle(CorX, Cory, tamC, Headerfactura.GetHeight(ev.Graphics))
         ev.Graphics.DrawString("PRESUPUESTO", Headerfactura, Brushes.Black, units, centerF)
         ' Cory is Integer, so each Single font height added to it is rounded.
@@ -38,14 +38,14 @@ Partial Public Class Facturacion
         Cory = Cory + (Headerfactura.GetHeight(ev.Graphics) + 10)
         '' Introduciendo la secuencia de numero de factura 
         Dim di As String = "Numero de Secuencia # " + NlocalDoc1
-        Headerfactura = New Font("Consolas", 9, FontStyle.Bold)
+        Headerfactura.Dispose() : Headerfactura = New Font("Consolas", 9, FontStyle.Bold)
         ' With Far alignment and a point, the text ends at x = tamC, which right-aligns it against
         ' the paper edge.
         ev.Graphics.DrawString(di, Headerfactura, Brushes.Black, tamC, Cory, rightF)
         Cory = Cory + Headerfactura.GetHeight(ev.Graphics)
         '' Introduciendo fecha de emición de la factura 
         Dim Fech As String = "Fecha: " + FechaEmite1.ToString
-        Headerfactura = New Font("Consolas", 8, FontStyle.Bold)
+        Headerfactura.Dispose() : Headerfactura = New Font("Consolas", 8, FontStyle.Bold)
         ev.Graphics.DrawString(Fech, Headerfactura, Brushes.Black, tamC, Cory, rightF)
         Cory = Cory + Headerfactura.GetHeight(ev.Graphics)
         '' Introduciendo la hora 
@@ -54,7 +54,7 @@ Partial Public Class Facturacion
         ev.Graphics.DrawString(laHora, Headerfactura, Brushes.Black, tamC, Cory, rightF)
         Cory = Cory + Headerfactura.GetHeight(ev.Graphics)
         '' Definiendo las dos columnas del detalle de productos
-        Headerfactura = New Font("Consolas", 8, FontStyle.Regular)
+        Headerfactura.Dispose() : Headerfactura = New Font("Consolas", 8, FontStyle.Regular)
         ev.Graphics.DrawString(StrDup(tamL, "-"), Headerfactura, Brushes.Black, 0, Cory)
         Cory = Cory + Headerfactura.GetHeight(ev.Graphics)
         ev.Graphics.DrawString("DETALLE DE PRODUCTOS ", Headerfactura, Brushes.Black, CorX, Cory)
@@ -150,7 +150,7 @@ Partial Public Class Facturacion
                 End If
             Next
             lineas = lineas + 1
-            Headerfactura = New Font("Arial", 9, FontStyle.Regular)
+            Headerfactura.Dispose() : Headerfactura = New Font("Arial", 9, FontStyle.Regular)
             units = New Rectangle(CorX, Cory, tamC, lineas * Headerfactura.GetHeight(ev.Graphics))
             ev.Graphics.DrawString(mensajePre.ToString, Headerfactura, Brushes.Black, units, centerF)
             Cory = Cory + lineas * Headerfactura.GetHeight(ev.Graphics)
@@ -158,6 +158,7 @@ Partial Public Class Facturacion
         ''Para partir la tira de papel
         Cory = Cory + 4 * Headerfactura.GetHeight(ev.Graphics)
         ev.Graphics.DrawString("-", Headerfactura, Brushes.Black, 0, Cory)
+        Headerfactura.Dispose()
         ' These fields are shared by every ticket type, so they are reset once the page is drawn.
         ItemsImpresos = 0
         ItemsActuales = 0
@@ -202,7 +203,7 @@ Partial Public Class Facturacion
 
             Return True
         Catch ex As Exception
-            Return True
+            Return False
         End Try
     End Function
 
@@ -237,7 +238,7 @@ Partial Public Class Facturacion
         ' Left kept only tamL-8 characters of the name, because "Recibe: " takes 8. This prints
         ' the rest, up to tamL characters.
         If res3(0).Length > (tamL - 8) Then
-            ev.Graphics.DrawString(Mid(res3(0), tamL - 8, tamL), Texto, Brushes.Black, 0, Cory)
+            ev.Graphics.DrawString(Mid(res3(0), tamL - 7, tamL), Texto, Brushes.Black, 0, Cory)
             Cory = Cory + TamIt
         End If
         Cory = Cory + TamIt
@@ -248,12 +249,12 @@ Partial Public Class Facturacion
         ' The address is wrapped in chunks of tamL-1 characters starting at position 1, because
         ' Mid is 1-based. A 100-character address with tamL 40 starts chunks at 1, 40 and 79,
         ' giving 3 lines. An empty address prints no line.
-        Do While (v < Largo)
+        Do While (v <= Largo)
             Dim filler1 As String = Mid(res3(2), v, tamL - 1)
             ev.Graphics.DrawString(filler1, Texto, Brushes.Black, 0, Cory)
             Cory = Cory + TamIt
             v = v + (tamL - 1)
-            If v >= Largo Then
+            If v > Largo Then
                 Exit Do
             End If
         Loop
@@ -333,7 +334,7 @@ Partial Public Class Facturacion
             pr.Print()
             Return True
         Catch ex As Exception
-            Return True
+            Return False
         End Try
     End Function
 

@@ -160,6 +160,26 @@ Public Class InvoicingTests
     End Sub
 
     ''' <summary>
+    ''' J74: a customer address of 41 characters on a fiscal invoice: the first header line holds
+    ''' 40 and the 41st goes on the next numbered line.
+    ''' </summary>
+    <Theory>
+    <InlineData("Impresora Fiscal BIXOLON SRP-812")>
+    <InlineData("Impresora Fiscal Dascom DT230")>
+    <InlineData("Impresora Fiscal STAR HSP7000")>
+    <InlineData("Impresora Fiscal HKA 80")>
+    Public Sub Facturar_ImpresoraFiscal_DireccionDe41ImprimeSuUltimoCaracter(ByVal modo As String)
+        Dim direccion As String = "AV LIBERTADOR EDIFICIO TORRE NORTE PISO Z"
+        Assert.Equal(41, direccion.Length)
+        Dim antes As Integer = Diario("TfhkaNet").Length
+        Dim avisos As List(Of String) = Facturar("d3restaurant_m2direccion", modo, Sub(p) p.txtdircaja.Text = direccion)
+        Assert.DoesNotContain("Error al facturar", avisos)
+        Dim nuevo As String = Diario("TfhkaNet").Substring(antes)
+        Assert.Contains("i01" & Left(direccion, 40), nuevo)
+        Assert.Contains("i02Z" & vbLf, nuevo.Replace(vbCrLf, vbLf))
+    End Sub
+
+    ''' <summary>
     ''' Factura Digital (Colombia): the document goes to the e-invoice service, and the file chosen
     ''' with Adjuntar (J15) follows it.
     ''' </summary>

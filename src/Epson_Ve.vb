@@ -1598,10 +1598,10 @@ Public Class Epson_Ve
 
             If rsta = True Then rsta = FI_ItemDNF(0, Left("Despachar en: " & teclado(2), isizes))
             If teclado(2).Length > isizes - 14 Then
-                If rsta = True Then rsta = FI_ItemDNF(0, Mid(teclado(2), isizes - 14, isizes))
+                If rsta = True Then rsta = FI_ItemDNF(0, Mid(teclado(2), isizes - 13, isizes))
             End If
             If teclado(2).Length > isizes - 14 + isizes Then
-                If rsta = True Then rsta = FI_ItemDNF(0, Mid(teclado(2), (isizes - 14) + isizes, isizes))
+                If rsta = True Then rsta = FI_ItemDNF(0, Mid(teclado(2), (isizes - 14) + isizes + 1, isizes))
             End If
             If rsta = True Then rsta = FI_ItemDNF(0, StrDup(isizes, "-"))
             If rsta = True Then rsta = FI_ItemDNF(0, Left("[- Productos Despachados en Pedido -]", isizes))

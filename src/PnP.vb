@@ -1472,10 +1472,10 @@ Saltar:
                 exito = main.EpTM.TextoDNF(Strings.Left("Despachar en: " & dglin(2), isizes))
             End If
             If dglin(2).Length > isizes - 14 Then
-                If exito Then exito = main.EpTM.TextoDNF(Strings.Mid(Reemp(dglin(2)), isizes - 14, isizes))
+                If exito Then exito = main.EpTM.TextoDNF(Strings.Mid(Reemp(dglin(2)), isizes - 13, isizes))
             End If
             If dglin(2).Length > isizes - 14 + isizes Then
-                If exito Then exito = main.EpTM.TextoDNF(Strings.Mid(dglin(2), isizes - 14 + isizes, isizes))
+                If exito Then exito = main.EpTM.TextoDNF(Strings.Mid(dglin(2), isizes - 14 + isizes + 1, isizes))
             End If
             If exito Then exito = main.EpTM.TextoDNF(Strings.StrDup(isizes, "-"))
             If exito Then exito = main.EpTM.TextoDNF(Strings.Left("[- Productos Despachados en Pedido -]", isizes))

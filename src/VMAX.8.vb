@@ -177,12 +177,12 @@ Partial Public Class VMAX
 
             If Rtn4(2).Length > (isizes - 14) Then
                 If b = True Then
-                    b = main.EvMax.TextoDNF(Microsoft.VisualBasic.Mid(Rtn4(2), (isizes - 14), isizes))
+                    b = main.EvMax.TextoDNF(Microsoft.VisualBasic.Mid(Rtn4(2), (isizes - 13), isizes))
                 End If
             End If
             If Rtn4(2).Length > ((isizes - 14) + isizes) Then
                 If b = True Then
-                    b = main.EvMax.TextoDNF(Microsoft.VisualBasic.Mid(Rtn4(2), ((isizes - 14) + isizes), isizes))
+                    b = main.EvMax.TextoDNF(Microsoft.VisualBasic.Mid(Rtn4(2), ((isizes - 14) + isizes + 1), isizes))
                 End If
             End If
 

@@ -1089,10 +1089,10 @@ Public Class hasar1
             End If
             If x = True Then : x = HAS_TextoNF(Left("Despachar en: " + elinfo(2), isizes)) : End If
             If elinfo(2).Length > (isizes - 14) Then
-                If x = True Then : x = HAS_TextoNF(Mid(elinfo(2), (isizes - 14), isizes)) : End If
+                If x = True Then : x = HAS_TextoNF(Mid(elinfo(2), (isizes - 13), isizes)) : End If
             End If
             If elinfo(2).Length > ((isizes - 14) + isizes) Then
-                If x = True Then : x = HAS_TextoNF(Mid(elinfo(2), (isizes - 14) + isizes, isizes)) : End If
+                If x = True Then : x = HAS_TextoNF(Mid(elinfo(2), (isizes - 14) + isizes + 1, isizes)) : End If
             End If
 
             If x = True Then : x = HAS_TextoNF(StrDup(isizes, "-")) : End If

@@ -1160,10 +1160,10 @@ Public Class hasar_pa
             End If
             If retval Then retval = HAS_TextoNF(Left("Despachar en: " & A(2), isizes))
             If A(2).Length > isizes - 14 Then
-                If retval Then retval = HAS_TextoNF(Mid(A(2), isizes - 14, isizes))
+                If retval Then retval = HAS_TextoNF(Mid(A(2), isizes - 13, isizes))
             End If
             If A(2).Length > isizes - 14 + isizes Then
-                If retval Then retval = HAS_TextoNF(Mid(A(2), isizes - 14 + isizes, isizes))
+                If retval Then retval = HAS_TextoNF(Mid(A(2), isizes - 14 + isizes + 1, isizes))
             End If
 
             If retval Then retval = HAS_TextoNF(StrDup(isizes, "-"))

@@ -1254,10 +1254,10 @@ Public Class panama_fiscal
             End If
             tfhkt.SendCmd("800" & Left("Despachar en: " & Vcon(2), isizes))
             If Vcon(2).Length > isizes - 14 Then
-                tfhkt.SendCmd("800" & Mid(Vcon(2), isizes - 14, isizes))
+                tfhkt.SendCmd("800" & Mid(Vcon(2), isizes - 13, isizes))
             End If
             If Vcon(2).Length > isizes - 14 + isizes Then
-                tfhkt.SendCmd("800" & Mid(Vcon(2), isizes - 14 + isizes, isizes))
+                tfhkt.SendCmd("800" & Mid(Vcon(2), isizes - 14 + isizes + 1, isizes))
             End If
             tfhkt.SendCmd("800" & StrDup(isizes, "-"))
             tfhkt.SendCmd("800" & Left("[- Productos Despachados en Pedido -]", isizes))

@@ -1690,11 +1690,11 @@ ByVal PedNum As String, ByVal b1 As Double, ByVal b2 As Double, ByVal b3 As Doub
            args2 = "F1" & ";" & 3 & ";" & """" & Left("Despachar en: " & strcin(2), isizes) & """"
            result = SendCommand(args2, vout)
            If strcin(2).Length > isizes - 14 Then
-               args2 = "F1" & ";" & 3 & ";" & """" & Mid(strcin(2), isizes - 14, isizes) & """"
+               args2 = "F1" & ";" & 3 & ";" & """" & Mid(strcin(2), isizes - 13, isizes) & """"
                result = SendCommand(args2, vout)
            End If
            If strcin(2).Length > isizes - 14 + isizes Then
-               args2 = "F1" & ";" & 3 & ";" & """" & Mid(strcin(2), isizes - 14 + isizes, isizes) & """"
+               args2 = "F1" & ";" & 3 & ";" & """" & Mid(strcin(2), isizes - 14 + isizes + 1, isizes) & """"
                result = SendCommand(args2, vout)
            End If
            args2 = "F1" & ";" & 3 & ";" & """" & StrDup(isizes, "-") & """"

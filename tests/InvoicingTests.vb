@@ -180,6 +180,27 @@ Public Class InvoicingTests
     End Sub
 
     ''' <summary>
+    ''' J13 on the fiscal printer, paid with cash for the whole total and 5 more in Especiales, the
+    ''' change given back: the cash closes the document, the printer refuses the Especiales line,
+    ''' and the invoice is still issued and saved.
+    ''' </summary>
+    <Fact>
+    Public Sub Facturar_ImpresoraFiscal_PagoMultipleConCambio()
+        Dim antes As Integer = Diario("TfhkaNet").Length
+        Dim avisos As List(Of String) = Facturar("d3restaurant_m3mixto", "Impresora Fiscal BIXOLON SRP-350",
+            Sub(p)
+                p.lblcash.Text = p.lblfinal.Text : p.lblespecial.Text = "5"
+                p.SumaPagos()
+                p.Button1.PerformClick()
+            End Sub)
+        Assert.DoesNotContain("Error al facturar", avisos)
+        Assert.NotNull(Fct())
+        Dim nuevo As String = Diario("TfhkaNet").Substring(antes)
+        Assert.Contains("  205", nuevo)
+        Assert.DoesNotContain("cancelled", nuevo)
+    End Sub
+
+    ''' <summary>
     ''' Factura Digital (Colombia): the document goes to the e-invoice service, and the file chosen
     ''' with Adjuntar (J15) follows it.
     ''' </summary>

@@ -85,4 +85,20 @@ Public Class DevicesTests
         Assert.Contains("X REPORT", l(x + 1))
     End Sub
 
+    ''' <summary>
+    ''' The fiscal console's audit read (Documento en Memoria #) of invoices 9 to 10, bounds of
+    ''' different digit count, reaches the printer.
+    ''' </summary>
+    <Fact>
+    Public Sub Bixolon_LaAuditoriaDe9A10LlegaALaImpresora()
+        ' Started and checked as for the X report.
+        ReporteX("Impresora Fiscal BIXOLON SRP-350", "TfhkaNet")
+        Dim diario As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "TfhkaNet.journal.txt")
+        Dim antes As Integer = File.ReadAllLines(diario).Length
+        Call New fiscales().Get_MemoriaAuditoriA("Impresora Fiscal BIXOLON SRP-350", "9", "10")
+        Dim nuevas As New List(Of String)(File.ReadAllLines(diario))
+        nuevas.RemoveRange(0, antes)
+        Assert.True(Indice(nuevas, "  RF00000090000010") >= 0)
+    End Sub
+
 End Class

@@ -1359,7 +1359,7 @@ Public Class panama_fiscal
             clases = "F"
         End If
         If rutc = "" Then
-            If Not desde > hasta Then
+            If Not Val(desde) > Val(hasta) Then
                 Return tfhkt.SendCmd("R" & clases & Format((Val(desde)), "0000000") & Format((Val(hasta)), "0000000"))
             Else
                 Return False

@@ -1331,8 +1331,8 @@ ByVal PedNum As String, ByVal b1 As Double, ByVal b2 As Double, ByVal b3 As Doub
    End Function
    ''' <summary>
    ''' eltipo 1 uses F3;8, eltipo 2 returns False, and any other value uses F3;7. desde and hasta
-   ''' are compared as text, so they need equal width: "9" sorts after "10" and nothing would be
-   ''' sent. When desde is after hasta the function returns False without a command.
+   ''' are compared as numbers. When desde is after hasta the function returns False without a
+   ''' command.
    ''' </summary>
    Friend Function QUO_Auditoria(ByVal desde As String, ByVal hasta As String, ByVal eltipo As Short) As Boolean
        Dim result As Integer, args, cmd, vout As String
@@ -1344,7 +1344,7 @@ ByVal PedNum As String, ByVal b1 As Double, ByVal b2 As Double, ByVal b3 As Doub
            cmd = "F3;7;140;0;"
        End If
        vout = Space(1024)
-       If desde <= hasta Then
+       If Val(desde) <= Val(hasta) Then
            args = cmd & desde & ";" & hasta
            result = SendCommand(args, vout)
            If result = 0 Then

@@ -1593,7 +1593,7 @@ Public Class Epson_Ve
             If rsta = True Then rsta = FI_ItemDNF(0, Left("Recibe: " & teclado(0), isizes))
 
             If teclado(0).Length > isizes - 8 Then
-                If rsta = True Then rsta = FI_ItemDNF(0, Mid(teclado(0), isizes - 8, isizes))
+                If rsta = True Then rsta = FI_ItemDNF(0, Mid(teclado(0), isizes - 7, isizes))
             End If
 
             If rsta = True Then rsta = FI_ItemDNF(0, Left("Despachar en: " & teclado(2), isizes))

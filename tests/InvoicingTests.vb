@@ -462,4 +462,31 @@ Public Class InvoicingTests
         Assert.Contains("MONTO 2000", nuevo)
     End Sub
 
+    ''' <summary>
+    ''' An invoice on an HKA 112 (BIO_112Legal): the customer line holds "CLIENTE: " and 47
+    ''' characters, so a name of 48 goes on with its last letter on the next header line.
+    ''' </summary>
+    <Fact>
+    Public Sub Hka112_ElNombreDe48LetrasLlegaEntero()
+        TestDb.Preparar("d3restaurant_m4hka")
+        ImpresoraFiscal()
+        Dim nombre As String = "INVERSIONES GASTRONOMICAS DEL CENTRO ORIENTAL CA"
+        Assert.Equal(48, nombre.Length)
+        Dim lineas As New DataGridView With {.AllowUserToAddRows = False}
+        eLocal_inicia(lineas)
+        lineas.Rows.Add(2, "P1", "PLATO", 10, 20, "EXENTO", "UNI", "COCINA", 0, 8, 0, "", "", "", "")
+        Dim antes As Integer = Diario("TfhkaNet").Length
+        Dim hoy As String = Today.ToString("dd/MM/yyyy")
+        Dim impresa As Boolean
+        Try
+            impresa = New Bixolon().BIO_112Legal("", lineas, 20, 0, 0, 0, 0, True, nombre, "12345678", "", "", hoy, hoy, "", "", "", "", 20, "", 1, "", "")
+        Finally
+            Pfiscal = False
+        End Try
+        Dim nuevas As String() = Diario("TfhkaNet").Substring(antes).Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
+        Assert.True(impresa)
+        Assert.Contains(nuevas, Function(l) l.TrimEnd().EndsWith("  i02CLIENTE: INVERSIONES GASTRONOMICAS DEL CENTRO ORIENTAL C"))
+        Assert.Contains(nuevas, Function(l) l.TrimEnd().EndsWith("  i03A"))
+    End Sub
+
 End Class

@@ -66,4 +66,25 @@ Public Class UnreachedPartsTests
         Assert.Contains(nuevas, Function(l) l.EndsWith("  PH91GRACIAS POR SU VISITA"))
         Assert.Contains(nuevas, Function(l) l.EndsWith("  PH92VUELVA PRONTO"))
     End Sub
+
+    ''' <summary>
+    ''' setup's message of more than 40 characters reaches the Bixolon as PH92 and PH93, the second
+    ''' line taken from that message, not from the one stored before.
+    ''' </summary>
+    <Fact>
+    Public Sub ConfiguracionFiscal_ElMensajeLargoLlegaEnteroALaImpresora()
+        Preparar("d3restaurant_m4mensaje")
+        ImpresoraFiscal()
+        mensajeFac.Length = 0 : mensajeFac.Append("MENSAJE ANTERIOR DE LA EMPRESA")
+        Dim diario As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "TfhkaNet.journal.txt")
+        Dim antes As Integer = If(File.Exists(diario), File.ReadAllLines(diario).Length, 0)
+        Try
+            Call New fiscales().SET_AsignarMensaje("Impresora Fiscal BIXOLON SRP-350", "SU FACTURA ES SU GARANTIA, CONSERVELA. GRACIAS POR PREFERIRNOS")
+        Finally
+            Pfiscal = False
+        End Try
+        Dim nuevas As String() = File.ReadAllLines(diario).Skip(antes).ToArray()
+        Assert.Contains(nuevas, Function(l) l.EndsWith("  PH92SU FACTURA ES SU GARANTIA, CONSERVELA. G"))
+        Assert.Contains(nuevas, Function(l) l.EndsWith("  PH93RACIAS POR PREFERIRNOS"))
+    End Sub
 End Class

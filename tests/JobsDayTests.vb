@@ -413,6 +413,25 @@ Public Class JobsDayTests
         c.Close()
     End Sub
 
+    ''' <summary>
+    ''' Clientes › Listado de Clientes: the "Total Deuda" at its end is the sum of the listed debts
+    ''' (150 + 75), not the debt of the customer on screen.
+    ''' </summary>
+    <Fact>
+    Public Sub Clientes_ListadoSumaLaDeudaDeTodos()
+        Empresa("d3restaurant_m4listado")
+        Sql("INSERT INTO clientes(crif, cnombre, cdireccion, ctelefono, cdeuda) VALUES ('V-1', 'ANA PEREZ', 'Caracas', '0212', 150), ('V-2', 'LUIS MORA', 'Valencia', '0241', 75)")
+        Dim c As Clientes = Formas.Clientes
+        Responder(Sub() Seguridad(20, ""))
+        Assert.True(c.FindClientes("V1", 1))
+        Dim antes As Integer = CuentaPdf()
+        Responder(Sub() c.ListadoDeClientesToolStripMenuItem.PerformClick())
+        Dim listado As String = NuevoPdf(antes)
+        Assert.NotNull(listado)
+        Assert.Matches("Total Deuda[^\n]*\n\s*225\s", listado)
+        c.Close()
+    End Sub
+
     '------------------------------------------------------------------------------ J38, J39, J40
 
     <Fact>

@@ -217,4 +217,81 @@ Public Class JobsSalesTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Customer 5 (V12345678) with cuantos debts DOC001, DOC002... of 10 each, opened from main's
+    ''' menu on that customer, as the search box finds it.
+    ''' </summary>
+    Private Shared Function ClienteConDeudas(ByVal nbase As String, ByVal cuantos As Integer) As Clientes
+        Empresa(nbase)
+        TestDb.Valor("insert into clientes (cid, crif, cnombre, cdeuda, ccompras) values (5, 'V12345678', 'CLIENTE CINCO', " & cuantos * 10 & ", 0)")
+        For i As Integer = 1 To cuantos
+            TestDb.Valor("insert into lugarprod (ljid, ljdoc, ljfecha, ljfechavence, ljclave, ljtotal, ljdebe) values (5, 'DOC" & i.ToString("000") & "', '01/12/2026', '31/12/2026', 'FCT', 10, 10)")
+        Next
+        Return ClienteAbierto()
+    End Function
+
+    ''' <summary>Customer 5 opened from main's menu, as the search box finds it.</summary>
+    Private Shared Function ClienteAbierto() As Clientes
+        Formas.Clientes.Dispose()
+        Formas.main.FichaDeClientesToolStripMenuItem.PerformClick()
+        Dim c As Clientes = Formas.Clientes
+        c.txtsearch.Text = "V-12345678"
+        Teclea(c.txtsearch, ChrW(13))
+        Assert.Equal("CLIENTE CINCO", c.txtnombre.Text)
+        Return c
+    End Function
+
+    ''' <summary>The text of the notice that Clientes › Aviso de Cobro prints; avisos gets the messages shown.</summary>
+    Private Shared Function AvisoDeCobro(ByVal c As Clientes, ByVal avisos As List(Of String)) As String
+        Dim antes As Integer = CuentaPdf()
+        avisos.AddRange(Responder(Sub() c.AvisoDeCobroToolStripMenuItem.PerformClick(), , 40))
+        Return If(NuevoPdf(antes), "")
+    End Function
+
+    ''' <summary>
+    ''' The collection notice of a customer with no documents prints its header and total, with
+    ''' no printer error.
+    ''' </summary>
+    <Fact>
+    Public Sub AvisoDeCobro_SinDocumentosSeImprime()
+        Dim c As Clientes = ClienteConDeudas("d3restaurant_m5avisovacio", 0)
+        Try
+            Dim avisos As New List(Of String)
+            Dim aviso As String = AvisoDeCobro(c, avisos)
+            Assert.DoesNotContain("Error de impresora", avisos)
+            Assert.Contains("Aviso de Cobro Total", aviso)
+        Finally
+            c.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' A collection notice whose first page fills up with one document still left prints that
+    ''' document on a second page. The room of a page is measured first on a longer notice.
+    ''' </summary>
+    <Fact>
+    Public Sub AvisoDeCobro_ElUltimoDocumentoPasaALaSiguientePagina()
+        Dim c As Clientes = ClienteConDeudas("d3restaurant_m5avisopagina", 99)
+        Dim avisos As New List(Of String)
+        Dim cabe As Integer
+        Try
+            cabe = Text.RegularExpressions.Regex.Matches(AvisoDeCobro(c, avisos).Split(ChrW(12))(0), "DOC\d{3}").Count
+        Finally
+            c.Dispose()
+        End Try
+        Assert.InRange(cabe, 2, 97)
+        Dim ultimo As String = "DOC" & (cabe + 1).ToString("000")
+        TestDb.Valor("delete from lugarprod where ljid = 5 and ljdoc > '" & ultimo & "'")
+        c = ClienteAbierto()
+        Try
+            Assert.Equal(cabe + 1, c.db1.Rows.Count)
+            Dim aviso As String = AvisoDeCobro(c, avisos)
+            Assert.DoesNotContain("Error de impresora", avisos)
+            Assert.Contains(ultimo, aviso)
+            Assert.Contains("Aviso de Cobro Total", aviso)
+        Finally
+            c.Dispose()
+        End Try
+    End Sub
+
 End Class

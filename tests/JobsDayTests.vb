@@ -258,6 +258,30 @@ Public Class JobsDayTests
         c.Close()
     End Sub
 
+    ''' <summary>
+    ''' An order picked low in the list, then a printer filter that leaves fewer rows: Enter in the
+    ''' grid does not fail on the row that is gone and the picked order stays in the panel.
+    ''' </summary>
+    <Fact>
+    Public Sub PantallaDeComandas_EnterTrasFiltrarNoFalla()
+        Empresa("d3restaurant_m5comandas")
+        Sql("INSERT INTO Notificaciones(nfechaa, ntime, nmesa, ncuenta, norden, nchisme, notros, nfrom, ndes) VALUES " &
+            "(@p0, '10:00:00 a', 'Mesa3', '1', '1', '2 X (A1) AREPA', 'TERRAZA', 'caja', 0), (@p0, '10:05:00 a', 'Mesa4', '1', '2', '1 X (B1) JUGO', '', 'caja', 0)", Hoy())
+        Dim c As Comand1 = Formas.Comand1
+        Responder(Sub() Formas.main.BandejaDeComandaOnlineToolStripMenuItem.PerformClick())
+        Try
+            c.db1.CurrentCell = c.db1.Item(0, 1)
+            Manejar(c, "db1_Click")
+            Dim elegida As String = c.txt1.Text
+            c.SoloComandaBToolStripMenuItem.PerformClick()
+            Assert.Equal(1, c.db1.RowCount)
+            Teclea(c.db1, ChrW(13))
+            Assert.Equal(elegida, c.txt1.Text)
+        Finally
+            c.Close()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub Delivery_AceptarAbreLaVentaDelDespacho()
         Empresa("d3restaurant_jd16")

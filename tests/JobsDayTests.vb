@@ -235,6 +235,50 @@ Public Class JobsDayTests
         v.Dispose()
     End Sub
 
+    ''' <summary>
+    ''' A kitchen note longer than one 40-column line goes on the next line from where the first
+    ''' one ended, with no part of it printed twice.
+    ''' </summary>
+    <Fact>
+    Public Sub Comanda_NotaLargaSinRepetirTexto()
+        Empresa("d3restaurant_m8nota")
+        Sql("INSERT INTO npedido(lmesa, ltipoi, lcuenta, lcant, lcode, ldescribe, lprecio, lsubtotal, liva, lmedida, lcmd, lcmdr, lmsg) VALUES " &
+            "(3, 0, 0, 1, 'A1', 'AREPA', 5, 5, 'IVA1', 'UNI', 1, '', 'sin cebolla ni tomate, con la salsa de ajo aparte')")
+        CoManDAR = True : Pantalla1 = False
+        tipoImpA.Length = 0 : tipoImpA.Append("PDF")
+        TipModelCMD.Length = 0 : TipModelCMD.Append("Full con Formato 40")
+        VipArea.Length = 0 : VipArea.Append("Terraza")
+        Dim v As ventas = Formas.ventas
+        v.lbltipo.Text = "Mesa" : v.lbltable.Text = "3" : v.lblmesname.Text = ""
+        AbrirCuentaV(True, "M", 3, 0)
+        Dim desde As Date = Now
+        Try
+            Responder(Sub() v.EstructurarComanda(False))
+        Finally
+            CoManDAR = False
+        End Try
+        v.Dispose()
+
+        Dim comanda As String = PdfCon(desde, "de ajo aparte-!>")
+        Assert.NotNull(comanda)
+        Assert.Contains("<¡- sin cebolla ni tomate, con la salsa", comanda)
+        Assert.Equal(1, Split(comanda, "salsa").Length - 1)
+    End Sub
+
+    ''' <summary>
+    ''' A kitchen ticket printed again under its own number (as setup's test print does) that fails
+    ''' to print leaves the kitchen sequence as it was: it took no number, so it gives none back.
+    ''' </summary>
+    <Fact>
+    Public Sub Comanda_ReimpresionFallidaNoDevuelveNumero()
+        Empresa("d3restaurant_m8cmdnum")
+        Sql("UPDATE correlos SET corre16 = 7")
+        TipModelCMD.Length = 0 : TipModelCMD.Append("Full con Formato 40")
+        ' No grid to read: the page handler throws, as when the ticket cannot be printed.
+        Assert.False(New Facturacion().PrtComanda(189, "PDF", 1, Nothing, Hoy(), "10:00", "Mesa", "150", "6", "Cliente final", "Mesonero"))
+        Assert.Equal(7, CInt(TestDb.Valor("select corre16 from correlos")))
+    End Sub
+
     <Fact>
     Public Sub PantallaDeComandas_DespachaYFiltraPorImpresora()
         Empresa("d3restaurant_jd10")

@@ -49,6 +49,28 @@ Public Class SalesFaultsTests
     End Sub
 
     ''' <summary>
+    ''' A 40-character address and a name longer than its line print in full on the delivery note:
+    ''' the address's last character on a line of its own, the name's rest without repeating one.
+    ''' </summary>
+    <Fact>
+    Public Sub NotaDeDelivery_DireccionYNombreCompletos()
+        Empresa("d3restaurant_m8despacho")
+        AddProdenPlaces(1, 3, 0, 1, "P1", "PLATO", 10, 10, "IVA1", "UNI", "COCINA", 0, 4, 0, "0", "", "", "", YoSoy, "", 0, 0)
+        Assert.True(AbrirCuentaV(True, "D", 1, 0))
+        IMPPrefactura.Length = 0 : IMPPrefactura.Append("PDF")
+        Dim desde As Date = Now
+        Dim d As Delivery = Formas.Delivery
+        d.Tag = "MARIA ALEJANDRA GONZALEZ RODRIGUEZ|V1|Calle Los Mangos, Edificio Sol, Piso 3-B|JOSE|||0414"
+        d.Hacer(0)
+        Manejar(d, "btnprint_Click")
+        Dim nota As String = PdfCon(desde, "MARIA ALEJANDRA GONZALEZ")
+        Dim lineas As String() = nota.Split(ChrW(10)).Select(Function(l) l.Trim()).ToArray()
+        Assert.Contains("Calle Los Mangos, Edificio Sol, Piso 3-", lineas)
+        Assert.Contains("B", lineas)
+        Assert.Contains("EZ", lineas)
+    End Sub
+
+    ''' <summary>
     ''' Issue 24 item 1: delivery 1 with P1, invoiced from ventas › Facturar and paid cash, keeps its
     ''' line and Salir records it dispatched (npide 5); reopened, Facturar and a product are refused and
     ''' Quitar Todo leaves the line, until its Delivery button › Despachado › Sí, after which Salir

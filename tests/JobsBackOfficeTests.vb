@@ -339,6 +339,30 @@ Public Class JobsBackOfficeTests
     End Sub
 
     <Fact>
+    Public Sub J52_AjusteMedianteListado_ElAutoconsumoGuardaLosCentimos()
+        Empezar("d3restaurant_m1aj52")
+        Producto("P1", "CAFE", 1, "BEBIDAS", 10)
+        Sql("UPDATE productos SET pcosto = 2.35, pcostosalen = 2.35 WHERE pcode = 'P1'")
+        ltrue = True
+        Dim a As AjLista = Formas.AjLista
+        AlMostrar(a, Sub()
+                         a.ToolStripButton1.PerformClick()
+                         Dim aj As AjustedeAjuste = Formas.AjustedeAjuste
+                         AddHandler aj.Shown, Sub() aj.BeginInvoke(Sub()
+                                                                       aj.tx1.Text = "7"
+                                                                       aj.subcalc()
+                                                                       aj.btncorrige.PerformClick()
+                                                                   End Sub)
+                         a.txtsearch.Text = "P1"
+                         Teclea(a.txtsearch, ChrW(13))
+                         a.Button1.PerformClick()
+                     End Sub, Sub() Seguridad(60, ""))
+        ' 3 units short at 2,35 are 7,05, in the product and in the self-use that the batch records.
+        Assert.Equal(7.05, Num("select ptotalajustado from productos where pcode = 'P1'"))
+        Assert.Equal(7.05, Num("select trcosto from traslado where trtipo = 'AUTC'"))
+    End Sub
+
+    <Fact>
     Public Sub J53_DatosRecolectados_AjustanElDeposito()
         Dim raiz As String = Empezar("d3restaurant_bo53")
         Producto("P1", "CAFE", 1, "BEBIDAS", 0, deposito1:=10)

@@ -605,6 +605,24 @@ Public Class JobsDayTests
         b.Close()
     End Sub
 
+    <Fact>
+    Public Sub Bancos_QuitarUnEgresoDelMesDevuelveElSaldo()
+        Empresa("d3restaurant_m1bancos")
+        Sql("INSERT INTO banco(bcuenta, bbanco, btitular, btipo, btotal, blineas) VALUES ('0102-0001-11', 'BANCO DE VENEZUELA', 'DEMO CA', 'CORRIENTE', 5000, 1)")
+        Dim id As Integer = CInt(TestDb.Valor("select bid from banco"))
+        Dim b As Bancos = Formas.Bancos
+        Responder(Sub() Formas.main.mnucheqdep.PerformClick())
+        Assert.True(Ad_banco_mov(id, "-", 250, Hoy(), "000123", "Pago de Servicio"))
+        Assert.Equal(4750.0, CDbl(TestDb.Valor("select btotal from banco")))
+        b.FindBank(id)
+        Assert.Equal(1, b.db2.RowCount)
+        ' The movement of this month is removed from the reconciliation: its 250 go back to the account.
+        Responder(Sub() Manejar(b, "tlcremove_Click"))
+        Assert.Equal(0, b.db2.RowCount)
+        Assert.Equal(5000.0, CDbl(TestDb.Valor("select btotal from banco")))
+        b.Close()
+    End Sub
+
     '------------------------------------------------------------------------------ J61, J63
 
     <Fact>

@@ -412,7 +412,7 @@ Partial Public Class Epson_Arg
     Private Function FI_Errores_retorno(ByRef eE As Short) As Boolean
         Dim eN As String
         errorRetorno = 0
-        eN = Format(Hex(eE), "0000")
+        eN = Hex(eE).PadLeft(4, "0"c)
         Select Case eN
             Case "0001" : MsgBox("Error Interno", MsgBoxStyle.Exclamation, "Error " & eN & " - " & eE) : Return True
             Case "0002" : MsgBox("Error de inicialización del equipo", MsgBoxStyle.Exclamation, "Error " & eN & " - " & eE) : Return True

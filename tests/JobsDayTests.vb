@@ -403,6 +403,34 @@ Public Class JobsDayTests
         Assert.Equal(3.0, CDbl(TestDb.Valor("select sum(lcant) from npedido where ltipoi = 2 and lcode = 'A1'")))
     End Sub
 
+    ''' <summary>
+    ''' A quote of eleven lines, one more than the ten a page of the default template holds, is
+    ''' printed with its last line on a second page before the totals.
+    ''' </summary>
+    <Fact>
+    Public Sub Presupuesto_ImpresoConUnaLineaMasQueLaPagina_LlevaLaUltima()
+        Empresa("d3restaurant_m7presu")
+        For i As Integer = 1 To 11
+            Sql("INSERT INTO productos(pcode, pdescribe, pdepartamento, pexiste, pcosto, piva, pventa1, pmedida) VALUES (@p0, @p1, 'COCINA', 20, 2, 'IVA1', 5, 'UNI')", "A" & i, "PLATILLO" & i)
+        Next
+        Dim p As Presupuestos = Formas.Presupuestos
+        Responder(Sub() Formas.main.mnucotiza.PerformClick())
+        p.tx2.Text = "V-777" : p.tx1.Text = "CARLOS RUIZ"
+        For i As Integer = 1 To 11
+            p.txtsearch.Text = "A" & i : Teclea(p.txtsearch, ChrW(13))
+            p.txtcant.Text = "1" : Teclea(p.txtcant, ChrW(13))
+        Next
+        Assert.Equal(11, p.db1.RowCount)
+        Responder(Sub() p.GuardarPedidoToolStripMenuItem.PerformClick())
+        Dim desde As Date = Now
+        Responder(Sub() p.ImprimirToolStripMenuItem.PerformClick())
+        p.Close()
+        Dim impreso As String = PdfCon(desde, "CARLOS RUIZ")
+        Assert.NotNull(impreso)
+        Assert.Contains("PLATILLO10", impreso)
+        Assert.Contains("PLATILLO11", impreso)
+    End Sub
+
     '------------------------------------------------------------------------------ J21, J22
 
     <Fact>

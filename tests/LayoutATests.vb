@@ -31,6 +31,32 @@ Public Class LayoutATests
         f.Close()
     End Sub
 
+    ''' <summary>
+    ''' The printed purchase order shows on its RETENIDO line the amount withheld (ISLR 2 of 20),
+    ''' not the total to pay (18).
+    ''' </summary>
+    <Fact>
+    Public Sub OrdenImpresaMuestraLoRetenido()
+        Dim raiz As String = Empezar("d3restaurant_m7orden")
+        Dim f As New orden()
+        f.Show()
+        f.txtrifprov.Text = "J-123" : f.txtprov.Text = "Proveedor Uno"
+        f.txtislr.Text = "2"
+        f.txtconcepto.Text = "Harina" : f.pxiva.Text = "EXENTO" : f.txtprecio.Text = "10" : f.txtcant.Text = "2"
+        f.Btnadd.PerformClick()
+        Assert.Equal(18.0, CDbl(f.lbltotalventa.Text))
+        f.lblruta.Text = raiz & "orden.pst"
+        ResponderSi(Sub() f.GuardarPedidoToolStripMenuItem.PerformClick())
+        Dim desde As Date = Now
+        Responder(Sub() f.ImprimirToolStripMenuItem.PerformClick())
+        f.Close()
+        Dim impreso As String = PdfCon(desde, "PROVEEDOR UNO")
+        Assert.NotNull(impreso)
+        Dim retenido As String = Split(impreso, vbLf).First(Function(l) l.Contains("RETENIDO")).Trim()
+        Assert.EndsWith("2,00", retenido)
+        Assert.DoesNotContain("18,00", retenido)
+    End Sub
+
     <Fact>
     Public Sub ProduceCreaLaProduccionDeUnaFormula()
         Empezar("d3restaurant_layouta2")

@@ -231,7 +231,7 @@ Partial Public Class Facturacion
 
         ' Totals and closing text are drawn only here. Otherwise the Else branch requests another
         ' page.
-        If ItemsImpresos >= maximoTotal Then
+        If ItemsImpresos > maximoTotal Then
 
             ev.Graphics.DrawString(StrDup(textoLenght, "-"), printFont, Brushes.Black, 0, Cory)
             Cory += printFont.GetHeight(ev.Graphics)

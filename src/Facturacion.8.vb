@@ -204,10 +204,10 @@ Partial Public Class Facturacion
             'preguntó si el punto Y esta por debajo del margen inferior de 
         Loop Until Cory >= ev.MarginBounds.Bottom OrElse ItemsImpresos >= maximoTotal + 1
 
-        ' Totals and footer are drawn once the row counter reaches maximoTotal; otherwise the page
+        ' Totals and footer are drawn once the row counter passes maximoTotal; otherwise the page
         ' ends and HasMorePages asks for another call, which redraws the whole header before the
         ' next rows.
-        If ItemsImpresos >= maximoTotal Then
+        If ItemsImpresos > maximoTotal Then
             ev.Graphics.DrawString(StrDup(MuestraCaracteres, "-"), Fuente, Brushes.Black, 0, Cory)
             Cory = Cory + Fuente.GetHeight(ev.Graphics)
             ev.Graphics.DrawString("SUB TOTAL " + Mone.ToString() + " " + Strings.Right(Space(15) + My_Formati(montoSub, decTot, 1), 15), Fuente, Brushes.Black, WidthText, Cory, formatoCentrado)

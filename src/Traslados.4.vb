@@ -339,7 +339,7 @@ Partial Public Class Traslados
             ' y1 is already near the bottom.
             If y1 >= ev.MarginBounds.Bottom OrElse ItemsImpresos >= maximoTotal + 1 Then Exit Do
         Loop
-        If ItemsImpresos >= maximoTotal Then
+        If ItemsImpresos > maximoTotal Then
             y1 = y1 + newfont2.GetHeight(ev.Graphics)
             ev.Graphics.DrawString("Sistemas DordaBex - Restaurant  Versión 1.0.49 - 23MR20 Soluciones Profesionales en Software Administrativo Comercial y Especializado.  Visitenos en www.dordabex.example", New Font("Arial", 6, FontStyle.Regular), Brushes.Black, x1, (ev.MarginBounds.Bottom + 20))
             ' Resetting to 0 lets the next print job start again from the first row.

@@ -280,7 +280,7 @@ Partial Public Class compras
 
         Loop
 
-        If ItemsImpresos >= maximoTotal Then
+        If ItemsImpresos > maximoTotal Then
             ' Resetting the cursor on the last page lets a later print or preview start again from
             ' the first row.
             ItemsImpresos = 0

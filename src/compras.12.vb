@@ -107,7 +107,7 @@ Partial Public Class compras
         Loop While PosicionY < (ev.MarginBounds.Bottom - 50) And ItemsImpresos < maximoTotal + 1
         ' The totals block and HasMorePages = False are only reached here. Any other outcome asks
         ' the printer for another page.
-        If ItemsImpresos >= maximoTotal Then
+        If ItemsImpresos > maximoTotal Then
             Fontbody = New Font("Arial", 8, FontStyle.Regular)
             PosicionY += Fontbody.GetHeight(ev.Graphics)
             ev.Graphics.DrawLine(Pens.Gray, PosicionX, PosicionY, ev.MarginBounds.Width + 160, PosicionY)

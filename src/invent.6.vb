@@ -79,7 +79,7 @@ Partial Public Class invent
         Loop Until posy >= ev.MarginBounds.Bottom - 20 OrElse ItemsImpresos >= maximoTotal + 1 ' mantiene el ciclo mientras queden renglones
         ' ItemsImpresos and page1 persist between PrintPage calls. Resetting them here lets the
         ' next print run start again at row 0 and page 1.
-        If ItemsImpresos >= maximoTotal Then
+        If ItemsImpresos > maximoTotal Then
             posy = posy + detalles.GetHeight(ev.Graphics)
             ' The footer is drawn below the bottom margin so it never collides with the last row.
             ev.Graphics.DrawString("Sistemas DordaBex - Restaurant  Versión 1.0.49 - 23MR20 Soluciones Profesionales en Software Administrativo Comercial y Especializado.  Visitenos en www.dordabex.example", New Font("Arial", 6, FontStyle.Regular), Brushes.Black, posx, ev.MarginBounds.Bottom + 20)

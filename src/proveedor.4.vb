@@ -166,9 +166,9 @@ Partial Public Class proveedor
         Loop While CSng(y) < CSng(ev.MarginBounds.Bottom) AndAlso ItemsImpresos < maximoTotal + 1
 
         ' Rows 0 through maximoTotal are drawn across all pages, so maximoTotal is the last row
-        ' index of dbfact, not a row count. Reaching it ends the job. Anything else asks the
+        ' index of dbfact, not a row count. Passing it ends the job. Anything else asks the
         ' printer for another page.
-        If ItemsImpresos >= maximoTotal Then
+        If ItemsImpresos > maximoTotal Then
 
             y = CSng(y) + font2.GetHeight(ev.Graphics)
 

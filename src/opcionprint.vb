@@ -193,10 +193,10 @@ Public Class OpcionPrint
                 nY = nY + TextHeading.GetHeight(ev.Graphics) + 1 'avance pre size del campo
             Loop While (nY < ev.MarginBounds.Bottom - 20 AndAlso Me.ItemsImpresos < maximoTotal + 1)
 
-            ' The report ends when the row counter has reached maximoTotal at this page break.
+            ' The report ends when the row counter has passed maximoTotal at this page break.
             ' Otherwise another page is requested and the next call resumes drawing at
             ' ItemsImpresos.
-            If Me.ItemsImpresos >= maximoTotal Then  ' Se termina la impresión la tabla puede ser mas corta que la cantidad de datos
+            If Me.ItemsImpresos > maximoTotal Then  ' Se termina la impresión la tabla puede ser mas corta que la cantidad de datos
                 nX = 20
                 ' The counters are reset so that a later print run of the same document, such as
                 ' the preview's print button, starts again at row 0 and page 1.

@@ -155,7 +155,7 @@ Partial Public Class gastos
 
             Else
 
-                If ((fechaplica.Month < fechaemite.Month)) Then 'FECHAS
+                If ((fechaplica.Year * 12 + fechaplica.Month) < (fechaemite.Year * 12 + fechaemite.Month)) Then 'FECHAS
 
                     Dim resp As Short
                     MsgBox("¡El Mes (Fecha)de Aplicación de esta compra es menor al mes(Periodo) en curso!", MsgBoxStyle.Exclamation, "Fecha de Registro: " & txtaplica.Value & " Fecha de Hoy: " & main.lblfecaja.Text)
@@ -165,7 +165,7 @@ Partial Public Class gastos
                         Exit Sub
                     End If
 
-                ElseIf (fechaplica.Month > fechaemite.Month) Then
+                ElseIf ((fechaplica.Year * 12 + fechaplica.Month) > (fechaemite.Year * 12 + fechaemite.Month)) Then
 
                     Dim f As Boolean = EF_fechas(txtaplica.Text)
                     If f = True Then

@@ -192,14 +192,14 @@ Public Class retener
                 MsgBox("¡No puede Registrar una Retención con fecha de Aplicación superior a la fecha actual!", MsgBoxStyle.Exclamation, "Fecha de Registro: " & Me.txtaplica.Text & " -  Fecha de Hoy: " & main.lblfecaja.Text)
                 Me.txtaplica.Focus()
             Else
-                If fechada.Month < fechad.Month Then
+                If (fechada.Year * 12 + fechada.Month) < (fechad.Year * 12 + fechad.Month) Then
                     MsgBox("¡El Mes (Fecha)de Aplicación de esta Retención es menor a la fecha del Comprobante!", MsgBoxStyle.Exclamation, "Fecha de Registro: " & Me.txtaplica.Value & " Fecha de Retención: " & Me.date1.Text)
                     Dim DialogF1 As Short
                     DialogF1 = MsgBox("Fecha de Retención: " & date1.Text & ", Fecha de Aplicación: " & txtaplica.Text & vbNewLine & "¿Desea Permitir este Cambio? ", MsgBoxStyle.Question Or MsgBoxStyle.YesNo, "Fecha de Aplicación distinta a Emisión")
                     If DialogF1 = vbNo Then
                         txtaplica.Focus() : Exit Sub
                     End If
-                ElseIf fechada.Month > fechad.Month Then
+                ElseIf (fechada.Year * 12 + fechada.Month) > (fechad.Year * 12 + fechad.Month) Then
                     Dim DialogF2 As Short
                     DialogF2 = MsgBox("La fecha de Retención: " & date1.Text & " corresponde con el mes anterior, y la fecha de Aplicación: " & txtaplica.Text & " es del mes Actual" & vbNewLine & "¿Desea Permitir este Cambio? ", MsgBoxStyle.Question Or MsgBoxStyle.YesNo, "Fecha de Aplicación distinta a Emisión")
                     If DialogF2 = vbNo Then
@@ -332,13 +332,13 @@ Public Class retener
             ElseIf fechada > fechaop Then
                 MsgBox("¡No puede Registrar una Retención con fecha de Aplicación superior a la fecha actual!", MsgBoxStyle.Exclamation, "Fecha de Registro: " & Me.txtaplica.Text & " -  Fecha de Hoy: " & main.lblfecaja.Text)
                 Me.txtaplica.Focus()
-            ElseIf fechada.Month < fechad.Month Then
+            ElseIf (fechada.Year * 12 + fechada.Month) < (fechad.Year * 12 + fechad.Month) Then
                 MsgBox("¡El Mes (Fecha)de Aplicación de esta Retención es menor a la fecha del Comprobante!", MsgBoxStyle.Exclamation, "Fecha de Registro: " & Me.txtaplica.Value & " Fecha de Retención: " & Me.date1.Text)
             Else
                 ' When the registration month is after the receipt month, the registration date is
                 ' reset to the first of its month. EF_fechas chooses month-first or day-first:
                 ' month 3 gives 03/01/ or 01/03/ followed by the year.
-                If fechada.Month > fechad.Month Then
+                If (fechada.Year * 12 + fechada.Month) > (fechad.Year * 12 + fechad.Month) Then
                     Dim ffact As String
                     If EF_fechas(txtaplica.Text) Then
                         ffact = Format(fechada.Month, "00") + "/01/" & CDate(fechada).Year

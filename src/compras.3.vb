@@ -144,9 +144,9 @@ Partial Public Class compras
             txtaplica.Focus()
             Exit Sub
         End If
-        ' Only the month numbers are compared. An earlier application month needs the user's
+        ' Year and month are compared together. An earlier application month needs the user's
         ' confirmation, and a later one is moved to the first day of that month.
-        If fapl.Month < femi.Month Then
+        If (fapl.Year * 12 + fapl.Month) < (femi.Year * 12 + femi.Month) Then
             MsgBox("¡El Mes (Fecha)de Aplicación de esta compra es menor al mes(Periodo) en curso!", 48, "Fecha de Registro: " & txtaplica.Value & " Fecha de Hoy: " & main.lblfecaja.Text)
             Dim msg1 As Short
             msg1 = MsgBox("Fecha de Emisión: " & txtemite.Value & ",Fecha de Aplicación: " & txtaplica.Text & vbCrLf & "¿Desea Permitir este Cambio? ", vbQuestion + vbYesNo, "Fecha de Aplicación distinta a Emisión")
@@ -154,7 +154,7 @@ Partial Public Class compras
                 txtaplica.Focus()
                 Exit Sub
             End If
-        ElseIf fapl.Month > femi.Month Then
+        ElseIf (fapl.Year * 12 + fapl.Month) > (femi.Year * 12 + femi.Month) Then
             Dim fr As String
             If EF_fechas(txtaplica.Text) Then
                 ' When EF_fechas is true the month goes first. For example, the 17th of month 05

@@ -81,6 +81,7 @@ Partial Public Class Presupuestos
         Dim veantes As Double
         If IsContribuyente = True Then lbliva.Text = Iva1 & " %"
         For i As Int16 = 0 To db1.Rows.Count - 1
+            veantes = 0
             If IsNumeric(db1.Item(4, i).Value) = True Then veantes = db1.Item(4, i).Value
             ' EXENTO and any unknown code fall into the untaxed base, which adds to the
             ' subtotal but carries no tax.

@@ -164,4 +164,27 @@ Public Class FormsPart3Tests
         Assert.Equal(1, p.dbformulal.RowCount)
         p.Dispose()
     End Sub
+
+    <Fact>
+    Public Sub Corregir_CompraDeDiciembreAplicadaEnEnero_QuedaEnEnero()
+        Empezar("d3restaurant_m6corregir")
+        Formas.main.lblfecaja.Text = "14/01/2027"
+        ' A purchase of 20 December booked in January: the correction of its control number keeps
+        ' it in January, from the first of the month, as any later month does.
+        Sql("INSERT INTO lbcompras(lbref, lbfecha, lbfechaa, lbtipo, lbnfac, lbctrl, lbtotal, lbbase1, lbiva1) VALUES ('1', '20/12/2026', '05/01/2027', 0, '77', 'C-77', 116, 100, 16);")
+        Quien_esDiario = "25" : WhitoutSafe = True : exOpera = False
+        Try
+            Dim l As Libros = Formas.Libros
+            AlMostrar(l, Sub()
+                             l.dbcompras.CurrentCell = l.dbcompras(0, 0)
+                             Llamar(l, "dbcompras_DoubleClick", l.dbcompras, EventArgs.Empty)
+                             Dim c As Corregir = Formas.Corregir
+                             c.txtcontrol.Text = "C-78"
+                             c.Button1.PerformClick()
+                         End Sub, Sub() Seguridad(38, ""))
+        Finally
+            WhitoutSafe = False
+        End Try
+        Assert.Equal("01/01/2027|C-78", TestDb.Valor("select concat(lbfechaa, '|', lbctrl) from lbcompras where lbref = '1'"))
+    End Sub
 End Class

@@ -239,6 +239,25 @@ Public Class InvoicingTests
     End Sub
 
     ''' <summary>
+    ''' Factura Digital: a customer with one first name and two surnames is sent with the surnames
+    ''' apart, and the one line of the sale and its one tax group go without empty slots.
+    ''' </summary>
+    <Fact>
+    Public Sub Facturar_FacturaDigital_ApellidosYLineasSinHuecos()
+        Dim token As String = "EMP" & Guid.NewGuid().ToString("N")
+        Dim avisos As List(Of String) = Facturar("d3restaurant_m6digital", "Factura Digital Dfacture",
+            Sub(p)
+                ClaveDigital(token)
+                p.txtnombrecaja.Text = "ANA PEREZ GOMEZ"
+            End Sub)
+        Assert.Contains("Proceso Satisfactorio", avisos)
+        Dim t As String = File.ReadAllText(Directory.GetFiles("/tmp/jalvafen-servers/facturas/" & token, "*.xml").Single())
+        Assert.Contains(">PEREZ GOMEZ</", t)
+        Assert.DoesNotContain("FacturaDetalle i:nil", t)
+        Assert.DoesNotContain("FacturaImpuestos i:nil", t)
+    End Sub
+
+    ''' <summary>
     ''' J14: Retiro de Efectivo adds the withdrawal to the amount to collect, and the invoice
     ''' refuses it when no card pays.
     ''' </summary>

@@ -185,6 +185,22 @@ Public Class JobsBackOfficeTests
     End Sub
 
     <Fact>
+    Public Sub EntradaDeProductos_UnProductoEnKgAdmiteDecimalesEnLosDepositos()
+        Empezar("d3restaurant_m6entradakg")
+        Producto("P1", "QUESO", 1, "CHARCUTERIA", 5, medida:="KG")
+        Dim inv As invent = Inventario()
+        inv.FindProduct("P1")
+        Dim e As New Entradasinv
+        ' The separator typed in each deposit stays for a product weighed in kilos.
+        For Each caja As String In {"txtdeposito1", "txtdeposito2", "txtdeposito3"}
+            Dim tecla As New KeyPressEventArgs(","c)
+            Llamar(e, caja & "_KeyPress", e, tecla)
+            Assert.NotEqual(ChrW(0), tecla.KeyChar)
+        Next
+        e.Dispose()
+    End Sub
+
+    <Fact>
     Public Sub J45_DescomprometerExistencias_SalvoSiUnPedidoLaTiene()
         Empezar("d3restaurant_bo45")
         Producto("P1", "CAFE", 1, "BEBIDAS", 10, 3)

@@ -191,6 +191,8 @@ Public Class FindSerial
             If savefile.ShowDialog() = DialogResult.OK Then
                 If ExportarReporteS(db1, lblquien.Text & " en Documentos", savefile.FileName, "") = True Then
                     MsgBox("¡Exportado Satisfactoriamente!", MsgBoxStyle.Information, "Exportar")
+                Else
+                    MsgBox("Imposible Exportar archivo", MsgBoxStyle.Exclamation, "Exportar")
                 End If
             End If
         Catch ex As Exception

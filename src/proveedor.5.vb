@@ -252,9 +252,9 @@ Partial Public Class proveedor
         crearexcel.Filter = "Archivo de Excel (*.xls) |*.xls| Archivo de texto delimitado por tabulaciones (*.txt) |*.txt"
         Try
             If crearexcel.ShowDialog = Windows.Forms.DialogResult.OK Then
-                ExportarReporteS(dbhistoricpay, "Exportar Listado Histórico " & lblinforma.Text, crearexcel.FileName, "")
+                If ExportarReporteS(dbhistoricpay, "Exportar Listado Histórico " & lblinforma.Text, crearexcel.FileName, "") = False Then MsgBox("Imposible Exportar archivo", MsgBoxStyle.Exclamation, "Exportar")
             End If
-            ' Any exception from the dialog or the export is swallowed, and no message is shown.
+            ' Any exception from the dialog is swallowed; a failed export is reported above.
             Exit Sub
         Catch ex As Exception
         End Try
@@ -368,7 +368,7 @@ Partial Public Class proveedor
         crearexcel.Filter = "Archivo de Excel (*.xls) |*.xls| Archivo de texto delimitado por tabulaciones (*.txt) |*.txt"
         Try
             If crearexcel.ShowDialog = Windows.Forms.DialogResult.OK Then
-                ExportarReporteS(dbfact, "Exportar Documentos por Pagar ", crearexcel.FileName, "")
+                If ExportarReporteS(dbfact, "Exportar Documentos por Pagar ", crearexcel.FileName, "") = False Then MsgBox("Imposible Exportar archivo", MsgBoxStyle.Exclamation, "Exportar")
             End If
             Exit Sub
         Catch ex As Exception

@@ -191,9 +191,9 @@ Partial Public Class Facturacion
 
         Loop
 
-        ' Totals are printed only on the page where the last item was reached. Otherwise the page
+        ' Totals are printed only on the page where the last item was printed. Otherwise the page
         ' ends with a continuation note.
-        If (ItemsImpresos) >= maximoTotal Then
+        If (ItemsImpresos) > maximoTotal Then
             ' Skips the unused rows so the totals block always sits at the same height. For
             ' example, with 20 rows per page and 12 used, it moves down 8 × E6.
             Cory = Cory + ((maxItems - ItemsActuales) * E6)

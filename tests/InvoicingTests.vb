@@ -46,9 +46,9 @@ Public Class InvoicingTests
 
     ''' <summary>
     ''' A fresh company with product P1 (10 a unit) and an open quick sale of 2 of them in ventas,
-    ''' on a station in mode modo.
+    ''' on a station in mode modo; lineas > 1 adds lines PLATO 002, PLATO 003... of 2 more each.
     ''' </summary>
-    Private Shared Sub PedidoAbierto(ByVal nbase As String, ByVal modo As String)
+    Private Shared Sub PedidoAbierto(ByVal nbase As String, ByVal modo As String, Optional ByVal lineas As Integer = 1)
         TestDb.Preparar(nbase)
         TestDb.Valor("insert into productos (pcode, pdescribe, pdepartamento, pden, piva, pcosto, pexiste, pcomprometido, psalidasx, ptotalsalidas, phoy, ptotalhoy, pventa1, pmedida) " &
                      "values ('P1', 'PLATO', 'COCINA', 0, 'IVA1', 4, 10, 0, 0, 0, 0, 0, 10, 'UNI')")
@@ -56,6 +56,9 @@ Public Class InvoicingTests
         Estacion(modo)
         Assert.Equal(1, New stock().Set_Comprometer("P1", 2, 0))
         AddProdenPlaces(0, 2, 0, 2, "P1", "PLATO", 10, 20, "IVA1", "UNI", "COCINA", 0, 8, 0, "0", "", "", "", YoSoy, "", 0, 0)
+        For i As Integer = 2 To lineas
+            AddProdenPlaces(0, 2, 0, 2, "P1", "PLATO " & i.ToString("000"), 10, 20, "IVA1", "UNI", "COCINA", 0, 8, 0, "0", "", "", "", YoSoy, "", 0, 0)
+        Next
         Formas.ventas.lblmesname.Text = "" : Formas.ventas.lbltipo.Text = "Rapida" : Formas.ventas.lbltable.Text = "0"
         AbrirCuentaV(True, "R", 0, 0)
     End Sub
@@ -66,8 +69,8 @@ Public Class InvoicingTests
     ''' the message boxes answered.
     ''' </summary>
     Private Shared Function Facturar(ByVal nbase As String, ByVal modo As String, Optional ByVal enPagos As Action(Of Pagos) = Nothing,
-                                     Optional ByVal responde As Func(Of Form, Boolean) = Nothing) As List(Of String)
-        PedidoAbierto(nbase, modo)
+                                     Optional ByVal responde As Func(Of Form, Boolean) = Nothing, Optional ByVal lineas As Integer = 1) As List(Of String)
+        PedidoAbierto(nbase, modo, lineas)
         Dim v As ventas = Formas.ventas
         Try
             Return Respondiendo(Sub()
@@ -124,6 +127,30 @@ Public Class InvoicingTests
         ' The ticket layout, not the free form's ("Dirección:").
         Assert.Contains("DIRECCION: CARACAS", t)
         Assert.Contains("PLATO", t)
+    End Sub
+
+    ''' <summary>
+    ''' A ticket invoice whose first page fills up with one line still left prints that line on a
+    ''' second page. The room of a page is measured first on a longer invoice.
+    ''' </summary>
+    <Fact>
+    Public Sub Facturar_TicketExtendido_LaUltimaLineaPasaALaSiguientePagina()
+        Dim desde As Date = Now
+        Facturar("d3restaurant_m9ticketlargo", "Ticket Extendido", lineas:=150)
+        Dim largo As String = TestDb.PdfCon(desde, "PLATO 150")
+        Assert.NotNull(largo)
+        Dim cabe As Integer = Text.RegularExpressions.Regex.Matches(largo.Split(ChrW(12))(0), "P1-PLATO").Count
+        Assert.InRange(cabe, 2, 148)
+        Dim ultimo As String = "PLATO " & (cabe + 1).ToString("000")
+        ' PdfCon looks one second back, so the longer invoice must be older than that.
+        Threading.Thread.Sleep(1100)
+        desde = Now
+        Dim avisos As List(Of String) = Facturar("d3restaurant_m9ticketpagina", "Ticket Extendido", lineas:=cabe + 1)
+        Assert.DoesNotContain("Error al facturar", avisos)
+        Dim t As String = TestDb.PdfCon(desde, "PLATO 002")
+        Assert.NotNull(t)
+        Assert.Contains(ultimo, t)
+        Assert.Contains("SUB TOTAL", t)
     End Sub
 
     <Fact>

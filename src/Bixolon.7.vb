@@ -104,7 +104,7 @@ Partial Public Class Bixolon
                 End If
 
                 ' CLIENTE LINEA 2
-                If clinti.Length > (CantCol - 9) + 1 Then
+                If clinti.Length > (CantCol - 9) Then
                     linx = linx + 1
                     ' The second name line starts at character 48, the first one not printed
                     ' above.
@@ -115,7 +115,7 @@ Partial Public Class Bixolon
                     linx = linx + 1
                     lexresp = Impr_thfka.SendCmd("i" & Format(linx, "00") & Microsoft.VisualBasic.Left(diri, CantCol))
 
-                    If diri.Length > CantCol + 1 Then
+                    If diri.Length > CantCol Then
                         linx = linx + 1
                         ' The address continues from character 57, with at most 56 more
                         ' characters.
@@ -224,14 +224,16 @@ Partial Public Class Bixolon
                     Do
                         Thread.Sleep(50)
                         ultlin = ultlin + 1
+                        If Not lexresp Then lexresp = Impr_thfka.SendCmd(valor)
                     Loop Until (lexresp = True) Or ultlin = 15
                     If ultlin = 15 And lexresp = False Then
                         ' Keeps the amount of the line the printer rejected before the receipt is
-                        ' cancelled. Rows after this one are still sent.
+                        ' cancelled. No further rows are sent.
                         TotalWorkBs = MontoLinea
                         BIO_GetReadStatus()
                         BIO_StatusEstado()
                         BIO_CancelTR()
+                        Return False
                     End If
                 End If
 
@@ -264,7 +266,7 @@ Partial Public Class Bixolon
                 ' Chr$(32) is the same space code used for exempt items. The service charge is
                 ' registered as one exempt item of quantity 1, so it must be sent before the "3"
                 ' subtotal command.
-                lexresp = Impr_thfka.SendCmd(Chr(32) & Replace(totgen, ",", "") & Replace(iva1, ",", "") & "SERVICIO (" & MsgRecargo & " %)")
+                lexresp = Impr_thfka.SendCmd(Chr(32) & Replace(Replace(totgen, ",", ""), ".", "") & Replace(Replace(iva1, ",", ""), ".", "") & "SERVICIO (" & MsgRecargo & " %)")
                 Thread.Sleep(50)
             End If
             'Impresion Resumen Desc.-Rec.-Iva-Total Tax
@@ -287,10 +289,10 @@ Partial Public Class Bixolon
 
             'Impresion Monto Descuento Global
             If prdes > 0 Then
-                ' This is the discount percentage, not Tot_Desc. Commas are removed, so "10,00" is
-                ' sent as "p-1000".
+                ' This is the discount percentage, not Tot_Desc. The decimal mark is removed, so
+                ' "10,00" is sent as "p-1000".
                 strDesc = Format(prdes, "00.00")
-                lexresp = Impr_thfka.SendCmd("p-" & Replace(strDesc, ",", ""))
+                lexresp = Impr_thfka.SendCmd("p-" & Replace(Replace(strDesc, ",", ""), ".", ""))
                 Thread.Sleep(50)
                 If Not lexresp Then
                     BIO_CancelTR()
@@ -300,9 +302,9 @@ Partial Public Class Bixolon
 
             '--Impresión Mensaje
 
-            If mensajeNuevo.Length > 2 Then
+            If Len(nota1) > 2 Then
                 ' j starts at 0 apart from linx, so the trailer lines are numbered again from 01.
-                ' nota1 is printed only when mensajeNuevo has more than 2 characters.
+                ' nota1 is printed only when it has more than 2 characters.
                 j = j + 1
                 lexresp = Impr_thfka.SendCmd("i" & Format(j, "00") & Microsoft.VisualBasic.Left(nota1, CantCol))
             End If
@@ -311,9 +313,9 @@ Partial Public Class Bixolon
             If FisMsgDynamic.Length > 2 Then
                 j = j + 1
                 lexresp = Impr_thfka.SendCmd("i" & Format(j, "00") & Microsoft.VisualBasic.Left(FisMsgDynamic.ToString, CantCol))
-                ' A second line is sent only when the message is longer than 57 characters. It
+                ' A second line is sent only when the message is longer than 56 characters. It
                 ' holds characters 57 to 112.
-                If FisMsgDynamic.Length > CantCol + 1 Then
+                If FisMsgDynamic.Length > CantCol Then
                     j = j + 1
                     lexresp = Impr_thfka.SendCmd("i" & Format(j, "00") & Microsoft.VisualBasic.Mid(FisMsgDynamic.ToString, CantCol + 1, CantCol))
                 End If
@@ -441,7 +443,7 @@ Partial Public Class Bixolon
                 End If
 
                 ' CLIENTE LINEA 2
-                If clinti.Length > (CantCol - 9) + 1 Then
+                If clinti.Length > (CantCol - 9) Then
                     linx = linx + 1
                     lexresp = Impr_thfka.SendCmd("i" & Format(linx, "00") & Microsoft.VisualBasic.Mid(UCase(clinti), CantCol - 9 + 1, CantCol))
                 End If
@@ -450,7 +452,7 @@ Partial Public Class Bixolon
                     linx = linx + 1
                     lexresp = Impr_thfka.SendCmd("i" & Format(linx, "00") & Microsoft.VisualBasic.Left(diri, CantCol))
 
-                    If diri.Length > CantCol + 1 Then
+                    If diri.Length > CantCol Then
                         linx = linx + 1
                         lexresp = Impr_thfka.SendCmd("i" & Format(linx, "00") & Microsoft.VisualBasic.Mid(diri, CantCol + 1, CantCol))
                     End If
@@ -527,12 +529,14 @@ Partial Public Class Bixolon
                     Do
                         Thread.Sleep(50)
                         ultlin = ultlin + 1
+                        If Not lexresp Then lexresp = Impr_thfka.SendCmd(valor)
                     Loop Until (lexresp = True) Or ultlin = 15
                     If ultlin = 15 And lexresp = False Then
                         TotalWorkBs = MontoLinea
                         BIO_GetReadStatus()
                         BIO_StatusEstado()
                         BIO_CancelTR()
+                        Return False
                     End If
                 End If
 
@@ -548,7 +552,7 @@ Partial Public Class Bixolon
                 iva1 = Format(1, "00000.000")
                 ' "d0" registers the service charge as an exempt credit-note item of quantity 1,
                 ' before the "3" subtotal.
-                lexresp = Impr_thfka.SendCmd("d0" + Replace(totgen, ",", "") + Replace(iva1, ",", "") + "SERVICIO (" + MsgRecargo + " %)")
+                lexresp = Impr_thfka.SendCmd("d0" + Replace(Replace(totgen, ",", ""), ".", "") + Replace(Replace(iva1, ",", ""), ".", "") + "SERVICIO (" + MsgRecargo + " %)")
                 Thread.Sleep(50)
             End If
             'Impresion Resumen Desc.-Rec.-Iva-Total Tax
@@ -571,7 +575,7 @@ Partial Public Class Bixolon
             'Impresion Monto Descuento Global
             If prdes > 0 Then
                 strDesc = Format(prdes, "00.00")
-                lexresp = Impr_thfka.SendCmd("p-" & Replace(strDesc, ",", ""))
+                lexresp = Impr_thfka.SendCmd("p-" & Replace(Replace(strDesc, ",", ""), ".", ""))
                 Thread.Sleep(50)
                 If Not lexresp Then
                     BIO_CancelTR()

@@ -1466,7 +1466,7 @@ Saltar:
                 exito = main.EpTM.TextoDNF(Strings.Left("Recibe: " & dglin(0), isizes))
             End If
             If dglin(0).Length > isizes - 8 Then
-                If exito Then exito = main.EpTM.TextoDNF(Strings.Mid(dglin(0), isizes - 8, isizes))
+                If exito Then exito = main.EpTM.TextoDNF(Strings.Mid(dglin(0), isizes - 7, isizes))
             End If
             If exito Then
                 exito = main.EpTM.TextoDNF(Strings.Left("Despachar en: " & dglin(2), isizes))

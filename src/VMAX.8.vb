@@ -166,7 +166,7 @@ Partial Public Class VMAX
                 If b = True Then
                     ' The receiver gets only one extra line. Text beyond about two line widths is
                     ' not printed.
-                    b = main.EvMax.TextoDNF(Microsoft.VisualBasic.Mid(Rtn4(0), (isizes - 8), isizes))
+                    b = main.EvMax.TextoDNF(Microsoft.VisualBasic.Mid(Rtn4(0), (isizes - 7), isizes))
                 End If
             End If
 

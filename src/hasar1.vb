@@ -1085,7 +1085,7 @@ Public Class hasar1
             If x = True Then : x = HAS_TextoNF(Left("  Hora: " + Format(TimeOfDay, "hh:mm tt"), isizes)) : End If
             If x = True Then : x = HAS_TextoNF(Left("Recibe: " + elinfo(0), isizes)) : End If
             If elinfo(0).Length > (isizes - 8) Then
-                If x = True Then : x = HAS_TextoNF(Mid(elinfo(0), (isizes - 8), isizes)) : End If
+                If x = True Then : x = HAS_TextoNF(Mid(elinfo(0), (isizes - 7), isizes)) : End If
             End If
             If x = True Then : x = HAS_TextoNF(Left("Despachar en: " + elinfo(2), isizes)) : End If
             If elinfo(2).Length > (isizes - 14) Then

@@ -1156,7 +1156,7 @@ Public Class hasar_pa
             If retval Then retval = HAS_TextoNF(Left("  Hora: " & Format(TimeOfDay, "hh:mm tt"), isizes))
             If retval Then retval = HAS_TextoNF(Left("Recibe: " & A(0), isizes))
             If A(0).Length > isizes - 8 Then
-                If retval Then retval = HAS_TextoNF(Mid(A(0), isizes - 8, isizes))
+                If retval Then retval = HAS_TextoNF(Mid(A(0), isizes - 7, isizes))
             End If
             If retval Then retval = HAS_TextoNF(Left("Despachar en: " & A(2), isizes))
             If A(2).Length > isizes - 14 Then

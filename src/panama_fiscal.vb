@@ -1250,7 +1250,7 @@ Public Class panama_fiscal
             ' The receiver and address spill onto extra lines, read with Mid, when they are longer
             ' than the space left after their labels of 8 and 14 characters.
             If Vcon(0).Length > isizes - 8 Then
-                tfhkt.SendCmd("800" & Mid(Vcon(0), isizes - 8, isizes))
+                tfhkt.SendCmd("800" & Mid(Vcon(0), isizes - 7, isizes))
             End If
             tfhkt.SendCmd("800" & Left("Despachar en: " & Vcon(2), isizes))
             If Vcon(2).Length > isizes - 14 Then

@@ -1684,7 +1684,7 @@ ByVal PedNum As String, ByVal b1 As Double, ByVal b2 As Double, ByVal b3 As Doub
            ' Text longer than the room left after its label continues on further lines of up to
            ' isizes characters, and the address can take two extra lines.
            If strcin(0).Length > isizes - 8 Then
-               args2 = "F1" & ";" & 3 & ";" & """" & Mid(strcin(0), isizes - 8, isizes) & """"
+               args2 = "F1" & ";" & 3 & ";" & """" & Mid(strcin(0), isizes - 7, isizes) & """"
                result = SendCommand(args2, vout)
            End If
            args2 = "F1" & ";" & 3 & ";" & """" & Left("Despachar en: " & strcin(2), isizes) & """"

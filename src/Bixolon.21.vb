@@ -262,11 +262,7 @@ Partial Public Class Bixolon
             If Respuesta Then
                 Return True
             Else
-                If Acumpagos > 3 Then
-                    Return False
-                Else
-                    Return False
-                End If
+                Return False
             End If
         Else
             Return True

@@ -133,8 +133,6 @@ Partial Public Class Facturacion
                     linefordotMatri.Append(line & "|")
                 Loop
                 FileClose(1)
-            Catch ex As Exception
-                Throw
             Finally
                 FileClose(1)
             End Try
@@ -145,16 +143,12 @@ Partial Public Class Facturacion
             ' it prints A, B and one blank line. A "|" inside a line splits it onto two printed
             ' lines.
             Dim dato() As String = Split(linefordotMatri.ToString & "|", "|")
-            ItfontDetalle.Dispose()
-            ItfontDetalle = New Font("Consolas", 8, FontStyle.Regular)
             Cory = 20
             For jj = 0 To UBound(dato) - 1
                 'recibe la cadena con la info y comienza a imprimirla
                 ev.Graphics.DrawString(Left(dato(jj), maxChar), ItfontDetalle, Drawing.Brushes.Black, 0, Cory)
                 Cory = Cory + alto
             Next jj
-        Catch ex As Exception
-            Throw
         Finally
             ItfontDetalle.Dispose()
         End Try

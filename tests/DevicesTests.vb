@@ -93,11 +93,7 @@ Public Class DevicesTests
     Public Sub Bixolon_LaAuditoriaDe9A10LlegaALaImpresora()
         ' Started and checked as for the X report.
         ReporteX("Impresora Fiscal BIXOLON SRP-350", "TfhkaNet")
-        Dim diario As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "TfhkaNet.journal.txt")
-        Dim antes As Integer = File.ReadAllLines(diario).Length
-        Call New fiscales().Get_MemoriaAuditoriA("Impresora Fiscal BIXOLON SRP-350", "9", "10")
-        Dim nuevas As New List(Of String)(File.ReadAllLines(diario))
-        nuevas.RemoveRange(0, antes)
+        Dim nuevas As List(Of String) = LineasDelDiario("TfhkaNet", Sub() Call New fiscales().Get_MemoriaAuditoriA("Impresora Fiscal BIXOLON SRP-350", "9", "10"))
         Assert.True(Indice(nuevas, "  RF00000090000010") >= 0)
     End Sub
 

@@ -106,16 +106,6 @@ Public Class JobsBackOfficeTests
         Return Formas.invent
     End Function
 
-    ''' <summary>Lines the fiscal printer stand-in of a family journaled while act ran.</summary>
-    Private Shared Function Diario(ByVal familia As String, ByVal act As Action) As List(Of String)
-        Dim archivo As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, familia & ".journal.txt")
-        Dim antes As Integer = If(File.Exists(archivo), File.ReadAllLines(archivo).Length, 0)
-        act()
-        Dim nuevas As New List(Of String)(File.ReadAllLines(archivo))
-        nuevas.RemoveRange(0, antes)
-        Return nuevas
-    End Function
-
     ''' <summary>The fiscal printer on, with its functions read as the fiscal console reads them.</summary>
     Private Shared Sub Bixolon()
         ImpresoraFiscal().Get_FuncionesPF(ImpFact.ToString, 0)
@@ -454,7 +444,7 @@ Public Class JobsBackOfficeTests
         Empezar("d3restaurant_bo71")
         Bixolon()
         ltrue = True
-        Dim lineas As List(Of String) = Diario("TfhkaNet",
+        Dim lineas As List(Of String) = LineasDelDiario("TfhkaNet",
             Sub()
                 Dim f As FiscalInf = Formas.FiscalInf
                 AlMostrar(f, Sub()
@@ -509,7 +499,7 @@ Public Class JobsBackOfficeTests
     <Fact>
     Public Sub J76_Configuracion_GuardaEmpresaMesasYImpresoraFiscal()
         Empezar("d3restaurant_bo76")
-        Dim lineas As List(Of String) = Diario("TfhkaNet",
+        Dim lineas As List(Of String) = LineasDelDiario("TfhkaNet",
             Sub()
                 Dim s As setup = Formas.setup
                 AlMostrar(s, Sub()
@@ -706,7 +696,7 @@ Public Class JobsBackOfficeTests
         Bixolon()
         hDisvBool = True
         DisPuerto.Length = 0 : DisPuerto.Append("** Usar Impresora Fiscal **")
-        Dim lineas As List(Of String) = Diario("TfhkaNet", Sub() DisplayLCD("Pago: 10,00", "Cambio: 0,00"))
+        Dim lineas As List(Of String) = LineasDelDiario("TfhkaNet", Sub() DisplayLCD("Pago: 10,00", "Cambio: 0,00"))
         Assert.Contains(lineas, Function(l) l.Contains("Pago: 10,00"))
     End Sub
 

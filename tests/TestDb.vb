@@ -343,6 +343,16 @@ Module TestDb
         Return Nothing
     End Function
 
+    ''' <summary>Lines the fiscal printer stand-in of a family journaled while act ran.</summary>
+    Friend Function LineasDelDiario(ByVal familia As String, ByVal act As Action) As List(Of String)
+        Dim archivo As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, familia & ".journal.txt")
+        Dim antes As Integer = If(File.Exists(archivo), File.ReadAllLines(archivo).Length, 0)
+        act()
+        Dim nuevas As New List(Of String)(File.ReadAllLines(archivo))
+        nuevas.RemoveRange(0, antes)
+        Return nuevas
+    End Function
+
     ''' <summary>The text of a PDF file, as pdftotext lays it out (or as opcion gives it, -bbox for the words' places).</summary>
     Friend Function Texto(ByVal pdf As String, Optional ByVal opcion As String = "-layout") As String
         Dim p As New Diagnostics.ProcessStartInfo("pdftotext", opcion & " """ & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True}

@@ -76,14 +76,12 @@ Public Class UnreachedPartsTests
         Preparar("d3restaurant_m4mensaje")
         ImpresoraFiscal()
         mensajeFac.Length = 0 : mensajeFac.Append("MENSAJE ANTERIOR DE LA EMPRESA")
-        Dim diario As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "TfhkaNet.journal.txt")
-        Dim antes As Integer = If(File.Exists(diario), File.ReadAllLines(diario).Length, 0)
+        Dim nuevas As List(Of String)
         Try
-            Call New fiscales().SET_AsignarMensaje("Impresora Fiscal BIXOLON SRP-350", "SU FACTURA ES SU GARANTIA, CONSERVELA. GRACIAS POR PREFERIRNOS")
+            nuevas = LineasDelDiario("TfhkaNet", Sub() Call New fiscales().SET_AsignarMensaje("Impresora Fiscal BIXOLON SRP-350", "SU FACTURA ES SU GARANTIA, CONSERVELA. GRACIAS POR PREFERIRNOS"))
         Finally
             Pfiscal = False
         End Try
-        Dim nuevas As String() = File.ReadAllLines(diario).Skip(antes).ToArray()
         Assert.Contains(nuevas, Function(l) l.EndsWith("  PH92SU FACTURA ES SU GARANTIA, CONSERVELA. G"))
         Assert.Contains(nuevas, Function(l) l.EndsWith("  PH93RACIAS POR PREFERIRNOS"))
     End Sub

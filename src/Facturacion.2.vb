@@ -244,6 +244,8 @@ Partial Public Class Facturacion
                         printPreviewDialog1.Document = prn
                         printPreviewDialog1.Document.DefaultPageSettings.Landscape = False
                         printPreviewDialog1.ShowDialog()
+                        printPreviewDialog1.Dispose()
+                        prn.Dispose()
 
 
                     Catch ex As Exception
@@ -318,6 +320,8 @@ Partial Public Class Facturacion
                         printPreviewDialog1.Document = prn
                         printPreviewDialog1.Document.DefaultPageSettings.Landscape = False
                         printPreviewDialog1.ShowDialog()
+                        printPreviewDialog1.Dispose()
+                        prn.Dispose()
 
 
                     Catch ex As Exception
@@ -385,6 +389,8 @@ Partial Public Class Facturacion
                         printPreviewDialog1.Document = prn
                         printPreviewDialog1.Document.DefaultPageSettings.Landscape = False
                         printPreviewDialog1.ShowDialog()
+                        printPreviewDialog1.Dispose()
+                        prn.Dispose()
 
 
                     Catch ex As Exception
@@ -450,6 +456,8 @@ Partial Public Class Facturacion
                         printPreviewDialog1.Document = prn
                         printPreviewDialog1.Document.DefaultPageSettings.Landscape = False
                         printPreviewDialog1.ShowDialog()
+                        printPreviewDialog1.Dispose()
+                        prn.Dispose()
 
 
                     Catch ex As Exception
@@ -466,6 +474,7 @@ Partial Public Class Facturacion
                 End If
 
                 Dim pdf As New dPdf
+                Try
                 ' The file is named FCT plus the invoice number in the Clientes folder; for
                 ' example, number 125 gives ...Clientes\FCT125.pdf.
                 If pdf.PDFDocFiscal(RGlobaL & Empfolder & "Clientes\FCT" & NFacturaGeneral & ".pdf", NFacturaGeneral, NControlft, 0, objtt, montoSub, montoApagar1, prdes1, Tot_Desc, prRec1, Tot_Recargo1, Cond_pago1.ToString, clinti1.ToString, cii1.ToString, diri1.ToString, tili1.ToString, FechaEmite1.ToString, FechaVence1.ToString, Vendedor1.ToString, "", "", MontosPagos1.ToString, Mipago1, mensajeNuevo1.ToString, PedNum1, b1, b2, b3, be, i1, i2, i3, i4, Mone.ToString, 0, 0, "", "") = True Then
@@ -473,8 +482,20 @@ Partial Public Class Facturacion
                     MsgBox("Documento PDF Satisfactorio en Ruta (" & Microsoft.VisualBasic.Left(RGlobaL & Empfolder & "Clientes\", 40) & "...)", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Documento satisfactorio")
                     EnvioBien = True
                 Else
+                    If nrft = 0 Then
+                        DisminuirNumbers("a")
+                    End If
                     EnvioBien = False
                 End If
+                Catch ex As Exception
+
+                    If nrft = 0 Then
+                        DisminuirNumbers("a")
+                    End If
+
+                    MsgBox("No se puede imprimir, Error: " & ex.ToString, MsgBoxStyle.Critical, "Error de impresora")
+                    Return False
+                End Try
             Case "Documento Virtual en XML"
                 Try
                     If nrft = 0 Then

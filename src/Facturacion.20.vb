@@ -28,7 +28,9 @@ Partial Public Class Facturacion
 
         '//////////////logo
         If My.Computer.FileSystem.FileExists(RGlobaL & Empfolder & "Servicios\logo.jpg") = True Then
-            ev.Graphics.DrawImage(Image.FromFile(RGlobaL & Empfolder & "Servicios\logo.jpg"), ev.MarginBounds.Width + 60, corey, 100, 100)
+            Using logo As Image = Image.FromFile(RGlobaL & Empfolder & "Servicios\logo.jpg")
+                ev.Graphics.DrawImage(logo, ev.MarginBounds.Width + 60, corey, 100, 100)
+            End Using
             salta = 105
         End If
         '/////////////fin logo
@@ -85,7 +87,9 @@ Partial Public Class Facturacion
         Dim salta As Integer = 0
         '//////////////logo
         If My.Computer.FileSystem.FileExists(RGlobaL & Empfolder & "Servicios\logo.jpg") = True Then
-            ev.Graphics.DrawImage(Image.FromFile(RGlobaL & Empfolder & "Servicios\logo.jpg"), ev.MarginBounds.Width + 60, corey, 100, 100)
+            Using logo As Image = Image.FromFile(RGlobaL & Empfolder & "Servicios\logo.jpg")
+                ev.Graphics.DrawImage(logo, ev.MarginBounds.Width + 60, corey, 100, 100)
+            End Using
             salta = 105
         End If
         '/////////////fin logo
@@ -209,7 +213,9 @@ Partial Public Class Facturacion
             ' Centers the 130-pixel logo. Example: tam_ancho 280 gives lmx 75, spanning 75 to 205.
             ' The 140 step leaves a 10-pixel gap below it.
             Dim lmx As Integer = (tam_ancho / 2) - 65
-            ev.Graphics.DrawImage(Image.FromFile(RGlobaL & Empfolder & "Servicios\logo.jpg"), lmx, corey, 130, 130)
+            Using logo As Image = Image.FromFile(RGlobaL & Empfolder & "Servicios\logo.jpg")
+                ev.Graphics.DrawImage(logo, lmx, corey, 130, 130)
+            End Using
             corey = corey + 140
         End If
         '/////////////fin logo

@@ -416,8 +416,11 @@ Partial Public Class Facturacion
                         Return True
                     End If
 
-                    ' A False result from PDFDocFiscal returns False without calling
-                    ' DisminuirNumbers. Only an exception gives the number back.
+                    ' A False result from PDFDocFiscal gives the number back, as an exception
+                    ' does.
+                    If nrft = 0 Then
+                        DisminuirNumbers("b"c)
+                    End If
                     Return False
 
                 Catch ex As Exception
@@ -453,8 +456,11 @@ Partial Public Class Facturacion
                         Return True
                     End If
 
-                    ' As with the PDF, only an exception gives the number back, not a False
-                    ' result.
+                    ' As with the PDF, a False result gives the number back, as an exception
+                    ' does.
+                    If nrft = 0 Then
+                        DisminuirNumbers("b"c)
+                    End If
                     Return False
 
                 Catch ex As Exception

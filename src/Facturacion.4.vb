@@ -186,6 +186,7 @@ Partial Public Class Facturacion
         Select Case Y
 
             Case "Forma Libre Estandar"
+                Dim copiasImpresas As Integer = 0
                 Try
                     If MyCodeCountry = 32 Then
                         AddHandler x.PrintPage, AddressOf Flegal
@@ -213,12 +214,12 @@ Partial Public Class Facturacion
                             x.DefaultPageSettings.PrinterSettings.PrinterName = ImpresoraAsignada
                         End If
                         x.Print()
+                        copiasImpresas += 1
                     Next
                     Return True
                 Catch ex As Exception
-                    ' A counter-drawn number is given back on any exception, even one raised after
-                    ' some copies have already printed.
-                    If nrft = 0 Then DisminuirNumbers("c")
+                    ' A counter-drawn number is given back only when no copy has printed yet.
+                    If nrft = 0 AndAlso copiasImpresas = 0 Then DisminuirNumbers("c")
                     MsgBox("No se puede imprimir, Error: " & ex.ToString, MsgBoxStyle.Critical, "Error de impresora")
                     Return False
                 End Try
@@ -332,7 +333,7 @@ Partial Public Class Facturacion
                                         Tot_Recargo1, Cond_pago1.ToString, clinti1.ToString,
                                          cii1.ToString, diri1.ToString, tili1.ToString, FechaEmite1.ToString,
                                         FechaVence1.ToString, Vendedor1.ToString, "", "", MontosPagos1.ToString, Mipago1, mensajeNuevo1.ToString,
-                                         PedNum1, b1, b2, b3, be, i1, i2, i3, i4, Mone.ToString, 0, 0, NdocAfectado1.ToString, FechaVence1.ToString) = True Then
+                                         PedNum1, b1, b2, b3, be, i1, i2, i3, i4, Mone.ToString, 0, 0, NdocAfectado1.ToString, FechaAfecta1.ToString) = True Then
                         ' Only the first 40 characters of the folder path are shown in the
                         ' message.
                         MsgBox("Documento PDF Satisfactorio en Ruta (" & Microsoft.VisualBasic.Left(RGlobaL & Empfolder & "Clientes\", 40) & "...)", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Documento satisfactorio")
@@ -365,7 +366,7 @@ Partial Public Class Facturacion
                                         Tot_Recargo1, Cond_pago1.ToString, clinti1.ToString,
                                          cii1.ToString, diri1.ToString, tili1.ToString, FechaEmite1.ToString,
                                         FechaVence1.ToString, Vendedor1.ToString, "", "", MontosPagos1.ToString, Mipago1, mensajeNuevo1.ToString,
-                                         PedNum1, b1, b2, b3, be, i1, i2, i3, i4, Mone.ToString, 0, 0, NdocAfectado1.ToString, FechaVence1.ToString) = True Then
+                                         PedNum1, b1, b2, b3, be, i1, i2, i3, i4, Mone.ToString, 0, 0, NdocAfectado1.ToString, FechaAfecta1.ToString) = True Then
                         MsgBox("Documento XML Satisfactorio en Ruta (" & Microsoft.VisualBasic.Left(RGlobaL & Empfolder & "Clientes\", 40) & "...)", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Documento satisfactorio")
 
                         Return True

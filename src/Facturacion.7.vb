@@ -112,7 +112,7 @@ Partial Public Class Facturacion
                 ' The "DIRECCION: " label takes 11 characters, so a second line is printed only
                 ' when the address is longer than what fits after it.
                 If Len(diri1.ToString()) > max - 11 Then
-                    ev.Graphics.DrawString(Microsoft.VisualBasic.Mid(diri1.ToString(), 29, max), Letra, Brushes.Black, 0, Cory)
+                    ev.Graphics.DrawString(Microsoft.VisualBasic.Mid(diri1.ToString(), max - 10, max), Letra, Brushes.Black, 0, Cory)
                     Cory = Cory + ItemP
                 End If
             End If
@@ -154,7 +154,7 @@ Partial Public Class Facturacion
 
             If descripcionP.Length > max - 13 Then
                 Cory = Cory + ItemP
-                ev.Graphics.DrawString(Microsoft.VisualBasic.Mid(descripcionP, max - 13, max), Letra, Brushes.Black, 0, Cory)
+                ev.Graphics.DrawString(Microsoft.VisualBasic.Mid(descripcionP, max - 12, max), Letra, Brushes.Black, 0, Cory)
             End If
             Cory = Cory + ItemP
 
@@ -242,15 +242,19 @@ Partial Public Class Facturacion
                 ' Payment methods appear only when eTipoDoc is 0 and use a smaller Arial 6 bold
                 ' font so that more of the text fits.
                 If eTipoDoc = 0 Then
-                    ev.Graphics.DrawString(Microsoft.VisualBasic.Left("Pagado en: " & MontosPagos1.ToString(), max), New System.Drawing.Font("Arial", 6, FontStyle.Bold), Brushes.Black, 0, Cory)
+                    Using letraPago As New System.Drawing.Font("Arial", 6, FontStyle.Bold)
+                        ev.Graphics.DrawString(Microsoft.VisualBasic.Left("Pagado en: " & MontosPagos1.ToString(), max), letraPago, Brushes.Black, 0, Cory)
+                    End Using
                     Cory = Cory + ItemP
                 End If
             End If
             'New modifications
             If Not FisMsgDynamic.ToString() = Nothing Then
                 Cory = Cory + ItemP
+                Letra.Dispose()
                 Letra = New System.Drawing.Font("Arial", 8, FontStyle.Bold)
                 ev.Graphics.DrawString(FisMsgDynamic.ToString(), Letra, Brushes.Black, 0, Cory)
+                Cory = Cory + ItemP
             End If
             'End modif
             '#Mensaje Fiscal
@@ -266,10 +270,10 @@ Partial Public Class Facturacion
                     char1 = mensajeFac.ToString().Length
                     ' Prints the rest of the message in chunks of max characters, each starting
                     ' where the last ended. With max 40 and a 100-character message, the first
-                    ' line shows 1-40, then this loop prints 41-80 when car reaches max and 81-100
+                    ' line shows 1-40, then this loop prints 41-80 when car reaches max - 1 and 81-100
                     ' when l reaches the last character.
                     While l <= char1
-                        If car = max Or l = mensajeFac.ToString().Length Then
+                        If car = max - 1 Or l = mensajeFac.ToString().Length Then
                             band = 1
                             car = 0
                         Else
@@ -297,5 +301,6 @@ Partial Public Class Facturacion
             Cory = ItemP
             ev.HasMorePages = False
         End If
+        Letra.Dispose()
     End Sub
 End Class

@@ -131,7 +131,7 @@ Partial Public Class Facturacion
                 ' The address wraps only when it is longer than fil - 11, the room left after the
                 ' 11-character "DIRECCION: " label (29 at width 40).
                 If Microsoft.VisualBasic.Len(diri1.ToString) > (fil - 11) Then
-                    ev.Graphics.DrawString(Microsoft.VisualBasic.Mid(diri1.ToString, fil - 11, fil), courier, Brushes.Black, 0, Cory)
+                    ev.Graphics.DrawString(Microsoft.VisualBasic.Mid(diri1.ToString, fil - 10, fil), courier, Brushes.Black, 0, Cory)
                     Cory = Cory + h
                 End If
             End If
@@ -181,7 +181,7 @@ Partial Public Class Facturacion
             ev.Graphics.DrawString(Microsoft.VisualBasic.Left(nom.ToUpper + Microsoft.VisualBasic.Space(fil - 13), fil - 13) + " " + Microsoft.VisualBasic.Right(Microsoft.VisualBasic.Space(12) & objtt.Item(4, ItemsImpresos).Value, 12), courier, Brushes.Black, 0, Cory)
             If nom.Length > (fil - 13) Then
                 Cory = Cory + h
-                ev.Graphics.DrawString(Microsoft.VisualBasic.Mid(nom, fil - 13, fil), courier, Brushes.Black, 0, Cory)
+                ev.Graphics.DrawString(Microsoft.VisualBasic.Mid(nom, fil - 12, fil), courier, Brushes.Black, 0, Cory)
             End If
             Cory = Cory + h
 
@@ -280,7 +280,9 @@ Partial Public Class Facturacion
                 If eTipoDoc = 0 Then
                     ' The payment line is shown only for eTipoDoc = 0. It uses a smaller font but
                     ' is still cut to fil characters.
-                    ev.Graphics.DrawString(Microsoft.VisualBasic.Left("Pagado en: " + MontosPagos1.ToString, fil), New Font("Arial", 6, FontStyle.Bold), Brushes.Black, 0, Cory)
+                    Using fPago As New Font("Arial", 6, FontStyle.Bold)
+                        ev.Graphics.DrawString(Microsoft.VisualBasic.Left("Pagado en: " + MontosPagos1.ToString, fil), fPago, Brushes.Black, 0, Cory)
+                    End Using
                     Cory = Cory + h
                 End If
 
@@ -297,10 +299,10 @@ Partial Public Class Facturacion
 
                     For z As Integer = fil + 1 To mensajeFac.ToString.Length
 
-                        ' The slice is drawn once the counter reaches fil or at the last
+                        ' The slice is drawn once the counter reaches fil - 1 or at the last
                         ' character. Mid starts from inicio, so the text of each slice does not
                         ' depend on that lag.
-                        If IMP1 = fil Or z = mensajeFac.ToString.Length Then
+                        If IMP1 = fil - 1 Or z = mensajeFac.ToString.Length Then
                             IMP = 1
                             IMP1 = 0
                         Else
@@ -331,5 +333,6 @@ Partial Public Class Facturacion
             ev.HasMorePages = False
         End If
 
+        courier.Dispose()
     End Sub
 End Class

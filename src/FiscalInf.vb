@@ -120,6 +120,7 @@ Public Class FiscalInf
         ElseIf LblWhat.Text = "Documento en Memoria #" Then 'memoria de auditoria por numero
             ' Only the start number is required. txtnhasta is passed even when it is empty.
             If txtndesde.Text = Nothing Then txtndesde.Focus() : Exit Sub
+            If Not IsNumeric(txtndesde.Text) Then txtndesde.Focus() : Exit Sub
             TextBox1.Text = "Consultando en Memoria de auuditoria el Documento tipo (" & cmbtipo.Text & ") Numero #: " & txtndesde.Text & vbCrLf
             If myFiscal.Get_MemoriaAuditoriA(lblprinter.Text, txtndesde.Text, txtnhasta.Text, cmbtipo.Text) = True Then
                 TextBox1.Text = TextBox1.Text & "Encontrado el documento Factura satisfactoriamente ..." & vbCrLf

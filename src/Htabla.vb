@@ -250,9 +250,9 @@ Public Class Htabla
     Dim Nupp As Button
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         If lblfind.Text = "" Then Exit Sub
-        ' A quantity below 1 is rejected. After adding, the controls reset and wait for the next
+        ' A quantity of zero or less is rejected. After adding, the controls reset and wait for the next
         ' button.
-        If Val(txtcant.Text) < 1 Then Exit Sub
+        If Not IsNumeric(txtcant.Text) OrElse CDbl(txtcant.Text) <= 0 Then Exit Sub
         ventas.txtcant.Text = txtcant.Text
         ventas.EmuleTxtCant()
         txtcant.Text = 1

@@ -77,10 +77,9 @@ Partial Public Class ImportarBasetxt
             'IVA
             MARCA.Length = 0
             If c7.Text = "Columna actual" Then
-                ' The accepted values are compared after removing spaces. Only the IVA1 comparison
-                ' ignores case.
-                If UCase(Replace(dbi1.Item(6, CONTADOR).Value, " ", "")) = "IVA1" Or Replace(dbi1.Item(6, CONTADOR).Value, " ", "") = "IVA2" Or Replace(dbi1.Item(6, CONTADOR).Value, " ", "") = "IVA3" Or Replace(dbi1.Item(6, CONTADOR).Value, " ", "") = "(E)" Or Replace(dbi1.Item(6, CONTADOR).Value, " ", "") = "EXENTO" Then
-                    MARCA.Append(UCase(dbi1.Item(6, CONTADOR).Value))
+                ' The accepted values are compared after removing spaces and ignoring case.
+                If UCase(Replace(dbi1.Item(6, CONTADOR).Value, " ", "")) = "IVA1" Or UCase(Replace(dbi1.Item(6, CONTADOR).Value, " ", "")) = "IVA2" Or UCase(Replace(dbi1.Item(6, CONTADOR).Value, " ", "")) = "IVA3" Or UCase(Replace(dbi1.Item(6, CONTADOR).Value, " ", "")) = "(E)" Or UCase(Replace(dbi1.Item(6, CONTADOR).Value, " ", "")) = "EXENTO" Then
+                    MARCA.Append(UCase(Replace(dbi1.Item(6, CONTADOR).Value, " ", "")))
                 Else
                     DESCERROR = "IVA en Columna"
                     CANERROR = CANERROR + 1
@@ -113,13 +112,13 @@ Partial Public Class ImportarBasetxt
                     ' through unchanged.
                     If PREC1 > 0 Then
                         Select Case MARCA.ToString
-                            ' The rate is formatted as "00.00" and any comma is removed, because
-                            ' Val only reads a dot as the decimal mark. "1." is then put in front
-                            ' of the result. A rate of 12 gives "1.1200" or "1.12.00", and Val
-                            ' reads both as 1.12. A price of 100 becomes 112.
-                            Case "IVA1" : PREC1 *= Val("1." & Replace(Format(Iva1, "00.00"), ",", ""))
-                            Case "IVA2" : PREC1 *= Val("1." & Replace(Format(Iva2, "00.00"), ",", ""))
-                            Case "IVA3" : PREC1 *= Val("1." & Replace(Format(Iva3, "00.00"), ",", ""))
+                            ' The rate is formatted as "00.00" and any comma or dot is removed,
+                            ' because Val only reads a dot as the decimal mark. "1." is then put in
+                            ' front of the result. A rate of 12 gives "1.1200", and Val reads it
+                            ' as 1.12. A price of 100 becomes 112.
+                            Case "IVA1" : PREC1 *= Val("1." & Replace(Replace(Format(Iva1, "00.00"), ",", ""), ".", ""))
+                            Case "IVA2" : PREC1 *= Val("1." & Replace(Replace(Format(Iva2, "00.00"), ",", ""), ".", ""))
+                            Case "IVA3" : PREC1 *= Val("1." & Replace(Replace(Format(Iva3, "00.00"), ",", ""), ".", ""))
                         End Select
                     End If
                 Else
@@ -132,9 +131,9 @@ Partial Public Class ImportarBasetxt
                         Select Case MARCA.ToString
                             ' This divides by the same factor used for "Columna + iva", so with a
                             ' rate of 12 a price of 112 goes back to 100.
-                            Case "IVA1" : PREC1 /= Val("1." & Replace(Format(Iva1, "00.00"), ",", ""))
-                            Case "IVA2" : PREC1 /= Val("1." & Replace(Format(Iva2, "00.00"), ",", ""))
-                            Case "IVA3" : PREC1 /= Val("1." & Replace(Format(Iva3, "00.00"), ",", ""))
+                            Case "IVA1" : PREC1 /= Val("1." & Replace(Replace(Format(Iva1, "00.00"), ",", ""), ".", ""))
+                            Case "IVA2" : PREC1 /= Val("1." & Replace(Replace(Format(Iva2, "00.00"), ",", ""), ".", ""))
+                            Case "IVA3" : PREC1 /= Val("1." & Replace(Replace(Format(Iva3, "00.00"), ",", ""), ".", ""))
                         End Select
                     End If
                 Else
@@ -226,9 +225,9 @@ Partial Public Class ImportarBasetxt
                     PREC2 = CDbl(dbi1.Item(9, CONTADOR).Value)
                     If PREC2 > 0 Then
                         Select Case MARCA.ToString
-                            Case "IVA1" : PREC2 *= Val("1." & Replace(Format(Iva1, "00.00"), ",", ""))
-                            Case "IVA2" : PREC2 *= Val("1." & Replace(Format(Iva2, "00.00"), ",", ""))
-                            Case "IVA3" : PREC2 *= Val("1." & Replace(Format(Iva3, "00.00"), ",", ""))
+                            Case "IVA1" : PREC2 *= Val("1." & Replace(Replace(Format(Iva1, "00.00"), ",", ""), ".", ""))
+                            Case "IVA2" : PREC2 *= Val("1." & Replace(Replace(Format(Iva2, "00.00"), ",", ""), ".", ""))
+                            Case "IVA3" : PREC2 *= Val("1." & Replace(Replace(Format(Iva3, "00.00"), ",", ""), ".", ""))
                         End Select
                     End If
                 Else
@@ -239,9 +238,9 @@ Partial Public Class ImportarBasetxt
                     PREC2 = CDbl(dbi1.Item(9, CONTADOR).Value)
                     If PREC2 > 0 Then
                         Select Case MARCA.ToString
-                            Case "IVA1" : PREC2 /= Val("1." & Replace(Format(Iva1, "00.00"), ",", ""))
-                            Case "IVA2" : PREC2 /= Val("1." & Replace(Format(Iva2, "00.00"), ",", ""))
-                            Case "IVA3" : PREC2 /= Val("1." & Replace(Format(Iva3, "00.00"), ",", ""))
+                            Case "IVA1" : PREC2 /= Val("1." & Replace(Replace(Format(Iva1, "00.00"), ",", ""), ".", ""))
+                            Case "IVA2" : PREC2 /= Val("1." & Replace(Replace(Format(Iva2, "00.00"), ",", ""), ".", ""))
+                            Case "IVA3" : PREC2 /= Val("1." & Replace(Replace(Format(Iva3, "00.00"), ",", ""), ".", ""))
                         End Select
                     End If
                 Else
@@ -324,12 +323,14 @@ Partial Public Class ImportarBasetxt
         Dim contar As StringBuilder
         Dim forcolor As New StringBuilder
         Dim CantError As Integer
+        Dim ErrorCampos As Integer
         contar = New StringBuilder
         db2.Rows.Clear()
         Try
             For CONTADOR = 0 To dbi1.Rows.Count - 1
 
                 tempcod.Length = 0
+                CantError = 0
                 tempcod.Append(Trim(dbi1.Item(0, CONTADOR).Value))
                 ' A code shorter than 3 characters after trimming counts as an error, and its cell
                 ' turns red.
@@ -347,6 +348,7 @@ Partial Public Class ImportarBasetxt
                     unidad.Append("")
                 Else
                     CantError += 1
+                    ErrorCampos += 1
                 End If
                 forcolor.Length = 0
                 If c4.Text = "Columna actual" Then
@@ -355,12 +357,13 @@ Partial Public Class ImportarBasetxt
                     forcolor.Append("")
                 Else
                     CantError += 1
+                    ErrorCampos += 1
                 End If
-                ' CantError is never reset between rows. The first error of any kind stops the
-                ' whole review with a message, and nothing is added to db2.
-                If CantError > 0 Then
+                ' CantError is reset for every row. A field mapping error stops the whole review
+                ' with a message, while a short code only lists the row in db2.
+                If ErrorCampos > 0 Then
                     MsgBox("¡No se puede Importar el listado!" & vbNewLine & _
-                    "Existen " & CantError & " Errores por asignación de Campos", MsgBoxStyle.Exclamation, "Datos incompatibles")
+                    "Existen " & ErrorCampos & " Errores por asignación de Campos", MsgBoxStyle.Exclamation, "Datos incompatibles")
                     Exit Sub
                 End If
                 Try
@@ -398,6 +401,7 @@ Partial Public Class ImportarBasetxt
                 Pb1.Value = 0
             End If
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Lista de Errores")
         End Try
     End Sub
 

@@ -24,6 +24,7 @@ Public Class Lreports
                 End If
             End If
         Catch ex As Exception
+            MsgBox("Imposible Exportar archivo" & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, "Exportar")
         End Try
 
 
@@ -357,7 +358,7 @@ Public Class Lreports
                                               dbhResult.Item(5, i).Value, dbhResult.Item(6, i).Value, dbhResult.Item(7, i).Value, dbhResult.Item(8, i).Value, dbhResult.Item(9, i).Value, _
                                                 dbhResult.Item(10, i).Value, dbhResult.Item(11, i).Value, dbhResult.Item(12, i).Value, dbhResult.Item(13, i).Value, _
                                                 dbhResult.Item(14, i).Value, Format(CDbl(dbhResult.Item(15, i).Value), "#,##0.00"), Format(CDbl(dbhResult.Item(16, i).Value), "#,##0.00"), _
-                                                dbhResult.Item(17, i).Value, dbhResult.Item(2, i).Value, dbhResult.Item(18, i).Value, dbhResult.Item(19, i).Value, dbhResult.Item(20, i).Value, _
+                                                dbhResult.Item(17, i).Value, dbhResult.Item(18, i).Value, dbhResult.Item(19, i).Value, dbhResult.Item(20, i).Value, _
                                                 dbhResult.Item(21, i).Value, dbhResult.Item(22, i).Value, dbhResult.Item(23, i).Value, dbhResult.Item(24, i).Value, dbhResult.Item(25, i).Value, _
                                                 dbhResult.Item(26, i).Value)
                             ' The three sums match the copied rows: column 11, then the

@@ -34,7 +34,7 @@ Partial Module Module1
     ''' its rows. The callers always ask for the company database (tipo 1).
     ''' </summary>
     Friend Function CrearDBase(ByVal nbase As String, ByVal tipo As Integer) As Boolean
-        Dim cnn As New MySqlConnection("server=LOCALHOST; UID=root; PWD=" & Password_Global)
+        Dim cnn As New MySqlConnection("server=" & Trim(UCase(Ser_localHost)) & "; UID=root; PWD=" & Password_Global)
         Try
             cnn.Open()
             Dim cmd As New MySqlCommand("CREATE DATABASE IF NOT EXISTS `" & Replace(Trim(nbase), "`", "``") & "` DEFAULT CHARACTER SET utf8mb4;", cnn)

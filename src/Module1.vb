@@ -16,6 +16,7 @@ Partial Module Module1
     ''' and ends the whole application with End.
     ''' </summary>
     Friend Function ConectaLe(ByVal cServer As String, ByVal cuser As String, ByVal cpassword As String, ByVal cDataBase As String) As Boolean
+        If CoN IsNot Nothing AndAlso CoN.State = ConnectionState.Open Then CN_Close(CoN)
         CoN = New MySqlConnection
         CoN.ConnectionString = "server=" & Trim(UCase(cServer)) & "; UID=" & cuser & "; PWD=" & cpassword & "; database=" & Trim(cDataBase)
         Try
@@ -29,7 +30,7 @@ Partial Module Module1
                     ' Error 0 is retried without a database name to see whether the server itself
                     ' is reachable. This call replaces CoN, so the next line closes the probe
                     ' connection.
-                    coTs = Probar_MySqlCon("localhost", "root", Password_Global)
+                    coTs = Probar_MySqlCon(cServer, "root", Password_Global)
                     CN_Close(CoN)
                     ' 0 means the server answered with the global root password, so only the
                     ' databases are missing and get created.
@@ -48,21 +49,21 @@ Partial Module Module1
                         Dim msg As Boolean
                         Dim y As String
                         Dim xResultado As Boolean
-                        xResultado = aCP1("localhost", "root", Password_Global)
+                        xResultado = aCP1(cServer, "root", Password_Global)
                         If xResultado = True Then msg = True
                         If msg <> True Then
-                            xResultado = aCP1("localhost", "root", "<ROOT_PASSWORD_A>")
+                            xResultado = aCP1(cServer, "root", "<ROOT_PASSWORD_A>")
                             If xResultado = True Then msg = True
                         End If
                         If msg <> True Then
-                            xResultado = aCP1("localhost", "root", "<ROOT_PASSWORD_B>")
+                            xResultado = aCP1(cServer, "root", "<ROOT_PASSWORD_B>")
                             If xResultado = True Then msg = True
                         End If
                         If msg <> True Then
                             y = InputBox("¡Por favor introduzca la Clave del Servidor MySql!", "Clave de MySql")
                             ' Single quotes are stripped from the typed password before it goes
                             ' into the connection string.
-                            xResultado = aCP1("localhost", "root", Replace(y, "'", ""))
+                            xResultado = aCP1(cServer, "root", Replace(y, "'", ""))
                             If xResultado = True Then msg = True
                         End If
                         If msg = True Then

@@ -21,6 +21,8 @@ Partial Public Class orden
                 If GuardarOrden(db1, lblruta.Text) = True Then
                     lblestado.Text = "Guardado"
                     Me.Text = "Orden de compra existente (" & lblruta.Text & ")"
+                Else
+                    Exit Sub
                 End If
             Else
                 Dim result As Short = MsgBox("¿Desea guardar los cambios en la orden de compra actual?", vbQuestion + vbYesNo, "Guardar Orden")
@@ -29,23 +31,28 @@ Partial Public Class orden
                     saveFileDialog1.Title = "Guardar Orden de Compra"
                     saveFileDialog1.Filter = "Archivos internos de DordaBex |*.pst"
                     saveFileDialog1.FileName = "Orden de Compra " & lblordennro.Text
-                    ' Any exception from the dialog or from GuardarOrden is swallowed, so the new
-                    ' order still starts after a failed save.
+                    ' Any exception from the dialog or from GuardarOrden is shown, and the new
+                    ' order is not started after a failed save.
                     Try
                         If saveFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
                             If GuardarOrden(db1, saveFileDialog1.FileName) = True Then
                                 lblestado.Text = "Guardado"
                                 lblruta.Text = saveFileDialog1.FileName
 
+                            Else
+                                Exit Sub
                             End If
+                        Else
+                            Exit Sub
                         End If
                     Catch ex As Exception
-
+                        MsgBox(ex.Message, vbExclamation, "Guardar Orden")
+                        Exit Sub
                     End Try
                 End If
             End If
         End If
-        ' This reset runs whatever the user chose, including No or a cancelled dialog, so unsaved
+        ' This reset runs after a successful save or when the user chose No, in which case unsaved
         ' lines are discarded.
         lblestado.Text = "Nuevo"
         lblruta.Text = ""
@@ -149,9 +156,11 @@ Partial Public Class orden
     Private Sub db1_KeyUp(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles db1.KeyUp
         If db1.RowCount = 0 Then Exit Sub
         If e.KeyCode = Keys.Delete Then
-            ' slrow must still be a valid index here. It is set only by a click or a key press on
-            ' the grid.
-            db1.Rows.RemoveAt(slrow)
+            ' slrow is used only while it is a valid index of a committed row. It is set only by a
+            ' click or a key press on the grid.
+            If slrow >= 0 AndAlso slrow < db1.RowCount AndAlso Not db1.Rows(slrow).IsNewRow Then
+                db1.Rows.RemoveAt(slrow)
+            End If
         End If
         ' Totals are recalculated after every key release, not only after Delete.
         SumaOrden()

@@ -146,7 +146,9 @@ Partial Public Class Pagos
         txtemail.Clear()
         lbldeuda1.Text = 0
         lblafavor.Text = 0
-        cmbvende.Text = ""
+        If cmbvende.Enabled Then
+            cmbvende.Text = ""
+        End If
         txtlimite.Text = 0
 
         btnsaldo.Enabled = False
@@ -461,7 +463,7 @@ Partial Public Class Pagos
                 If e.KeyChar() = "-"c Then
                 Else
                     If e.KeyChar() = "-"c OrElse
-                  (e.KeyChar() >= "c"c AndAlso e.KeyChar() <= "z"c) OrElse (e.KeyChar() >= "A"c AndAlso e.KeyChar() <= "Z"c) Then
+                  (e.KeyChar() >= "a"c AndAlso e.KeyChar() <= "z"c) OrElse (e.KeyChar() >= "A"c AndAlso e.KeyChar() <= "Z"c) Then
                     Else
                         e.KeyChar() = ""
                     End If

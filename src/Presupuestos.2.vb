@@ -98,7 +98,7 @@ Partial Public Class Presupuestos
         myData = New DataTable
         myCommand.Connection = CoN
 
-        myCommand.CommandText = "select pcode, pdescribe, pdepaid, pdepartamento, pproid, pproveedor, pextras, pcosto, pventa1, pporc1, pventa2, pporc2, pcmd, pden, pmedida, piva, pexiste,pmoneydif from productos where pcode =@bfind;"
+        myCommand.CommandText = "select pcode, pdescribe, pdepaid, pdepartamento, pproid, pproveedor, pextras, pcosto, pventa1, pporc1, pventa2, pporc2, pcmd, pden, pmedida, piva, pexiste, pdeposito1,pmoneydif from productos where pcode =@bfind;"
         ' myCommand is shared, so old parameters must be dropped before @bfind is added again.
         myCommand.Parameters.Clear()
         myCommand.Parameters.AddWithValue("@bfind", bfind)
@@ -189,6 +189,20 @@ Partial Public Class Presupuestos
 
         Catch ex As Exception
 
+            lblsearch.Text = ""
+            px1.Text = ""
+            px2.Text = ""
+            pxtipo.Text = ""
+            pxexist.Text = ""
+            pxiva.Text = ""
+            lblelcosto.Text = "0"
+            txtprecio.Items.Clear()
+            txtprecio.Text = ""
+            iprecio2 = 0
+            iprecio1 = 0
+            lblotracambia.Text = 0
+            lblden.Text = 0
+            lblrestringir.Text = ""
             CN_Close(CoN)
         End Try
     End Function
@@ -274,6 +288,20 @@ Partial Public Class Presupuestos
 
         Catch ex As Exception
 
+            lblsearch.Text = ""
+            px1.Text = ""
+            px2.Text = ""
+            pxtipo.Text = ""
+            pxexist.Text = ""
+            pxiva.Text = ""
+            lblelcosto.Text = "0"
+            txtprecio.Items.Clear()
+            txtprecio.Text = ""
+            iprecio2 = 0
+            iprecio1 = 0
+            lblotracambia.Text = 0
+            lblden.Text = 0
+            lblrestringir.Text = ""
             CN_Close(CoN)
         End Try
     End Function

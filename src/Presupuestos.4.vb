@@ -30,6 +30,8 @@ Partial Public Class Presupuestos
             End If
 
         Catch ex As Exception
+            MsgBox(ex.Message)
+            Errores_locales(Err.Number, ex.Message, "Exportar Presupuesto")
         End Try
 
     End Sub
@@ -40,9 +42,11 @@ Partial Public Class Presupuestos
 
         Dim pdf As New dPdf
         Dim rh As Boolean = pdf.PDFPresupuesto(domnde, lblpedido.Text, db1, LBLSUBtotal.Text, lbltotalventa.Text, 0, 0, 0, 0, 0, tx1.Text.ToUpper, tx2.Text, tx3.Text, tx4.Text, main.lblfecaja.Text, main.lblfecaja.Text, "", "", "", "", 0, "", 0, lblb1.Text, lblb2.Text, lblb3.Text, 0, lblb4.Text, lbli1.Text, lbli2.Text, lbli3.Text, 0, lblmoneda.Text, lblivaret.Text, lblislr.Text)
-        ' A False result shows no message.
+        ' A False result says that the export failed.
         If rh = True Then
             MsgBox("¡Creado Satisfactoriamente!" & vbNewLine & "Ruta:" & domnde, vbInformation, "Exportado en PDF")
+        Else
+            MsgBox("¡Imposible exportar información!", MsgBoxStyle.Exclamation, "Exportar")
         End If
 
 

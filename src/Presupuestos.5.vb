@@ -173,6 +173,7 @@ Partial Public Class Presupuestos
 
                 FileClose(1) 'CIERRO EL ARCHIVO ABIERTO
             Catch ex As Exception
+                FileClose(1)
             End Try
         End If
 

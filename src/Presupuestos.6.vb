@@ -20,7 +20,10 @@ Partial Public Class Presupuestos
         ' The picture file is the product code plus ".jpg" in the company's Data folder. For code
         ' ABC it is RGlobaL & Empfolder & "Data\ABC.jpg".
         If My.Computer.FileSystem.FileExists(RGlobaL & Empfolder & "Data\" & lblsearch.Text & ".jpg") Then
-            invImagenB.pb1.Image = Image.FromFile(RGlobaL & Empfolder & "Data\" & lblsearch.Text & ".jpg")
+            Using img As Image = Image.FromFile(RGlobaL & Empfolder & "Data\" & lblsearch.Text & ".jpg")
+                If invImagenB.pb1.Image IsNot Nothing Then invImagenB.pb1.Image.Dispose()
+                invImagenB.pb1.Image = New Bitmap(img)
+            End Using
             invImagenB.Text = UCase(lblsearch.Text)
             invImagenB.Show()
         Else
@@ -44,7 +47,10 @@ Partial Public Class Presupuestos
             Dim nom As String
             nom = db1.Item(1, slrow).Value
             If My.Computer.FileSystem.FileExists(RGlobaL & Empfolder & "Data\" & nom & ".jpg") Then
-                invImagenB.pb1.Image = Image.FromFile(RGlobaL & Empfolder & "Data\" & nom & ".jpg")
+                Using img As Image = Image.FromFile(RGlobaL & Empfolder & "Data\" & nom & ".jpg")
+                    If invImagenB.pb1.Image IsNot Nothing Then invImagenB.pb1.Image.Dispose()
+                    invImagenB.pb1.Image = New Bitmap(img)
+                End Using
                 invImagenB.Text = UCase(nom)
                 invImagenB.Show()
             Else

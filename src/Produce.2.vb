@@ -204,7 +204,7 @@ Partial Public Class Produce
             lbltotprodlist.Text = My_Formati(totalproducs, decTot, 1)
             ' Loading the active list also reloads the finished list, so the form's Load fills
             ' both grids.
-            ListarProduccionesHistoricas(main.lblfecaja.Text, 3)
+            ListarProduccionesHistoricas(main.lblfecaja.Text, 0)
             Call CN_Close(CoN)
         Catch ex As Exception
             lblcuentas.Text = "Error!!!"

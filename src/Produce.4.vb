@@ -185,7 +185,7 @@ Partial Public Class Produce
         If ubical = "Deposito 3" Then Return 3
     End Function
     ''' <summary>
-    ''' Returns the start date plus a fixed number of days for codes 2-5. For example, a start of 1
+    ''' Returns the start date plus a fixed number of days for codes 2-6. For example, a start of 1
     ''' March with code 3 gives 11 March. Code 1 and unknown codes return the start date unchanged.
     ''' The text follows the current culture's date format.
     ''' </summary>
@@ -198,7 +198,7 @@ Partial Public Class Produce
             If ename = 3 Then dateff = DateAdd(DateInterval.Day, 10, datepx) : Return CType(dateff, String)
             If ename = 4 Then dateff = DateAdd(DateInterval.Day, 30, datepx) : Return CType(dateff, String)
             If ename = 5 Then dateff = DateAdd(DateInterval.Day, 40, datepx) : Return CType(dateff, String)
-            If ename = 6 Then dateff = DateAdd(DateInterval.Day, 60, datepx) : Return ""
+            If ename = 6 Then dateff = DateAdd(DateInterval.Day, 60, datepx) : Return CType(dateff, String)
             Return CType(dateff, String)
         Catch ex As Exception
             Return ""

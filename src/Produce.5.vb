@@ -85,7 +85,9 @@ Partial Public Class Produce
                     ' The report is written before the grid is reloaded, so the file still lists
                     ' the components just consumed. The id becomes the file name suffix, e.g. 12
                     ' gives "prod_sucI6112.Res".
-                    Rep_ProducFinalizado(Val(lblidproduce.Text))
+                    If Not Rep_ProducFinalizado(Val(lblidproduce.Text)) Then
+                        MsgBox("¡No se pudo guardar el reporte de la producción finalizada!", MsgBoxStyle.Exclamation, "Reporte de producción")
+                    End If
                     ListarProductsInProcess(Val(lblidproduce.Text))
 
                     MsgBox("¡Producción finalizada Satisfactoriamente!", vbInformation, "Producción finalizada")

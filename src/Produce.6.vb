@@ -192,6 +192,8 @@ Partial Public Class Produce
         HRespA = False
         Seguro(96, "Producción a eliminar, Cod; (" & lblidproduce.Text & " " & lbldescribefinal.Text & ")")
         If HRespA = False Then
+            btnkill.Enabled = True
+            btnedit.Enabled = True
             Exit Sub
         End If
         ' Ingredient rows are deleted only after the run header was deleted.

@@ -44,6 +44,7 @@ Public Class Publicidad
             End If
         Else
             lblaccion.Text = "Archivo de Productos"
+            Call ScripFile(RGlobaL & Empfolder & "Servicios\")
         End If
     End Sub
 
@@ -75,7 +76,7 @@ Public Class Publicidad
                 Label11.Tag = Data1(4)
                 Label12.Tag = Data1(5)
                 nu1.Tag = Data1(6)
-                chk2.CheckState = Data1(7)
+                chk1.CheckState = Data1(7)
                 chk2.CheckState = Data1(8)
                 chk2.CheckState = Data1(9)
                 chk2.CheckState = Data1(10)
@@ -90,11 +91,11 @@ Public Class Publicidad
                 Else
                     nu1.Tag = 10
                 End If
-                Label11.BackColor = Color.FromName(CStr(Label11.Tag))
-                Label12.BackColor = Color.FromName(CStr(Label12.Tag))
+                Label11.BackColor = colorDesdeNombre(CStr(Label11.Tag))
+                Label12.BackColor = colorDesdeNombre(CStr(Label12.Tag))
 
-                txlist.BackColor = Color.FromName(CStr(Label12.Tag))
-                txlist.ForeColor = Color.FromName(CStr(Label11.Tag))
+                txlist.BackColor = colorDesdeNombre(CStr(Label12.Tag))
+                txlist.ForeColor = colorDesdeNombre(CStr(Label11.Tag))
 
                 lbldesing.ForeColor = Label11.BackColor
 
@@ -133,6 +134,12 @@ Public Class Publicidad
         End If
     End Sub
 
+    Private Function colorDesdeNombre(ByVal nombre As String) As Color
+        Dim c As Color = Color.FromName(nombre)
+        If c.IsKnownColor Then Return c
+        Return Color.FromArgb(Convert.ToInt32(nombre, 16))
+    End Function
+
     Private Sub Local_Cierra()
         'cierra'
         Try
@@ -147,7 +154,7 @@ Public Class Publicidad
             PrintLine(1, Label12.BackColor.Name)
 
             PrintLine(1, nu1.Tag)
-            PrintLine(1, chk2.CheckState)
+            PrintLine(1, chk1.CheckState)
             PrintLine(1, chk2.CheckState)
             PrintLine(1, chk2.CheckState)
             PrintLine(1, chk2.CheckState)
@@ -191,7 +198,7 @@ Public Class Publicidad
             Try
                 Dim fs As New System.IO.FileStream(lblruta.Text & nfile1, IO.FileMode.Open, IO.FileAccess.Read)
                 Try
-                    pb1.Image = System.Drawing.Image.FromStream(fs)
+                    pb1.Image = System.Drawing.Image.FromStream(New System.IO.MemoryStream(My.Computer.FileSystem.ReadAllBytes(lblruta.Text & nfile1)))
                     fs.Close()
                     fs.Dispose()
                 Catch ex As Exception
@@ -273,7 +280,6 @@ Public Class Publicidad
             Else
                 lblestado.Text = "No Existen" & " Archivos de Publicidad"
             End If
-            lblestado.Text = CStr(fichaMaxima) & " Archivos de Publicidad"
         Catch EX As Exception
             lblestado.Text = "No Existen Archivos de Publicidad"
         End Try

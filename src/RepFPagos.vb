@@ -245,6 +245,10 @@ Public Class RepFPagos
 
         Catch ex As Exception
             System.Windows.Forms.MessageBox.Show(ex.Message)
+        Finally
+            pdx.Dispose()
+            pdi.Dispose()
+            ppreview.Dispose()
         End Try
 
     End Sub
@@ -274,6 +278,7 @@ Public Class RepFPagos
 
         For a As Integer = 0 To db1.Rows.Count - 1
             Dim xtot As Integer = 50
+            f4t.Dispose()
             ' Rows whose ID is above zero print as bold headings; detail rows have an empty ID,
             ' which Val reads as 0. Credit sale has ID 0, so it prints in detail style.
             If Val(db1.Item(0, a).Value) > 0 Then
@@ -295,6 +300,7 @@ Public Class RepFPagos
         Next
         ev.Graphics.DrawLine(Pens.Gray, 20, ymax, CInt(ev.MarginBounds.Width + 160), ymax)
         ymax += f4t.GetHeight + 10
+        f4t.Dispose()
 
         ' Everything is drawn on a single page.
         ev.HasMorePages = False

@@ -127,6 +127,8 @@ Partial Public Class Reportes
                     .dbh.Rows.Add("Utilidad obtenida " & Mone.ToString, My_Formati(Me15, decTot, 1), DevPorcent(Me15, CDbl(rventas.e15.Text)))
                     .dbh.Rows.Add("Total Impuesto " & IVApais.ToString & " del periodo " & Mone.ToString, rventas.e12.Text, "")
                     rventas.Close() : rventas.Dispose()
+                Else
+                    rventas.Close() : rventas.Dispose()
                 End If
 
                 Dim cxxx As Short = 1

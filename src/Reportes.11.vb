@@ -33,7 +33,7 @@ Partial Public Class Reportes
                 Tmparray = Split(stFichero.ToString, vbTab)
                 If intlo = 1 And CDbl(Tmparray(1)) = 2 Then
                     Lreports.dbh.Rows.Add(Tmparray(0), Tmparray(2), Tmparray(3), Format(CDbl(Tmparray(4)), "#,##0.00"), Tmparray(5), Tmparray(6))
-                Else
+                ElseIf intlo <> 1 Then
                     Lreports.dbh.Rows.Add(Tmparray(0), Tmparray(2), Tmparray(3), Format(CDbl(Tmparray(4)), "#,##0.00"), Tmparray(5), Tmparray(6))
                 End If
             Loop

@@ -38,9 +38,9 @@ Partial Public Class Reportes
                 If IsNumeric(Lreports.dbh.Item(19, i).Value) Then totsum(12) += Lreports.dbh.Item(19, i).Value
                 If IsNumeric(Lreports.dbh.Item(20, i).Value) Then totsum(13) += Lreports.dbh.Item(20, i).Value
             End If
-            ' The tax column is read only when the grid is wider than 21 columns. Otherwise both
+            ' The tax column is read only when the grid is wider than 22 columns. Otherwise both
             ' tax labels show the untaxed figures, with tax as 0.
-            If Lreports.dbh.ColumnCount > 21 Then
+            If Lreports.dbh.ColumnCount > 22 Then
                 If IsNumeric(Lreports.dbh.Item(22, i).Value) Then totsum(14) += Lreports.dbh.Item(22, i).Value
             End If
         Next

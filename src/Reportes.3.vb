@@ -718,6 +718,7 @@ Partial Public Class Reportes
             If ReportedeProduccionInventarios("temp1") = True Then
                 If Inf_InvProduccMensual("temp1", 0) = True Then
                     Lreports.lbltitulor.Text = lbltitulo.Text
+                    Lreports.Label1.Text = "8"
                     Lreports.Show()
                     Return True
                 Else
@@ -817,7 +818,7 @@ Partial Public Class Reportes
             End If
 
         ElseIf key1 = 60 Then
-            If Inf_EspecialesAll(Format(fecha1.Month, "00") + "/" & fecha1.Year, "+", Format(fecha1.Day, "00") + "/" + Format(fecha1.Month, "00") + "/" & fecha1.Year) = True Then
+            If Inf_EspecialesAll(Format(fecha1.Month, "00") + "-" & fecha1.Year, "+", Format(fecha1.Day, "00") + "/" + Format(fecha1.Month, "00") + "/" & fecha1.Year) = True Then
                 Lreports.lbltitulor.Text = lbltitulo.Text
                 Lreports.MdiParent = main
                 Lreports.Label1.Text = "12"
@@ -827,7 +828,7 @@ Partial Public Class Reportes
                 Return False
             End If
         ElseIf key1 = 61 Then
-            If Inf_EspecialesAll(Format(fecha1.Month, "00") + "-" & fecha1.Year, "/", Format(fecha1.Day, "00") + "/" + Format(fecha1.Month, "00") + "/" & fecha1.Year) = True Then
+            If Inf_EspecialesAll(Format(fecha1.Month, "00") + "-" & fecha1.Year, "-", Format(fecha1.Day, "00") + "/" + Format(fecha1.Month, "00") + "/" & fecha1.Year) = True Then
                 Lreports.lbltitulor.Text = lbltitulo.Text
                 Lreports.MdiParent = main
                 Lreports.Label1.Text = "12"

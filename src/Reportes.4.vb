@@ -251,12 +251,13 @@ Partial Public Class Reportes
                         Else
                             PorcenTotal = 0
                         End If
-                        ' Subtracts the tax percentage of the gross sales total. For example, 116
-                        ' at 16% gives 116 - 18.56 = 97.44. Format(PorcenTotal, "00.00") rounds
+                        ' Divides the gross sales total by one plus the tax rate. For example, 116
+                        ' at 16% gives 116 / 1.16 = 100. Format(PorcenTotal, "00.00") rounds
                         ' the rate to two decimals first, so 12.345 is used as 12.35.
-                        sData(15) = Math.Round(CDbl(sData(15)) - ((CDbl(sData(15)) * CDbl(Format(PorcenTotal, "00.00")) / 100)), decRen)
-                        ' The tax is computed from the already reduced total. For example, 97.44 *
-                        ' 16 / 100 = 15.59 when decRen is 2.
+                        sData(15) = Math.Round(CDbl(sData(15)) / (1 + CDbl(Format(PorcenTotal, "00.00")) / 100), decRen)
+                        ' The tax is computed from the already reduced total. For example, 100 *
+                        ' 16 / 100 = 16 when decRen is 2.
+                        If UBound(sData) < 28 Then ReDim Preserve sData(28)
                         sData(28) = Math.Round(CDbl(sData(15)) * CDbl(Format(PorcenTotal, "00.00")) / 100, decRen)
                     End If
                 End If

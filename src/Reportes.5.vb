@@ -144,11 +144,10 @@ Partial Public Class Reportes
                             End Select
 
 
-                            ' The rate is turned into a divisor: 12 gives "12.00" (or "12,00" with
-                            ' the comma removed), so 1.12. Then 112.00 / 1.12 = 100.00. A rate of
-                            ' 8 gives 1.08 because of the leading zero. The format covers rates
-                            ' from 0 to 99.99.
-                            OpTIPO(8) = Math.Round(CDbl(OpTIPO(8)) / Val("1" & "." & Replace(Format(impuesto, "00.00"), ",", "")), decRen)
+                            ' The rate is turned into a divisor: 12 gives 1.12. Then
+                            ' 112.00 / 1.12 = 100.00. A rate of 8 gives 1.08, and 12.5 gives
+                            ' 1.125.
+                            OpTIPO(8) = Math.Round(CDbl(OpTIPO(8)) / (1 + impuesto / 100), decRen)
                             ' This must follow the line above, since the tax is computed on the
                             ' net value already rounded there: 100.00 * 12 / 100 = 12.00.
                             OpTIPO(12) = Math.Round(CDbl(OpTIPO(8) * Format(impuesto, "00.00")) / 100, decRen)

@@ -109,9 +109,9 @@ Partial Public Class Reportes
                     End If
                 End If
 
-                ' Only the backup file goes through this step. Column 15 is reduced by its rate,
-                ' and column 22 is then taken from that reduced value. With 116 at 16%, column 15
-                ' becomes 97.44 and column 22 becomes 15.59. Format rounds the rate to two
+                ' Only the backup file goes through this step. Column 15 has its rate taken out of
+                ' the gross value, and column 22 is then taken from that net value. With 116 at 16%,
+                ' column 15 becomes 100 and column 22 becomes 16. Format rounds the rate to two
                 ' decimals first.
                 If Respaldo = True Then
                     If yesIva = True Then
@@ -125,7 +125,7 @@ Partial Public Class Reportes
                             iva = Iva4
                         Else : iva = 0
                         End If
-                        Car(15) = Math.Round(CDbl(Car(15)) - (CDbl(Car(15)) * CDbl(Format(iva, "00.00")) / 100), decRen)
+                        Car(15) = Math.Round(CDbl(Car(15)) / (1 + CDbl(Format(iva, "00.00")) / 100), decRen)
                         Car(22) = Math.Round((CDbl(Car(15)) * CDbl(Format(iva, "00.00")) / 100), decRen)
                     End If
                 End If

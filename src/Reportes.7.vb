@@ -227,7 +227,7 @@ Partial Public Class Reportes
             Else
                 FieldTotal = "Total Salidas S/" & IVApais.ToString & " " & Mone.ToString
             End If
-            Lreports.dbh.Columns.Add(9, FieldTotal & Mone.ToString)
+            Lreports.dbh.Columns.Add(9, FieldTotal)
             Lreports.dbh.Columns.Add(10, "Costo Salidas" & Mone.ToString)
             Lreports.dbh.Columns.Item(7).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
             Lreports.dbh.Columns.Item(9).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight

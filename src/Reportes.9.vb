@@ -68,7 +68,7 @@ Partial Public Class Reportes
         ' before.
         If Lreports.dbhResult.RowCount < 1 Then Return False
         If Lreports.dbhResult.Rows.Count > 0 Then
-            Lreports.dbhResult.Sort(New OrdenarColumnaNumerica(SortOrder.Descending, 11))
+            Lreports.dbhResult.Sort(New OrdenarColumnaNumerica(SortOrder.Descending, 7))
         End If
         Try
             Lreports.dbh.Columns.Clear()
@@ -89,7 +89,7 @@ Partial Public Class Reportes
             Else
                 dolar = "Total Salidas S/" & IVApais.ToString & " " & Mone.ToString
             End If
-            Lreports.dbh.Columns.Add(9, dolar & Mone.ToString)
+            Lreports.dbh.Columns.Add(9, dolar)
             Lreports.dbh.Columns.Add(10, "Costo Salidas" & Mone.ToString)
             Lreports.dbh.Columns(7).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
             Lreports.dbh.Columns(8).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
@@ -104,7 +104,7 @@ Partial Public Class Reportes
             End If
             For moto = 0 To ko
                 Dim promedio As Double
-                If IsNumeric(Lreports.dbhResult.Item(9, moto).Value) Then
+                If IsNumeric(Lreports.dbhResult.Item(9, moto).Value) AndAlso CDbl(Lreports.dbhResult.Item(7, moto).Value) <> 0 Then
                     ' The average cost is the total cost divided by the exits, so a cost of 150
                     ' over 3 exits gives 50.
                     promedio = CDbl(Lreports.dbhResult.Item(9, moto).Value) / CDbl(Lreports.dbhResult.Item(7, moto).Value)

@@ -278,6 +278,12 @@ Partial Public Class Reportes
                 If Not IsNumeric(prodrow(2)) Then
                     prodrow(2) = 0
                 End If
+                If Not IsNumeric(prodrow(3)) Then
+                    prodrow(3) = 0
+                End If
+                If Not IsNumeric(prodrow(5)) Then
+                    prodrow(5) = 0
+                End If
                 If prodrow(1) = "" Then
                     prodrow(1) = "SIN " & Prime2.ToUpper
                 End If

@@ -187,10 +187,12 @@ Public Class TrabajaSucursal
                     ElseIf t1 = 2 Then
                         txtinforma.Text &= "!!! ERROR: No se pudo verificar el Producto (" & Me.lblparametros.Text & ") Creado." & vbCrLf
                         txtinforma.Text &= "... Intentando Crearlo" & vbCrLf
+                        errort = errort + 1
                         Me.Refresh()
                     Else
                         txtinforma.Text &= "!!! ERROR: (No hay comunicación con la Sucursal)!!!" & vbCrLf
                         txtinforma.Text &= "*** (" & Snombre & " - " & SmyHost & ")***" & vbCrLf
+                        errort = errort + 1
                     End If
                 Else
                     txtinforma.Text &= "!!! ERROR: Producto (" & lblparametros.Text & ") No Creado." & vbCrLf
@@ -259,10 +261,12 @@ Public Class TrabajaSucursal
                     ElseIf t1 = 2 Then
                         txtinforma.Text &= "!!! ERROR: No se pudo verificar el Cliente (" & Me.lblparametros.Text & ") Creado." & vbCrLf
                         txtinforma.Text &= "... Intentando Crearlo" & vbCrLf
+                        errort = errort + 1
                         Me.Refresh()
                     Else
                         txtinforma.Text &= "!!! ERROR: (No hay comunicación con la Sucursal)!!!" & vbCrLf
                         txtinforma.Text &= "*** (" & Snombre & " - " & SmyHost & ")***" & vbCrLf
+                        errort = errort + 1
                     End If
                 Else
                     txtinforma.Text &= "!!! ERROR: Cliente (" & lblparametros.Text & ") No Creado." & vbCrLf
@@ -486,9 +490,10 @@ Public Class TrabajaSucursal
                 errort = errort + 1
             End If
         Else
-            ' Unreachable branch: logged but not added to errort here.
+            ' Unreachable branch: logged and added to errort.
             txtinforma.Text &= "!!! ERROR: (No hay comunicación con la Sucursal)!!!" & vbCrLf
             txtinforma.Text &= "*** (" & Snombre & " - " & SmyHost & ")***" & vbCrLf
+            errort = errort + 1
         End If
         txtinforma.Text &= "-----------------------" & vbCrLf
         Me.Refresh()

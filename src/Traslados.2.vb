@@ -27,11 +27,12 @@ Partial Public Class Traslados
             End If
         End If
 
-        ' First pass checks every row against its origin before anything is written; one short row
-        ' aborts the whole transfer with no changes.
+        ' First pass checks every row not yet moved against its origin before anything is written;
+        ' one short row aborts the whole transfer with no changes.
         Dim Stoka As New stock() : Dim conteN As Integer = 0
         Dim cc1 As Integer, rr As Integer, deposit As String
         For rr = 0 To dbtrl.Rows.Count - 1
+            If dbtrl.Item(0, rr).Style.ForeColor = Color.Green Then Continue For
             deposit = "EX" : If dbtrl.Item(4, rr).Value = "Deposito 1" Then : deposit = "D1" : ElseIf dbtrl.Item(4, rr).Value = "Deposito 2" Then : deposit = "D2" : ElseIf dbtrl.Item(4, rr).Value = "Deposito 3" Then : deposit = "D3" : Else : deposit = "EX" : End If
             If Val(dbtrl.Item(16, rr).Value) = 1 Then cc1 = Stoka.Get_ExisteCombos(dbtrl.Item(0, rr).Value, dbtrl.Item(6, rr).Value, deposit) Else cc1 = Stoka.Get_ExisteProducts(dbtrl.Item(0, rr).Value, dbtrl.Item(6, rr).Value, deposit)
             If cc1 <> 1 Then
@@ -79,6 +80,8 @@ Partial Public Class Traslados
                             dbtrl.Item(0, rr).Style.ForeColor = Color.Green
                             modMaster.Hist_comprasSave(main.lblfecaja.Text, "", "Traslado a Sucursal ", 0, 0, dbtrl.Item(6, rr).Value, dbtrl.Item(2, rr).Value, dbtrl.Item(0, rr).Value)
                             modMaster.Modifica_inventarioTodos(main.lblfecaja.Text, 2, dbtrl.Item(0, rr).Value, dbtrl.Item(1, rr).Value, dbtrl.Item(6, rr).Value, dbtrl.Item(7, rr).Value, dbtrl.Item(2, rr).Value, main.lblfecaja.Text, main.lblhora.Text, "Traslado a Sucursal", modMaster.UserOnline, modMaster.YoSoy, False)
+                        Else
+                            conteN = conteN + 1 : dbtrl.Item(0, rr).Style.ForeColor = Color.Red
                         End If
                     Else
                         conteN = conteN + 1 : dbtrl.Item(0, rr).Style.ForeColor = Color.Red

@@ -68,6 +68,8 @@ Partial Public Class Traslados
         Catch ex As Exception
             myCommand.Parameters.Clear()
             CN_Close(CoN)
+            ClearAjustesTrasl(opcione)
+            Errores_locales(CStr(Err.Number), ex.Message, "Buscando Producto para Autoconsumo")
         End Try
     End Sub
     Public Sub ClearAjustesTrasl(ByVal opcione As Boolean)
@@ -160,8 +162,10 @@ Partial Public Class Traslados
             FileClose(1)
         End Try
     End Function
+    Private guardadoHereOk As Boolean
     Private Sub Guardarhere(ByVal otp As String)
         Dim x As Integer, y As Integer
+        guardadoHereOk = False
         Try
             ' Output mode replaces any earlier file with the same name.
             FileOpen(1, RGlobaL & Empfolder & "Cuentas\MAGByOwn" & otp & ".dat", OpenMode.Output)
@@ -180,6 +184,7 @@ Partial Public Class Traslados
                 PrintLine(1, "ƒ" & EncryptStr(bex.ToString, "4789"))
             Next
             FileClose(1)
+            guardadoHereOk = True
         Catch ex As Exception
             Errores_locales(CStr(Err.Number), ex.Message, "Guardando Productos para Autoconsumo")
             FileClose(1)
@@ -211,6 +216,10 @@ Partial Public Class Traslados
         If x = 7 Then Exit Sub
         ' An empty suffix writes MAGByOwn.dat, the file that the open button looks for.
         Guardarhere("")
+        If Not guardadoHereOk Then
+            MsgBox("¡No se pudo Guardar el Autoconsumo!", MsgBoxStyle.Exclamation, "Guardar Autoconsumo")
+            Exit Sub
+        End If
         ' The per-machine autosave is removed once the adjustment is kept as a general pending
         ' file.
         Killguardado(YoSoy) 'Guardado general
@@ -313,6 +322,7 @@ Partial Public Class Traslados
             Killguardado(YoSoy) 'Guardado general
         Else
             MsgBox("¡No se pudo Registrar el auto consumo!")
+            Exit Sub
         End If
         lblnu1.Text = CStr(NumTra)
         MsgBox("¡Autoconsumo declarado satisfactoriamente!", MsgBoxStyle.Information, "Autoconsumo")

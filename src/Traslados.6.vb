@@ -56,6 +56,9 @@ Partial Public Class Traslados
             ' trcuantos are written as 0 and trestado starts as 'Libre'.
             If CrearVarios("insert into traslado(trasref, tras_fecha, trtipo, trmotivo, trextras, trresponsable, trfirma, trorigen, trdestino, trdpto, trcant, trcosto, trtotal, trcuantos, trestado, trequipo, trvacio) values(" & i & ", '" & Replace(Trim(Me.txtfecha.Text), "'", "''") & "', 'TRLO', '" & Replace(Me.CMBE2.Text, "'", "''") & "', '" & Replace(Me.txte3.Text, "'", "''") & "', '" & Replace(Me.TXTE1.Text, "'", "''") & "', '" & Replace(Me.txtfirma.Text, "'", "''") & "', '" & Replace(Me.cmbe4.Text, "'", "''") & "', '" & Replace(Me.cmbe7.Text, "'", "''") & "', '" & Replace(txte6.Text, "'", "''") & "', " & Replace(CDbl(lblc1.Text), ",", ".") & ", " & Replace(CDbl(lbltc1.Text), ",", ".") & ", " & 0 & ", " & 0 & ", 'Libre', '" & Replace(YoSoy, "'", "''") & "', '" & Replace(txte5.Text, "'", "''") & "');") Then
 
+            Else
+                MsgBox("¡No se pudo registrar el traslado!", MsgBoxStyle.Critical, "Traslados")
+                Exit Sub
             End If
             ' The number is shown before the form is cleared below.
             txtnro.Text = i
@@ -306,6 +309,7 @@ Partial Public Class Traslados
                 End If
             End If
         Catch ex As Exception
+            MsgBox("¡Imposible exportar información! " & ex.Message, MsgBoxStyle.Exclamation, "Exportar")
 
         End Try
 
@@ -325,6 +329,7 @@ Partial Public Class Traslados
                 End If
             End If
         Catch ex As Exception
+            MsgBox("¡Imposible exportar información! " & ex.Message, MsgBoxStyle.Exclamation, "Exportar")
 
         End Try
 
@@ -344,6 +349,7 @@ Partial Public Class Traslados
                 End If
             End If
         Catch ex As Exception
+            MsgBox("¡Imposible exportar información! " & ex.Message, MsgBoxStyle.Exclamation, "Exportar")
 
         End Try
 

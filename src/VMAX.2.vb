@@ -140,6 +140,7 @@ Partial Public Class VMAX
                 EnWord = Replace(dazo, ",", "")
                 sDescuento = Replace(My_Formati(Tot_Recargo, decRen, 0), ",", "")
                 Respuesta = main.EvMax.ItemDev(Left("SERVICIO (" & disass & " %)" & Space(20), 20), EnWord, sDescuento, "E", 1)
+                If Not Respuesta Then PFNerror = True
             End If
 
             ' Exit Function returns the default False after cancelling.
@@ -157,6 +158,7 @@ Partial Public Class VMAX
                 SUBsDESCUENTOS(3) = Replace(Format(((_ValDescDBDE * prdes) / 100), "0.00"), ",", "")
                 ' Amounts are passed in the order exempt, G, R, A, not in array order.
                 Respuesta = main.EvMax.DescuentoCF("Descuento " & Elporciento & " %", SUBsDESCUENTOS(3), SUBsDESCUENTOS(0), SUBsDESCUENTOS(1), SUBsDESCUENTOS(2))
+                If Not Respuesta Then PFNerror = True
             End If
             Respuesta = main.EvMax.SubTotal()
             System.Threading.Thread.Sleep(150)
@@ -305,6 +307,7 @@ Partial Public Class VMAX
                 EnWord = Replace(dazo, ",", "")
                 sDescuento = Replace(My_Formati(Tot_Recargo, decRen, 0), ",", "")
                 Respuesta = main.EvMax.Item(Left("SERVICIO (" & disass & " %)" & Space(20), 20), EnWord, sDescuento, "E", 1)
+                If Not Respuesta Then PFNerror = True
             End If
 
             If PFNerror Then VMAX_CancelDF() : Exit Function
@@ -359,7 +362,7 @@ Partial Public Class VMAX
             ' FisMsgDynamic prints on at most two lines of the carriage width.
             If FisMsgDynamic.Length > 2 Then
                 main.EvMax.TextoDNF(Left(FisMsgDynamic.ToString, AnchoCarro))
-                If FisMsgDynamic.Length > AnchoCarro + 1 Then
+                If FisMsgDynamic.Length > AnchoCarro Then
                     main.EvMax.TextoDNF(Mid(FisMsgDynamic.ToString, AnchoCarro + 1, AnchoCarro))
                 End If
             End If

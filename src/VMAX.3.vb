@@ -138,6 +138,7 @@ Partial Public Class VMAX
                 Ptasa = Format(1, "0.000")
                 retVal = False
                 retVal = main.EvMax.ItemDev(Left("SERVICIO" & " (" & PMon & " %)" & Space(20), 20), Replace(Ptasa, ",", ""), Replace(My_Formati(Tot_Recargo, decRen, 0), ",", ""), "E", 1)
+                If retVal = False Then PFNerror = True
             End If
 
             ' A rejected item cancels the whole document before the discount and subtotal. The
@@ -163,6 +164,7 @@ Partial Public Class VMAX
                 dest(3) = Replace(Format((Exento * prdes) / 100, "0.00"), ",", "")
 
                 retVal = main.EvMax.DescuentoCF("Descuento " & PorDes & " %", dest(3), dest(0), dest(1), dest(2))
+                If retVal = False Then PFNerror = True
             End If
 
             'FINISHcuenta
@@ -331,6 +333,7 @@ Partial Public Class VMAX
                 Ptasa = Format(1, "0.000")
                 retVal = False
                 retVal = main.EvMax.Item(Left("SERVICIO" & " (" & Mpm & " %)" & Space(20), 20), Replace(Ptasa, ",", ""), Replace(My_Formati(Tot_Recargo, decRen, 0), ",", ""), "E", 1)
+                If retVal = False Then PFNerror = True
             End If
 
             If PFNerror Then
@@ -411,7 +414,7 @@ Partial Public Class VMAX
             ' NumLong + 1.
             If FisMsgDynamic.Length > 2 Then
                 main.EvMax.TextoDNF(Left(FisMsgDynamic.ToString, NumLong))
-                If FisMsgDynamic.Length > NumLong + 1 Then main.EvMax.TextoDNF(Mid(FisMsgDynamic.ToString, NumLong + 1, NumLong))
+                If FisMsgDynamic.Length > NumLong Then main.EvMax.TextoDNF(Mid(FisMsgDynamic.ToString, NumLong + 1, NumLong))
             End If
 
             ' The message already printed in the header is repeated at the foot when it has two or

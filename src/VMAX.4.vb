@@ -145,6 +145,9 @@ qsigue:
                 Dim cant As String = Format(1, "0.000")
                 imprimiendoNC = False
                 imprimiendoNC = main.EvMax.ItemDev(Left("SERVICIO (" & serv & " %)", 20 & Space(20)), Replace(cant, ",", ""), Replace(Format(Tot_Recargo, "0.00"), ",", ""), "E", 1)
+                If Not imprimiendoNC Then
+                    PFNerror = True
+                End If
 
             End If
 
@@ -167,6 +170,12 @@ qsigue:
                 Dim MontoDesc3 As String = Replace(Format(((MMONTO_NetoA3 * prdes) / 100), "0.00"), ",", "")
                 Dim MontoDesc4 As String = Replace(Format(((MMONTO_NetoE * prdes) / 100), "0.00"), ",", "")
                 imprimiendoNC = main.EvMax.DescuentoCF("Descuento " & des & " %", MontoDesc4, MontoDesc1, MontoDesc2, MontoDesc3)
+                If Not imprimiendoNC Then
+                    imprimiendoNC = VMAX_CancelDF()
+                    PFNerror = True
+                    VMAX_LegNotaCR_term = False
+                    Exit Function
+                End If
             End If
 
             '*****************************************
@@ -321,6 +330,9 @@ qsgi:
                 Dim cant As String = Format(1, "0.000")
                 imprimiendo22 = False
                 imprimiendo22 = main.EvMax.Item(Left("SERVICIO (" & serv & " %)" & Space(20), 20), Replace(cant, ",", ""), Replace(My_Formati(Tot_Recargo, decRen, 0), ",", ""), "E", 1)
+                If Not imprimiendo22 Then
+                    PFNerror = True
+                End If
             End If
 
             If PFNerror Then
@@ -338,7 +350,7 @@ qsgi:
                 detdes(3) = Replace(Format(((MMONTO_NetoE * prdes) / 100), "0.00"), ",", "")
                 imprimiendo22 = main.EvMax.DescuentoCF("Descuento " & des & " %", detdes(3), detdes(0), detdes(1), detdes(2))
 
-                ' Unlike the credit note, a rejected discount here cancels the invoice.
+                ' As on the credit note, a rejected discount here cancels the invoice.
                 If Not imprimiendo22 Then
                     imprimiendo22 = VMAX_CancelDF()
                     PFNerror = True
@@ -392,7 +404,7 @@ qsgi:
             End If
             If FisMsgDynamic.Length > 2 Then
                 main.EvMax.TextoDNF(Left(FisMsgDynamic.ToString, AnchoCarro))
-                If FisMsgDynamic.Length > AnchoCarro + 1 Then
+                If FisMsgDynamic.Length > AnchoCarro Then
                     main.EvMax.TextoDNF(Mid(FisMsgDynamic.ToString, AnchoCarro + 1, AnchoCarro))
                 End If
             End If

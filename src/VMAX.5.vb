@@ -113,6 +113,7 @@ Partial Public Class VMAX
                 ' Line total is unit price times quantity, e.g. 3.50 x 2 = 7.00. It is added to
                 ' the bucket matching the rate letter sent to the printer.
                 PRECIO = precioUnit * CDbl(dgwDetalles.Item(0, i).Value)
+                If CDbl(dgwDetalles.Item(0, i).Value) <= 0 Then PRECIO = 0
                 If dgwDetalles.Item(5, i).Value = "IVA1" Then
                     tasaIVA = "G"
                     sumaTotG = sumaTotG + PRECIO
@@ -157,6 +158,9 @@ Partial Public Class VMAX
                 result_error1 = False
 
                 result_error1 = JalvaFen.main.EvMax.ItemDev(Microsoft.VisualBasic.Left("SERVICIO (" & PorcIva & " %)", 20 & Space(20)), Replace(cantidadIs, ",", ""), Replace(Format(Tot_Recargo, "0.00"), ",", ""), "E", 1)
+                If result_error1 = False Then
+                    PFNerror = True
+                End If
             End If
             '
             If PFNerror = True Then
@@ -176,6 +180,9 @@ Partial Public Class VMAX
                 ccColleccion(3) = Replace(Format((sumaTotE * prdes / 100), "0.00"), ",", "")
                 ' DescuentoCF takes the exempt amount first, then G, R and A.
                 result_error1 = JalvaFen.main.EvMax.DescuentoCF("Descuento " & porcDsc & " %", ccColleccion(3), ccColleccion(0), ccColleccion(1), ccColleccion(2))
+                If result_error1 = False Then
+                    PFNerror = True
+                End If
             End If
             '
             result_error1 = JalvaFen.main.EvMax.SubTotal()

@@ -92,7 +92,7 @@ Partial Public Class VMAX
         Try
 
             Dim icor(12) As String
-            If detmon = Nothing Then Exit Try
+            If detmon = Nothing Then VMAX_CancelDNF() : Return False
 
             ' Fields 0 to 9 of the tab-separated string are read below. A string with fewer fields
             ' raises an exception, which cancels the open document.
@@ -155,7 +155,7 @@ Partial Public Class VMAX
         Try
 
             Dim icor(12) As String
-            If detmon = Nothing Then Exit Try
+            If detmon = Nothing Then VMAX_CancelDNF() : Return False
 
             icor = Split(detmon, vbTab)
 
@@ -236,7 +236,7 @@ Partial Public Class VMAX
 
     Public Function VMAX_Visor(ByVal linea1str As String, ByVal Linea2str As String, Optional ByVal opt As Integer = 4) As Boolean
         ' Each display line is cut to 20 characters, and both are sent in a single call.
-        Dim newLine As String = Left(linea1str, 20)
+        Dim newLine As String = Left(linea1str & Space(20), 20)
         Dim secondLine As String = Left(Linea2str, 20)
 
         Try
@@ -316,13 +316,13 @@ Partial Public Class VMAX
 
         If resultado = True Then
 
-            resultado = main.EvMax.GrabarEncabezado(CShort(2), Left(t2, isizes))
-            resultado = main.EvMax.GrabarEncabezado(CShort(3), Left(t3, isizes))
-            resultado = main.EvMax.GrabarEncabezado(CShort(4), Left(t4, isizes))
-            resultado = main.EvMax.GrabarEncabezado(CShort(5), Left(t5, isizes))
-            resultado = main.EvMax.GrabarEncabezado(CShort(6), Left(t6, isizes))
+            resultado = main.EvMax.GrabarEncabezado(CShort(2), Left(t2, isizes)) And resultado
+            resultado = main.EvMax.GrabarEncabezado(CShort(3), Left(t3, isizes)) And resultado
+            resultado = main.EvMax.GrabarEncabezado(CShort(4), Left(t4, isizes)) And resultado
+            resultado = main.EvMax.GrabarEncabezado(CShort(5), Left(t5, isizes)) And resultado
+            resultado = main.EvMax.GrabarEncabezado(CShort(6), Left(t6, isizes)) And resultado
 
-            Return True
+            Return resultado
         Else
             Return False
         End If
@@ -337,11 +337,11 @@ Partial Public Class VMAX
 
         If resultado = True Then
 
-            resultado = main.EvMax.GrabarCola(CShort(2), Left(t2, isizes))
-            resultado = main.EvMax.GrabarCola(CShort(3), Left(t3, isizes))
-            resultado = main.EvMax.GrabarCola(CShort(4), Left(t4, isizes))
+            resultado = main.EvMax.GrabarCola(CShort(2), Left(t2, isizes)) And resultado
+            resultado = main.EvMax.GrabarCola(CShort(3), Left(t3, isizes)) And resultado
+            resultado = main.EvMax.GrabarCola(CShort(4), Left(t4, isizes)) And resultado
 
-            Return True
+            Return resultado
         Else
             Return False
         End If

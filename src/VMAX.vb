@@ -250,6 +250,9 @@ Partial Public Class VMAX
                 Dim Mont1 As String = Format(1, "0.000")
                 ComentCF = False
                 ComentCF = main.EvMax.Item(Left("SERVICIO (" & pRec & " %)" & Space(20), 20), Replace(Mont1, ",", ""), Replace(My_Formati(Tot_Recargo, decRen, 0), ",", ""), "E", 1)
+                If Not ComentCF Then
+                    PFNerror = True
+                End If
 
             End If
 

@@ -219,6 +219,7 @@ Public Class Xml_docs
                 Call xLista.Add(xmlNodo.ChildNodes.Item(0).InnerText)
 
             Next
+            XML_Iread = True
         Catch ex As Exception
         End Try
     End Function

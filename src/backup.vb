@@ -239,9 +239,8 @@ Public Class backup
                 ezStartInfo.WindowStyle = ProcessWindowStyle.Hidden
 
                 ezEXE = System.Diagnostics.Process.Start(ezStartInfo)
-                ' Process.Start does not wait for mysqldump to finish. TryCheck below sees only
-                ' what has been written after these 4 seconds.
-                Threading.Thread.Sleep(4000)
+                ' Waits for mysqldump to finish so TryCheck below sees the complete dump.
+                ezEXE.WaitForExit()
                 If TryCheck(bkpData.ToString & "\R1.sql") = True Then
                     TextBox3.Text &= "-> Base de Datos Respaldada {OK}" & vbCrLf
                     Me.Refresh()
@@ -320,6 +319,7 @@ Public Class backup
             Exit Sub
         End If
 
+        Try
         ' The dump is copied to the root of the Program Files drive because ExecE reads from
         ' drvname:\R1.sql. For example, C:\Program Files gives C:\R1.sql.
         drvname = Microsoft.VisualBasic.Left(My.Computer.FileSystem.SpecialDirectories.ProgramFiles, 1)
@@ -337,7 +337,6 @@ Public Class backup
         ' The "<" redirect needs a command shell, so this line is written to a batch file and not
         ' passed as process arguments. --force makes mysql continue after SQL errors in the dump.
         ExecE = """" & RserverDBmysql & "MySql.exe"" --host=" & BatQ(Ser_localHost) & " --user=" & BatQ(User_root) & " --password=" & BatQ(Password_root) & " --force " & BatQ(DBGlobal) & " < " & drvname & ":\R1.sql"
-        Try
             TextBox3.Text = "Preparando restauración ..." & vbCrLf
             TextBox3.Text &= "-> Reescribiendo Base = " & lblempresa.Text & vbCrLf
 
@@ -347,11 +346,11 @@ Public Class backup
             Dim ezEXE As System.Diagnostics.Process
             Dim ezStartInfo As New System.Diagnostics.ProcessStartInfo
 
-            ' Style 0 hides the window, and True waits until the batch file finishes.
-            Shell(RLocaL & "batch.bat", 0, True)
+            ' The window is hidden, and WaitForExit waits until the batch file finishes.
             ezStartInfo.FileName = RLocaL & "batch.bat"
             ezStartInfo.WindowStyle = ProcessWindowStyle.Hidden
             ezEXE = System.Diagnostics.Process.Start(ezStartInfo)
+            ezEXE.WaitForExit()
             Me.Refresh()
             ' The restore branch reads tx2.Text for the mBase and Pub folders, so tx2 must not be
             ' cleared before this call. The Finally below clears it afterwards.
@@ -526,7 +525,7 @@ Public Class backup
             Next
 
         Catch ex As Exception
-
+            Throw
         End Try
 
     End Function

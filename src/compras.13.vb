@@ -61,7 +61,7 @@ Partial Public Class compras
                 txtvcifi.Text = Math.Round(vcif * tempc, decTot)
                 vcif10 = Math.Round(txtfobi.Text * tempc, decTot)
             ElseIf cmbmoneda.Text = Mone2.ToString Then
-                tempc = 1 * vmone1
+                tempc = 1 * vmone2
                 txtvcifi.Text = Math.Round(vcif * tempc, decTot)
                 vcif10 = Math.Round(txtfobi.Text * tempc, decTot)
             End If
@@ -188,6 +188,11 @@ Partial Public Class compras
             End If
         Next
 
+
+        If IsNumeric(txtdesc1.Text) = False Then txtdesc1.Text = 0
+        If IsNumeric(txtdesc2.Text) = False Then txtdesc2.Text = 0
+        If IsNumeric(txtdesc3.Text) = False Then txtdesc3.Text = 0
+        If IsNumeric(txtrec.Text) = False Then txtrec.Text = 0
 
         'descuento restar
         i1 = i1 - (i1 * txtdesc1.Text / 100)

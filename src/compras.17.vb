@@ -92,6 +92,8 @@ Partial Public Class compras
                 CN_Close(CoN)
                 Return False
             End If
+            '| Cierro la Conexion
+            CN_Close(CoN)
             Return True
             '------------------------------------------------------------------
         Catch ex As Exception

@@ -47,6 +47,8 @@ Partial Public Class compras
                             'continua
                         Else
                             MsgBox("¡Debe seleccionar un impuesto valido para (Precios de Costo)!", MsgBoxStyle.Exclamation, "Compras")
+                            cmbivacompra.Focus()
+                            Exit Sub
                         End If
 
                         If Not IsNumeric(txtexistencia.Text) Then txtexistencia.Text = 0

@@ -37,7 +37,7 @@ Partial Public Class compras
             acf = tcost * dDoles
             acosto = Math.Round(acf, decRen)
         ElseIf cmbmoneda.Text = Mone2.ToString Then
-            dDoles = 1 * vmone1
+            dDoles = 1 * vmone2
             acf = tcost * dDoles
             acosto = Math.Round(acf, decRen)
         End If

@@ -99,9 +99,9 @@ Partial Public Class compras
                                    ",pcostosalen = round((pcostoinventi + ptotalentradas) / (pinventarioinicial + pentradasx),2) WHERE pcode ='" & MySqlHelper.EscapeString(db3(1, f).Value & "") & "';") Then
                         ' History, labels and the inventory movement are written only when the
                         ' product update succeeds.
-                        Hist_comprasSave(txtemite.Text, txtnumfac.Text, "Compra a: " & Strings.Left(txtprov.Text, 40), CDbl(db3(0, f).Value), Math.Round(CDbl(db3(7, f).Value), decTot), 0, 0, UCase(db3(1, f).Value))
-                        EtiquetasGuarda(My.Forms.main.lblfecaja.Text, db3(1, f).Value & vbTab & db3(2, f).Value & vbTab & db3(8, f).Value & vbTab & db3(0, f).Value & vbTab & "REF: *" & Val(txtidprov.Text) & "-" & txtnumfac.Text & "-" & txtemite.Text & "*" & vbTab & txtemite.Text & vbTab & db3(25, f).Value, "Compra " & txtidprov.Text & " " & txtnumfac.Text & " " & Strings.Left(Replace(txtemite.Text, "/", ""), 4))
-                        Modifica_inventarioTodos(My.Forms.main.lblfecaja.Text, 0, db3(1, f).Value, db3(2, f).Value, db3(0, f).Value, db3(8, f).Value, db3(7, f).Value, My.Forms.main.lblfecaja.Text, My.Forms.main.lblhora.Text, "Compra Factura # " & txtnumfac.Text & " " & Strings.Left(txtprov.Text, 20), UserOnline, YoSoy, False)
+                        Hist_comprasSave(txtemite.Text, txtnumfac.Text, "Compra a: " & Strings.Left(proveedor, 40), CDbl(db3(0, f).Value), Math.Round(CDbl(db3(7, f).Value), decTot), 0, 0, UCase(db3(1, f).Value))
+                        EtiquetasGuarda(My.Forms.main.lblfecaja.Text, db3(1, f).Value & vbTab & db3(2, f).Value & vbTab & db3(8, f).Value & vbTab & db3(0, f).Value & vbTab & "REF: *" & Val(idProveedor) & "-" & txtnumfac.Text & "-" & txtemite.Text & "*" & vbTab & txtemite.Text & vbTab & db3(25, f).Value, "Compra " & idProveedor & " " & txtnumfac.Text & " " & Strings.Left(Replace(txtemite.Text, "/", ""), 4))
+                        Modifica_inventarioTodos(My.Forms.main.lblfecaja.Text, 0, db3(1, f).Value, db3(2, f).Value, db3(0, f).Value, db3(8, f).Value, db3(7, f).Value, My.Forms.main.lblfecaja.Text, My.Forms.main.lblhora.Text, "Compra Factura # " & txtnumfac.Text & " " & Strings.Left(proveedor, 20), UserOnline, YoSoy, False)
                     Else
                         errores += 1
                     End If
@@ -118,18 +118,18 @@ Partial Public Class compras
                         ' Credit notes fill the two return amounts and leave the purchase amounts
                         ' at 0.
                         Hist_comprasSave(txtemite.Text, txtnumfac.Text, "Nota de Credito: " & Strings.Left(txtprov.Text, 40), 0, 0, CDbl(db3(0, f).Value), Math.Round(CDbl(db3(7, f).Value), decTot), UCase(db3(1, f).Value))
+                        ' This movement, of type 2, is logged only when the update succeeded.
+                        Modifica_inventarioTodos(My.Forms.main.lblfecaja.Text, 2, db3(1, f).Value, db3(2, f).Value, db3(0, f).Value, db3(8, f).Value, db3(7, f).Value, My.Forms.main.lblfecaja.Text, My.Forms.main.lblhora.Text, "Compra Nota de Crédito # " & txtnumfac.Text & " " & Strings.Left(txtprov.Text, 20), UserOnline, YoSoy, False)
                     Else
                         errores += 1
                     End If
-                    ' This movement, of type 2, is logged whether or not the update succeeded.
-                    Modifica_inventarioTodos(My.Forms.main.lblfecaja.Text, 2, db3(1, f).Value, db3(2, f).Value, db3(0, f).Value, db3(8, f).Value, db3(7, f).Value, My.Forms.main.lblfecaja.Text, My.Forms.main.lblhora.Text, "Compra Nota de Crédito # " & txtnumfac.Text & " " & Strings.Left(txtprov.Text, 20), UserOnline, YoSoy, False)
                 End If
                 pb1.Value = f
                 ' The UI thread is held 100 ms per row, e.g. 50 rows take 5 seconds.
                 Threading.Thread.Sleep(100)
             Next
             pb1.Value = 0
-            APlicarTe = True
+            APlicarTe = (errores = 0)
         Catch ex As Exception
             ' Any exception stops the loop at that row and returns False.
             MsgBox(Err.Number & " " & ex.Message)

@@ -283,7 +283,7 @@ Public Class dPdf
                 ' The wrap lowers vert before the remaining columns are drawn. Warranty, price,
                 ' subtotal, discount and tax therefore appear on the second description line, not
                 ' the first.
-                If Alistr.Length > (plantilla.nc3.Value) Then
+                If Len(Alistr) > (plantilla.nc3.Value) Then
                     vert -= 10
                     cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, Mid(Alistr, (plantilla.nc3.Value) + 1, (plantilla.nc3.Value)), calcularmed(plantilla.c3.Value), vert, 0) 'distancia 0
                 End If
@@ -1396,12 +1396,12 @@ Public Class dPdf
                     cb.SetColorFill(BaseColor.BLACK)
                     vert -= 20
 
-                    cb.SetFontAndSize(fuente1, 7)
+                    cb.SetFontAndSize(fuente1, tamañoletra2)
                     midd = 0
 
                     For J = 0 To cabus2
 
-                        midd += (mcurrent(J) + 3)
+                        midd += (mcurrent(J) + 2)
                         If maligment(J) = 0 Then
                             cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, Left(mydgv.Columns(matrices(J)).HeaderText, msizes(J)), midd, vert, 0)
                         Else
@@ -1412,7 +1412,7 @@ Public Class dPdf
 
 
                     vert -= 10
-                    cb.SetFontAndSize(fuente, 7)
+                    cb.SetFontAndSize(fuente, tamañoletra1)
 
 
                 End If
@@ -1924,7 +1924,7 @@ Public Class dPdf
                 midd = midd + 100
                 Dim Alistr As String = mydgv.Item(2, i).Value
                 cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, Left(Alistr, 50), calcularmed(midd), vert, 0)
-                If Alistr.Length > 50 Then
+                If Len(Alistr) > 50 Then
                     vert -= 10
                     cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, Mid(Alistr, 51, 50), calcularmed(midd), vert, 0)
 
@@ -1944,6 +1944,7 @@ Public Class dPdf
                 ' loop.
                 If vert <= 150 Then
                     vert -= 30
+                    midd = 15
                     cb.SetFontAndSize(fuente, 8)
                     cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "Continua en la siguiente pagina ... ", midd, vert, 0)
                     vert -= 10
@@ -1981,7 +1982,7 @@ Public Class dPdf
                     cb.SetColorFill(BaseColor.BLACK)
                     cb.SetFontAndSize(fuente, 8)
                     vert -= 10
-                    cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, IDpais.ToString & ": " & cii & " - " & clinti, midd, vert, 0)
+                    cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, IDpais.ToString & " " & RifEmpresa.ToString, midd, vert, 0)
                     vert -= 8
                     cb.SetFontAndSize(fuente, 6)
                     cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, DirEmpresa.ToString, midd, vert, 0)

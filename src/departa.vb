@@ -169,12 +169,13 @@ Public Class departa
 
     Private Sub mostrarImagen(ByVal rutaimagen As String)
         Try
-            Dim logo As New System.IO.FileStream(rutaimagen, IO.FileMode.Open, IO.FileAccess.Read)
+            Using logo As New System.IO.FileStream(rutaimagen, IO.FileMode.Open, IO.FileAccess.Read)
             pcategory.Image = Nothing
             pcategory.Image = Image.FromStream(logo)
             'guardamos la ruta
             pcategory.Tag = rutaimagen
             logo.Close()
+            End Using
         Catch ex As Exception
             pcategory.Image = Nothing
             Exit Sub

@@ -32,10 +32,10 @@ Partial Public Class empleados
             If Not GetSueldosID(CInt(ListaSeparada(0))) Then Exit Sub
             If IsNumeric(lblcostopordia.Text) Then pcostocandia = CDbl(lblcostopordia.Text)
             If IsNumeric(lblcostoporhora.Text) Then pcostocanhora = CDbl(lblcostoporhora.Text)
-            ' Val always reads "." as the decimal point, whatever the culture. The spinner digits
-            ' become the fraction: numax2 = 50 gives 1.50, so an hour cost of 10 becomes 15.
-            If IsNumeric(lblcostoporhora.Text) Then pcostocanhorax2 = CDbl(lblcostoporhora.Text) * Val("1." & CStr(numax2.Value))
-            pcostocandiax3 = pcostocandia * Val("1." & CStr(numax3.Value))
+            ' The spinner value is a percentage surcharge, whatever the culture: numax2 = 50
+            ' gives 1.50, so an hour cost of 10 becomes 15.
+            If IsNumeric(lblcostoporhora.Text) Then pcostocanhorax2 = CDbl(lblcostoporhora.Text) * (1 + Convert.ToDouble(numax2.Value) / 100)
+            pcostocandiax3 = pcostocandia * (1 + Convert.ToDouble(numax3.Value) / 100)
             If IsNumeric(txbono1.Text) Then pbonifa2 = CDbl(txbono1.Text)
             If IsNumeric(txbono2i.Text) Then pbonifb2 = CDbl(txbono2i.Text)
 

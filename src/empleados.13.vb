@@ -282,8 +282,8 @@ Partial Public Class empleados
             txtsueldobase.Focus()
             Exit Sub
         End If
-        ' Only exactly zero is turned away here.
-        If CDbl(txtsueldobase.Text) = 0 Then
+        ' Zero and negative amounts are turned away here.
+        If CDbl(txtsueldobase.Text) <= 0 Then
             MsgBox("El Total Sueldo Base debe ser mayor a cero", MsgBoxStyle.Exclamation, "Datos incorrectos")
             txtsueldobase.Focus()
             Exit Sub

@@ -66,19 +66,19 @@ Partial Public Class empleados
     End Sub
 
     Private Sub nh1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nhorasxdia.ValueChanged
-        If Me.txtsueldobase.Focused = True Then
+        If Me.nhorasxdia.ContainsFocus = True Then
             calsuma()
         End If
     End Sub
 
     Private Sub txbono1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txbono1.TextChanged
-        If Me.txtsueldobase.Focused = True Then
+        If Me.txbono1.Focused = True Then
             calsuma()
         End If
     End Sub
 
     Private Sub txbono2i_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txbono2i.TextChanged
-        If Me.txtsueldobase.Focused = True Then
+        If Me.txbono2i.Focused = True Then
             calsuma()
         End If
     End Sub

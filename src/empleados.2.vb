@@ -67,6 +67,7 @@ Partial Public Class empleados
             CN_Close(CoN)
         Catch ex As Exception
             CN_Close(CoN)
+            Errores_locales(Err.Number, ex.Message, "Listando perfiles de sueldo")
         End Try
     End Sub
 

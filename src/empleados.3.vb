@@ -275,11 +275,11 @@ Partial Public Class empleados
             txa8.Text = Empleado(45)
 
 
-            ' Assigning Value throws if the number lies outside the control's Minimum/Maximum.
-            ' That exception also ends in the Catch.
-            numax1.Value = Empleado(48)
-            numax2.Value = Empleado(49)
-            numax3.Value = Empleado(50)
+            ' Text is set here rather than Value, so an out-of-range number does not throw after
+            ' emprofile has been rewritten.
+            numax1.Text = Empleado(48)
+            numax2.Text = Empleado(49)
+            numax3.Text = Empleado(50)
 
 
             cmcal1.Text = Empleado(69)

@@ -106,7 +106,7 @@ Partial Class empleados
         Me.tledit.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.tledit.Name = "tledit"
         Me.tledit.Size = New System.Drawing.Size(45, 36)
-        Me.tledit.ToolTipText = "Nuevo"
+        Me.tledit.ToolTipText = "Editar"
         '
         'ToolStripMenuItem1
         '

@@ -161,7 +161,7 @@ Partial Public Class empleados
     End Sub
 
     Private Sub nd1_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ndiasxsemana.ValueChanged
-        If txtsueldobase.Focused = True Then
+        If ndiasxsemana.Focused = True Then
             calsuma()
         End If
 

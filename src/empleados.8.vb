@@ -242,11 +242,12 @@ Partial Public Class empleados
 
         Dim root As String = RGlobaL & Empfolder & "Cuentas\Employs\Recip" & nrifempoy & nrorecibo & ".xml"
 
-        ' The writer is created outside the Try, so a failure opening the file goes to the caller
-        ' instead of returning False.
-        Dim escritor As New System.Xml.XmlTextWriter(root, System.Text.Encoding.Default)
+        ' The writer is created inside the Try, so a failure opening the file shows the error
+        ' and returns False.
+        Dim escritor As System.Xml.XmlTextWriter = Nothing
         'Empieza el documento XML
         Try
+            escritor = New System.Xml.XmlTextWriter(root, System.Text.Encoding.Default)
 
             escritor.WriteStartDocument()
             escritor.Formatting = System.Xml.Formatting.Indented
@@ -322,7 +323,7 @@ Partial Public Class empleados
         Catch ex As Exception
             ' The file is closed even when writing failed, so it is not left open. The partial
             ' file stays on disk.
-            escritor.Close()
+            If escritor IsNot Nothing Then escritor.Close()
             MsgBox(ex.Message)
             Return False
         End Try

@@ -113,6 +113,7 @@ Partial Public Class etiquet
                 resT = ""
             End If
             If chkdatos.CheckState = CheckState.Checked Then
+                F.Dispose()
                 F = New System.Drawing.Font("Arial", 4, FontStyle.Regular)
                 Dim r2 As New Rectangle(leftMargin, yPos + offY, Vwidth - 10, F.GetHeight(ev.Graphics)) 'imprimo nombre de la Empresa
                 ev.Graphics.DrawString((NombreEmpresa.ToString & " " & RifEmpresa.ToString), F, Brushes.Black, r2, rc)
@@ -129,7 +130,9 @@ Partial Public Class etiquet
             If chkbarra.CheckState = CheckState.Checked Then
                 If ComboBox1.Text = "Code39" Then
                     Dim generate3_9 As New Code39()
-                    ev.Graphics.DrawImage(generate3_9.Generate(db1(0, linea).Value), leftMargin + cantX, yPos + offY, sizecodeW, sizecodeH)
+                    Using imgCode As System.Drawing.Image = generate3_9.Generate(db1(0, linea).Value)
+                        ev.Graphics.DrawImage(imgCode, leftMargin + cantX, yPos + offY, sizecodeW, sizecodeH)
+                    End Using
                     ' The next text starts 2 units above the barcode's bottom edge. Code128 images
                     ' are overlapped by 10.
                     offY = offY + (sizecodeH - 2)
@@ -182,6 +185,7 @@ Partial Public Class etiquet
                     l1p2 = resT
                     lineaPrecio = 1
                 End If
+                F.Dispose()
                 F = New System.Drawing.Font("Arial", nu1.Value, FS)
                 Dim r2 As New Rectangle(leftMargin, yPos + offY, Vwidth - 10, F.GetHeight(ev.Graphics))
                 ev.Graphics.DrawString(l1.ToString(), F, Brushes.Black, r2, rc)
@@ -218,6 +222,7 @@ Partial Public Class etiquet
                     l1p2 = resT
                     lineaPrecio = 2
                 End If
+                F.Dispose()
                 F = New System.Drawing.Font("Arial", nu2.Value, FS)
                 Dim r2 As New Rectangle(leftMargin, yPos + offY, Vwidth - 10, F.GetHeight(ev.Graphics))
                 ev.Graphics.DrawString(l1.ToString(), F, Brushes.Black, r2, rc)
@@ -254,6 +259,7 @@ Partial Public Class etiquet
                     l1p2 = resT
                     lineaPrecio = 3
                 End If
+                F.Dispose()
                 F = New System.Drawing.Font("Arial", nu3.Value, FS)
                 Dim r2 As New Rectangle(leftMargin, yPos + offY, Vwidth - 10, F.GetHeight(ev.Graphics))
                 ev.Graphics.DrawString(l1.ToString(), F, Brushes.Black, r2, rc)
@@ -269,6 +275,7 @@ Partial Public Class etiquet
 
 
             If chkfecha.CheckState = CheckState.Checked Then
+                F.Dispose()
                 F = New System.Drawing.Font("Arial", 5, FontStyle.Regular)
                 Dim da As String
                 ' Takes the first 12 characters of column 5. When that column is empty, the date
@@ -324,6 +331,7 @@ Partial Public Class etiquet
             ItemsImpresos = ItemsImpresos + 1
             ItemsActuales = ItemsActuales + 1
         Loop
+        F.Dispose()
 
 
         ' Once the job total is reached the counters are zeroed, so a later print job starts from

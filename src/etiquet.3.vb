@@ -78,10 +78,10 @@ Partial Public Class etiquet
                     If yesIva = True Then
                         ' With a tax-inclusive price, the rate becomes a divisor. Format "00.00"
                         ' pads it to two integer digits, so 8 becomes 1.08 and 16 becomes 1.16.
-                        ' The comma is stripped because Val only reads a period as the decimal
-                        ' point. Example: 116.00 / 1.16 gives 100.00 net and 16.00 tax, and the
+                        ' The decimal separator is stripped because Val only reads a period as the
+                        ' decimal point. Example: 116.00 / 1.16 gives 100.00 net and 16.00 tax, and the
                         ' total stays the stored 116.00.
-                        CalculoPUnit = Math.Round((CType(db1.Item(2, linea).Value, Double) / Val("1." & Replace(Format(ival, "00.00"), ",", ""))), decTot)
+                        CalculoPUnit = Math.Round((CType(db1.Item(2, linea).Value, Double) / Val("1." & Replace(Replace(Format(ival, "00.00"), ",", ""), ".", ""))), decTot)
                         CalculoIVA = Math.Round(CalculoPUnit * (Format(ival, "00.00")) / 100, decTot)
                         CalculoTotal = Math.Round(CDbl(db1.Item(2, linea).Value), decTot)
                     Else
@@ -131,6 +131,7 @@ Partial Public Class etiquet
             'datosFiscales
             If chkdatos.CheckState = CheckState.Checked = True Then
                 ' Fiscal data uses a 4-point font and sits above everything else on the label.
+                fnt.Dispose()
                 fnt = New Font("Arial", 4, FontStyle.Regular)
                 Dim rcode As New Rectangle(y, x + rowInt, Vwidth - 10, fnt.GetHeight(ev.Graphics))
                 ev.Graphics.DrawString(NombreEmpresa.ToString & " " & RifEmpresa.ToString, fnt, Brushes.Black, rcode, textFormat1)
@@ -142,7 +143,9 @@ Partial Public Class etiquet
             ' The logo is drawn at 50x50 and reserves 70 units on the left. The barcode starts
             ' after it, and its width shrinks by the same amount.
             If My.Computer.FileSystem.FileExists(RGlobaL + Empfolder + "Servicios\logo.jpg") Then
-                ev.Graphics.DrawImage(Image.FromFile(RGlobaL + Empfolder + "Servicios\logo.jpg"), y + 10, (x + (rowInt + 5)), 50, 50)
+                Using logoImg As Image = Image.FromFile(RGlobaL + Empfolder + "Servicios\logo.jpg")
+                    ev.Graphics.DrawImage(logoImg, y + 10, (x + (rowInt + 5)), 50, 50)
+                End Using
                 logoWid = 70
             End If
 
@@ -188,6 +191,7 @@ Partial Public Class etiquet
 
             'dibujando fecha
             If chkfecha.CheckState = CheckState.Checked = True Then
+                fnt.Dispose()
                 fnt = New Font("Arial", 8, FontStyle.Bold)
 
                 'Si es edicion
@@ -242,6 +246,7 @@ Partial Public Class etiquet
                     donde = 1
                 End If
 
+                fnt.Dispose()
                 fnt = New Font("Arial", nu1.Value, FStyle)
                 Dim rcode As New Rectangle(y, x + rowInt, Vwidth - 10, fnt.GetHeight(ev.Graphics))
                 ev.Graphics.DrawString(vnlinea.ToString, fnt, Brushes.Black, rcode, textFormat1)
@@ -292,6 +297,7 @@ Partial Public Class etiquet
                     donde = 2
                 End If
 
+                fnt.Dispose()
                 fnt = New Font("Arial", nu2.Value, FStyle)
                 Dim rcode As New Rectangle(y, x + rowInt, Vwidth - 10, fnt.GetHeight(ev.Graphics))
                 ev.Graphics.DrawString(vnlinea.ToString, fnt, Brushes.Black, rcode, textFormat1)
@@ -340,6 +346,7 @@ Partial Public Class etiquet
                     donde = 3
                 End If
 
+                fnt.Dispose()
                 fnt = New Font("Arial", nu3.Value, FStyle)
                 Dim rcode As New Rectangle(y, x + rowInt, Vwidth - 10, fnt.GetHeight(ev.Graphics))
                 ev.Graphics.DrawString(vnlinea.ToString, fnt, Brushes.Black, rcode, textFormat1)
@@ -369,7 +376,7 @@ Partial Public Class etiquet
             ' Column 3 holds the number of copies for each grid row. The row repeats until that
             ' many labels are drawn. Example: with 3 copies, PorActual goes 0, 1, 2, and the row
             ' advances after the third label.
-            If PorActual = Val(db1.Item(3, linea).Value) - 1 Then
+            If PorActual >= Val(db1.Item(3, linea).Value) - 1 Then
                 linea = linea + 1
                 PorActual = 0
             Else
@@ -389,6 +396,8 @@ Partial Public Class etiquet
             ItemsActuales = ItemsActuales + 1
 
         End While
+
+        fnt.Dispose()
 
         ' When the job total is reached, both counters are cleared so a later print starts from
         ' zero. Otherwise only the page counter is cleared and another page is requested.

@@ -110,6 +110,7 @@ Partial Public Class etiquet
                 cadenaprecioi = ""
             End If
             If chkdatos.CheckState = CheckState.Checked Then
+                Fnt2.Dispose()
                 Fnt2 = New Font("Arial", 4, FontStyle.Regular)
                 Dim rec As New Rectangle(event1a, event2, Vwidth - 10, Fnt2.GetHeight(ev.Graphics))
                 ev.Graphics.DrawString(NombreEmpresa.ToString & " " & RifEmpresa.ToString, Fnt2, Brushes.Black, rec, formatoC)
@@ -127,7 +128,9 @@ Partial Public Class etiquet
             If chkbarra.CheckState = CheckState.Checked Then
                 If ComboBox1.Text = "Code39" Then
                     Dim b39 As New Code39
-                    ev.Graphics.DrawImage(b39.Generate(db1.Item(0, linea).Value), (event1a + posx), event2, sizecodeW, sizecodeH)
+                    Using img As Image = b39.Generate(db1.Item(0, linea).Value)
+                        ev.Graphics.DrawImage(img, (event1a + posx), event2, sizecodeW, sizecodeH)
+                    End Using
                     ' Code39 moves down by its height minus 2, while the other symbologies overlap
                     ' the next text by 10.
                     event2 = event2 + (sizecodeH - 2)
@@ -136,11 +139,15 @@ Partial Public Class etiquet
                     ' Any other code falls back to Code128 set B.
                     If Not IsNumeric(db1.Item(0, linea).Value) Or CStr(db1.Item(0, linea).Value).Length < 13 Then
                         Dim itf As New Code128_CharacterSetB
-                        ev.Graphics.DrawImage(itf.Generate(db1.Item(0, linea).Value, True), (event1a + posx), event2, sizecodeW, sizecodeH)
+                        Using img As Image = itf.Generate(db1.Item(0, linea).Value, True)
+                            ev.Graphics.DrawImage(img, (event1a + posx), event2, sizecodeW, sizecodeH)
+                        End Using
                         event2 = event2 + (sizecodeH - 10)
                     Else
                         Dim ean13 As New EAN13
-                        ev.Graphics.DrawImage(ean13.Generate(db1.Item(0, linea).Value), (event1a + posx), event2, sizecodeW, sizecodeH)
+                        Using img As Image = ean13.Generate(db1.Item(0, linea).Value)
+                            ev.Graphics.DrawImage(img, (event1a + posx), event2, sizecodeW, sizecodeH)
+                        End Using
                         event2 = event2 + (sizecodeH - 10)
                     End If
                 Else
@@ -148,7 +155,9 @@ Partial Public Class etiquet
                     ' box is rewritten to say so.
                     ComboBox1.Text = "Code128"
                     Dim code128B As New Code128_CharacterSetB
-                    ev.Graphics.DrawImage(code128B.Generate(db1.Item(0, linea).Value, True), (event1a + posx), event2, sizecodeW, sizecodeH)
+                    Using img As Image = code128B.Generate(db1.Item(0, linea).Value, True)
+                        ev.Graphics.DrawImage(img, (event1a + posx), event2, sizecodeW, sizecodeH)
+                    End Using
                     event2 = event2 + (sizecodeH - 10)
                 End If
             End If
@@ -182,6 +191,7 @@ Partial Public Class etiquet
                     com2 = cadenaprecioi
                     miprecio = 1
                 End If
+                Fnt2.Dispose()
                 Fnt2 = New Font("Arial", nu1.Value, mifa)
                 Dim rec As New Rectangle(event1a, event2, Vwidth - 10, Fnt2.GetHeight(ev.Graphics))
                 ev.Graphics.DrawString(sb.ToString(), Fnt2, Brushes.Black, rec, formatoC)
@@ -222,6 +232,7 @@ Partial Public Class etiquet
                     com22 = cadenaprecioi
                     miprecio = 2
                 End If
+                Fnt2.Dispose()
                 Fnt2 = New Font("Arial", nu2.Value, mifa)
                 Dim rec As New Rectangle(event1a, event2, Vwidth - 10, Fnt2.GetHeight(ev.Graphics))
                 ev.Graphics.DrawString(sb.ToString(), Fnt2, Brushes.Black, rec, formatoC)
@@ -259,6 +270,7 @@ Partial Public Class etiquet
                     com32 = cadenaprecioi
                     miprecio = 3
                 End If
+                Fnt2.Dispose()
                 Fnt2 = New Font("Arial", nu3.Value, mifa)
                 Dim rec As New Rectangle(event1a, event2, Vwidth - 10, Fnt2.GetHeight(ev.Graphics))
                 ev.Graphics.DrawString(sb.ToString(), Fnt2, Brushes.Black, rec, formatoC)
@@ -273,6 +285,7 @@ Partial Public Class etiquet
             End If
 
             If chkfecha.CheckState = CheckState.Checked Then
+                Fnt2.Dispose()
                 Fnt2 = New Font("Arial", 5, FontStyle.Regular)
                 Dim fecha As String
                 ' Column 5 holds the product date. When it is empty, the date shown on the main
@@ -295,7 +308,7 @@ Partial Public Class etiquet
             End If
             ' Column 3 holds the copies per product. PorActual counts the copies already printed,
             ' so a count of 3 prints copies 0, 1 and 2 before moving to the next row.
-            If PorActual = Val(db1.Item(3, linea).Value) - 1 Then
+            If PorActual >= Val(db1.Item(3, linea).Value) - 1 Then
                 linea = linea + 1
                 PorActual = 0
             Else
@@ -304,6 +317,7 @@ Partial Public Class etiquet
             ItemsImpresos += 1
             ItemsActuales += 1
         Loop
+        Fnt2.Dispose()
         ' When the run total is reached, both counters are cleared for the next print job and
         ' printing stops. Otherwise only the page counter is cleared and another page is
         ' requested. linea and PorActual carry over between pages.

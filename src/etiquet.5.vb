@@ -79,11 +79,11 @@ Partial Public Class etiquet
                     l1currency = txtprex.Text & " " & strIVA
 
                 ElseIf yesIva Then
-                    ' Grid prices already include tax, so the net is taken out. Val reads "1."
-                    ' followed by the rate's digits with the comma removed: rate 16 gives 1.16,
-                    ' and 116 / 1.16 = 100. Because Val ignores the culture, this works with
-                    ' either decimal separator.
-                    impuestox = Math.Round(CDbl(db1.Item(2, linea).Value) / Val("1." & Replace(Format(py, "00.00"), ",", "")), decTot)
+                    ' Grid prices already include tax, so the net is taken out. The price is
+                    ' divided by one plus the rate over 100: rate 16 gives 1.16, and
+                    ' 116 / 1.16 = 100. The divisor is computed numerically, so it does not
+                    ' depend on the decimal separator.
+                    impuestox = Math.Round(CDbl(db1.Item(2, linea).Value) / (1 + py / 100), decTot)
                     ' Tax amount on the net price. For example, 100 * 16 / 100 = 16.
                     IVA1p = Math.Round(impuestox * Format(py, "00.00") / 100, decTot)
                     ' The total stays the stored price, because it already contains the tax.
@@ -142,6 +142,7 @@ Partial Public Class etiquet
                 sDrectangle = New Rectangle(posXe, posYe, espacio - newPosX, myF1.GetHeight(ev.Graphics))
                 ev.Graphics.DrawString(NombreEmpresa.ToString & " " & RifEmpresa.ToString, myF1, Brushes.Black, sDrectangle, sfr)
                 posYe = myF1.GetHeight(ev.Graphics) + posYe
+                myF1.Dispose()
             End If
             'FIN  LINEA1
             Dim espaciocodeW As Integer
@@ -193,7 +194,9 @@ Partial Public Class etiquet
                     ComboBox1.Text = "Code128"
                     Dim imgs128 As Code128_CharacterSetB
                     imgs128 = New Code128_CharacterSetB
-                    ev.Graphics.DrawImage(imgs128.Generate(db1.Item(0, linea).Value, True), posXe + compx, posYe, sizecodeW, sizecodeH)
+                    Using imgCode As Image = imgs128.Generate(db1.Item(0, linea).Value, True)
+                        ev.Graphics.DrawImage(imgCode, posXe + compx, posYe, sizecodeW, sizecodeH)
+                    End Using
 
                     posYe = posYe + (sizecodeH - 10)
                 End If
@@ -250,6 +253,7 @@ Partial Public Class etiquet
                         posYe = myF1.GetHeight(ev.Graphics) + posYe
                     End If
                 End If
+                myF1.Dispose()
 
             End If
             'fin l1
@@ -295,6 +299,7 @@ Partial Public Class etiquet
 
                     End If
                 End If
+                myF1.Dispose()
 
             End If
             'fin l2
@@ -339,6 +344,7 @@ Partial Public Class etiquet
                         posYe = myF1.GetHeight(ev.Graphics) + posYe
                     End If
                 End If
+                myF1.Dispose()
 
             End If
             ' fin l3
@@ -368,6 +374,7 @@ Partial Public Class etiquet
                 sFrectangle = New Rectangle(posXe, posYe, espacio - newPosX, myF1.GetHeight(ev.Graphics))
                 ev.Graphics.DrawString(ImprimirL1.ToString, myF1, Brushes.Black, sFrectangle, sfr)
                 posYe = myF1.GetHeight(ev.Graphics) + posYe
+                myF1.Dispose()
             End If
 
 
@@ -404,6 +411,7 @@ Partial Public Class etiquet
             posXe = 15
             ev.HasMorePages = True
         End If
+        myRom.Dispose()
     End Sub
 
     Private Sub etiquet_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing

@@ -385,6 +385,8 @@ Partial Public Class etiquet
             sumar1()
             Return True
         Catch ex As Exception
+            ' A missing Reserva.prc is normal at Load, so only a file that exists is reported.
+            If My.Computer.FileSystem.FileExists(Whoruta) Then MsgBox(ex.Message)
             FileClose(1)
             Return False
 
@@ -409,8 +411,11 @@ Partial Public Class etiquet
     End Sub
 
     Private Sub db1_RowsRemoved(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewRowsRemovedEventArgs) Handles db1.RowsRemoved
-        ' When the last row is removed, the total label is left with its previous value.
-        If db1.Rows.Count = 0 Then Exit Sub
+        ' When the last row is removed, the total label is reset to zero.
+        If db1.Rows.Count = 0 Then
+            lbltotalA.Text = 0
+            Exit Sub
+        End If
         sumar1()
     End Sub
 
@@ -430,7 +435,9 @@ Partial Public Class etiquet
 
         ' Recording the chosen file name here controls the Reserva.prc autosave in Button1_Click.
         lblreserva.Text = list1.SelectedItem
-        EtiquetasOpen(RGlobaL & Empfolder & "Servicios/cde/" & list1.SelectedItem)
+        If EtiquetasOpen(RGlobaL & Empfolder & "Servicios/cde/" & list1.SelectedItem) = False Then
+            lblreserva.Text = ""
+        End If
 
     End Sub
 
@@ -521,7 +528,7 @@ Partial Public Class etiquet
 
         If cmbcombo.Text = "" Then
             MsgBox("¡No ha seleccionado ninguna plantilla (Tamaño de Etiquetas)!", MsgBoxStyle.Exclamation, "Datos incompletos")
-        ElseIf txtw.Text = 0 Or txth.Text = 0 Then
+        ElseIf Not IsNumeric(txtw.Text) OrElse Not IsNumeric(txth.Text) OrElse CDbl(txtw.Text) = 0 OrElse CDbl(txth.Text) = 0 Then
             MsgBox("¡No existe un tamaño de etiqueta valido para almacenar!", MsgBoxStyle.Exclamation, "Tamaño de etiqueta incorrecto")
         Else
             If GuardaNiConf(cmbcombo.Text) = True Then

@@ -267,15 +267,15 @@ Partial Public Class etiquet
         End Try
     End Sub
     Private Sub txtli1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtli1.SelectedIndexChanged
-        Label15.Text = txtli1.Text
+        If chkl1.CheckState = CheckState.Unchecked Then Label15.Text = "" Else Label15.Text = txtli1.Text
     End Sub
 
     Private Sub txtli2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtli2.SelectedIndexChanged
-        Label17.Text = txtli2.Text
+        If chkl2.CheckState = CheckState.Unchecked Then Label17.Text = "" Else Label17.Text = txtli2.Text
     End Sub
 
     Private Sub txtli3_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtli3.SelectedIndexChanged
-        Label20.Text = txtli3.Text
+        If chkl3.CheckState = CheckState.Unchecked Then Label20.Text = "" Else Label20.Text = txtli3.Text
     End Sub
 
     Private Sub chkl1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkl1.CheckedChanged

@@ -130,6 +130,7 @@ Partial Public Class etiquet
             Dim Tpaso As Short
             'datos de la empresa
             If chkdatos.CheckState = CheckState.Checked Then
+                theFont.Dispose()
                 theFont = New Font("Arial", 4, FontStyle.Regular)
                 'Definimos un rectadungulo que será en el que mostraremos el item
                 Dim pNombreEmpresa As New Rectangle(XPos, ancho + (YPos), Vwidth - 10, theFont.GetHeight(ev.Graphics))
@@ -139,7 +140,7 @@ Partial Public Class etiquet
             End If
 
 
-            Dim auxW As Integer = sizecodeW / 10
+            Dim auxW As Integer = Vwidth / 10
             sizecodeW = Vwidth - (auxW * 2)
             ' The barcode takes half the label height, 40 units with Vheigh at 80.
             sizecodeH = Vheigh / 2
@@ -205,6 +206,7 @@ Partial Public Class etiquet
 
                 ' Each line takes its font size from its own numeric control. Code and price
                 ' are drawn in bold.
+                theFont.Dispose()
                 theFont = New Font("Arial", CSng(nu1.Value), Ltype)
                 'Definimos un rectadungulo que será en el que mostraremos el item
                 Dim p As New Rectangle(XPos, ancho + (YPos), Vwidth - 10, theFont.GetHeight(ev.Graphics))
@@ -253,6 +255,7 @@ Partial Public Class etiquet
                     Tpaso = 2
                 End If
 
+                theFont.Dispose()
                 theFont = New Font("Arial", CSng(nu2.Value), Ltype)
                 'Definimos un rectadungulo que será en el que mostraremos el item
                 Dim p As New Rectangle(XPos, ancho + (YPos), Vwidth - 10, theFont.GetHeight(ev.Graphics))
@@ -301,6 +304,7 @@ Partial Public Class etiquet
                     Tpaso = 3
                 End If
 
+                theFont.Dispose()
                 theFont = New Font("Arial", CSng(nu3.Value), Ltype)
                 'Definimos un rectadungulo que será en el que mostraremos el item
                 Dim p As New Rectangle(XPos, ancho + (YPos), Vwidth - 10, theFont.GetHeight(ev.Graphics))
@@ -325,6 +329,7 @@ Partial Public Class etiquet
             End If
 
             If chkfecha.CheckState = CheckState.Checked Then
+                theFont.Dispose()
                 theFont = New Font("Arial", 5, FontStyle.Regular)
                 Dim elvalor As String
                 ' Column 5 holds the row's date. An empty cell falls back to the text of
@@ -383,6 +388,7 @@ Partial Public Class etiquet
             ItemsActuales += 1
 
         End While
+        theFont.Dispose()
         'VerticalId
         If ItemsImpresos >= maximoTotal Then
             ItemsImpresos = 0

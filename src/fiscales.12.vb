@@ -292,11 +292,11 @@ Partial Public Class fiscales
             Dim objX As Bematechm = New Bematechm()
 
             If cmdorden = 0 Then
-                objX.BM_ReportFechas(zeta1, zeta2)
+                Return objX.BM_ReportFechas(zeta1, zeta2)
             ElseIf cmdorden = 1 Then
-                objX.BM_ReportFechas(zeta1, zeta2)
+                Return objX.BM_ReportFechas(zeta1, zeta2)
             Else
-                objX.BM_ReportFechas(zeta1, zeta2)
+                Return objX.BM_ReportFechas(zeta1, zeta2)
             End If
 
         ElseIf impresoraGlobal = "Impresora Fiscal Vmax 221/222" Or impresoraGlobal = "Impresora Fiscal Vmax 221/222 OLD" Or impresoraGlobal = "Impresora Fiscal Vmax 280" Or impresoraGlobal = "Impresora Fiscal Vmax 580" Or impresoraGlobal = "Impresora Fiscal Vmax 300" Then

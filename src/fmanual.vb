@@ -148,7 +148,7 @@ Public Class fmanual
     End Sub
 
     Private Sub cmbdocumento_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbdocumento.SelectedIndexChanged
-        If Pfiscal = True Then
+        If Pfiscal = True And rbfiscal.Checked = True Then
             ' In fiscal mode, picking an invoice number also copies it into the control number.
             cmbcontrol.Text = cmbdocumento.Text
         End If

@@ -30,8 +30,8 @@ Partial Public Class gastos
         Button10.Enabled = True
         btnaplica.Enabled = True
         ' ListadodeCuentas returns False for a failed connection, a query error or an empty
-        ' account table, and each of these attempts to insert the default accounts.
-        If Not ListadodeCuentas() Then
+        ' account table, and only the empty table attempts to insert the default accounts.
+        If Not ListadodeCuentas() AndAlso cuentasVacias Then
             CreateCgastosAuto()
         End If
 
@@ -84,6 +84,7 @@ Partial Public Class gastos
         cmbcondicion.Items.Add("Crédito")
 
     End Sub
+    Private cuentasVacias As Boolean
     ''' <summary>
     ''' Returns True only when at least one account row was loaded. Each entry reads "ccid -
     ''' DESCRIPTION", with the description in upper case. The connection is closed on an empty
@@ -92,6 +93,7 @@ Partial Public Class gastos
     ''' </summary>
     Friend Function ListadodeCuentas()
         Dim i As Integer
+        cuentasVacias = False
         If ConectaLe(Ser_localHost, User_root, Password_root, DBGlobal) = False Then
             Return False
         End If
@@ -103,6 +105,7 @@ Partial Public Class gastos
             myAdapter.SelectCommand = myCommand
             myAdapter.Fill(myData)
             If myData.Rows.Count = 0 Then
+                cuentasVacias = True
                 CN_Close(CoN)
                 Return False
             End If

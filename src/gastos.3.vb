@@ -175,10 +175,11 @@ Partial Public Class gastos
                     pb1.Value = items
                 Next
                 pb1.Value = 0
-                CN_Close(CoN)
             End If
+            CN_Close(CoN)
             ' Runs even with zero rows, so the total and count labels reset to 0.00 and 0.
             hISTORICO_SUMA()
+            Return True
         Catch ex As Exception
             CN_Close(CoN)
             ' "Unknown column " is 15 characters, so Mid from 16 leaves the rest of the message

@@ -189,6 +189,7 @@ Partial Public Class gastos
                 CN_Close(CoN)
                 Return False
             End If
+            CN_Close(CoN)
             Return True
         Catch ex As Exception
             CN_Close(CoN)

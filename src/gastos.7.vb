@@ -193,6 +193,7 @@ Partial Public Class gastos
         myCommand.Connection = CoN
         ' Only references above the current "f" sequence value are renumbered.
         Dim refs As Integer = Val(LoadSecuencial_Numbers("f"))
+        Dim c As Integer = 0
         Try
             ' Rows come newest first, so new numbers are handed out in descending gfecha order.
             myCommand.CommandText = "select gref from lista_gastos where gref > " & refs & " order by gfecha Desc;"
@@ -201,7 +202,7 @@ Partial Public Class gastos
             myAdapter.Fill(myData)
             Dbcompra.Rows.Clear()
             Me.pb1.Maximum = myData.Rows.Count
-            Dim i, c As Integer, ven As Boolean
+            Dim i As Integer, ven As Boolean
             c = 0
             If myData.Rows.Count > 0 Then
                 ' The array gets Count + 1 slots; with 5 rows the indexes are 0 to 5 and slot 5
@@ -219,8 +220,13 @@ Partial Public Class gastos
                     ' Empty references are skipped, including the unused last slot, and are not
                     ' counted.
                     If Referencias(i) <> "" Then
+                        ' A new number that matches a reference still waiting in the list is passed over.
+                        Dim nuevo As String = CStr(AumentarNumbers("f"))
+                        Do While Array.IndexOf(Referencias, nuevo, i + 1) >= 0
+                            nuevo = CStr(AumentarNumbers("f"))
+                        Loop
                         Dim query As String = "Update LISTA_GASTOS Set " _
-                             & "gref ='" & AumentarNumbers("f") & "' WHERE GREF='" & Referencias(i) & "';"
+                             & "gref ='" & nuevo & "' WHERE GREF='" & Referencias(i) & "';"
                         ven = CrearVarios(query, 1)
                         ' c counts only the updates that CrearVarios reports as done.
                         If ven = True Then
@@ -235,9 +241,10 @@ Partial Public Class gastos
                 MsgBox("¡Se ajustaron " & c & " Satisfactoriamente!", vbInformation, "Gastos y Servicios")
             End If
         Catch ex As Exception
-            ' On an error the connection is closed with no message; updates already run stay in
-            ' the database.
+            ' On an error the connection is closed and the user is told; updates already run stay
+            ' in the database.
             CN_Close(CoN)
+            MsgBox("¡El ajuste se detuvo después de " & c & " registros! " & ex.Message, vbExclamation, "Gastos y Servicios")
         End Try
     End Sub
 End Class

@@ -649,8 +649,8 @@ Public Class hasar1
                 HAS_LineaEXFiscal(Left(mensajeFac.ToString, 40))
             End If
             If Not IsContribuyente Then : HAS_LineaEXFiscal(ElTipo_Contribuyente(MyContribuyentE, MyCodeCountry)) : End If
-            ' The total's reply is not checked. The result comes from PFNerror.
-            HAS_CierreTotal()
+            ' A rejected total sets PFNerror. The result comes from PFNerror.
+            If Not HAS_CierreTotal() Then : PFNerror = True : End If
             If PFNerror = False Then
                 Return True
                 Exit Function
@@ -818,9 +818,9 @@ Public Class hasar1
         Dim doc(12) As String
         Dim aa, bb As Double
         Try
-            ' An empty detmon leaves the Try with nothing printed, and the function returns the
-            ' Boolean default of False.
-            If detmon = Nothing Then : Exit Try : End If
+            ' An empty detmon cancels the open document and leaves the Try with nothing printed,
+            ' and the function returns the Boolean default of False.
+            If detmon = Nothing Then : HAS_CancelDoc() : Exit Try : End If
             ' Tab fields are 0 concept, 1 ID, 2 name, 3 ID number, 4 document, 5 initial debt, 6
             ' date, 7 debt, 8 amount paid and 9 payment form. Fewer than ten fields throw, which
             ' cancels the document.
@@ -872,7 +872,7 @@ Public Class hasar1
             HAS_TextoNF(StrDup(isizes, "-"))
             HAS_TextoNF("   Hemos recibido de:")
             HAS_TextoNF(Left(doc(2).ToUpper, isizes))
-            HAS_TextoNF(Left(IVApais.ToString + ": " + doc(3).ToUpper + "  ID " + doc(1), isizes))
+            HAS_TextoNF(Left(IDpais.ToString + ": " + doc(3).ToUpper + "  ID " + doc(1), isizes))
             HAS_TextoNF(Left("Por concepto de: " & doc(0).ToUpper, isizes))
             HAS_TextoNF(Left("Documento #: " & doc(4).ToUpper & _
                              " Por " & Mone.ToString + doc(8), isizes))

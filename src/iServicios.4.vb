@@ -177,6 +177,7 @@ Partial Public Class iServicios
             txtcode.Text = Replace(txtcode.Text, "'", "")
             If cmbiva.Text = "" Then : MsgBox("¡Debe especificar el Impuesto de este Servicio!", vbExclamation, "Error en campo") : cmbiva.Focus()
             ElseIf Not IsNumeric(txtprecio1.Text) Then : MsgBox("¡Debe especificar Precio de venta válido!", vbExclamation, "Error en campo") : txtprecio1.Focus()
+            ElseIf Not (IsNumeric(txtprecio2.Text) And IsNumeric(txtcostfact.Text) And IsNumeric(txtprcosto1.Text) And IsNumeric(txtprcosto2.Text)) Then : MsgBox("¡Debe especificar Precios y Costos válidos!", vbExclamation, "Error en campo")
             Else
                 ' An empty department defaults to SERVICIO, and the department is stored in upper
                 ' case.
@@ -325,6 +326,7 @@ Partial Public Class iServicios
                     ExportarReporteSS(rutadearchivo.FileName)
                 End If
             Catch ex As Exception
+                MsgBox("¡No se pudo exportar el listado! " & vbNewLine & ex.Message, vbExclamation, "Error al Exportar")
             End Try
         End If
     End Sub

@@ -86,7 +86,7 @@ Partial Public Class iServicios
             Dim codigoAnterior As String = MySqlHelper.EscapeString(CStr(txtcode.Tag))
             ' Only the first 15 characters of the new code are stored, after trimming.
             If CrearVarios("update servicios set scode ='" & Trim(Microsoft.VisualBasic.Left(txtNewCode, 15)) & "'" & " where scode ='" & codigoAnterior & "'") = True Then
-                FindServicio(txtNewCode)
+                FindServicio(Trim(Microsoft.VisualBasic.Left(txtNewCode, 15)))
                 MsgBox("¡Código Cambiado!", MsgBoxStyle.Information, "Servicio Modificado")
                 txtsearch.Clear()
                 ' The same UPDATE statement is handed to EntornoSucursalPrepara so the branches
@@ -322,6 +322,7 @@ Partial Public Class iServicios
             dcosto = CDbl(txtcostfact.Text) + CDbl(lblprcosto1.Text) + CDbl(lblprcosto2.Text)
             If CDbl(lblelcostofull.Text) > 0 And dcosto = 0 Then  '  Cuando Se Modifica El Costo Total Y Es<>'Del mismo Costo Total, Entonces, se Habilita La modificacion automatica del costo de factura
                 txtcostfact.Text = lblelcostofull.Text
+                dcosto = CDbl(lblelcostofull.Text)
             End If
             lblelcostofull.Text = Format(dcosto, "0.00")
         Else

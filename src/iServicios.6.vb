@@ -295,7 +295,7 @@ Partial Public Class iServicios
 
         Dim miciva As Double
         If yesIva = True Then
-            miciva = Math.Round(lblpreciop1.Text * Format(CDbl(txteiva1.Text), "00.00") / 100, CInt(decRen))
+            miciva = Math.Round(lblpreciop1.Text - lblpreciop1.Text / Val("1." & Replace(Format(CDbl(txteiva1.Text), "00.00"), ",", "")), CInt(decRen))
         Else
             miciva = 0
         End If
@@ -323,7 +323,7 @@ Partial Public Class iServicios
 
         Dim miciva As Double
         If yesIva = True Then
-            miciva = Math.Round(lblpreciop2.Text * Format(CDbl(txteiva1.Text), "00.00") / 100, CInt(decRen))
+            miciva = Math.Round(lblpreciop2.Text - lblpreciop2.Text / Val("1." & Replace(Format(CDbl(txteiva1.Text), "00.00"), ",", "")), CInt(decRen))
         Else
             miciva = 0
         End If
@@ -360,6 +360,8 @@ Partial Public Class iServicios
             llt2.Text = Format(linea2, "0.00")
         Else
             lr2.Width = 0
+            llp2.Text = Format(0, "00.00")
+            llt2.Text = Format(0, "0.00")
         End If
 
         If linea3 > 0 Then
@@ -373,6 +375,8 @@ Partial Public Class iServicios
             llt3.Text = Format(linea3, "0.00")
         Else
             lr3.Width = 0
+            llp3.Text = Format(0, "00.00")
+            llt3.Text = Format(0, "0.00")
         End If
 
         If linea4 > 0 Then
@@ -384,6 +388,8 @@ Partial Public Class iServicios
             llt4.Text = Format(linea4, "0.00")
         Else
             lr4.Width = 0
+            llp4.Text = Format(0, "00.00")
+            llt4.Text = Format(0, "0.00")
         End If
 
         If linea5 > 0 Then
@@ -395,6 +401,8 @@ Partial Public Class iServicios
             llt5.Text = Format(linea5, "0.00")
         Else
             lr5.Width = 0
+            llp5.Text = Format(0, "00.00")
+            llt5.Text = Format(0, "0.00")
         End If
 
     End Sub

@@ -305,10 +305,10 @@ Partial Public Class invent
         lblcaption4.Text = "4. Impuestos " & IVApais.ToString
         lblcaption5.Text = ""
         Dim calculoImpuesto As Double
-        ' The tax is the rate taken as a percentage of the price, and the profit is what is left.
-        ' A price of 100 at 16 % with a cost of 60 gives tax 16.00 and profit 24.00.
+        ' The tax is the part of the tax-inclusive price that the rate adds, and the profit is what is left.
+        ' A price of 116 at 16 % with a cost of 60 gives tax 16.00 and profit 40.00.
         If yesIva = True Then
-            calculoImpuesto = Math.Round((CDbl(lblpreciop1.Text) * CDbl(Format(CDbl(txteiva1.Text), "00.00")) / 100), decRen)
+            calculoImpuesto = Math.Round((CDbl(lblpreciop1.Text) * CDbl(Format(CDbl(txteiva1.Text), "00.00")) / (100 + CDbl(Format(CDbl(txteiva1.Text), "00.00")))), decRen)
         Else
             calculoImpuesto = 0
         End If
@@ -332,7 +332,7 @@ Partial Public Class invent
         lblcaption5.Text = ""
         Dim calculoImpuesto As Double
         If yesIva = True Then
-            calculoImpuesto = Math.Round((CDbl(lblpreciop2.Text) * CDbl(Format(CDbl(txteiva1.Text), "00.00")) / 100), decRen)
+            calculoImpuesto = Math.Round((CDbl(lblpreciop2.Text) * CDbl(Format(CDbl(txteiva1.Text), "00.00")) / (100 + CDbl(Format(CDbl(txteiva1.Text), "00.00")))), decRen)
         Else
             calculoImpuesto = 0
         End If

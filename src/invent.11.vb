@@ -43,7 +43,7 @@ Partial Public Class invent
         ElseIf Val(txtcod.Text) = 2 Then
             cmbacc.Text = "Contorno Fijo"
             pbc.Image = Nothing
-            If Val(txtacc.Text) <> 0 Then
+            If txtacc.Text <> "" Then
                 pbc.Image = Returnimage(txtacc.Text, RGlobaL & Empfolder & "Data\", ".jpg")
             Else
                 pbc.Image = Nothing
@@ -208,9 +208,9 @@ Partial Public Class invent
                 CN_Close(CoN)
                 Return True
             Catch ex As Exception
-                ' An error during the query leaves the function without a Return, so it yields
-                ' False, the default Boolean.
+                ' An error during the query closes the connection and is passed on to the caller.
                 CN_Close(CoN)
+                Throw
             End Try
 
         End If
@@ -235,6 +235,7 @@ Partial Public Class invent
                 Return True
             Catch ex As Exception
                 CN_Close(CoN)
+                Throw
             End Try
 
         End If

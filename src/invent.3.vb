@@ -143,7 +143,7 @@ Partial Public Class invent
                                      "¿Desea crear este producto?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Crear Producto")
                 If Ressultadojoya = vbYes Then
                     'valida si lo que envio no contiene caracteres especiales
-                    If FindInvalidCharacters(txtsearch.Text) > 0 Then
+                    If FindInvalidCharacters(bfind) > 0 Then
                         MsgBox("No estan Permitidos los Siguientes Caracteres especiales /\*""¿?:<>|", MsgBoxStyle.Exclamation, "Código Incorrecto")
                         txtsearch.Focus()
                         Exit Sub
@@ -208,8 +208,9 @@ Partial Public Class invent
 
             End If
         Catch ex As Exception
-            ' Any failure in the query or the load closes the connection and shows no message.
+            ' Any failure in the query or the load closes the connection and shows the error.
             CN_Close(CoN)
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Error")
         End Try
     End Sub
 

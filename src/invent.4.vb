@@ -155,7 +155,7 @@ Partial Public Class invent
 
             ' cmbiva is blank here, and llenarceldasIva would give 0 for it anyway.
             txteiva1.Text = 0
-            cmbtipoA.Text = ""
+            cmbtipoA.Text = DevTipoProdSTR(0)
             txtexistencia.Text = "0"
             txtdeposito1.Text = "0"
             txtdeposito2.Text = "0"

@@ -40,13 +40,13 @@ Partial Public Class invent
             ' Full cost is the invoice plus both surcharge amounts. For example, 200 + 20 + 10 =
             ' 230.00.
             ctotal = (CDbl(txtcostfact.Text) + CDbl(lblprcosto1.Text) + CDbl(lblprcosto2.Text))
-            If CDbl(lblelcostofull.Text) > 0 And ctotal = 0 Then txtcostfact.Text = lblelcostofull.Text
+            If CDbl(lblelcostofull.Text) > 0 And ctotal = 0 Then txtcostfact.Text = lblelcostofull.Text : ctotal = CDbl(lblelcostofull.Text)
             lblelcostofull.Text = Format(ctotal, "0.00")
         Else
-            ctotal = (CDbl(txtcostfact.Text) + CDbl(lblprcosto1.Text) + CDbl(lblprcosto2.Text))
+            ctotal = (CDbl(txtcostfact.Text) + CDbl(lblprcosto1.Text))
             ' In this mode the second surcharge is replaced by what is left of the full cost after
-            ' the invoice and both current surcharges. For example, full 250, invoice 200, 20 and
-            ' 10 gives 20.00.
+            ' the invoice and the first surcharge. For example, full 250, invoice 200 and 20
+            ' gives 30.00.
             lblprcosto2.Text = Format(CDbl(lblelcostofull.Text) - ctotal, "0.00")
 
         End If
@@ -506,6 +506,8 @@ Partial Public Class invent
             End If
             vista.Document = Pdato
             vista.ShowDialog()
+            vista.Dispose()
+            Pdato.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try

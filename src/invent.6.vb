@@ -25,6 +25,7 @@ Partial Public Class invent
         rectangulo = New Rectangle(posx, posy, (ev.MarginBounds.Width) + 160, titulo.GetHeight(ev.Graphics))
         ev.Graphics.DrawString("HISTORICO DE MOVIMIENTO DE PRODUCTO", titulo, System.Drawing.Brushes.Blue, rectangulo, centro)
         posy = posy + titulo.GetHeight(ev.Graphics) + 2
+        titulo.Dispose()
         titulo = New Font("Arial", 10, FontStyle.Bold)
         rectangulo = New Rectangle(posx, posy, (ev.MarginBounds.Width) + 160, titulo.GetHeight(ev.Graphics))
         ev.Graphics.DrawString(Strings.Left(txtcode.Text.ToUpper & " - " & txtdescribe.Text.ToUpper, 120), titulo, System.Drawing.Brushes.DarkGray, rectangulo, centro)
@@ -32,6 +33,7 @@ Partial Public Class invent
         posy = posy + titulo.GetHeight(ev.Graphics) + 5
 
         '-----------Encabezdos---------------------
+        detalles.Dispose()
         detalles = New Font("Arial", 8, FontStyle.Regular)
         ev.Graphics.DrawLine(Pens.Gray, 20, posy, 800, posy)
         ev.Graphics.DrawString("Existencias Local = " & txtexistencia.Text & "  ***  Deposito 1 = " & txtdeposito1.Text & "  ***  Deposito 2 = " & txtdeposito2.Text & "  ***  Deposito 3 = " & txtdeposito3.Text, detalles, Brushes.Black, 20, posy)
@@ -43,10 +45,12 @@ Partial Public Class invent
         posy = posy + detalles.GetHeight(ev.Graphics) + 2
         ev.Graphics.DrawLine(Pens.Gray, 20, posy, 800, posy)
         posy = posy + detalles.GetHeight(ev.Graphics) + 1
+        detalles.Dispose()
         detalles = New Font("Arial", 10, FontStyle.Bold)
         ev.Graphics.DrawString("Entradas", detalles, Brushes.Gray, 400, posy)
         ev.Graphics.DrawString("Salidas", detalles, Brushes.Gray, 580, posy)
         posy = posy + detalles.GetHeight(ev.Graphics) + 2
+        detalles.Dispose()
         detalles = New Font("Arial", 7, FontStyle.Bold)
         ev.Graphics.DrawLine(Pens.Gray, 400, posy, 560, posy)
         ev.Graphics.DrawLine(Pens.Gray, 580, posy, 800, posy)
@@ -63,6 +67,7 @@ Partial Public Class invent
         ev.Graphics.DrawString("Exist. Actual", detalles, Brushes.Black, 800, posy, StrAlignCenter)
         posy = posy + detalles.GetHeight(ev.Graphics) + 1
 
+        detalles.Dispose()
         detalles = New Font("Arial", 7, FontStyle.Regular)
         Do
             ev.Graphics.DrawString(Strings.Left(dbtemp.Item(0, ItemsImpresos).Value, 10), detalles, Brushes.Black, 20, posy)
@@ -82,7 +87,9 @@ Partial Public Class invent
         If ItemsImpresos > maximoTotal Then
             posy = posy + detalles.GetHeight(ev.Graphics)
             ' The footer is drawn below the bottom margin so it never collides with the last row.
-            ev.Graphics.DrawString("Sistemas DordaBex - Restaurant  Versión 1.0.49 - 23MR20 Soluciones Profesionales en Software Administrativo Comercial y Especializado.  Visitenos en www.dordabex.example", New Font("Arial", 6, FontStyle.Regular), Brushes.Black, posx, ev.MarginBounds.Bottom + 20)
+            Using pie As New Font("Arial", 6, FontStyle.Regular)
+                ev.Graphics.DrawString("Sistemas DordaBex - Restaurant  Versión 1.0.49 - 23MR20 Soluciones Profesionales en Software Administrativo Comercial y Especializado.  Visitenos en www.dordabex.example", pie, Brushes.Black, posx, ev.MarginBounds.Bottom + 20)
+            End Using
             ItemsImpresos = 0
             page1 = 1
             ev.HasMorePages = False
@@ -91,12 +98,19 @@ Partial Public Class invent
             posy = posy + detalles.GetHeight(ev.Graphics)
             ev.Graphics.DrawString("Continua en la siguiente pagina ... ", detalles, Brushes.Black, posx, posy)
             posy = posy + detalles.GetHeight(ev.Graphics)
-            ev.Graphics.DrawString("Sistemas DordaBex - Restaurant  Versión 1.0.49 - 23MR20 Soluciones Profesionales en Software Administrativo Comercial y Especializado.  Visitenos en www.dordabex.example", New Font("Arial", 6, FontStyle.Regular), Brushes.Black, posx, ev.MarginBounds.Bottom + 20)
+            Using pie As New Font("Arial", 6, FontStyle.Regular)
+                ev.Graphics.DrawString("Sistemas DordaBex - Restaurant  Versión 1.0.49 - 23MR20 Soluciones Profesionales en Software Administrativo Comercial y Especializado.  Visitenos en www.dordabex.example", pie, Brushes.Black, posx, ev.MarginBounds.Bottom + 20)
+            End Using
             page1 = page1 + 1
             ' HasMorePages = True makes the print document call this handler again, resuming at
             ' ItemsImpresos.
             ev.HasMorePages = True
         End If
+        titulo.Dispose()
+        detalles.Dispose()
+        StrAlignCenter.Dispose()
+        centro.Dispose()
+        izq.Dispose()
     End Sub
     Private Sub InsertarImagenDeProductoToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InsertarImagenDeProductoToolStripMenuItem1.Click
         ' Menu actions are ignored while cmdsalvar is enabled.
@@ -268,6 +282,7 @@ Partial Public Class invent
             ' Apostrophes are stripped before escaping. The stored code is also trimmed and cut to
             ' 15 characters.
             StrX = Replace(StrX, "'", "")
+            StrX = Trim(Strings.Left(StrX, 15))
             ' Tag keeps the old code for the WHERE clause and for the branch call, after txtcode
             ' is reloaded with the new one.
             txtcode.Tag = txtcode.Text

@@ -92,6 +92,7 @@ Partial Public Class invent
         Catch ex As Exception
             ' A missing file and a failed delete both return False, so the caller shows no success
             ' message in either case.
+            MsgBox("¡No se pudo eliminar la Imagen!" + vbCrLf + ex.Message, MsgBoxStyle.Critical, "Eliminar Imagen Asociada")
             eliminarImagen = False
         End Try
     End Function

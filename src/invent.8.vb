@@ -50,8 +50,8 @@ Partial Public Class invent
             For n As Integer = 0 To myData.Rows.Count - 1
 
                 ' Every field passes through Reemplazardecimales before CDbl. A value CDbl cannot
-                ' parse throws into the Catch below, and then nothing is printed and no message is
-                ' shown.
+                ' parse throws into the Catch below, and then nothing is printed and the error is
+                ' shown in a message.
                 Msalida(0) += CDbl(Reemplazardecimales(myData.Rows(n).Item("pexiste").ToString)) 'Existencia Local
                 Msalida(1) += CDbl(Reemplazardecimales(myData.Rows(n).Item("pdeposito1").ToString)) 'Deposito 1
                 Msalida(2) += CDbl(Reemplazardecimales(myData.Rows(n).Item("pdeposito2").ToString)) 'Deposito 2
@@ -211,6 +211,7 @@ Partial Public Class invent
             CN_Close(CoN)
         Catch ex As Exception
             CN_Close(CoN)
+            MsgBox("No se pudo generar el listado: " + ex.Message)
             Exit Sub
         End Try
 

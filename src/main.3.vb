@@ -196,7 +196,7 @@ Partial Public Class main
 
 
         If MaxDelivery = 0 Then 'si no puede despachar delivery
-            Exit Function
+            CN_Close(CoN) : Exit Function
         End If
         Try
 

@@ -113,6 +113,7 @@ Partial Public Class main
                 UpdateHere()
                 actuakli = 0
             End If
+            actuakli = 0
         End If
 
         ' Once the fade timer has stopped, the label is hidden on the next clock tick.
@@ -390,7 +391,7 @@ Partial Public Class main
             TMRENVOCA.Enabled = False
         Else
             Try
-                Dim okio As New Font(lblconfiguration.Font.ToString, CInt(TMRENVOCA.Tag), FontStyle.Bold) 'desvanecer permitido
+                Dim okio As New Font(lblconfiguration.Font.FontFamily, CInt(TMRENVOCA.Tag), FontStyle.Bold) 'desvanecer permitido
                 lblconfiguration.Font = okio
                 If lblconfiguration.Visible = False Then lblconfiguration.Visible = True
             Catch ex As Exception

@@ -80,6 +80,7 @@ Public Class maximo
             ' A failed query is not counted as a try and leaves HRespA unchanged.
             CN_Close(CoN)
             a = False
+            MsgBox(ex.Message, vbCritical, "Error")
         End Try
     End Sub
 

@@ -149,12 +149,12 @@ Partial Module modMaster
         myCommand.Connection = CoN
 
 
-        ' Output mode replaces an existing file. File number 1 is fixed, so no other file may be
-        ' open under 1 while the report runs.
-        FileOpen(1, Mypath, OpenMode.Output)
         Dim elhoy, eltoth, eltotc, eltotr, elcosto, eltots As Double
         Dim eltotiva, elcativa As Double
         Try
+            ' Output mode replaces an existing file. File number 1 is fixed, so no other file may be
+            ' open under 1 while the report runs.
+            FileOpen(1, Mypath, OpenMode.Output)
             For zz As Integer = 0 To ncant
                 ' The same command is reused for every group, so the old @id has to go before the
                 ' new one is added.
@@ -182,6 +182,8 @@ Partial Module modMaster
                             End If
                             If IsNumeric(myData.Rows(i).Item("ptotalhoy").ToString()) Then
                                 eltotr = Math.Round(CDbl(Reemplazardecimales(myData.Rows(i).Item("ptotalhoy").ToString())), decTot)
+                            Else
+                                eltotr = 0
                             End If
 
                             If IsNumeric(myData.Rows(i).Item("pcosto").ToString()) Then
@@ -225,7 +227,11 @@ Partial Module modMaster
                         eltotiva = 0
                     End If
                 Catch ex As Exception
-
+                    myData.Rows.Clear()
+                    elhoy = 0
+                    eltoth = 0
+                    eltotc = 0
+                    eltotiva = 0
                 End Try
 
             Next
@@ -327,8 +333,8 @@ Partial Module modMaster
         myCommand.Connection = CoN
         myCommand.CommandText = "select pcode, pdescribe, pdepaid, pdepartamento, pproid, pproveedor, pcosto, pexiste, pdeposito1, pdeposito2, pdeposito3, phoy, piva, ptotalhoy, pden FROM productos where phoy > 0 order by pdescribe ASC"
         myAdapter.SelectCommand = myCommand
-        myAdapter.Fill(myData)
         Try
+            myAdapter.Fill(myData)
 
             ' With no sales no file is written, so any file left from an earlier run stays as it
             ' was.

@@ -20,10 +20,15 @@ Partial Module modMaster
                 ' Image and folder are joined with no separator, so rutaca must end in a
                 ' backslash and eformat must include the dot.
                 Dim wraps As System.IO.FileStream = New System.IO.FileStream((rutaca & icode & eformat), IO.FileMode.Open, System.IO.FileAccess.Read)
-                Dim pale As System.Drawing.Image = System.Drawing.Image.FromStream(wraps)
-
-                wraps.Close()
-                wraps.Dispose()
+                Dim mem As New System.IO.MemoryStream()
+                Try
+                    wraps.CopyTo(mem)
+                Finally
+                    wraps.Close()
+                    wraps.Dispose()
+                End Try
+                mem.Position = 0
+                Dim pale As System.Drawing.Image = System.Drawing.Image.FromStream(mem)
 
                 Return pale
             Else
@@ -516,7 +521,7 @@ Partial Module modMaster
         RepoFile = New StringBuilder
         Try
 
-            Dim res As WebResponse = catch33.GetResponse
+            Using res As WebResponse = catch33.GetResponse
             Dim Knaster As IO.Stream = res.GetResponseStream()
             Dim xMlDOC As XmlDocument = New XmlDocument()
             Dim xMlRead As XmlTextReader = New XmlTextReader(Knaster)
@@ -556,9 +561,8 @@ Partial Module modMaster
 
             ok1 = "No Disponible"
 
-            ' Only the first 11 split entries are checked; fewer entries throw and give "No
-            ' Disponible".
-            For ifa_ = 0 To 10
+            ' Every split entry is checked.
+            For ifa_ = 0 To aca.Length - 1
 
                 ' An entry matches on the first six characters of alove, and the last match
                 ' wins.
@@ -572,6 +576,7 @@ Partial Module modMaster
             Next
 
             Return ok1
+            End Using
 
         Catch ex As Exception
 

@@ -110,7 +110,10 @@ Partial Module modMaster
             Return False
         End If
         ' han sido cargadas? 
-        Dim imagebtm As New Bitmap(Bitmap.FromFile(IMGNAME))
+        Dim imagebtm As Bitmap
+        Using imgorigen As Image = Bitmap.FromFile(IMGNAME)
+            imagebtm = New Bitmap(imgorigen)
+        End Using
         'pero si las imagenes variaran de tamaño al cargarlas 
         ''calculamos en base a los tamaños originales  
         Dim imagewidth As Integer = ancho
@@ -160,6 +163,9 @@ Partial Module modMaster
             bmp.Dispose()
             Return True
         Catch ex As Exception
+            imagebtm.Dispose()
+            g.Dispose()
+            bmp.Dispose()
             MsgBox(ex.Message)
             Return False
         End Try
@@ -185,8 +191,8 @@ Partial Module modMaster
                     ''comprobamos si existe el antiguo
                     If My.Computer.FileSystem.FileExists(RGlobaL + Empfolder + "Data\CB" + myData.Rows(io)("pcode").ToString + ".lss") Then
                         If aBuscaComb(myData.Rows(io)("pcode").ToString) = True Then
-                            If My.Computer.FileSystem.FileExists(RGlobaL + Empfolder + "Data\CB\" + myData.Rows(io)("pcode").ToString + ".lss") Then
-                                My.Computer.FileSystem.DeleteFile(RGlobaL + Empfolder + "Data\CB\" + myData.Rows(io)("pcode").ToString + ".lss")
+                            If My.Computer.FileSystem.FileExists(RGlobaL + Empfolder + "Data\CB" + myData.Rows(io)("pcode").ToString + ".lss") Then
+                                My.Computer.FileSystem.DeleteFile(RGlobaL + Empfolder + "Data\CB" + myData.Rows(io)("pcode").ToString + ".lss")
                             End If
                             ' acteros counts files whose import did not throw, not rows inserted,
                             ' because aBuscaComb returns True even when every INSERT fails.
@@ -292,6 +298,7 @@ Partial Module modMaster
         Catch extryo As Exception
             ' Zero means no row, no connection or an error, so a real zero cost cannot be told
             ' apart.
+            CN_Close(CoN)
             Return 0
         End Try
     End Function
@@ -415,6 +422,7 @@ Partial Module modMaster
 
         Catch extexcc As Exception
             'hay algun error de BD
+            CN_Close(CoN)
             Return False
         End Try
     End Function

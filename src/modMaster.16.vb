@@ -381,6 +381,7 @@ Partial Module modMaster
                 CN_Close(CoN)
                 Return False
             Else
+                CN_Close(CoN)
                 Return True
 
             End If

@@ -5,7 +5,7 @@ Partial Module modMaster
 
 
     Friend Function Get_StrucForCreateClientes(ByVal bfind As String) As String
-        If Not ConectaLe(Ser_localHost, User_root, Password_root, DBGlobal) Then Return False
+        If Not ConectaLe(Ser_localHost, User_root, Password_root, DBGlobal) Then Return ""
         myData = New DataTable 'create recordset
 
         myCommand.Connection = CoN
@@ -125,7 +125,7 @@ Partial Module modMaster
                     MsgBox("¡La configuración Regional del programa es inadecuada" & vbNewLine & "El Separador decimal debe ser (,) y el de miles (.)", MsgBoxStyle.Critical, "Configuración Regional (" & IntCountry.ToString & ")")
                 End If
             ElseIf result(12) = "1500.15" Then
-                If CStr(Val("1500,15")) <> "1500.15" Then
+                If CStr(Val("1500.15")) <> "1500.15" Then
                     MsgBox("¡La configuración Regional del programa es inadecuada" & vbNewLine & "El Separador decimal debe ser (.) y el de miles (,)", MsgBoxStyle.Critical, "Configuración Regional (" & IntCountry.ToString & ")")
                 End If
             End If

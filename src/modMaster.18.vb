@@ -93,7 +93,7 @@ Partial Module modMaster
     End Sub
 
     Friend Sub TopText(ByVal msg As String, ByVal lugar As Object, ByVal duration As Integer)
-        Dim balloon As New ToolTip()
+        Static balloon As New ToolTip()
         ' Zero means the default of 20000 ms, which is 20 seconds.
         If duration = 0 Then
             duration = 20000

@@ -98,7 +98,7 @@ Partial Module modMaster
 
     ''' <summary>
     ''' Opens the tax dialog only when a sale in month nfile still has no fvaliv1; otherwise it does
-    ''' nothing.
+    ''' nothing, save a message when the look-up fails.
     ''' </summary>
     Friend Sub UpdateTasasIva(nfile As String)
         Dim ins As Boolean
@@ -137,6 +137,7 @@ Partial Module modMaster
 
         Catch ex As Exception
             CN_Close(CoN)
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Error")
         End Try
 
     End Sub

@@ -135,7 +135,7 @@ Partial Module modMaster
     Private Sub VerificarINtegrity()
         ' Migration starts only when a Ventas folder exists under RLocaL. Empfolder must already
         ' be set by leerIni. Existing targets are overwritten, and any failure stops the remaining
-        ' moves without notice.
+        ' moves and shows a message.
         If My.Computer.FileSystem.DirectoryExists((RLocaL + "Ventas")) Then
             Try
                 MsgBox("¡Se Migrará una gran cantidad de Archivos, durante este proceso puede" & vbCrLf _
@@ -148,7 +148,8 @@ Partial Module modMaster
                 If My.Computer.FileSystem.DirectoryExists((RLocaL + "Data\")) Then My.Computer.FileSystem.MoveDirectory((RLocaL + "Data"), ((RLocaL + Empfolder) + "Data\"), True)
                 If My.Computer.FileSystem.DirectoryExists((RLocaL + "Presupuestos\")) Then My.Computer.FileSystem.MoveDirectory((RLocaL + "Presupuestos"), ((RLocaL + Empfolder) + "Presupuestos\"), True)
             Catch ex As Exception
-
+                MsgBox("No se pudo completar la migración de directorios. Algunos directorios pueden haber quedado sin mover." & vbCrLf _
+                       & ex.Message, MsgBoxStyle.Critical, "Moviendo directorio")
             End Try
 
         End If

@@ -36,7 +36,7 @@ Partial Module modMaster
         If itp = 0 Then
             myCommand.CommandText = "select Buy_total, buy_pagado from lista_compras where buy_codigo=@bfind;"
         Else
-            myCommand.CommandText = "select gbtotal,ggpagado from lista_gastos where gref=@bfind;"
+            myCommand.CommandText = "select gbtotal,gpagado from lista_gastos where gref=@bfind;"
         End If
         myCommand.Parameters.Clear()
         myCommand.Parameters.AddWithValue("@bfind", bfind)
@@ -56,11 +56,11 @@ Partial Module modMaster
 
                 Else
                     montopendiente = myData.Rows(0).Item("gbtotal").ToString
-                    montopagado = myData.Rows(0).Item("gbpagado").ToString
+                    montopagado = myData.Rows(0).Item("gpagado").ToString
                 End If
 
-                CN_Close(CoN)
             End If
+            CN_Close(CoN)
             ' A negative paid amount counts as zero, so the amount to pay is never larger than
             ' montocomp.
             If montopagado < 0 Then montopagado = 0
@@ -278,9 +278,9 @@ Partial Module modMaster
             ' Slots 0–12 only. An index above 12 in the file throws, and the load returns False.
             ReDim myarray(12)
             ReDim detalle(12)
-            FileOpen(1, dir, OpenMode.Input)
-
             If My.Computer.FileSystem.FileExists(dir) = False Then Return False
+
+            FileOpen(1, dir, OpenMode.Input)
 
             Do Until EOF(1)
 

@@ -377,7 +377,7 @@ Partial Module modMaster
             Return PrDataReceived()
 
         Catch ex As Exception
-            If Not main.PrTBalanza.IsOpen Then main.PrTBalanza.Close()
+            If main.PrTBalanza.IsOpen Then main.PrTBalanza.Close()
             Return "X"
         End Try
 

@@ -68,7 +68,7 @@ Partial Module modMaster
             main.lblfecaja.Text = Date.Today.Date
             ' Only a True result leads to the restart message. CrearVarios reporting failure falls
             ' through to the normal log write with the program still running.
-            If CrearVarios("UPDATE diario1 SET destadodia ='Iniciado', fecha1 =' " & Date.Today.Date & "';") = True Then
+            If CrearVarios("UPDATE diario1 SET destadodia ='Iniciado', fecha1 ='" & Date.Today.Date & "';") = True Then
                 main.UpdateHere()
                 ' End terminates the process right after this message, so this branch never
                 ' reaches the log write at the bottom.

@@ -187,7 +187,7 @@ Partial Module modMaster
                 ' open-by-another-station flag as text.
                 If mes <> "" Then datosw = Split(mes, "|")
                 Dim bu = "Abierta por otro equipo"
-                If datosw(2) = False Then bu = "Lista para editar"
+                If mes = "" OrElse datosw(2) = False Then bu = "Lista para editar"
                 mySt = "Total puesto en " & Mone.ToString & " " & SumaPuesto & vbNewLine & MesoneroName.ToString & ": " & datosw(1) & vbNewLine & "Cliente: " & datosw(0) & vbNewLine & "Estatus de Puesto: " & bu
                 MsgBox(mySt, MsgBoxStyle.Information, sTark & " " & ante)
 

@@ -191,6 +191,7 @@ Partial Module modMaster
                             If IsNumeric(myData.Rows(i).Item("psalidasx").ToString) Then
                                 infp += Reemplazardecimales(myData.Rows(i).Item("psalidasx").ToString)
                             End If
+                            prcadepa = 0 : totcostodepa = 0
                             If IsNumeric(myData.Rows(i).Item("ptotalsalidas").ToString) Then
                                 prcadepa = CDbl(Reemplazardecimales(myData.Rows(i).Item("ptotalsalidas").ToString))
                             End If

@@ -90,7 +90,8 @@ Partial Module modMaster
                     ' Stock value at the current unit cost, e.g. 3.5 × 11 = 38.5.
                     CuCosto = CDbl(Reemplazardecimales(myData.Rows(i).Item("pcosto").ToString())) * exis
                     '-Total Salidas
-                    If IsNumeric(myData.Rows(0).Item("ptotalsalidas").ToString()) Then
+                    Total = 0
+                    If IsNumeric(myData.Rows(i).Item("ptotalsalidas").ToString()) Then
                         Total = Math.Round(CDbl(Reemplazardecimales(myData.Rows(i).Item("ptotalsalidas").ToString())), decTot)
                     End If
 
@@ -285,9 +286,9 @@ Partial Module modMaster
         myCommand.Connection = CoN
         myCommand.CommandText = "select scode, sdescribe, scosto, ssalidasx, stotalsalidas, stotalsalidas2, siva FROM servicios order by sdescribe ASC"
         myAdapter.SelectCommand = myCommand
-        myAdapter.Fill(myData)
 
         Try
+            myAdapter.Fill(myData)
             FileOpen(1, sFile, OpenMode.Output)
             If myData.Rows.Count > 0 Then
                 For i As Integer = 0 To myData.Rows.Count - 1

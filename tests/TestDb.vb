@@ -336,7 +336,7 @@ Module TestDb
     ''' </summary>
     Friend Function PdfCon(ByVal desde As Date, ByVal texto As String, Optional ByVal opcion As String = "-layout") As String
         For intento As Integer = 1 To 60
-            Dim hecho As String = Directory.GetFiles(Pdfs, "*.pdf").Where(Function(f) File.GetLastWriteTime(f) >= desde.AddSeconds(-1)).Select(Function(f) TestDb.Texto(f, opcion)).FirstOrDefault(Function(t) t.Contains(texto))
+            Dim hecho As String = If(Directory.Exists(Pdfs), Directory.GetFiles(Pdfs, "*.pdf"), {}).Where(Function(f) File.GetLastWriteTime(f) >= desde.AddSeconds(-1)).Select(Function(f) TestDb.Texto(f, opcion)).FirstOrDefault(Function(t) t.Contains(texto))
             If hecho IsNot Nothing Then Return hecho
             Threading.Thread.Sleep(500)
         Next

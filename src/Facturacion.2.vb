@@ -194,6 +194,7 @@ Partial Public Class Facturacion
                 ' chupe False sends the invoice to the printer. True shows a preview, which never
                 ' takes or gives back a number.
                 If chupe = False Then
+                    Dim copiasImpresas As Integer = 0
                     Try
                         AddHandler prn.PrintPage, AddressOf Flegal
                         ' nrft "0" makes this call take a new number from AumentarNumbers("a").
@@ -215,6 +216,7 @@ Partial Public Class Facturacion
                             End If
                             prn.DefaultPageSettings.Landscape = False
                             prn.Print()
+                            copiasImpresas += 1
 
                         Next
                         EnvioBien = True
@@ -223,7 +225,7 @@ Partial Public Class Facturacion
 
                         ' The increment is undone only when this call made it, so a supplied
                         ' invoice number is never released.
-                        If nrft = 0 Then
+                        If nrft = 0 AndAlso copiasImpresas = 0 Then
                             DisminuirNumbers("a")
                         End If
 
@@ -263,6 +265,7 @@ Partial Public Class Facturacion
                 ' only in this value.
                 tipoTicket = 0
                 If chupe = False Then
+                    Dim copiasImpresas As Integer = 0
                     Try
                         ' Only code 170 selects the CO handler. Codes 32, 862 and any other code
                         ' use VE.
@@ -289,11 +292,12 @@ Partial Public Class Facturacion
                             End If
                             prn.DefaultPageSettings.Landscape = False
                             prn.Print()
+                            copiasImpresas += 1
                         Next
                         EnvioBien = True
                     Catch ex As Exception
 
-                        If nrft = 0 Then
+                        If nrft = 0 AndAlso copiasImpresas = 0 Then
                             DisminuirNumbers("a")
                         End If
 
@@ -335,6 +339,7 @@ Partial Public Class Facturacion
                 ControladorImpresion.Usar(prn)
                 tipoTicket = 0
                 If chupe = False Then
+                    Dim copiasImpresas As Integer = 0
                     Try
                         If MyCodeCountry = 32 Then
                             AddHandler prn.PrintPage, AddressOf FlegalTicket_SF_VE
@@ -359,11 +364,12 @@ Partial Public Class Facturacion
                             End If
                             prn.DefaultPageSettings.Landscape = False
                             prn.Print()
+                            copiasImpresas += 1
                         Next
                         EnvioBien = True
                     Catch ex As Exception
 
-                        If nrft = 0 Then
+                        If nrft = 0 AndAlso copiasImpresas = 0 Then
                             DisminuirNumbers("a")
                         End If
 
@@ -404,6 +410,7 @@ Partial Public Class Facturacion
                 ControladorImpresion.Usar(prn)
                 tipoTicket = 1
                 If chupe = False Then
+                    Dim copiasImpresas As Integer = 0
                     Try
                         If MyCodeCountry = 32 Then
                             AddHandler prn.PrintPage, AddressOf FlegalTicket_SF_VE
@@ -426,11 +433,12 @@ Partial Public Class Facturacion
                             End If
                             prn.DefaultPageSettings.Landscape = False
                             prn.Print()
+                            copiasImpresas += 1
                         Next
                         EnvioBien = True
                     Catch ex As Exception
 
-                        If nrft = 0 Then
+                        If nrft = 0 AndAlso copiasImpresas = 0 Then
                             DisminuirNumbers("a")
                         End If
 
@@ -510,6 +518,9 @@ Partial Public Class Facturacion
                         MsgBox("Documento XML Satisfactorio en Ruta (" & Microsoft.VisualBasic.Left(RGlobaL & Empfolder & "Clientes\", 40) & "...)", MsgBoxStyle.Information, "Documento satisfactorio")
                         EnvioBien = True
                     Else
+                        If nrft = 0 Then
+                            DisminuirNumbers("a")
+                        End If
                         EnvioBien = False
                     End If
                 Catch ex As Exception

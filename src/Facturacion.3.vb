@@ -187,6 +187,7 @@ Partial Public Class Facturacion
 
             Case "Forma Libre Estandar"
 
+                Dim copiasImpresas As Integer = 0
                 Try
 
                     ' Every country branch here adds the same Flegal handler.
@@ -223,6 +224,7 @@ Partial Public Class Facturacion
                             Prt1.DefaultPageSettings.PrinterSettings.PrinterName = ImpresoraAsignada
                         End If
                         Prt1.Print()
+                        copiasImpresas += 1
                     Next
 
                     NCDMake = True
@@ -230,7 +232,7 @@ Partial Public Class Facturacion
                 Catch ex As Exception
                     ' The number is given back only when this call took it (nrft = 0). A number
                     ' passed in by the caller is never given back.
-                    If nrft = 0 Then
+                    If nrft = 0 AndAlso copiasImpresas = 0 Then
 
                         DisminuirNumbers("b"c)
                     End If
@@ -245,6 +247,7 @@ Partial Public Class Facturacion
                 ' left.
                 tipoTicket = 2
 
+                Dim copiasImpresas As Integer = 0
                 Try
 
                     ' Code 170 selects the _CO layout. Every other code uses _VE.
@@ -276,13 +279,14 @@ Partial Public Class Facturacion
                             Prt1.DefaultPageSettings.PrinterSettings.PrinterName = ImpresoraAsignada
                         End If
                         Prt1.Print()
+                        copiasImpresas += 1
                     Next
                     NCDMake = True
                     Exit Function
 
                 Catch ex As Exception
 
-                    If nrft = 0 Then
+                    If nrft = 0 AndAlso copiasImpresas = 0 Then
 
                         DisminuirNumbers("b"c)
                     End If
@@ -296,6 +300,7 @@ Partial Public Class Facturacion
 
                 tipoTicket = 2
 
+                Dim copiasImpresas As Integer = 0
                 Try
 
                     If MyCodeCountry = 32 Then
@@ -326,13 +331,14 @@ Partial Public Class Facturacion
                             Prt1.DefaultPageSettings.PrinterSettings.PrinterName = ImpresoraAsignada
                         End If
                         Prt1.Print()
+                        copiasImpresas += 1
                     Next
                     NCDMake = True
                     Exit Function
 
                 Catch ex As Exception
 
-                    If nrft = 0 Then
+                    If nrft = 0 AndAlso copiasImpresas = 0 Then
 
                         DisminuirNumbers("b"c)
                     End If
@@ -347,6 +353,7 @@ Partial Public Class Facturacion
                 ' The 30-character ticket uses the same handlers as the 40-character one, told
                 ' apart only by tipoTicket = 3.
                 tipoTicket = 3
+                Dim copiasImpresas As Integer = 0
                 Try
 
                     If MyCodeCountry = 32 Then
@@ -377,6 +384,7 @@ Partial Public Class Facturacion
                             Prt1.DefaultPageSettings.PrinterSettings.PrinterName = ImpresoraAsignada
                         End If
                         Prt1.Print()
+                        copiasImpresas += 1
                     Next
 
                     NCDMake = True
@@ -384,7 +392,7 @@ Partial Public Class Facturacion
 
                 Catch ex As Exception
 
-                    If nrft = 0 Then
+                    If nrft = 0 AndAlso copiasImpresas = 0 Then
 
                         DisminuirNumbers("b"c)
                     End If
@@ -408,7 +416,7 @@ Partial Public Class Facturacion
                     ' The file name is built from the number. For example, 57 gives
                     ' ...Clientes\NCD57.pdf. Tot_Desc is passed straight from the parameter rather
                     ' than from Tot_Desc1.
-                    If lol.PDFDocFiscal(RGlobaL & Empfolder & "Clientes\NCD" & NCreditoGeneral & ".pdf", NCreditoGeneral, NControlft, 1, objtt, montoSub, montoApagar1, prdes1, Tot_Desc, prRec1, Tot_Recargo1, Cond_pago1.ToString, clinti1.ToString, cii1.ToString, diri1.ToString, tili1.ToString, FechaEmite1.ToString, FechaVence1.ToString, Vendedor1.ToString, "", "", MontosPagos1.ToString, Mipago1, mensajeNuevo1.ToString, PedNum1, b1, b2, b3, be, i1, i2, i3, i4, Mone.ToString, 0, 0, NdocAfectado1.ToString, FechaVence1.ToString) = True Then
+                    If lol.PDFDocFiscal(RGlobaL & Empfolder & "Clientes\NCD" & NCreditoGeneral & ".pdf", NCreditoGeneral, NControlft, 1, objtt, montoSub, montoApagar1, prdes1, Tot_Desc, prRec1, Tot_Recargo1, Cond_pago1.ToString, clinti1.ToString, cii1.ToString, diri1.ToString, tili1.ToString, FechaEmite1.ToString, FechaVence1.ToString, Vendedor1.ToString, "", "", MontosPagos1.ToString, Mipago1, mensajeNuevo1.ToString, PedNum1, b1, b2, b3, be, i1, i2, i3, i4, Mone.ToString, 0, 0, NdocAfectado1.ToString, FechaAfecta1.ToString) = True Then
 
                         ' Only the first 40 characters of the folder path are shown.
                         MsgBox("Documento PDF Satisfactorio en Ruta (" & Left(RGlobaL & Empfolder & "Clientes\", 40) & "...)", MsgBoxStyle.Information, "Documento satisfactorio")

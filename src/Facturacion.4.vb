@@ -227,6 +227,7 @@ Partial Public Class Facturacion
                 ' This format and the SF 40 format both use ticket type 4. The SF 30 format uses
                 ' 5.
                 tipoTicket = 4
+                Dim copiasImpresas As Integer = 0
                 Try
                     If MyCodeCountry = 32 Then
                         ' Country codes 32, 862 and any other code use the VE ticket layout. Only
@@ -248,16 +249,18 @@ Partial Public Class Facturacion
                     For i As Integer = 0 To ncopias1
                         If ValPrinter(ImpresoraAsignada) = True Then x.DefaultPageSettings.PrinterSettings.PrinterName = ImpresoraAsignada
                         x.Print()
+                        copiasImpresas += 1
                     Next
                     Return True
                 Catch ex As Exception
-                    If nrft = 0 Then DisminuirNumbers("c")
+                    If nrft = 0 AndAlso copiasImpresas = 0 Then DisminuirNumbers("c")
                     MsgBox("No se puede imprimir, Error: " & ex.ToString, MsgBoxStyle.Critical, "Error de impresora")
                     Return False
                 End Try
                 'SF 40 Car
             Case "Ticket Extendido SF 40 Car"
                 tipoTicket = 4
+                Dim copiasImpresas As Integer = 0
                 Try
                     If MyCodeCountry = 32 Then
                         AddHandler x.PrintPage, AddressOf FlegalTicket_SF_VE
@@ -277,16 +280,18 @@ Partial Public Class Facturacion
                     For i As Integer = 0 To ncopias1
                         If ValPrinter(ImpresoraAsignada) = True Then x.DefaultPageSettings.PrinterSettings.PrinterName = ImpresoraAsignada
                         x.Print()
+                        copiasImpresas += 1
                     Next
                     Return True
                 Catch ex As Exception
-                    If nrft = 0 Then DisminuirNumbers("c")
+                    If nrft = 0 AndAlso copiasImpresas = 0 Then DisminuirNumbers("c")
                     MsgBox("No se puede imprimir, Error: " & ex.ToString, MsgBoxStyle.Critical, "Error de impresora")
                     Return False
                 End Try
                 'SF 30
             Case "Ticket Extendido SF 30 Car"
                 tipoTicket = 5
+                Dim copiasImpresas As Integer = 0
                 Try
                     If MyCodeCountry = 32 Then
                         AddHandler x.PrintPage, AddressOf FlegalTicket_SF_VE
@@ -306,10 +311,11 @@ Partial Public Class Facturacion
                     For i As Integer = 0 To ncopias1
                         If ValPrinter(ImpresoraAsignada) = True Then x.DefaultPageSettings.PrinterSettings.PrinterName = ImpresoraAsignada
                         x.Print()
+                        copiasImpresas += 1
                     Next
                     Return True
                 Catch ex As Exception
-                    If nrft = 0 Then DisminuirNumbers("c")
+                    If nrft = 0 AndAlso copiasImpresas = 0 Then DisminuirNumbers("c")
                     MsgBox("No se puede imprimir, Error: " & ex.ToString, MsgBoxStyle.Critical, "Error de impresora")
                     Return False
                 End Try
@@ -325,8 +331,7 @@ Partial Public Class Facturacion
                     ' The file name is NDB followed by the note number, under the company's
                     ' Clientes folder.
                     Dim xpdf As New dPdf
-                    ' Only an exception gives the drawn number back. When PDFDocFiscal returns
-                    ' False, the number stays used.
+                    ' The drawn number is given back when PDFDocFiscal returns False or throws.
                     If xpdf.PDFDocFiscal(RGlobaL & Empfolder & "Clientes\NDB" & NDebitogeneral & ".pdf",
                                         NDebitogeneral, NControlft, 2, objtt, montoSub,
                                         montoApagar1, prdes1, Tot_Desc, prRec1,
@@ -340,6 +345,7 @@ Partial Public Class Facturacion
 
                         Return True
                     Else
+                        If nrft = 0 Then DisminuirNumbers("c")
                         Return False
                     End If
                 Catch ex As Exception
@@ -371,6 +377,7 @@ Partial Public Class Facturacion
 
                         Return True
                     Else
+                        If nrft = 0 Then DisminuirNumbers("c")
                         Return False
                     End If
                 Catch ex As Exception

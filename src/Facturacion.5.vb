@@ -139,7 +139,7 @@ Partial Public Class Facturacion
 
         ' ItemsActuales counts rows used on this page and maxItems is the rows per page.
         ' ItemsImpresos indexes the item grid across all pages.
-        Do While ItemsActuales <> maxItems
+        Do While ItemsActuales < maxItems
             ' Leaves the loop when the items run out before the page is full.
             If ItemsImpresos > maximoTotal Then
                 Exit Do

@@ -71,11 +71,13 @@ Partial Public Class Facturacion
                 End If
             Next
             j += 1
+            printFont.Dispose()
             printFont = New Font("Arial", 9, FontStyle.Regular)
             Dim nuevoespacio As New Rectangle(CorX, Cory, anchoPage, CInt(j * printFont.GetHeight(ev.Graphics)))
             ev.Graphics.DrawString(mensajeNuevo1.ToString, printFont, Brushes.Black, nuevoespacio, centeredFormat)
             Cory += j * printFont.GetHeight(ev.Graphics)
         End If
+        printFont.Dispose()
         printFont = New Font("Consolas", 9, FontStyle.Bold)
         If plantilla.Chkserie.CheckState = 1 Then
             ' Right-justified strings anchor at x = anchoPage, so anchoPage acts as the right
@@ -105,6 +107,7 @@ Partial Public Class Facturacion
 
         ' The line is advanced even when chkblack is unchecked, which leaves a blank gap.
         Cory += printFont.GetHeight(ev.Graphics) + 2
+        printFont.Dispose()
         printFont = New Font("Consolas", 8, FontStyle.Regular)
 
         ev.Graphics.DrawString(Left("Fecha: " & FechaEmite1.ToString & " " & HoraEmite1.ToString, textoLenght), printFont, Brushes.Black, anchoPage, Cory, rightJustifyFormat)
@@ -310,8 +313,10 @@ Partial Public Class Facturacion
 
             If FisMsgDynamic.ToString <> Nothing Then
                 Cory += printFont.GetHeight(ev.Graphics)
+                printFont.Dispose()
                 printFont = New Font("Arial", 8, FontStyle.Bold)
                 ev.Graphics.DrawString(FisMsgDynamic.ToString, printFont, Brushes.Black, 0, Cory)
+                Cory += printFont.GetHeight(ev.Graphics)
             End If
 
             If mensajeFac.ToString <> "" Then
@@ -330,6 +335,7 @@ Partial Public Class Facturacion
                 Next
                 j += 1
                 ' The line count above only estimates the height for a proportional font.
+                printFont.Dispose()
                 printFont = New Font("Arial", 9, FontStyle.Regular)
                 Dim nuevoespacio As New Rectangle(CorX, Cory, anchoPage, CInt(j * printFont.GetHeight(ev.Graphics)))
                 ev.Graphics.DrawString(mensajeFac.ToString, printFont, Brushes.Black, nuevoespacio, centeredFormat)
@@ -346,11 +352,17 @@ Partial Public Class Facturacion
             Cory = 0 'linea actual
             ev.HasMorePages = False
         Else
+            printFont.Dispose()
             printFont = New Font("Arial", 9, FontStyle.Regular)
             CorX = 0
             Cory = CInt(plantilla.t1.Value) * 20
             ev.HasMorePages = True
         End If
+
+        printFont.Dispose()
+        centeredFormat.Dispose()
+        leftJustifyFormat.Dispose()
+        rightJustifyFormat.Dispose()
 
     End Sub
 

@@ -59,6 +59,7 @@ Partial Public Class Facturacion
                 End If
             Next
             CantColjas = CantColjas + 1
+            Fuente.Dispose()
             Fuente = New Font("Arial", 9, FontStyle.Regular)
             ' Cory and the Rectangle fields are Integer, so each Single font height added is
             ' rounded to a whole unit.
@@ -67,6 +68,7 @@ Partial Public Class Facturacion
             Cory = Cory + CantColjas * Fuente.GetHeight(ev.Graphics)
         End If
 
+        Fuente.Dispose()
         Fuente = New Font("Consolas", 9, FontStyle.Bold)
         If plantilla.Chkserie.CheckState = CheckState.Checked Then
             ' Far alignment at x = WidthText makes the text end at the right edge of the ticket.
@@ -94,6 +96,7 @@ Partial Public Class Facturacion
 
         ' The line is advanced even when chkblack hides the document number, leaving a blank line.
         Cory = Cory + (Fuente.GetHeight(ev.Graphics) + 2)
+        Fuente.Dispose()
         Fuente = New Font("Consolas", 8, FontStyle.Regular)
         ev.Graphics.DrawString(Strings.Left("Fecha: " + FechaEmite1.ToString() + " " + HoraEmite1.ToString(), MuestraCaracteres), Fuente, Brushes.Black, WidthText, Cory, formatoCentrado)
         Cory = Cory + (Fuente.GetHeight(ev.Graphics) + 2)
@@ -293,6 +296,7 @@ Partial Public Class Facturacion
                     End If
                 Next
                 CantColjas = CantColjas + 1
+                Fuente.Dispose()
                 Fuente = New Font("Arial", 9, FontStyle.Regular)
                 Dim rectText As New Rectangle(CorX, Cory, WidthText, CantColjas * Fuente.GetHeight(ev.Graphics))
                 ev.Graphics.DrawString(mensajeFac.ToString(), Fuente, Brushes.Black, rectText, formatText)
@@ -314,6 +318,7 @@ Partial Public Class Facturacion
             Cory = 0
             ev.HasMorePages = False
         Else
+            Fuente.Dispose()
             Fuente = New Font("Arial", 9, FontStyle.Regular)
             CorX = 0
             Cory = (CInt(plantilla.t1.Value) * 20)
@@ -321,6 +326,10 @@ Partial Public Class Facturacion
             ev.HasMorePages = True
 
         End If
+        Fuente.Dispose()
+        formatoCentrado.Dispose()
+        formatText.Dispose()
+        formatLeft.Dispose()
     End Sub
 
 

@@ -27,7 +27,9 @@ Partial Public Class proveedor
             ' MarginBounds.Width is used as an x position here and for the date, page and amount
             ' columns. For a width of 650, the amounts end at 570, 650 and 730, and Origen ends at
             ' 810.
-            ev.Graphics.DrawImage(Image.FromFile(RGlobaL & Empfolder & "Servicios\logo.jpg"), CSng(ev.MarginBounds.Width) + CSng(70), y, CSng(100), CSng(100))
+            Using logo As Image = Image.FromFile(RGlobaL & Empfolder & "Servicios\logo.jpg")
+                ev.Graphics.DrawImage(logo, CSng(ev.MarginBounds.Width) + CSng(70), y, CSng(100), CSng(100))
+            End Using
         End If
 
         ev.Graphics.DrawString(NombreEmpresa.ToString, Titulo, System.Drawing.Brushes.DarkBlue, x, y)

@@ -116,6 +116,27 @@ Public Class InvoicingTests
         Assert.Contains("PLATO", t)
     End Sub
 
+    ''' <summary>
+    ''' In PDF, an invoice whose file cannot be written (the PDF of that number is held open) is not
+    ''' issued and gives its number back: Facturar again issues it with that same number.
+    ''' </summary>
+    <Fact>
+    Public Sub Facturar_EnPdf_SinArchivoDevuelveElNumero()
+        Dim antes As Integer = -1
+        Dim abierto As FileStream = Nothing
+        Try
+            Dim avisos As List(Of String) = Facturar("d3restaurant_invpdfabierto", "Documento Virtual en PDF",
+                Sub(p)
+                    antes = LoadSecuencial_Numbers("a"c)
+                    abierto = New FileStream(RGlobaL & Empfolder & "Clientes\FCT" & (antes + 1) & ".pdf", FileMode.Create, FileAccess.Write, FileShare.None)
+                End Sub)
+            Assert.Contains("Error al facturar", avisos)
+            Assert.Equal(CStr(antes + 1), Split(Fct(), "|")(0))
+        Finally
+            If abierto IsNot Nothing Then abierto.Dispose()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub Facturar_TicketExtendido_LlegaALaImpresora()
         Dim antes As Integer = CuentaPdf()
@@ -164,6 +185,43 @@ Public Class InvoicingTests
         ' The 30-character layout puts the time on its own line.
         Assert.Contains("Hora: 10:00:00", t)
         Assert.Contains("PLATO", t)
+    End Sub
+
+    ''' <summary>
+    ''' A ticket of 30 characters with an address longer than its first line goes on where that
+    ''' line stopped, neither skipping nor repeating characters.
+    ''' </summary>
+    <Fact>
+    Public Sub Facturar_TicketSinFormato30_DireccionSigueEnLaLineaSiguiente()
+        Dim direccion As String = "URB LAS MERCEDES CALLE PARIS CASA 12"
+        Dim desde As Date = Now
+        Dim avisos As List(Of String) = Facturar("d3restaurant_invsf30dir", "Ticket Extendido SF 30 Car", Sub(p) p.txtdircaja.Text = direccion)
+        Assert.DoesNotContain("Error al facturar", avisos)
+        Dim t As String = TestDb.PdfCon(desde, "DIRECCION: " & Left(direccion, 19))
+        Assert.NotNull(t)
+        Assert.Contains(Mid(direccion, 20), t.Split(ChrW(10)).Select(Function(l) l.Trim()))
+    End Sub
+
+    ''' <summary>
+    ''' A ticket of 40 characters prints the whole invoice message set up in Facturación, 81
+    ''' characters on three lines, its last character too.
+    ''' </summary>
+    <Fact>
+    Public Sub Facturar_TicketSinFormato40_MensajeDe81ImprimeSuUltimoCaracter()
+        Dim mensaje As String = "GRACIAS POR SU VISITA, LE ESPERAMOS PRONTO EN NUESTRO LOCAL DE LA CALLE REAL No 7"
+        Assert.Equal(81, mensaje.Length)
+        Dim desde As Date = Now
+        Dim avisos As List(Of String) = Facturar("d3restaurant_invsf40msj", "Ticket Extendido SF 40 Car",
+            Sub(p)
+                TestDb.Sql("UPDATE fijos SET hmensaje1 = @p0", mensaje)
+                Assert.True(CargarSetupValues())
+            End Sub)
+        Assert.DoesNotContain("Error al facturar", avisos)
+        Dim t As String = TestDb.PdfCon(desde, Left(mensaje, 40))
+        Assert.NotNull(t)
+        Dim lineas As List(Of String) = t.Split(ChrW(10)).Select(Function(l) l.Trim()).ToList()
+        Assert.Contains(Mid(mensaje, 41, 40).Trim(), lineas)
+        Assert.Contains(Mid(mensaje, 81), lineas)
     End Sub
 
     ''' <summary>

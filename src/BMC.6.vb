@@ -58,17 +58,17 @@ Partial Public Class BMC
         status = 0
         lError = 0
         ' Each header is cut to 40 characters. Only this first command decides whether PH02 to
-        ' PH08 are sent.
+        ' PH08 are sent, and any failure makes the result False.
         Resp = SendCmd(status, lError, "PH01" & Left(t1, 40))
         If Resp Then
-            Resp = Resp = SendCmd(status, lError, "PH02" & Left(t2, 40))
-            Resp = Resp = SendCmd(status, lError, "PH03" & Left(t3, 40))
-            Resp = Resp = SendCmd(status, lError, "PH04" & Left(t4, 40))
-            Resp = Resp = SendCmd(status, lError, "PH05" & Left(t5, 40))
-            Resp = Resp = SendCmd(status, lError, "PH06" & Left(t6, 40))
-            Resp = Resp = SendCmd(status, lError, "PH07" & Left(t7, 40))
-            Resp = Resp = SendCmd(status, lError, "PH08" & Left(t8, 40))
-            Return True
+            Resp = SendCmd(status, lError, "PH02" & Left(t2, 40)) And Resp
+            Resp = SendCmd(status, lError, "PH03" & Left(t3, 40)) And Resp
+            Resp = SendCmd(status, lError, "PH04" & Left(t4, 40)) And Resp
+            Resp = SendCmd(status, lError, "PH05" & Left(t5, 40)) And Resp
+            Resp = SendCmd(status, lError, "PH06" & Left(t6, 40)) And Resp
+            Resp = SendCmd(status, lError, "PH07" & Left(t7, 40)) And Resp
+            Resp = SendCmd(status, lError, "PH08" & Left(t8, 40)) And Resp
+            Return Resp
         Else
             Return False
         End If
@@ -84,14 +84,14 @@ Partial Public Class BMC
         ' Footer lines use PH91 to PH98 in the same way the headers use PH01 to PH08.
         Resp = SendCmd(status, lError, "PH91" & Left(t1, 40))
         If Resp Then
-            Resp = Resp = SendCmd(status, lError, "PH92" & Left(t2, 40))
-            Resp = Resp = SendCmd(status, lError, "PH93" & Left(t3, 40))
-            Resp = Resp = SendCmd(status, lError, "PH94" & Left(t4, 40))
-            Resp = Resp = SendCmd(status, lError, "PH95" & Left(t5, 40))
-            Resp = Resp = SendCmd(status, lError, "PH96" & Left(t6, 40))
-            Resp = Resp = SendCmd(status, lError, "PH97" & Left(t7, 40))
-            Resp = Resp = SendCmd(status, lError, "PH98" & Left(t8, 40))
-            Return True
+            Resp = SendCmd(status, lError, "PH92" & Left(t2, 40)) And Resp
+            Resp = SendCmd(status, lError, "PH93" & Left(t3, 40)) And Resp
+            Resp = SendCmd(status, lError, "PH94" & Left(t4, 40)) And Resp
+            Resp = SendCmd(status, lError, "PH95" & Left(t5, 40)) And Resp
+            Resp = SendCmd(status, lError, "PH96" & Left(t6, 40)) And Resp
+            Resp = SendCmd(status, lError, "PH97" & Left(t7, 40)) And Resp
+            Resp = SendCmd(status, lError, "PH98" & Left(t8, 40)) And Resp
+            Return Resp
         Else
             Return False
         End If

@@ -73,18 +73,19 @@ Partial Public Class Bixolon
     Friend Function BIO_CambiarEncabezados(ByVal t1 As String, ByVal t2 As String, ByVal t3 As String, ByVal t4 As String, ByVal t5 As String, ByVal t6 As String, ByVal t7 As String, ByVal t8 As String) As Boolean
         Dim resp As Boolean
 
-        ' Only the first header line decides the result. Later lines are sent even if one of them
-        ' fails. Each line is cut to 40 characters.
+        ' Only the first header line decides whether the others are sent. Later lines are sent
+        ' even if one of them fails, which makes the result False. Each line is cut to 40
+        ' characters.
         resp = Impr_thfka.SendCmd("PH01" & Left(t1, 40))
         If resp = True Then
-            resp = Impr_thfka.SendCmd("PH02" & Left(t2, 40))
-            resp = Impr_thfka.SendCmd("PH03" & Left(t3, 40))
-            resp = Impr_thfka.SendCmd("PH04" & Left(t4, 40))
-            resp = Impr_thfka.SendCmd("PH05" & Left(t5, 40))
-            resp = Impr_thfka.SendCmd("PH06" & Left(t6, 40))
-            resp = Impr_thfka.SendCmd("PH07" & Left(t7, 40))
-            resp = Impr_thfka.SendCmd("PH08" & Left(t8, 40))
-            Return True
+            resp = Impr_thfka.SendCmd("PH02" & Left(t2, 40)) And resp
+            resp = Impr_thfka.SendCmd("PH03" & Left(t3, 40)) And resp
+            resp = Impr_thfka.SendCmd("PH04" & Left(t4, 40)) And resp
+            resp = Impr_thfka.SendCmd("PH05" & Left(t5, 40)) And resp
+            resp = Impr_thfka.SendCmd("PH06" & Left(t6, 40)) And resp
+            resp = Impr_thfka.SendCmd("PH07" & Left(t7, 40)) And resp
+            resp = Impr_thfka.SendCmd("PH08" & Left(t8, 40)) And resp
+            Return resp
         Else
             Return False
         End If
@@ -97,14 +98,14 @@ Partial Public Class Bixolon
         ' Same rule as the header lines, using PH91-PH98 for the eight footer lines.
         resp = Impr_thfka.SendCmd("PH91" & Left(t1, 40))
         If resp = True Then
-            resp = Impr_thfka.SendCmd("PH92" & Left(t2, 40))
-            resp = Impr_thfka.SendCmd("PH93" & Left(t3, 40))
-            resp = Impr_thfka.SendCmd("PH94" & Left(t4, 40))
-            resp = Impr_thfka.SendCmd("PH95" & Left(t5, 40))
-            resp = Impr_thfka.SendCmd("PH96" & Left(t6, 40))
-            resp = Impr_thfka.SendCmd("PH97" & Left(t7, 40))
-            resp = Impr_thfka.SendCmd("PH98" & Left(t8, 40))
-            Return True
+            resp = Impr_thfka.SendCmd("PH92" & Left(t2, 40)) And resp
+            resp = Impr_thfka.SendCmd("PH93" & Left(t3, 40)) And resp
+            resp = Impr_thfka.SendCmd("PH94" & Left(t4, 40)) And resp
+            resp = Impr_thfka.SendCmd("PH95" & Left(t5, 40)) And resp
+            resp = Impr_thfka.SendCmd("PH96" & Left(t6, 40)) And resp
+            resp = Impr_thfka.SendCmd("PH97" & Left(t7, 40)) And resp
+            resp = Impr_thfka.SendCmd("PH98" & Left(t8, 40)) And resp
+            Return resp
         Else
             Return False
         End If

@@ -518,11 +518,12 @@ Public Class Pnp
                     End If
                 Next
                 ' The service charge is sent as a single exempt item with quantity "1.000". With
-                ' prRec 10 the description reads "SERVICIO (10.00 %)". Its result is not checked.
+                ' prRec 10 the description reads "SERVICIO (10.00 %)". A rejected one cancels the
+                ' whole document, as a rejected item does.
                 If Tot_Recargo > 0 Then
                     Dim pRecargo As String = Format(prRec, "00.00")
                     Dim tcanti As String = Format(1, "0.000")
-                    EP_ItemProd("SERVICIO (" & pRecargo & " %)", tcanti, Tot_Recargo, "0000")
+                    If Not EP_ItemProd("SERVICIO (" & pRecargo & " %)", tcanti, Tot_Recargo, "0000") Then EP_CancelDoc() : PFNerror = True : Return False
                 End If
                 ' Every item and the service charge must be sent before the partial close. The
                 ' free-text lines below are sent only after it.
@@ -544,7 +545,7 @@ Public Class Pnp
                 If diri.Length > 1 Then
                     EP_LineaFiscal("Direccion Fiscal:")
                     EP_LineaFiscal(Reemp(Strings.Left(diri, 40)))
-                    If diri.Length > 28 Then EP_LineaFiscal(Strings.Mid(Reemp(diri), 41, 40))
+                    If diri.Length > 40 Then EP_LineaFiscal(Strings.Mid(Reemp(diri), 41, 40))
                     'Telefono del cliente
                     If tili.Length > 1 Then EP_LineaFiscal(Strings.Left("Telefono: " & tili, 40))
                 End If
@@ -575,11 +576,10 @@ Public Class Pnp
                 If Not IsContribuyente Then EP_LineaFiscal(ElTipo_Contribuyente(MyContribuyentE, MyCodeCountry))
                 If FisMsgDynamic.Length > 2 Then
                     EP_LineaFiscal(Strings.Left(FisMsgDynamic.ToString, 40))
-                    If FisMsgDynamic.Length > 41 Then EP_LineaFiscal(Strings.Mid(FisMsgDynamic.ToString, 41, 40))
+                    If FisMsgDynamic.Length > 40 Then EP_LineaFiscal(Strings.Mid(FisMsgDynamic.ToString, 41, 40))
                 End If
-                ' The result of the closing call is not checked. Nothing after the partial close
-                ' sets PFNerror, so once this line runs the function returns True.
-                EP_CierreTotal()
+                ' A rejected closing call sets PFNerror, and the function returns False.
+                If Not EP_CierreTotal() Then PFNerror = True
 
 
                 If Not PFNerror Then
@@ -652,7 +652,7 @@ Public Class Pnp
                 If Tot_Recargo > 0 Then
                     Dim pRecargo As String = Format(prRec, "00.00")
                     Dim tcanti As String = Format(1, "0.000")
-                    EP_ItemProd("SERVICIO (" & pRecargo & " %)", tcanti, Tot_Recargo, "0000")
+                    If Not EP_ItemProd("SERVICIO (" & pRecargo & " %)", tcanti, Tot_Recargo, "0000") Then EP_CancelDoc() : PFNerror = True : Return False
                 End If
                 PFNerror = False
 
@@ -667,7 +667,7 @@ Public Class Pnp
                 If diri.Length > 1 Then
                     EP_LineaFiscal("Direccion Fiscal:")
                     EP_LineaFiscal(Reemp(Strings.Left(diri, 40)))
-                    If diri.Length > 28 Then EP_LineaFiscal(Strings.Mid(Reemp(diri), 41, 40))
+                    If diri.Length > 40 Then EP_LineaFiscal(Strings.Mid(Reemp(diri), 41, 40))
                     'Telefono del cliente
                     If tili.Length > 1 Then EP_LineaFiscal(Strings.Left("Telefono: " & tili, 40))
                 End If
@@ -687,7 +687,7 @@ Public Class Pnp
 
                 If Not IsContribuyente Then EP_LineaFiscal(ElTipo_Contribuyente(MyContribuyentE, MyCodeCountry))
 
-                EP_CierreTotal()
+                If Not EP_CierreTotal() Then PFNerror = True
 
                 If Not PFNerror Then
                     ' If no credit note number was obtained, the user is asked to type one. It is
@@ -775,7 +775,7 @@ Public Class Pnp
                 If Tot_Recargo > 0 Then
                     Dim pRecargo As String = Format(prRec, "00.00")
                     Dim tcanti As String = Format(1, "0.000")
-                    EP_ItemProd("SERVICIO (" & pRecargo & " %)", tcanti, Tot_Recargo, "0000")
+                    If Not EP_ItemProd("SERVICIO (" & pRecargo & " %)", tcanti, Tot_Recargo, "0000") Then EP_CancelDoc() : PFNerror = True : Return False
                 End If
                 PFNerror = False
 
@@ -796,7 +796,7 @@ Public Class Pnp
                 If diri.Length > 1 Then
                     EP_LineaFiscal("Direccion Fiscal:")
                     EP_LineaFiscal(Reemp(Strings.Left(diri, 40)))
-                    If diri.Length > 28 Then EP_LineaFiscal(Strings.Mid(Reemp(diri), 41, 40))
+                    If diri.Length > 40 Then EP_LineaFiscal(Strings.Mid(Reemp(diri), 41, 40))
                     'Telefono del cliente
                     If tili.Length > 1 Then EP_LineaFiscal(Strings.Left("Telefono: " & tili, 40))
                 End If
@@ -823,9 +823,9 @@ Public Class Pnp
                 If Not IsContribuyente Then EP_LineaFiscal(ElTipo_Contribuyente(MyContribuyentE, MyCodeCountry))
                 If FisMsgDynamic.Length > 2 Then
                     EP_LineaFiscal(Strings.Left(FisMsgDynamic.ToString, 40))
-                    If FisMsgDynamic.Length > 41 Then EP_LineaFiscal(Strings.Mid(FisMsgDynamic.ToString, 41, 40))
+                    If FisMsgDynamic.Length > 40 Then EP_LineaFiscal(Strings.Mid(FisMsgDynamic.ToString, 41, 40))
                 End If
-                EP_CierreTotal()
+                If Not EP_CierreTotal() Then PFNerror = True
 
 
                 If Not PFNerror Then
@@ -892,7 +892,7 @@ Public Class Pnp
                 If Tot_Recargo > 0 Then
                     Dim pRecargo As String = Format(prRec, "00.00")
                     Dim tcanti As String = Format(1, "0.000")
-                    EP_ItemProd("SERVICIO (" & pRecargo & " %)", tcanti, Tot_Recargo, "0000")
+                    If Not EP_ItemProd("SERVICIO (" & pRecargo & " %)", tcanti, Tot_Recargo, "0000") Then EP_CancelDoc() : PFNerror = True : Return False
                 End If
                 PFNerror = False
                 'ANTES DE Descripcion, tasa de IGTF y descuento
@@ -906,7 +906,7 @@ Public Class Pnp
                 If diri.Length > 1 Then
                     EP_LineaFiscal("Direccion Fiscal:")
                     EP_LineaFiscal(Reemp(Strings.Left(diri, 40)))
-                    If diri.Length > 28 Then EP_LineaFiscal(Strings.Mid(Reemp(diri), 41, 40))
+                    If diri.Length > 40 Then EP_LineaFiscal(Strings.Mid(Reemp(diri), 41, 40))
                     'Telefono del cliente
                     If tili.Length > 1 Then EP_LineaFiscal(Strings.Left("Telefono: " & tili, 40))
                 End If
@@ -920,7 +920,7 @@ Public Class Pnp
                 EP_LineaFiscal((mensajefact))
                 If mensajeFac.ToString <> Nothing Then EP_LineaFiscal(Strings.Left(mensajeFac.ToString, 40))
                 If Not IsContribuyente Then EP_LineaFiscal(ElTipo_Contribuyente(MyContribuyentE, MyCodeCountry))
-                EP_CierreTotal()
+                If Not EP_CierreTotal() Then PFNerror = True
 
                 If Not PFNerror Then
                     If NCreditoGeneral = "0" Or NCreditoGeneral = "" Then
@@ -980,6 +980,7 @@ Public Class Pnp
             If Not exito Then Return False
             Return True
         Catch ex As Exception
+            EP_CancelDoc()
             Return False
         End Try
     End Function
@@ -1181,9 +1182,9 @@ Public Class Pnp
             Dim monto1, monto2 As Double
             Dim dglin(12) As String
 
-            ' An empty detmon jumps past the close and returns False, and the document opened
-            ' above is never closed.
-            If detmon = Nothing Then GoTo Saltar
+            ' An empty detmon cancels the document opened above and jumps past the close, so the
+            ' function returns False.
+            If detmon = Nothing Then EP_CancelDoc() : GoTo Saltar
             dglin = Split(detmon, vbTab)
             main.EpTM.TextoDNF("RECIBO")
             main.EpTM.TextoDNF(Strings.StrDup(isizes, "-"))
@@ -1230,7 +1231,7 @@ Saltar:
             Dim monto1, monto2 As Double
             Dim dglin(12) As String
 
-            If detmon = Nothing Then GoTo Saltar
+            If detmon = Nothing Then EP_CancelDoc() : GoTo Saltar
             dglin = Split(detmon, vbTab)
             main.EpTM.TextoDNF("RECIBO")
             main.EpTM.TextoDNF(Strings.StrDup(isizes, "-"))
@@ -1296,13 +1297,14 @@ Saltar:
                 main.EpTM.TextoDNF(Strings.Left(info.db1.Item(0, i).Value & Strings.Space(isizes), isizes - 18) & " " & Strings.Right(Strings.Space(17) & Mone.ToString & Format(CDbl(info.db1.Item(1, i).Value), "#,##0.00"), 17))
             Next
             ' The totals come from label text through CDbl, so non-numeric text throws and the
-            ' catch returns False without closing the document.
+            ' catch cancels the document and returns False.
             main.EpTM.TextoDNF(Strings.Left("Totales " & Strings.Space(isizes), isizes - 18) & " " & Strings.Right(Strings.Space(17) & Mone.ToString & Format(CDbl(info.lbltotalventa.Text), "#,##0.00"), 17))
             main.EpTM.TextoDNF(Strings.Left("Totales en Caja " & Strings.Space(isizes), isizes - 18) & " " & Strings.Right(Strings.Space(17) & Mone.ToString & Format(CDbl(info.txtcaja.Text), "#,##0.00"), 17))
             exito = main.EpTM.CerrarDNF
             If Not exito Then Return False
             Return True
         Catch ex As Exception
+            EP_CancelDoc()
             Return False
         End Try
     End Function
@@ -1425,7 +1427,7 @@ Saltar:
             main.EpTM.TextoDNF(" No valido como factura ")
             ' "Cliente " plus isizes - 9 underscores gives a line of isizes - 1 characters.
             main.EpTM.TextoDNF("Cliente " & Strings.StrDup(isizes - 9, "_"))
-            main.EpTM.TextoDNF(IDpais.ToString & " " & Strings.StrDup(isizes - (IDpais.Length - 3), "_"))
+            main.EpTM.TextoDNF(IDpais.ToString & " " & Strings.StrDup(isizes - (IDpais.Length + 1), "_"))
             main.EpTM.TextoDNF("  ")
             If mensajePre.Length > 1 Then main.EpTM.TextoDNF(Strings.Left(mensajePre.ToString, isizes))
 
@@ -1533,8 +1535,8 @@ Saltar:
     End Function
 
     ''' <summary>
-    ''' Tip receipt. If the first line fails, the function returns without closing the non-fiscal
-    ''' document opened above. Later failures only skip the remaining lines.
+    ''' Tip receipt. If the first line fails, the non-fiscal document opened above is cancelled
+    ''' and the function returns False. Later failures only skip the remaining lines.
     ''' </summary>
     Friend Function EP_Propina(ByVal nmeson As String, ByVal Totalpropina As Double, ByVal fechaemite As String, ByVal ndoc As String, ByVal isizes As Integer) As Boolean
         Dim exito As Boolean = True
@@ -1545,7 +1547,7 @@ Saltar:
                 exito = main.EpTM.TextoDNF(Strings.Left(":: RECIBI PROPINA ::", isizes))
             End If
 
-            If Not exito Then Return False
+            If Not exito Then EP_CancelDoc() : Return False
             If exito Then exito = main.EpTM.TextoDNF(Strings.StrDup(isizes, "-"))
             If exito Then
                 exito = main.EpTM.TextoDNF(Strings.Left(" Fecha: " & fechaemite, isizes))

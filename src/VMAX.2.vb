@@ -93,8 +93,9 @@ Partial Public Class VMAX
             For i = 0 To Grid.Rows.Count - 1
                 precio = Grid.Item(3, i).Value
                 Desc1 = precio * CDbl(Grid.Item(0, i).Value)
+                If CDbl(Grid.Item(0, i).Value) <= 0 Then Desc1 = 0
                 ' Bucket totals are summed before the quantity test. A row with zero or negative
-                ' quantity still adds price × quantity to its bucket.
+                ' quantity adds nothing to its bucket.
                 If Grid.Item(5, i).Value = "IVA1" Then
                     TipoDebito = "G"
                     _ValDescDBDG += Desc1
@@ -269,6 +270,7 @@ Partial Public Class VMAX
             For i = 0 To Grid.Rows.Count - 1
                 precio = Grid.Item(3, i).Value
                 Desc1 = precio * CDbl(Grid.Item(0, i).Value)
+                If CDbl(Grid.Item(0, i).Value) <= 0 Then Desc1 = 0
                 If Grid.Item(5, i).Value = "IVA1" Then
                     TipoDebito = "G"
                     _ValDescDBDG += Desc1

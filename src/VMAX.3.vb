@@ -88,6 +88,7 @@ Partial Public Class VMAX
 
                 Precio_T = CDbl(myCtas.Item(3, i).Value)
                 Monto = Precio_T * CDbl(myCtas.Item(0, i).Value)
+                If CDbl(myCtas.Item(0, i).Value) <= 0 Then Monto = 0
 
                 ' Column 5 holds the tax code, mapped to a printer rate letter and a running base
                 ' used later for the discount. Any unrecognised code falls back to "G" and
@@ -110,7 +111,7 @@ Partial Public Class VMAX
                 End If
 
                 ' Rows with zero or negative quantity print as plain text cut to 48 characters,
-                ' not to NumLong. Their amount has already been added to the tax base above.
+                ' not to NumLong. They add nothing to the tax base above.
                 If CDbl(myCtas.Item(0, i).Value) <= 0 Then
                     main.EvMax.TextoDNF(Left(myCtas.Item(2, i).Value, 48))
                 Else
@@ -291,6 +292,7 @@ Partial Public Class VMAX
 
                 Precio_T = CDbl(myCtas.Item(3, i).Value)
                 Monto = Precio_T * CDbl(myCtas.Item(0, i).Value)
+                If CDbl(myCtas.Item(0, i).Value) <= 0 Then Monto = 0
 
                 If myCtas.Item(5, i).Value = "IVA1" Then
                     Velem = "G"

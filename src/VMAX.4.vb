@@ -91,6 +91,7 @@ Partial Public Class VMAX
             For i = 0 To Objeto.Rows.Count - 1
                 prix = CDbl(Objeto.Item(3, i).Value)
                 monto = prix * CDbl(Objeto.Item(0, i).Value)
+                If CDbl(Objeto.Item(0, i).Value) <= 0 Then monto = 0
 
                 ' Each row adds its amount to the bucket for its tax label. Any label other than
                 ' IVA1, IVA2, IVA3 or EXENTO is printed and totalled as "G" (IVA1).
@@ -112,8 +113,7 @@ Partial Public Class VMAX
                 End If
 
                 ' Rows with zero or negative quantity print their description as plain text and
-                ' are not sent as items. Their price times quantity has already been added to the
-                ' tax bucket above.
+                ' are not sent as items. They add nothing to the tax bucket above.
                 If CDbl(Objeto.Item(0, i).Value) <= 0 Then
                     main.EvMax.TextoDNF(Left(Objeto.Item(2, i).Value, 48))
                     GoTo qsigue
@@ -293,6 +293,7 @@ qsalir:
             For i = 0 To Objeto.Rows.Count - 1
                 prix = CDbl(Objeto.Item(3, i).Value)
                 monto = prix * CDbl(Objeto.Item(0, i).Value)
+                If CDbl(Objeto.Item(0, i).Value) <= 0 Then monto = 0
                 If Objeto.Item(5, i).Value = "IVA1" Then
                     CAT = "G"
                     MMONTO_NetoG1 = MMONTO_NetoG1 + monto

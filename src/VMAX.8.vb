@@ -102,7 +102,7 @@ Partial Public Class VMAX
             main.EvMax.TextoDNF(" No valido como factura ")
             ' "Cliente " plus isizes-9 underscores fills isizes-1 characters.
             main.EvMax.TextoDNF("Cliente " & Microsoft.VisualBasic.StrDup(isizes - 9, "_"))
-            main.EvMax.TextoDNF(IDpais.ToString & " " & Microsoft.VisualBasic.StrDup(isizes - (IDpais.Length - 3), "_"))
+            main.EvMax.TextoDNF(IDpais.ToString & " " & Microsoft.VisualBasic.StrDup(isizes - (IDpais.Length + 1), "_"))
             ' A message of one character or less is not printed.
             If mensajePre.Length > 1 Then
                 main.EvMax.TextoDNF(Microsoft.VisualBasic.Left(mensajePre.ToString, isizes))

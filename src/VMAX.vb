@@ -197,6 +197,7 @@ Partial Public Class VMAX
             For l = 0 To DatiFLinea.Rows.Count - 1
                 LPrec = DatiFLinea.Item(3, l).Value
                 Ltota = LPrec * CDbl(DatiFLinea.Item(0, l).Value)
+                If CDbl(DatiFLinea.Item(0, l).Value) <= 0 Then Ltota = 0
                 If DatiFLinea.Item(5, l).Value = "IVA1" Then
                     LIiva = "G"
                     Iiva1 += Ltota
@@ -215,8 +216,8 @@ Partial Public Class VMAX
                     Iiva1 += Ltota
                 End If
 
-                ' A quantity of zero or less prints the description as text only. Its price times
-                ' quantity has still been added to a tax base above.
+                ' A quantity of zero or less prints the description as text only and adds nothing
+                ' to a tax base above.
                 If CDbl(DatiFLinea.Item(0, l).Value) <= 0 Then
                     main.EvMax.TextoDNF(Left(CStr(DatiFLinea.Item(2, l).Value), 48))
                 Else
@@ -321,7 +322,7 @@ Partial Public Class VMAX
             End If
             If FisMsgDynamic.Length > 2 Then
                 main.EvMax.TextoDNF(Left(FisMsgDynamic.ToString, AnchoCarro1))
-                If FisMsgDynamic.Length > AnchoCarro1 + 1 Then
+                If FisMsgDynamic.Length > AnchoCarro1 Then
                     main.EvMax.TextoDNF(Mid(FisMsgDynamic.ToString, AnchoCarro1 + 1, AnchoCarro1))
                 End If
             End If

@@ -604,7 +604,7 @@ Public Class hasar1
             If Tot_Recargo > 0 Then
                 Dim reca$ = Format(CDbl(prRec), "00.00")
                 Dim canti$ = Format(CDbl(1), "0.000")
-                HAS_ItemProd("SERVICIO (" & reca & " %)", canti, Tot_Recargo, "0000")
+                If Not HAS_ItemProd("SERVICIO (" & reca & " %)", canti, Tot_Recargo, "0000") Then : HAS_CancelDoc() : PFNerror = True : Return False : End If
             End If
             PFNerror = False
             ' A failed subtotal cancels the document before any text is added.
@@ -624,7 +624,7 @@ Public Class hasar1
             If diri.Length > 1 Then
                 HAS_LineaEXFiscal("Direccion Fiscal:")
                 HAS_LineaEXFiscal(Reemp(Left(diri, 40)))
-                If diri.Length > 28 Then : HAS_LineaEXFiscal(Mid(Reemp(diri), 41, 40)) : End If
+                If diri.Length > 40 Then : HAS_LineaEXFiscal(Mid(Reemp(diri), 41, 40)) : End If
                 If tili.Length > 1 Then : HAS_LineaEXFiscal(Left("Telefono: " & tili, 40)) : End If
             End If
             If Not Cond_pago Then
@@ -719,7 +719,7 @@ Public Class hasar1
             If Tot_Recargo > 0 Then
                 Dim reca$ = Format(CDbl(prRec), "00.00")
                 Dim canti$ = Format(CDbl(1), "0.000")
-                HAS_ItemProd("SERVICIO (" & reca & " %)", canti, Tot_Recargo, "0000")
+                If Not HAS_ItemProd("SERVICIO (" & reca & " %)", canti, Tot_Recargo, "0000") Then : HAS_CancelDoc() : PFNerror = True : Return False : End If
             End If
             PFNerror = False
 
@@ -732,7 +732,7 @@ Public Class hasar1
             If diri.Length > 1 Then
                 HAS_LineaEXFiscal("Direccion Fiscal:")
                 HAS_LineaEXFiscal(Reemp(Left(diri, 40)))
-                If diri.Length > 28 Then : HAS_LineaEXFiscal(Mid(Reemp(diri), 41, 40)) : End If
+                If diri.Length > 40 Then : HAS_LineaEXFiscal(Mid(Reemp(diri), 41, 40)) : End If
                 If tili.Length > 1 Then : HAS_LineaEXFiscal(Left("Telefono: " & tili, 40)) : End If
             End If
 
@@ -751,7 +751,7 @@ Public Class hasar1
                 HAS_LineaEXFiscal(Left(mensajeFac.ToString, 40))
             End If
             If Not IsContribuyente Then : HAS_LineaEXFiscal(ElTipo_Contribuyente(MyContribuyentE, MyCodeCountry)) : End If
-            HAS_CierreTotal()
+            If Not HAS_CierreTotal() Then : PFNerror = True : End If
             If PFNerror = False Then
                 ' If no credit note number was read, the user is asked for one. A blank answer
                 ' leaves NCreditoGeneral unchanged.
@@ -866,7 +866,7 @@ Public Class hasar1
         Dim doc(12) As String
         Dim aa, bb As Double
         Try
-            If detmon = Nothing Then : Exit Try : End If
+            If detmon = Nothing Then : HAS_CancelDoc() : Exit Try : End If
             doc = Split(detmon, vbTab)
             HAS_TextoNF("RECIBO")
             HAS_TextoNF(StrDup(isizes, "-"))
@@ -933,6 +933,7 @@ Public Class hasar1
             Return True
             Exit Function
         Catch ex As Exception
+            HAS_CancelDoc()
             Return False
         End Try
     End Function
@@ -1053,7 +1054,7 @@ Public Class hasar1
             End If
             HAS_TextoNF(" No valido como factura ")
             HAS_TextoNF("Cliente " + StrDup(isizes - 9, "_"))
-            HAS_TextoNF(IDpais.ToString + " " + StrDup(isizes - (IDpais.Length - 3), "_"))
+            HAS_TextoNF(IDpais.ToString + " " + StrDup(isizes - (IDpais.Length + 1), "_"))
             HAS_TextoNF("  ")
             If mensajePre.Length > 1 Then
                 HAS_TextoNF(Left(mensajePre.ToString, isizes))

@@ -494,7 +494,7 @@ Public Class hasar_pa
             If diri.Length > 1 Then
                 retval = HasSendComand("A" & Chr(28) & Left("Direccion Fiscal", 40) & Chr(28))
                 retval = HasSendComand("A" & Chr(28) & Reemp(Left(diri, 40)) & Chr(28))
-                If diri.Length > 28 Then retval = HasSendComand("A" & Chr(28) & Mid(Reemp(diri), 41, 40) & Chr(28))
+                If diri.Length > 40 Then retval = HasSendComand("A" & Chr(28) & Mid(Reemp(diri), 41, 40) & Chr(28))
                 If tili.Length > 1 Then
                     HasSendComand("A" & Chr(28) & "Telefono: " & tili & Chr(28))
                 End If
@@ -661,7 +661,7 @@ Public Class hasar_pa
             If diri.Length > 1 Then
                 retval = HasSendComand("A" & Chr(28) & Left("Direccion Fiscal", 40) & Chr(28))
                 retval = HasSendComand("A" & Chr(28) & Reemp(Left(diri, 40)) & Chr(28))
-                If diri.Length > 28 Then retval = HasSendComand("A" & Chr(28) & Mid(Reemp(diri), 41, 40) & Chr(28))
+                If diri.Length > 40 Then retval = HasSendComand("A" & Chr(28) & Mid(Reemp(diri), 41, 40) & Chr(28))
                 If tili.Length > 1 Then
                     HasSendComand("A" & Chr(28) & "Telefono: " & tili & Chr(28))
                 End If
@@ -829,7 +829,7 @@ Public Class hasar_pa
             If diri.Length > 1 Then
                 retval = HasSendComand("A" & Chr(28) & Left("Direccion Fiscal", 40) & Chr(28))
                 retval = HasSendComand("A" & Chr(28) & Reemp(Left(diri, 40)) & Chr(28))
-                If diri.Length > 28 Then retval = HasSendComand("A" & Chr(28) & Mid(Reemp(diri), 41, 40) & Chr(28))
+                If diri.Length > 40 Then retval = HasSendComand("A" & Chr(28) & Mid(Reemp(diri), 41, 40) & Chr(28))
                 If tili.Length > 1 Then
                     HasSendComand("A" & Chr(28) & "Telefono: " & tili & Chr(28))
                 End If
@@ -900,6 +900,7 @@ Public Class hasar_pa
             Dim _A() As String = New String(12) {}
 
             If detmon = Nothing Then
+                HAS_CancelDoc()
                 Return False
             End If
             _A = Split(detmon, Chr(9))
@@ -975,6 +976,7 @@ Public Class hasar_pa
                 Return True
             End If
         Catch ex As Exception
+            HAS_CancelDoc()
             Return False
         End Try
     End Function
@@ -1118,7 +1120,7 @@ Public Class hasar_pa
 
             HAS_TextoNF(" No valido como factura ")
             HAS_TextoNF("Cliente " & StrDup(isizes - 9, "_"))
-            HAS_TextoNF(IDpais.ToString & " " & StrDup(isizes - (IDpais.Length - 3), "_"))
+            HAS_TextoNF(IDpais.ToString & " " & StrDup(isizes - (IDpais.Length + 1), "_"))
             HAS_TextoNF("  ")
             If mensajePre.Length > 1 Then HAS_TextoNF(Left(mensajePre.ToString, isizes))
 

@@ -1666,37 +1666,36 @@ Public Class panama_fiscal
     'cambiar los renglones del encabezado
     Friend Function Pam_BIO_CambiarEncabezados(ByVal t1 As String, ByVal t2 As String, ByVal t3 As String, ByVal t4 As String, ByVal t5 As String, ByVal t6 As String, ByVal t7 As String, ByVal t8 As String) As Boolean
         ' Header lines PH01 to PH08 take 40 characters each. Only the first command's result
-        ' decides the return value.
+        ' decides whether the others are sent, and any failure makes the result False.
         Dim PFNrcion As Boolean = tfhkt.SendCmd("PH01" & Left(t1, 40))
         If PFNrcion = True Then
 
-            PFNrcion = tfhkt.SendCmd("PH02" & Left(t2, 40))
-            PFNrcion = tfhkt.SendCmd("PH03" & Left(t3, 40))
-            PFNrcion = tfhkt.SendCmd("PH04" & Left(t4, 40))
-            PFNrcion = tfhkt.SendCmd("PH05" & Left(t5, 40))
-            PFNrcion = tfhkt.SendCmd("PH06" & Left(t6, 40))
-            PFNrcion = tfhkt.SendCmd("PH07" & Left(t7, 40))
-            PFNrcion = tfhkt.SendCmd("PH08" & Left(t8, 40))
-            Return True
+            PFNrcion = tfhkt.SendCmd("PH02" & Left(t2, 40)) And PFNrcion
+            PFNrcion = tfhkt.SendCmd("PH03" & Left(t3, 40)) And PFNrcion
+            PFNrcion = tfhkt.SendCmd("PH04" & Left(t4, 40)) And PFNrcion
+            PFNrcion = tfhkt.SendCmd("PH05" & Left(t5, 40)) And PFNrcion
+            PFNrcion = tfhkt.SendCmd("PH06" & Left(t6, 40)) And PFNrcion
+            PFNrcion = tfhkt.SendCmd("PH07" & Left(t7, 40)) And PFNrcion
+            PFNrcion = tfhkt.SendCmd("PH08" & Left(t8, 40)) And PFNrcion
+            Return PFNrcion
         Else
             Return False
         End If
     End Function
     'cambiar los renglones del piede de pagina
     Friend Function Pam_BIO_CambiarPiedePagina(ByVal t1 As String, ByVal t2 As String, ByVal t3 As String, ByVal t4 As String, ByVal t5 As String, ByVal t6 As String, ByVal t7 As String, ByVal t8 As String) As Boolean
-        ' Footer lines use PH91 to PH98 with the same 40-character cut, and again only the first
-        ' result is checked.
+        ' Footer lines use PH91 to PH98 with the same 40-character cut and the same result.
         Dim PFNrcion As Boolean = tfhkt.SendCmd("PH91" & Left(t1, 40))
         If PFNrcion = True Then
 
-            PFNrcion = tfhkt.SendCmd("PH92" & Left(t2, 40))
-            PFNrcion = tfhkt.SendCmd("PH93" & Left(t3, 40))
-            PFNrcion = tfhkt.SendCmd("PH94" & Left(t4, 40))
-            PFNrcion = tfhkt.SendCmd("PH95" & Left(t5, 40))
-            PFNrcion = tfhkt.SendCmd("PH96" & Left(t6, 40))
-            PFNrcion = tfhkt.SendCmd("PH97" & Left(t7, 40))
-            PFNrcion = tfhkt.SendCmd("PH98" & Left(t8, 40))
-            Return True
+            PFNrcion = tfhkt.SendCmd("PH92" & Left(t2, 40)) And PFNrcion
+            PFNrcion = tfhkt.SendCmd("PH93" & Left(t3, 40)) And PFNrcion
+            PFNrcion = tfhkt.SendCmd("PH94" & Left(t4, 40)) And PFNrcion
+            PFNrcion = tfhkt.SendCmd("PH95" & Left(t5, 40)) And PFNrcion
+            PFNrcion = tfhkt.SendCmd("PH96" & Left(t6, 40)) And PFNrcion
+            PFNrcion = tfhkt.SendCmd("PH97" & Left(t7, 40)) And PFNrcion
+            PFNrcion = tfhkt.SendCmd("PH98" & Left(t8, 40)) And PFNrcion
+            Return PFNrcion
         Else
             Return False
         End If

@@ -399,9 +399,9 @@ Public Class quorion
                Ncliente = Left(FisMsgDynamic.ToString, 40)
                cmd = "U9;" & fila2 & ";0;" & """" & Ncliente & """"
                result = SendCommand(cmd, vout)
-               ' A message longer than 41 characters is split into a second footer row taken from
+               ' A message longer than 40 characters is split into a second footer row taken from
                ' character 41, so a 60-character message prints as rows of 40 and 20.
-               If FisMsgDynamic.Length > 41 Then
+               If FisMsgDynamic.Length > 40 Then
                    fila2 = fila2 + 1
                    Ncliente = Mid(FisMsgDynamic.ToString, 41, 40)
                    cmd = "U9;" & fila2 & ";0;" & """" & Ncliente & """"
@@ -1414,7 +1414,7 @@ ByVal PedNum As String, ByVal b1 As Double, ByVal b2 As Double, ByVal b3 As Doub
            Exit Function
        End If
        Try
-           If detmon = Nothing Then Exit Function
+           If detmon = Nothing Then QUO_CancelTR() : Exit Function
            sedc = Split(detmon, Chr(9))
            args = "F1" & ";" & 3 & ";" & """" & "             Fecha: " & main.lblfecaja.Text & """"
            result = SendCommand(args, vout)
@@ -1485,7 +1485,7 @@ ByVal PedNum As String, ByVal b1 As Double, ByVal b2 As Double, ByVal b3 As Doub
            Exit Function
        End If
        Try
-           If detmon = Nothing Then Exit Function
+           If detmon = Nothing Then QUO_CancelTR() : Exit Function
            sedc = Split(detmon, Chr(9))
            args = "F1" & ";" & 3 & ";" & """" & "             Fecha: " & main.lblfecaja.Text & """"
            result = SendCommand(args, vout)
@@ -1631,9 +1631,8 @@ ByVal PedNum As String, ByVal b1 As Double, ByVal b2 As Double, ByVal b3 As Doub
            result = SendCommand(args2, vout)
            args2 = "F1" & ";" & 3 & ";" & """" & "Cliente " & StrDup(isizes - 9, "_") & """"
            result = SendCommand(args2, vout)
-           ' The underscore run shrinks as IDpais grows beyond 3 characters. A 3-character IDpais
-           ' gets isizes underscores.
-           args2 = "F1" & ";" & 3 & ";" & """" & IDpais.ToString & " " & StrDup(isizes - (IDpais.Length - 3), "_") & """"
+           ' The underscore run shrinks as IDpais grows, so the line is isizes characters long.
+           args2 = "F1" & ";" & 3 & ";" & """" & IDpais.ToString & " " & StrDup(isizes - (IDpais.Length + 1), "_") & """"
            result = SendCommand(args2, vout)
            args2 = "F1" & ";" & 3 & ";" & """" & "  " & """"
            result = SendCommand(args2, vout)

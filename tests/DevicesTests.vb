@@ -86,6 +86,35 @@ Public Class DevicesTests
     End Sub
 
     ''' <summary>
+    ''' A payment receipt asked with an empty detail prints nothing and leaves the printer free, so
+    ''' the next receipt prints.
+    ''' </summary>
+    <Theory>
+    <InlineData("Impresora Fiscal Vmax 221/222", "VMAXOCX")>
+    <InlineData("Impresora Fiscal PNP PF 220", "TM_FISCAL")>
+    Public Sub ReciboSinDetalle_NoDejaLaImpresoraOcupada(ByVal modelo As String, ByVal familia As String)
+        ReporteX(modelo, familia)
+        Dim fiscal As New fiscales
+        Assert.False(fiscal.Set_RecibodePago(modelo, ""))
+        Dim detalle As String = String.Join(vbTab, {"ABONO", "C-1", "CLIENTE UNO", "V12345678", "15", "100,00", "01/12/2026", "100", "40", "EFECTIVO"})
+        Assert.True(fiscal.Set_RecibodePago(modelo, detalle))
+    End Sub
+
+    ''' <summary>A budget slip of one plate on a 40-column printer: no line is wider than the paper.</summary>
+    <Theory>
+    <InlineData("Impresora Fiscal Vmax 221/222", "VMAXOCX")>
+    <InlineData("Impresora Fiscal PNP PF 220", "TM_FISCAL")>
+    Public Sub Presupuesto_NingunaLineaPasaElAnchoDelPapel(ByVal modelo As String, ByVal familia As String)
+        ReporteX(modelo, familia)
+        Dim grilla As New System.Windows.Forms.DataGridView With {.ColumnCount = 6, .AllowUserToAddRows = False}
+        grilla.Rows.Add(2, "P1", "PLATO", 5, 10, "IVA1")
+        Dim l As List(Of String) = LineasDelDiario(familia, Sub() Assert.True(New fiscales().SET_PreFactura(modelo, "MESA 1", grilla, 0, 0, 0, 0, 10, 0, 0, 0, "14/12/2026")))
+        Dim textos As List(Of String) = l.FindAll(Function(x) x.Contains("  TextoDNF(")).ConvertAll(Function(x) x.Substring(x.IndexOf("  TextoDNF(") + 11).TrimEnd(")"c))
+        Assert.Contains(textos, Function(t) t.Contains("___"))
+        Assert.All(textos, Sub(t) Assert.InRange(t.Length, 0, 40))
+    End Sub
+
+    ''' <summary>
     ''' The fiscal console's audit read (Documento en Memoria #) of invoices 9 to 10, bounds of
     ''' different digit count, reaches the printer.
     ''' </summary>

@@ -173,6 +173,7 @@ Partial Public Class compras
             ' connection and is shown to the user; the grid can still be left partly filled.
             CN_Close(CoN)
             SumarHistoricos()
+            Return True
         Catch mEx As Exception
             CN_Close(CoN)
             MsgBox(mEx.Message)

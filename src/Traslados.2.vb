@@ -186,9 +186,9 @@ Partial Public Class Traslados
         ' another item.
         If t1.Text.ToUpper <> lblcodigo1.Text.ToUpper Then MsgBox("¡Codigo Incorrecto!", vbExclamation, "Codigo Incorrecto") : Exit Sub
 
-        ' Non-numeric or zero quantities are reset to 0 and refused.
+        ' Non-numeric, zero or negative quantities are reset to 0 and refused.
         If IsNumeric(txtcant.Text) = False Then txtcant.Text = 0 : txtcant.Focus() : Exit Sub
-        If txtcant.Text = 0 Then txtcant.Text = 0 : txtcant.Focus() : Exit Sub
+        If txtcant.Text <= 0 Then txtcant.Text = 0 : txtcant.Focus() : Exit Sub
         Dim costo As Double
         If Val(txttip.Text) = 1 Then
             Dim deposit As String = "EX" : If lblorigen.Text = "Deposito 1" Then : deposit = "D1" : ElseIf lblorigen.Text = "Deposito 2" Then : deposit = "D2" : ElseIf lblorigen.Text = "Deposito 3" Then : deposit = "D3" : Else : deposit = "EX" : End If

@@ -51,8 +51,8 @@ Partial Public Class Traslados
             txtc1.Focus()
             Exit Sub
         End If
-        ' A quantity of exactly 0 is refused.
-        If (txtc1.Text) = 0 Then
+        ' A quantity of 0 or less is refused.
+        If (txtc1.Text) <= 0 Then
             txtc1.Text = 0
             txtc1.Focus()
             Exit Sub
@@ -285,17 +285,21 @@ Partial Public Class Traslados
         If My.Computer.FileSystem.FileExists(RGlobaL & Empfolder & "Servicios\logo.jpg") = True Then
             ' The logo is drawn at a fixed 100x100 size only when the file exists, so a missing
             ' logo leaves the header without it.
-            ev.Graphics.DrawImage(Image.FromFile(RGlobaL & Empfolder & "Servicios\logo.jpg"), (ev.MarginBounds.Width + 70), y1, 100, 100)
+            Using logo As Image = Image.FromFile(RGlobaL & Empfolder & "Servicios\logo.jpg")
+                ev.Graphics.DrawImage(logo, (ev.MarginBounds.Width + 70), y1, 100, 100)
+            End Using
         End If
 
         ev.Graphics.DrawString(NombreEmpresa.ToString(), newfont1, Brushes.DarkBlue, x1, y1) 'Nombre de la Empresa
         y1 = y1 + newfont1.GetHeight(ev.Graphics)
         ev.Graphics.DrawString(IDpais.ToString() & " " & RifEmpresa.ToString(), newfont2, Brushes.Black, x1, y1) 'Rif
+        newfont2.Dispose()
         newfont2 = New Font("Arial", 7, FontStyle.Regular)
         ev.Graphics.DrawString("Fecha " & main.lblfecaja.Text, newfont2, Brushes.Black, (ev.MarginBounds.Width + 60), y1, alrJ)
         y1 = y1 + newfont2.GetHeight(ev.Graphics) + 3
         ev.Graphics.DrawString(DirEmpresa.ToString(), newfont2, Brushes.Black, x1, y1) 'Direccion
         y1 = y1 + newfont2.GetHeight(ev.Graphics) + 2
+        newfont2.Dispose()
         newfont2 = New Font("Arial", 8, FontStyle.Regular)
         ev.Graphics.DrawString("Teléfonos: " & TelEmpresa.ToString(), newfont2, Brushes.Black, x1, y1) 'Telefonos
         y1 = y1 + newfont2.GetHeight(ev.Graphics)
@@ -319,20 +323,21 @@ Partial Public Class Traslados
         ev.Graphics.DrawString("Total", newfont2, Brushes.Black, 720, y1, alrJ)
         ev.Graphics.DrawString("Cantidades", newfont2, Brushes.Black, 800, y1, alrJ)
         y1 = y1 + newfont2.GetHeight(ev.Graphics) + 1
+        Dim rowFont As New Font("Arial", 7, FontStyle.Regular)
         Do
             ' Each cell is cut with Left to fit its fixed column; for example, the date keeps only
             ' its first 10 characters.
-            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(db1.Item(0, ItemsImpresos).Value, 10), New Font("Arial", 7, FontStyle.Regular), Brushes.Black, 20, y1)
-            ev.Graphics.DrawString(db1.Item(1, ItemsImpresos).Value, New Font("Arial", 7, FontStyle.Regular), Brushes.Black, 140, y1, alrJ)
-            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(db1.Item(2, ItemsImpresos).Value, 30), New Font("Arial", 7, FontStyle.Regular), Brushes.Black, 150, y1)
-            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(db1.Item(3, ItemsImpresos).Value, 18), New Font("Arial", 7, FontStyle.Regular), Brushes.Black, 300, y1)
-            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(db1.Item(5, ItemsImpresos).Value, 14), New Font("Arial", 7, FontStyle.Regular), Brushes.Black, 400, y1)
-            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(db1.Item(6, ItemsImpresos).Value, 14), New Font("Arial", 7, FontStyle.Regular), Brushes.Black, 470, y1)
+            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(db1.Item(0, ItemsImpresos).Value, 10), rowFont, Brushes.Black, 20, y1)
+            ev.Graphics.DrawString(db1.Item(1, ItemsImpresos).Value, rowFont, Brushes.Black, 140, y1, alrJ)
+            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(db1.Item(2, ItemsImpresos).Value, 30), rowFont, Brushes.Black, 150, y1)
+            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(db1.Item(3, ItemsImpresos).Value, 18), rowFont, Brushes.Black, 300, y1)
+            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(db1.Item(5, ItemsImpresos).Value, 14), rowFont, Brushes.Black, 400, y1)
+            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(db1.Item(6, ItemsImpresos).Value, 14), rowFont, Brushes.Black, 470, y1)
             ' The Responsable column comes from grid column 4 but prints after Origen (5) and
             ' Destino (6).
-            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(db1.Item(4, ItemsImpresos).Value, 15), New Font("Arial", 7, FontStyle.Regular), Brushes.Black, 550, y1)
-            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(db1.Item(10, ItemsImpresos).Value, 20), New Font("Arial", 7, FontStyle.Regular), Brushes.Black, 720, y1, alrJ)
-            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(db1.Item(9, ItemsImpresos).Value, 20), New Font("Arial", 7, FontStyle.Regular), Brushes.Black, 800, y1, alrJ)
+            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(db1.Item(4, ItemsImpresos).Value, 15), rowFont, Brushes.Black, 550, y1)
+            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(db1.Item(10, ItemsImpresos).Value, 20), rowFont, Brushes.Black, 720, y1, alrJ)
+            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(db1.Item(9, ItemsImpresos).Value, 20), rowFont, Brushes.Black, 800, y1, alrJ)
             ItemsImpresos = ItemsImpresos + 1
             y1 = y1 + newfont2.GetHeight(ev.Graphics) + 1
             ' The loop draws at least one row before testing, so every page gets a row even when
@@ -354,6 +359,9 @@ Partial Public Class Traslados
             page1 = page1 + 1
             ev.HasMorePages = True
         End If
+        rowFont.Dispose()
+        newfont1.Dispose()
+        newfont2.Dispose()
     End Sub
 
     Private Sub db1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles db1.KeyDown

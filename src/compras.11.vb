@@ -132,6 +132,8 @@ Partial Public Class compras
         ' Page numbers restart at 1 for each print or preview; ImpLbcompras increments Page1 on
         ' each page that continues.
         Page1 = 1
+        ' Printing from the preview window runs the pages again, so the count restarts there too.
+        AddHandler pdCuadre1.BeginPrint, Sub() Page1 = 1
         If i = 0 Then
             Try
 
@@ -208,18 +210,24 @@ Partial Public Class compras
         Dim I As Integer
         ' The logo is drawn only when the file exists, so a missing logo leaves the header
         ' otherwise unchanged.
-        If My.Computer.FileSystem.FileExists(RGlobaL & Empfolder & "Servicios\logo.jpg") Then ev.Graphics.DrawImage(Image.FromFile(RGlobaL & Empfolder & "Servicios\logo.jpg"), ev.MarginBounds.Width + 70, ypos, 100, 100)
+        If My.Computer.FileSystem.FileExists(RGlobaL & Empfolder & "Servicios\logo.jpg") Then
+            Using logo As Image = Image.FromFile(RGlobaL & Empfolder & "Servicios\logo.jpg")
+                ev.Graphics.DrawImage(logo, ev.MarginBounds.Width + 70, ypos, 100, 100)
+            End Using
+        End If
 
         ev.Graphics.DrawString(NombreEmpresa.ToString, Font3, Brushes.DarkBlue, leftMargin, ypos)
         ypos += Font3.GetHeight(ev.Graphics)
         ev.Graphics.DrawString(IDpais.ToString & " " & RifEmpresa.ToString, Font4, Brushes.Black, leftMargin, ypos)
 
+        Font4.Dispose()
         Font4 = New System.Drawing.Font("Arial", 7, FontStyle.Regular)
         ev.Graphics.DrawString("Fecha " & main.lblfecaja.Text, Font4, Brushes.Black, ev.MarginBounds.Width + 60, ypos, StringForm)
         ypos += Font4.GetHeight(ev.Graphics) + 3
         ev.Graphics.DrawString(DirEmpresa.ToString, Font4, Brushes.Black, leftMargin, ypos)
         ypos += Font4.GetHeight(ev.Graphics) + 2
 
+        Font4.Dispose()
         Font4 = New System.Drawing.Font("Arial", 8, FontStyle.Regular)
         ev.Graphics.DrawString("Teléfonos: " & TelEmpresa.ToString, Font4, Brushes.Black, leftMargin, ypos)
         ypos += Font4.GetHeight(ev.Graphics)
@@ -234,6 +242,7 @@ Partial Public Class compras
 
 
         './----linea de detalle
+        Font4.Dispose()
         Font4 = New System.Drawing.Font("Arial", 6, FontStyle.Bold)
         ' Header x offsets must match those used for each detail row below, or titles and values
         ' drift apart.
@@ -249,6 +258,7 @@ Partial Public Class compras
         ypos += Font4.GetHeight(ev.Graphics) + 3
         '--------
 
+        Font4.Dispose()
         Font4 = New System.Drawing.Font("Arial", 6, FontStyle.Regular)
 
         ' The body runs at least once and reads row ItemsImpresos, so Dbcompra must hold that row
@@ -288,15 +298,17 @@ Partial Public Class compras
 
 
             ypos += Font4.GetHeight(ev.Graphics)
+            Font4.Dispose()
             Font4 = New System.Drawing.Font("Arial", 10, FontStyle.Bold)
 
             ev.Graphics.DrawString("Total Documentos (" & lblitemsall.Text & ")", Font4, Brushes.Black, leftMargin + 100, ypos)
             ev.Graphics.DrawString("Total Gastos " & Mone.ToString & "  " & lbtotalg.Text, Font4, Brushes.Black, ev.MarginBounds.Width + 160, ypos, StringForm)
 
             ypos += Font4.GetHeight(ev.Graphics)
+            Font4.Dispose()
             Font4 = New System.Drawing.Font("Arial", 6, FontStyle.Regular)
 
-            ev.Graphics.DrawString("Sistemas Fabrikam - Restaurant  Versión 1.0.49 - 23MR20 Soluciones Profesionales en Software Administrativo Comercial y Especializado.  Visitenos en www.fabrikam.example", New System.Drawing.Font("Arial", 6, FontStyle.Regular), Brushes.Black, leftMargin, ev.MarginBounds.Bottom + 20)
+            ev.Graphics.DrawString("Sistemas Fabrikam - Restaurant  Versión 1.0.49 - 23MR20 Soluciones Profesionales en Software Administrativo Comercial y Especializado.  Visitenos en www.fabrikam.example", Font4, Brushes.Black, leftMargin, ev.MarginBounds.Bottom + 20)
 
 
             ev.HasMorePages = False
@@ -305,12 +317,14 @@ Partial Public Class compras
             ypos += Font4.GetHeight(ev.Graphics)
             ev.Graphics.DrawString("Continua en la siguiente pagina ... ", Font4, Brushes.Black, leftMargin, ypos)
             ypos += Font4.GetHeight(ev.Graphics)
-            ev.Graphics.DrawString("Sistemas Fabrikam - Restaurant  Versión 1.0.49 - 23MR20 Soluciones Profesionales en Software Administrativo Comercial y Especializado.  Visitenos en www.fabrikam.example", New System.Drawing.Font("Arial", 6, FontStyle.Regular), Brushes.Black, leftMargin, ev.MarginBounds.Bottom + 20)
+            ev.Graphics.DrawString("Sistemas Fabrikam - Restaurant  Versión 1.0.49 - 23MR20 Soluciones Profesionales en Software Administrativo Comercial y Especializado.  Visitenos en www.fabrikam.example", Font4, Brushes.Black, leftMargin, ev.MarginBounds.Bottom + 20)
             Page1 += 1
             ' Setting HasMorePages to True makes the PrintDocument call this handler again for the
             ' next page.
             ev.HasMorePages = True
         End If
+        Font3.Dispose()
+        Font4.Dispose()
 
     End Sub
 

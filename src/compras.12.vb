@@ -26,7 +26,9 @@ Partial Public Class compras
         formatoc.Alignment = StringAlignment.Far
 
         If My.Computer.FileSystem.FileExists(RGlobaL + Empfolder + "Servicios\logo.jpg") = True Then
-            ev.Graphics.DrawImage(Image.FromFile(RGlobaL + Empfolder + "Servicios\logo.jpg"), ev.MarginBounds.Width + 70, PosicionY, 100, 100)
+            Using logo As Image = Image.FromFile(RGlobaL + Empfolder + "Servicios\logo.jpg")
+                ev.Graphics.DrawImage(logo, ev.MarginBounds.Width + 70, PosicionY, 100, 100)
+            End Using
         End If
         ev.Graphics.DrawString(NombreEmpresa.ToString, Fontencabezado, Brushes.DarkBlue, PosicionX, PosicionY)
         PosicionY += Fontencabezado.GetHeight(ev.Graphics)

@@ -136,7 +136,7 @@ Partial Public Class compras
         End If
         If fapl > fhoy Then
             MsgBox("¡La fecha de aplicación es mayor a la actual!", 48, "Compras")
-            txtemite.Focus()
+            txtaplica.Focus()
             Exit Sub
         End If
         If fapl > fhoy Then

@@ -308,7 +308,7 @@ Partial Public Class compras
             Dim ffm As Double = 1 * vmone1
             comf1 = Math.Round((txtcosto.Text * ffm), decRen)
         ElseIf cmbmoneda.Text = Mone2.ToString Then
-            Dim ffm As Double = 1 * vmone1
+            Dim ffm As Double = 1 * vmone2
             comf1 = Math.Round((txtcosto.Text * ffm), decRen)
         End If
         '@calculo de monedas fin

@@ -114,7 +114,7 @@ Partial Public Class compras
                                    ",pdeposito3 = pdeposito3 - " & Replace(CDbl(db3(23, f).Value) * CDbl(db3(27, f).Value), ",", ".") & _
                                    ",pentradasx = pentradasx - " & Replace(CDbl(db3(0, f).Value) * CDbl(db3(27, f).Value), ",", ".") & _
                                    ",ptotalentradas = ptotalentradas - " & Replace(CDbl(CDbl(db3(7, f).Value * CDbl(db3(27, f).Value)) * db3(0, f).Value), ",", ".") & _
-                                   ",pcostosalen = round((pcostoinventi + ptotalentradas) / (pinventarioinicial + pentradasx),2) WHERE pcode ='" & MySqlHelper.EscapeString(db3(1, f).Value & "") & "';") Then
+                                   ",pcostosalen = IFNULL(round((pcostoinventi + ptotalentradas) / NULLIF(pinventarioinicial + pentradasx, 0),2), pcostosalen) WHERE pcode ='" & MySqlHelper.EscapeString(db3(1, f).Value & "") & "';") Then
                         ' Credit notes fill the two return amounts and leave the purchase amounts
                         ' at 0.
                         Hist_comprasSave(txtemite.Text, txtnumfac.Text, "Nota de Credito: " & Strings.Left(txtprov.Text, 40), 0, 0, CDbl(db3(0, f).Value), Math.Round(CDbl(db3(7, f).Value), decTot), UCase(db3(1, f).Value))

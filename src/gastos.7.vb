@@ -110,7 +110,7 @@ Partial Public Class gastos
             verificar_legal()
             ' Stores the checkbox state at the moment editing starts, as "SI" or empty.
             If chkentra.CheckState = Windows.Forms.CheckState.Checked Then chkentra.Tag = "SI" Else chkentra.Tag = ""
-            If Not ListadodeCuentas() Then CreateCgastosAuto()
+            If Not ListadodeCuentas() AndAlso cuentasVacias Then CreateCgastosAuto()
             lbldigale.Text = "Total Gastos " & Mone.ToString
             Button10.Focus()
         End If

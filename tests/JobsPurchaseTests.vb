@@ -99,6 +99,41 @@ Public Class JobsPurchaseTests
 
 
     <Fact>
+    Public Sub ComprasAnulaLaUnicaCompraYConservaElCostoPromedio()
+        Empezar("d3restaurant_jp7")
+        Dim f As compras = NuevaCompra("F-500")
+        Responder(Sub() f.button8.PerformClick())
+        Abrir(f, "F-500")
+        Responder(Sub() f.EliminarCompraAplicadaYQuitarLosProductosDelInventarioToolStripMenuItem.PerformClick())
+        ' With no initial inventory the entries are back at zero; the average cost stays.
+        Assert.Equal(10.0, Num("select pexiste from productos where pcode='P1'"))
+        Assert.Equal("5.00", CStr(TestDb.Valor("select ifnull(round(pcostosalen, 2), 'NULL') from productos where pcode='P1'")))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ComprasEnLaTerceraMonedaUsaSuTasa()
+        Empezar("d3restaurant_jp8")
+        Sql("UPDATE fijos SET hfmone2 = 'USD', hvmone2 = '10', hfmone3 = 'EUR', hvmone3 = '20';")
+        Assert.True(CargarSetupValues())
+        Dim f As New compras()
+        f.Show()
+        f.tlnueva.PerformClick()
+        f.txtprov.Text = "Proveedor Uno" : f.txtrifprov.Text = "J-123" : f.txtnumfac.Text = "F-600" : f.txtcontrol.Text = "C-F-600"
+        f.txtidprov.Text = "1" : f.rbcre.Checked = True
+        f.cmbmoneda.Text = "EUR"
+        Responder(Sub() f.btnfinpaso1.PerformClick())
+        f.Buscar_producto_enCompras("P1")
+        f.txtcosto.Text = "5" : f.txtprecio1.Text = "200" : f.txtexistencia.Text = "3"
+        Responder(Sub() f.btnagregaprod.PerformClick())
+        Responder(Sub() f.button8.PerformClick())
+        ' 5 EUR at 20 each is 100 in the national currency.
+        Assert.Equal(100.0, Num("select pcostoreal from productos where pcode='P1'"), 2)
+        f.Close()
+    End Sub
+
+
+    <Fact>
     Public Sub ComprasImprimeYExportaElListado()
         Dim raiz As String = Empezar("d3restaurant_jp3")
         Dim f As compras = NuevaCompra("F-300")
@@ -166,6 +201,20 @@ Public Class JobsPurchaseTests
         Assert.Contains("Harina", NuevoPdf(antes))
         Assert.Equal("6|4", CStr(TestDb.Valor("select concat(round(pexiste), '|', round(pdeposito1)) from productos where pcode='P1'")))
         Assert.Equal("Existencia Local|Deposito 1", CStr(TestDb.Valor("select concat(trorigen, '|', trdestino) from traslado where trtipo='TRLO' and trresponsable='Juan'")))
+        f.Close()
+    End Sub
+    <Fact>
+    Public Sub TrasladosRechazaUnaCantidadNegativa()
+        Empezar("d3restaurant_jp9")
+        Dim f As New Traslados()
+        f.Show()
+        Responder(Sub() f.cmdnewtr.PerformClick())
+        f.TXTE1.Text = "Juan" : f.CMBE2.Text = "Traslado entre depositos" : f.txte5.Text = "Pedro"
+        f.cmbe4.SelectedIndex = 0 : f.cmbe7.SelectedIndex = 1
+        f.te1.Text = "P1" : f.Find_Ajuste("P1", True)
+        f.txtc1.Text = "-4"
+        Responder(Sub() f.cmdagrg.PerformClick())
+        Assert.Equal(0, f.dbtrl.Rows.Count)
         f.Close()
     End Sub
     <Fact>

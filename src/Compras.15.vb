@@ -169,14 +169,14 @@ Partial Public Class compras
         If yesIva Then
             Vc = " Precio de Venta sin " + IVApais.ToString
             ' The tax multiplier is built as text: Format pads the rate to two integer digits and
-            ' Replace drops a decimal comma, so Val stops reading at any second dot. A rate of 12
-            ' gives "12,00" → "1.1200" or "12.00" → "1.12.00", and both read as 1.12. A rate of 5
+            ' Replace drops the decimal comma or dot, so a rate of 12 gives "12,00" or "12.00" →
+            ' "1.1200", read as 1.12, and 12.5 gives 1.125. A rate of 5
             ' gives 1.05. txteiva1 must hold a number below 100.
-            Vredondeado = Math.Round(Vseparado / Val("1." + Replace(Format(CDbl(txteiva1.Text), "00.00"), ",", "")), decRen)
+            Vredondeado = Math.Round(Vseparado / Val("1." + Replace(Replace(Format(CDbl(txteiva1.Text), "00.00"), ",", ""), ".", "")), decRen)
             M = Mone.ToString + " " & Vredondeado
         Else
             Vc = " Precio de Venta con " + IVApais.ToString
-            Vredondeado = Math.Round(Vseparado * Val("1." + Replace(Format(CDbl(txteiva1.Text), "00.00"), ",", "")), decRen)
+            Vredondeado = Math.Round(Vseparado * Val("1." + Replace(Replace(Format(CDbl(txteiva1.Text), "00.00"), ",", ""), ".", "")), decRen)
             M = Mone.ToString + " " & Vredondeado
         End If
 

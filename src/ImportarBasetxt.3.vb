@@ -157,7 +157,7 @@ Partial Public Class ImportarBasetxt
     ''' </summary>
     Private Function Precio(ByVal fila As Integer, ByVal col As Integer, ByVal iva As String) As Double
         Dim p As Double = Numero(Campo(fila, col))
-        Dim factor As Double = Val("1." & Replace(Format(If(iva = "IVA1", Iva1, If(iva = "IVA2", Iva2, If(iva = "IVA3", Iva3, 0))), "00.00"), ",", ""))
+        Dim factor As Double = Val("1." & Replace(Replace(Format(If(iva = "IVA1", Iva1, If(iva = "IVA2", Iva2, If(iva = "IVA3", Iva3, 0))), "00.00"), ",", ""), ".", ""))
         If Cajas(col).Text = "Columna + iva" Then p *= factor
         If Cajas(col).Text = "Columna - iva" Then p /= factor
         Return Math.Round(p, decRen)

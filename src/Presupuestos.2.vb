@@ -49,11 +49,11 @@ Partial Public Class Presupuestos
                 ientero = 0
             End If
 
-            ' Builds the multiplier as "1." followed by the rate's digits with any comma removed,
-            ' and Val always reads "." as the decimal point. So rate 16 gives "1.16" or "1.1600" →
+            ' Builds the multiplier as "1." followed by the rate's digits with any comma or dot
+            ' removed, and Val always reads "." as the decimal point. So rate 16 gives "1.1600" →
             ' 1.16, and price 100 shows 116. Rate 5.5 gives "1.0550" → 1.055. Rates are assumed to
             ' be under 100.
-            lblprecioiva.Text = Math.Round(precio * Val("1." & Replace(Format(ientero, "00.00"), ",", "")), decRen)
+            lblprecioiva.Text = Math.Round(precio * Val("1." & Replace(Replace(Format(ientero, "00.00"), ",", ""), ".", "")), decRen)
         Catch ex As Exception
             lblprecioiva.Text = 0
         End Try

@@ -252,9 +252,9 @@ Partial Public Class Presupuestos
         Dim VetaR As Double = 0
         ivaResul = Math.Round(0.0 + txtprecio.Text, decRen)
         ' With yesIva the typed price includes tax, so it is divided by one plus the rate,
-        ' built the same way. At 16, "1.16.00" reads as 1.16 and a price of 116 becomes 100.
+        ' built the same way. At 16, "1.1600" reads as 1.16 and a price of 116 becomes 100.
         ' The stored unit price is therefore net.
-        If yesIva = True Then ivaResul = Math.Round(ivaResul / (Val("1." & Replace(Format(ivIva, "00.00"), ",", ""))), decRen)
+        If yesIva = True Then ivaResul = Math.Round(ivaResul / (Val("1." & Replace(Replace(Format(ivIva, "00.00"), ",", ""), ".", ""))), decRen)
         sbrutu = Math.Round(ivaResul * cuantos, decRen)
         ' The cost column is unit cost times quantity, rounded to decRen.
         vtot = Math.Round(lblelcosto.Text * cuantos, decRen)

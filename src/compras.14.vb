@@ -74,10 +74,10 @@ Partial Public Class compras
 
             If CDbl(txtpr1.Text) > 0 Then
                 ' The tax multiplier is built as text. The rate is padded to two integer digits
-                ' and any comma is dropped, and Val stops at the second dot. So 16 gives
-                ' "1.16.00", read as 1.16. A rate of 5 gives 1.05 rather than 1.5, and 0 gives 1.
+                ' and any comma or dot is dropped. So 16 gives "1.1600", read as 1.16, and 12.5
+                ' gives 1.125. A rate of 5 gives 1.05 rather than 1.5, and 0 gives 1.
                 ' Only rates below 100 fit this pattern.
-                lblpreciop1.Text = Math.Round((DevPrecioVal(CDbl(lblelcostofull.Text), CDbl(txtpr1.Text), "+") * (Val("1." + Replace(Format(ocostoConIva, "00.00"), ",", "")))), decRen)
+                lblpreciop1.Text = Math.Round((DevPrecioVal(CDbl(lblelcostofull.Text), CDbl(txtpr1.Text), "+") * (Val("1." + Replace(Replace(Format(ocostoConIva, "00.00"), ",", ""), ".", "")))), decRen)
                 txtprecio1.Text = My_Formati(PriceInDifMoneyDown(lblpreciop1.Text, Val(lblmonedasem.Text)), decTot, 0)
             Else
                 txtprecio1.Text = 0
@@ -92,7 +92,7 @@ Partial Public Class compras
             End If
 
             If CDbl(txtpr2.Text) > 0 Then
-                lblpreciop2.Text = Math.Round((DevPrecioVal(CDbl(lblelcostofull.Text), CDbl(txtpr2.Text), "+") * (Val("1." + Replace(Format(ocostoConIva, "00.00"), ",", "")))), decRen)
+                lblpreciop2.Text = Math.Round((DevPrecioVal(CDbl(lblelcostofull.Text), CDbl(txtpr2.Text), "+") * (Val("1." + Replace(Replace(Format(ocostoConIva, "00.00"), ",", ""), ".", "")))), decRen)
                 txtprecio2.Text = My_Formati(PriceInDifMoneyDown(lblpreciop2.Text, Val(lblmonedasem.Text)), decTot, 0)
             Else
                 txtprecio2.Text = 0
@@ -116,7 +116,7 @@ Partial Public Class compras
                 ' This reverses the margin mode. The converted price is divided by the same tax
                 ' multiplier to get the pre-tax price, and DevPorcent measures that against the
                 ' cost. For example, with 16% tax a price of 116 leaves 100 before tax.
-                ocpocon = lblpreciop1.Text / (Val("1." + Replace(Format(ocostoConIva, "00.00"), ",", "")))
+                ocpocon = lblpreciop1.Text / (Val("1." + Replace(Replace(Format(ocostoConIva, "00.00"), ",", ""), ".", "")))
                 txtpr1.Text = DevPorcent(CDbl(lblelcostofull.Text), ocpocon)
             Else
                 txtpr1.Text = 0
@@ -136,7 +136,7 @@ Partial Public Class compras
             lblpreciop2.Text = My_Formati(PriceInDifMoneyUP(CDbl(txtprecio2.Text), Val(lblmonedasem.Text)), decTot, 1)
 
             If CDbl(txtprecio2.Text) > 0 Then
-                elprecio = lblpreciop2.Text / (Val("1." + Replace(Format(ocostoConIva, "00.00"), ",", "")))
+                elprecio = lblpreciop2.Text / (Val("1." + Replace(Replace(Format(ocostoConIva, "00.00"), ",", ""), ".", "")))
                 txtpr2.Text = DevPorcent(CDbl(lblelcostofull.Text), elprecio)
             Else
                 txtpr2.Text = 0

@@ -75,8 +75,8 @@ Partial Public Class etiquet
                         ' Column 2 already includes tax here, so the net is backed out. A rate of
                         ' 16 builds the divisor 1.16, so a price of 116 gives net 100, tax 16 and
                         ' total 116. The two-digit format makes a rate of 8 give 1.08, not 1.8.
-                        ' Stripping the comma makes a comma-decimal culture read the same.
-                        TotX = Math.Round((CDbl(db1(2, linea).Value) / Val("1." & (Replace(Format(Tot, "00.00"), ",", "")))), decTot)
+                        ' Stripping the comma and the dot makes either decimal mark read the same.
+                        TotX = Math.Round((CDbl(db1(2, linea).Value) / Val("1." & (Replace(Replace(Format(Tot, "00.00"), ",", ""), ".", "")))), decTot)
                         IvaX = Math.Round(((TotX * Format(Tot, "00.00")) / 100), decTot)
                         TotalX = Math.Round(CDbl(db1(2, linea).Value), decTot)
                     Else
@@ -119,11 +119,10 @@ Partial Public Class etiquet
                 ev.Graphics.DrawString((NombreEmpresa.ToString & " " & RifEmpresa.ToString), F, Brushes.Black, r2, rc)
                 offY = offY + F.GetHeight(ev.Graphics)
             End If
-            ' The side margin is a tenth of the previous barcode width, and the barcode fills the
-            ' rest at half the label height. With Vwidth 150 and a previous width of 140, the
-            ' margin is 14 and the new width is 122.
+            ' The side margin is a tenth of the label width, and the barcode fills the rest at
+            ' half the label height. With Vwidth 150, the margin is 15 and the width is 120.
             Dim cantX As Integer
-            cantX = sizecodeW / 10
+            cantX = Vwidth / 10
             sizecodeW = Vwidth - (cantX * 2)
             sizecodeH = (Vheigh / 2)
 
@@ -141,18 +140,24 @@ Partial Public Class etiquet
                     ' prints as Code128 set B.
                     If Not IsNumeric(db1(0, linea).Value) Or CStr(db1(0, linea).Value).Length < 13 Then
                         Dim generateB As New Code128_CharacterSetB()
-                        ev.Graphics.DrawImage(generateB.Generate(db1(0, linea).Value, True), leftMargin + cantX, yPos + offY, sizecodeW, sizecodeH)
+                        Using imgCode As System.Drawing.Image = generateB.Generate(db1(0, linea).Value, True)
+                            ev.Graphics.DrawImage(imgCode, leftMargin + cantX, yPos + offY, sizecodeW, sizecodeH)
+                        End Using
                         offY = offY + (sizecodeH - 10)
                     Else
                         Dim generate3_9 As New EAN13()
-                        ev.Graphics.DrawImage(generate3_9.Generate(db1(0, linea).Value), leftMargin + cantX, yPos + offY, sizecodeW, sizecodeH)
+                        Using imgCode As System.Drawing.Image = generate3_9.Generate(db1(0, linea).Value)
+                            ev.Graphics.DrawImage(imgCode, leftMargin + cantX, yPos + offY, sizecodeW, sizecodeH)
+                        End Using
                         offY = offY + (sizecodeH - 2)
                     End If
                 Else
                     ' Any other choice is forced to Code128 and shown that way in the combo.
                     ComboBox1.Text = "Code128"
                     Dim generateB As New Code128_CharacterSetB()
-                    ev.Graphics.DrawImage(generateB.Generate(db1(0, linea).Value, True), leftMargin + cantX, yPos + offY, sizecodeW, sizecodeH)
+                    Using imgCode As System.Drawing.Image = generateB.Generate(db1(0, linea).Value, True)
+                        ev.Graphics.DrawImage(imgCode, leftMargin + cantX, yPos + offY, sizecodeW, sizecodeH)
+                    End Using
                     offY = offY + (sizecodeH - 10)
                 End If
             End If
@@ -310,7 +315,7 @@ Partial Public Class etiquet
 
             ' Column 3 is the copy count. With 3, the same row prints three labels before linea
             ' moves on.
-            If PorActual = (Val(db1(3, linea).Value) - 1) Then
+            If PorActual >= (Val(db1(3, linea).Value) - 1) Then
                 linea = linea + 1
                 PorActual = 0
             Else

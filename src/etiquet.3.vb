@@ -156,7 +156,9 @@ Partial Public Class etiquet
             If chkbarra.CheckState = CheckState.Checked = True Then
                 If ComboBox1.Text = "Code39" Then
                     Dim Codigo As New Code39()
-                    ev.Graphics.DrawImage(Codigo.Generate(db1.Item(0, linea).Value), y + logoWid, (x + (rowInt + 5)), sizecodeW, sizecodeH)
+                    Using imgCode As Image = Codigo.Generate(db1.Item(0, linea).Value)
+                        ev.Graphics.DrawImage(imgCode, y + logoWid, (x + (rowInt + 5)), sizecodeW, sizecodeH)
+                    End Using
                     ' The advance is smaller than the 5-unit offset plus the 50-unit image, so the
                     ' next line starts over the bottom of the barcode image.
                     rowInt += (sizecodeH - 2)
@@ -165,11 +167,15 @@ Partial Public Class etiquet
                     ' long. Anything else prints as Code128.
                     If Not IsNumeric(db1.Item(0, linea).Value) Or CStr(db1.Item(0, linea).Value).Length < 13 Then
                         Dim Codigo As New Code128_CharacterSetB()
-                        ev.Graphics.DrawImage(Codigo.Generate(db1.Item(0, linea).Value, True), y + logoWid, x + (rowInt + 5), sizecodeW, sizecodeH)
+                        Using imgCode As Image = Codigo.Generate(db1.Item(0, linea).Value, True)
+                            ev.Graphics.DrawImage(imgCode, y + logoWid, x + (rowInt + 5), sizecodeW, sizecodeH)
+                        End Using
                         rowInt += (sizecodeH - 10)
                     Else
                         Dim Codigo As New EAN13()
-                        ev.Graphics.DrawImage(Codigo.Generate(db1.Item(0, linea).Value), y + logoWid, (x + (rowInt + 5)), sizecodeW, sizecodeH)
+                        Using imgCode As Image = Codigo.Generate(db1.Item(0, linea).Value)
+                            ev.Graphics.DrawImage(imgCode, y + logoWid, (x + (rowInt + 5)), sizecodeW, sizecodeH)
+                        End Using
                         rowInt += (sizecodeH - 2)
                     End If
                 Else
@@ -177,7 +183,9 @@ Partial Public Class etiquet
                     ' is set to show that.
                     ComboBox1.Text = "Code128"
                     Dim Codigo As New Code128_CharacterSetB()
-                    ev.Graphics.DrawImage(Codigo.Generate(db1.Item(0, linea).Value, True), y + logoWid, x + (rowInt + 5), sizecodeW, sizecodeH)
+                    Using imgCode As Image = Codigo.Generate(db1.Item(0, linea).Value, True)
+                        ev.Graphics.DrawImage(imgCode, y + logoWid, x + (rowInt + 5), sizecodeW, sizecodeH)
+                    End Using
                     rowInt += (sizecodeH - 10)
                 End If
             Else

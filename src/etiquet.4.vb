@@ -65,9 +65,10 @@ Partial Public Class etiquet
                     If yesIva Then
                         ' This branch treats the stored price as tax-included and strips the tax
                         ' out. With a rate of 16, "1.1600" is built and Val reads it as 1.16, so a
-                        ' price of 116 gives 100. Val always reads "." as the decimal point, and
-                        ' the rate needs at most two integer digits.
-                        vNume = Round(CDbl(db1.Item(2, linea).Value) / Val("1." & Replace(Format((tot), "00.00"), ",", "")), decTot)
+                        ' price of 116 gives 100. Val always reads "." as the decimal point, so the
+                        ' rate's own comma or dot is dropped, and the rate needs at most two
+                        ' integer digits.
+                        vNume = Round(CDbl(db1.Item(2, linea).Value) / Val("1." & Replace(Replace(Format((tot), "00.00"), ",", ""), ".", "")), decTot)
                         vsubt = Round(vNume * Format((tot), "00.00") / 100, decTot)
                         vTotal = Round(CDbl(db1.Item(2, linea).Value), decTot)
                     Else

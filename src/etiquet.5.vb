@@ -165,7 +165,9 @@ Partial Public Class etiquet
                 If ComboBox1.Text = "Code39" Then
                     Dim imgs As Code39
                     imgs = New Code39
-                    ev.Graphics.DrawImage(imgs.Generate(db1.Item(0, linea).Value), posXe + compx, posYe, sizecodeW, sizecodeH)
+                    Using imgCode As Image = imgs.Generate(db1.Item(0, linea).Value)
+                        ev.Graphics.DrawImage(imgCode, posXe + compx, posYe, sizecodeW, sizecodeH)
+                    End Using
 
                     ' Later text starts just above the image bottom, 2 units for Code39 and 10 for
                     ' the other types. This pulls the text up under the bars.
@@ -177,14 +179,18 @@ Partial Public Class etiquet
                     If Not IsNumeric(db1.Item(0, linea).Value) Or CStr(db1.Item(0, linea).Value).Length < 13 Then
                         Dim imgs128 As Code128_CharacterSetB
                         imgs128 = New Code128_CharacterSetB
-                        ev.Graphics.DrawImage(imgs128.Generate(db1.Item(0, linea).Value, True), posXe + compx, posYe, sizecodeW, sizecodeH)
+                        Using imgCode As Image = imgs128.Generate(db1.Item(0, linea).Value, True)
+                            ev.Graphics.DrawImage(imgCode, posXe + compx, posYe, sizecodeW, sizecodeH)
+                        End Using
 
                         posYe = posYe + (sizecodeH - 10)
                     Else
 
                         Dim imgs1 As EAN13
                         imgs1 = New EAN13
-                        ev.Graphics.DrawImage(imgs1.Generate(db1.Item(0, linea).Value), posXe + compx, posYe, sizecodeW, sizecodeH)
+                        Using imgCode As Image = imgs1.Generate(db1.Item(0, linea).Value)
+                            ev.Graphics.DrawImage(imgCode, posXe + compx, posYe, sizecodeW, sizecodeH)
+                        End Using
 
                         posYe = posYe + (sizecodeH - 10)
                     End If
@@ -380,7 +386,7 @@ Partial Public Class etiquet
 
             ' Column 3 is the number of copies for the product. PorActual counts from 0, so with 3
             ' copies the row advances after the label where PorActual is 2.
-            If PorActual = Val(db1.Item(3, linea).Value) - 1 Then 'si es la ultima etiqueta del producto pasa al sgte producto
+            If PorActual >= Val(db1.Item(3, linea).Value) - 1 Then 'si es la ultima etiqueta del producto pasa al sgte producto
                 linea = linea + 1
                 PorActual = 0
             Else

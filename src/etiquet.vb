@@ -72,12 +72,11 @@ Partial Public Class etiquet
                 Else
                     If yesIva = True Then
                         ' Divides a tax-inclusive price by 1 plus the rate. The rate is
-                        ' formatted as two digits and two decimals, any comma is dropped, and
-                        ' "1." is put in front. Val stops at the first character it cannot
-                        ' read, so 16 gives "1.16.00" or "1.1600", both read as 1.16. A price
-                        ' of 116 then yields 100 net and 16 tax. Only rates below 100 fit this
-                        ' two-digit pattern.
-                        itm = Math.Round(CDbl(db1.Item(2, linea).Value) / Val("1." & Replace(Format(valIva, "00.00"), ",", "")), decTot)
+                        ' formatted as two digits and two decimals, any comma or dot is
+                        ' dropped, and "1." is put in front, so 16 gives "1.1600", read as 1.16,
+                        ' and 12.5 gives 1.125. A price of 116 then yields 100 net and 16 tax.
+                        ' Only rates below 100 fit this two-digit pattern.
+                        itm = Math.Round(CDbl(db1.Item(2, linea).Value) / Val("1." & Replace(Replace(Format(valIva, "00.00"), ",", ""), ".", "")), decTot)
                         totales = Math.Round((itm * CDbl(Format(valIva, "00.00"))) / 100, decTot)
                         total = Math.Round(CDbl(db1.Item(2, linea).Value), decTot)
                     Else
@@ -148,7 +147,9 @@ Partial Public Class etiquet
             If chkbarra.CheckState = CheckState.Checked Then
                 If ComboBox1.Text = "Code39" Then
                     Dim b As New Code39
-                    ev.Graphics.DrawImage(b.Generate(CStr(db1.Item(0, linea).Value)), XPos + auxW, ancho + (YPos), sizecodeW, sizecodeH)
+                    Using imgCode As Image = b.Generate(CStr(db1.Item(0, linea).Value))
+                        ev.Graphics.DrawImage(imgCode, XPos + auxW, ancho + (YPos), sizecodeW, sizecodeH)
+                    End Using
                     YPos = YPos + (sizecodeH - 2)
                 Else
                     If ComboBox1.Text = "Ean13" Then
@@ -156,13 +157,17 @@ Partial Public Class etiquet
                         ' falls back to Code128 set B, so the label still gets a barcode.
                         If Not IsNumeric(db1.Item(0, linea).Value) Or (CStr(db1.Item(0, linea).Value)).Length < 13 Then
                             Dim b As New Code128_CharacterSetB
-                            ev.Graphics.DrawImage(b.Generate(CStr(db1.Item(0, linea).Value), True), XPos + auxW, ancho + (YPos), sizecodeW, sizecodeH)
+                            Using imgCode As Image = b.Generate(CStr(db1.Item(0, linea).Value), True)
+                                ev.Graphics.DrawImage(imgCode, XPos + auxW, ancho + (YPos), sizecodeW, sizecodeH)
+                            End Using
                             ' Code128 images move the position down 8 units less than the
                             ' Code39 and EAN-13 ones.
                             YPos = YPos + (sizecodeH - 10)
                         Else
                             Dim b As New EAN13
-                            ev.Graphics.DrawImage(b.Generate(CStr(db1.Item(0, linea).Value)), XPos + auxW, ancho + (YPos), sizecodeW, sizecodeH)
+                            Using imgCode As Image = b.Generate(CStr(db1.Item(0, linea).Value))
+                                ev.Graphics.DrawImage(imgCode, XPos + auxW, ancho + (YPos), sizecodeW, sizecodeH)
+                            End Using
                             YPos = YPos + (sizecodeH - 2)
                         End If
 
@@ -171,7 +176,9 @@ Partial Public Class etiquet
                         ' set to match.
                         ComboBox1.Text = "Code128"
                         Dim b As New Code128_CharacterSetB
-                        ev.Graphics.DrawImage(b.Generate(CStr(db1.Item(0, linea).Value), True), XPos + auxW, ancho + (YPos), sizecodeW, sizecodeH)
+                        Using imgCode As Image = b.Generate(CStr(db1.Item(0, linea).Value), True)
+                            ev.Graphics.DrawImage(imgCode, XPos + auxW, ancho + (YPos), sizecodeW, sizecodeH)
+                        End Using
                         YPos = YPos + (sizecodeH - 10)
                     End If
                 End If
@@ -363,7 +370,7 @@ Partial Public Class etiquet
             End If
 
             'horizontal
-            If PorActual = Val(db1.Item(3, linea).Value) - 1 Then
+            If PorActual >= Val(db1.Item(3, linea).Value) - 1 Then
                 linea += 1
                 PorActual = 0
             Else

@@ -327,7 +327,7 @@ Partial Public Class iServicios
             lblelcostofull.Text = Format(dcosto, "0.00")
         Else
             ' With evalor False the stored total is kept and lblprcosto2 is rederived from it.
-            dcosto = CDbl(txtcostfact.Text) + CDbl(lblprcosto1.Text) + CDbl(lblprcosto2.Text)
+            dcosto = CDbl(txtcostfact.Text) + CDbl(lblprcosto1.Text)
             lblprcosto2.Text = Format(CDbl(lblelcostofull.Text) - dcosto, "0.00")
         End If
 

@@ -32,9 +32,9 @@ Partial Public Class iServicios
             End If
             If txtpr1.Text > 0 Then
                 ' The tax multiplier is built as text: a rate of 12 formats as "12.00" (or
-                ' "12,00"), any comma is dropped, and Val reads "1.12.00" or "1.1200" as 1.12. A
+                ' "12,00"), any comma or dot is dropped, and Val reads "1.1200" as 1.12. A
                 ' rate of 5 gives 1.05, and a rate of 0 gives 1.
-                lblpreciop1.Text = Math.Round((DevPrecioVal(lblelcostofull.Text, CDbl(txtpr1.Text), "+"c)) * Val("1." & Replace(Format(miva, "00.00"), ",", "")), CInt(decRen))
+                lblpreciop1.Text = Math.Round((DevPrecioVal(lblelcostofull.Text, CDbl(txtpr1.Text), "+"c)) * Val("1." & Replace(Replace(Format(miva, "00.00"), ",", ""), ".", "")), CInt(decRen))
                 ' The rounded tax-inclusive price is in the main currency. txtprecio1 shows the
                 ' same amount converted down into the currency chosen in cmbmonedappal.
                 txtprecio1.Text = My_Formati(PriceInDifMoneyDown(lblpreciop1.Text, DevMonedaPVPINT(cmbmonedappal.Text)), decTot, 0)
@@ -50,7 +50,7 @@ Partial Public Class iServicios
                 lblpreciop2.Text = 0
             End If
             If txtpr2.Text > 0 Then
-                lblpreciop2.Text = Math.Round((DevPrecioVal(lblelcostofull.Text, CDbl(txtpr2.Text), "+"c)) * Val("1." & Replace(Format(miva, "00.00"), ",", "")), CInt(decRen))
+                lblpreciop2.Text = Math.Round((DevPrecioVal(lblelcostofull.Text, CDbl(txtpr2.Text), "+"c)) * Val("1." & Replace(Replace(Format(miva, "00.00"), ",", ""), ".", "")), CInt(decRen))
                 txtprecio2.Text = My_Formati(PriceInDifMoneyDown(lblpreciop2.Text, DevMonedaPVPINT(cmbmonedappal.Text)), decTot, 0)
             Else
                 txtprecio2.Text = 0
@@ -74,7 +74,7 @@ Partial Public Class iServicios
             If txtprecio1.Text > 0 Then
                 ' Strips the tax back out before the margin is derived. For example, 112 with a
                 ' rate of 12 gives 100, which DevPorcent then measures against the full cost.
-                Dim vPorc1 As Double = lblpreciop1.Text / Val("1." & Replace(Format(miva, "00.00"), ",", ""))
+                Dim vPorc1 As Double = lblpreciop1.Text / Val("1." & Replace(Replace(Format(miva, "00.00"), ",", ""), ".", ""))
                 txtpr1.Text = DevPorcent(lblelcostofull.Text, vPorc1)
             Else
                 txtpr1.Text = 0
@@ -88,7 +88,7 @@ Partial Public Class iServicios
             End If
             lblpreciop2.Text = My_Formati(PriceInDifMoneyUP(txtprecio2.Text, DevMonedaPVPINT(cmbmonedappal.Text)), decTot, 1)
             If txtprecio2.Text > 0 Then
-                Dim vPorc As Double = lblpreciop2.Text / Val("1." & Replace(Format(miva, "00.00"), ",", ""))
+                Dim vPorc As Double = lblpreciop2.Text / Val("1." & Replace(Replace(Format(miva, "00.00"), ",", ""), ".", ""))
                 txtpr2.Text = DevPorcent(lblelcostofull.Text, vPorc)
             Else
                 txtpr2.Text = 0
@@ -295,7 +295,7 @@ Partial Public Class iServicios
 
         Dim miciva As Double
         If yesIva = True Then
-            miciva = Math.Round(lblpreciop1.Text - lblpreciop1.Text / Val("1." & Replace(Format(CDbl(txteiva1.Text), "00.00"), ",", "")), CInt(decRen))
+            miciva = Math.Round(lblpreciop1.Text - lblpreciop1.Text / Val("1." & Replace(Replace(Format(CDbl(txteiva1.Text), "00.00"), ",", ""), ".", "")), CInt(decRen))
         Else
             miciva = 0
         End If
@@ -323,7 +323,7 @@ Partial Public Class iServicios
 
         Dim miciva As Double
         If yesIva = True Then
-            miciva = Math.Round(lblpreciop2.Text - lblpreciop2.Text / Val("1." & Replace(Format(CDbl(txteiva1.Text), "00.00"), ",", "")), CInt(decRen))
+            miciva = Math.Round(lblpreciop2.Text - lblpreciop2.Text / Val("1." & Replace(Replace(Format(CDbl(txteiva1.Text), "00.00"), ",", ""), ".", "")), CInt(decRen))
         Else
             miciva = 0
         End If
@@ -451,11 +451,11 @@ Partial Public Class iServicios
         ' With tax off, it shows the price with tax added.
         If yesIva Then
             PTITLE = " Precio de Venta sin " & IVApais.ToString
-            PRECIO = Math.Round(preciof / Val("1." & Replace(Format(CDbl(txteiva1.Text), "00.00"), ",", "")), CInt(decRen))
+            PRECIO = Math.Round(preciof / Val("1." & Replace(Replace(Format(CDbl(txteiva1.Text), "00.00"), ",", ""), ".", "")), CInt(decRen))
             TEXTO = Mone.ToString & " " & PRECIO
         Else
             PTITLE = " Precio de Venta con " & IVApais.ToString
-            PRECIO = Math.Round(preciof * Val("1." & Replace(Format(CDbl(txteiva1.Text), "00.00"), ",", "")), CInt(decRen))
+            PRECIO = Math.Round(preciof * Val("1." & Replace(Replace(Format(CDbl(txteiva1.Text), "00.00"), ",", ""), ".", "")), CInt(decRen))
             TEXTO = Mone.ToString & " " & PRECIO
         End If
 

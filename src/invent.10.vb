@@ -79,10 +79,10 @@ Partial Public Class invent
             ' the pair never disagrees.
             If IsNumeric(txtpr1.Text) = False Then txtpr1.Text = 0 : txtprecio1.Text = 0 : lblpreciop1.Text = 0
             If CDbl(txtpr1.Text) > 0 Then
-                ' The tax factor comes from Val on "1." plus the two-digit rate with commas
-                ' removed. For 16 the text is "1.16.00" or "1.1600", and Val reads 1.16 either
-                ' way. The "00" format makes 5 give 1.05, not 1.5.
-                lblpreciop1.Text = Math.Round(DevPrecioVal(CDbl(lblelcostofull.Text), CDbl(txtpr1.Text), "+") * Val("1." & Replace(Format(PCIVA1, "00.00"), ",", "")), decRen)
+                ' The tax factor comes from Val on "1." plus the two-digit rate with commas and
+                ' dots removed. For 16 the text is "1.1600", and Val reads 1.16; 12.5 gives 1.125.
+                ' The "00" format makes 5 give 1.05, not 1.5.
+                lblpreciop1.Text = Math.Round(DevPrecioVal(CDbl(lblelcostofull.Text), CDbl(txtpr1.Text), "+") * Val("1." & Replace(Replace(Format(PCIVA1, "00.00"), ",", ""), ".", "")), decRen)
                 txtprecio1.Text = My_Formati(PriceInDifMoneyDown(lblpreciop1.Text, CShort(DevMonedaPVPINT(cmbmonedappal.Text))), decTot, 0)
             Else
                 txtprecio1.Text = 0
@@ -91,7 +91,7 @@ Partial Public Class invent
 
             If IsNumeric(txtpr2.Text) = False Then txtpr2.Text = 0 : txtprecio2.Text = 0 : lblpreciop2.Text = 0
             If CDbl(txtpr2.Text) > 0 Then
-                lblpreciop2.Text = Math.Round(DevPrecioVal(CDbl(lblelcostofull.Text), CDbl(txtpr2.Text), "+") * Val("1." & Replace(Format(PCIVA1, "00.00"), ",", "")), decRen)
+                lblpreciop2.Text = Math.Round(DevPrecioVal(CDbl(lblelcostofull.Text), CDbl(txtpr2.Text), "+") * Val("1." & Replace(Replace(Format(PCIVA1, "00.00"), ",", ""), ".", "")), decRen)
                 txtprecio2.Text = My_Formati(PriceInDifMoneyDown(lblpreciop2.Text, CShort(DevMonedaPVPINT(cmbmonedappal.Text))), decTot, 0)
             Else
                 txtprecio2.Text = 0
@@ -107,7 +107,7 @@ Partial Public Class invent
             If CDbl(txtprecio1.Text) > 0 Then
                 ' The tax factor is removed before the margin is derived, so the margin is always
                 ' measured on the price before tax.
-                porcentaje1 = (CDbl(lblpreciop1.Text) / Val("1." & Replace(Format(PCIVA1, "00.00"), ",", "")))
+                porcentaje1 = (CDbl(lblpreciop1.Text) / Val("1." & Replace(Replace(Format(PCIVA1, "00.00"), ",", ""), ".", "")))
                 txtpr1.Text = DevPorcent(CDbl(lblelcostofull.Text), porcentaje1)
 
             Else
@@ -121,7 +121,7 @@ Partial Public Class invent
             lblpreciop2.Text = My_Formati(PriceInDifMoneyUP(txtprecio2.Text, CShort(DevMonedaPVPINT(cmbmonedappal.Text))), decTot, 1)
 
             If CDbl(txtprecio2.Text) > 0 Then
-                PorcentajeIIva = (CDbl(lblpreciop2.Text) / Val("1." & Replace(Format(PCIVA1, "00.00"), ",", "")))
+                PorcentajeIIva = (CDbl(lblpreciop2.Text) / Val("1." & Replace(Replace(Format(PCIVA1, "00.00"), ",", ""), ".", "")))
                 txtpr2.Text = DevPorcent(CDbl(lblelcostofull.Text), PorcentajeIIva)
 
             Else

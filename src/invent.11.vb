@@ -307,15 +307,15 @@ Partial Public Class invent
         If yesIva = True Then
             apiede = " Precio de Venta sin " & IVApais.ToString
             ' The rate is padded to two integer digits before "1." is prefixed, so 5 becomes
-            ' "05.00" and gives 1.05, not 1.5. Removing the comma covers locales that write
-            ' "16,00": that becomes "1.1600", and Val reads 1.16. With a 16 rate, a price of 116
-            ' shows 100 here.
-            asmall = Math.Round((aaltera / Val("1." & Replace(Format(CDbl(txteiva1.Text), "00.00"), ",", ""))), decRen) 'reemplazo aqui el formato porque dependiendo de la moneda, el sistema de separación de decimales es diferente
+            ' "05.00" and gives 1.05, not 1.5. Removing the comma or the dot covers both decimal
+            ' marks: "16,00" or "16.00" becomes "1.1600", and Val reads 1.16. With a 16 rate, a
+            ' price of 116 shows 100 here.
+            asmall = Math.Round((aaltera / Val("1." & Replace(Replace(Format(CDbl(txteiva1.Text), "00.00"), ",", ""), ".", ""))), decRen) 'reemplazo aqui el formato porque dependiendo de la moneda, el sistema de separación de decimales es diferente
             smsg = Mone.ToString & " " & asmall
         Else
             apiede = " Precio de Venta con " & IVApais.ToString
             ' Same factor as above, but multiplied: with a 16 rate, 100 shows as 116.
-            asmall = Math.Round((aaltera * Val("1." & Replace(Format(CDbl(txteiva1.Text), "00.00"), ",", ""))), decRen)
+            asmall = Math.Round((aaltera * Val("1." & Replace(Replace(Format(CDbl(txteiva1.Text), "00.00"), ",", ""), ".", ""))), decRen)
             smsg = Mone.ToString & " " & asmall
         End If
         ' The tooltip is only set for a positive price. A zero or non-numeric label leaves the

@@ -130,16 +130,16 @@ Partial Public Class invent
             b = CDbl(Format(CDbl(DataView1.Item(5, li).Value), "00.00"))
 
 
-            ' Removes tax. A rate of 12 gives "12.00", then "1.1200" or "1.12.00", and Val reads
-            ' 1.12 either way, so 112 becomes 100. This only holds for rates below 100.
-            ProcIva = Pre / Val("1." & Replace(Format(PCIva, "00.00"), ",", ""))
+            ' Removes tax. A rate of 12 gives "12.00" or "12,00", then "1.1200", and Val reads
+            ' 1.12, so 112 becomes 100. This only holds for rates below 100.
+            ProcIva = Pre / Val("1." & Replace(Replace(Format(PCIva, "00.00"), ",", ""), ".", ""))
             Pre = PriceInDifMoneyDown(ProcIva, DevIva)
             CoCoS = PriceInDifMoneyUP(Pre, DevIva)
             ' The margin is recomputed against the converted price, so the incoming pporc1 is not
             ' kept.
             a = DevPorcent(CPr0, CoCoS)
 
-            ComIva = Cor2 / Val("1." & Replace(Format(PCIva, "00.00"), ",", ""))
+            ComIva = Cor2 / Val("1." & Replace(Replace(Format(PCIva, "00.00"), ",", ""), ".", ""))
             Cor2 = PriceInDifMoneyDown(ComIva, DevIva)
             Vp = PriceInDifMoneyUP(Cor2, DevIva)
             b = DevPorcent(CPr0, Vp)

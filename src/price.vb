@@ -335,14 +335,14 @@ Public Class price
           ' Val reads 1.16. The "00" pad keeps 8 as 1.08 rather than 1.8. This only works for
           ' rates below 100. Dividing by it takes the tax out of the selling price before the
           ' margin is computed.
-          valpforcent1 = pvent1 / Val("1." & Replace(Format(CDbl(ivax), "00.00"), ",", ""))
+          valpforcent1 = pvent1 / Val("1." & Replace(Replace(Format(CDbl(ivax), "00.00"), ",", ""), ".", ""))
           pcent1 = DevPorcent(pagominada, valpforcent1)
         Else
           pcent1 = 0
         End If
 
         If totalvaluecen2 > 0 Then
-          valpforcent2 = pvent2 / Val("1." & Replace(Format(CDbl(ivax), "00.00"), ",", ""))
+          valpforcent2 = pvent2 / Val("1." & Replace(Replace(Format(CDbl(ivax), "00.00"), ",", ""), ".", ""))
           pcent2 = DevPorcent(pagominada, valpforcent2)
         Else
           pcent2 = 0
@@ -353,7 +353,7 @@ Public Class price
         'Coloca el valor de la variable en el precio venta 1
         costotValue = Math.Round(CDbl(mFactor), Cdecimales)
         'Estableemos el valor en bolivares con el iva antes establecido PRECIO 1
-        valpforcent1 = pvent1 / Val("1." & Replace(Format(CDbl(ivax), "00.00"), ",", ""))
+        valpforcent1 = pvent1 / Val("1." & Replace(Replace(Format(CDbl(ivax), "00.00"), ",", ""), ".", ""))
         pcent1 = DevPorcent(pagominada, valpforcent1)
       End If
 
@@ -362,7 +362,7 @@ Public Class price
         'Coloca el valor de la variable en el precio venta 2
         totalvaluecen2 = Math.Round(CDbl(mFactor), Cdecimales)
         'Estableemos el valor en bolivares con el iva antes establecido PRECIO 2
-        valpforcent2 = pvent2 / Val("1." & Replace(Format(CDbl(ivax), "00.00"), ",", ""))
+        valpforcent2 = pvent2 / Val("1." & Replace(Replace(Format(CDbl(ivax), "00.00"), ",", ""), ".", ""))
         pcent2 = DevPorcent(pagominada, valpforcent2)
       End If
 
@@ -486,14 +486,14 @@ Public Class price
         End If
 
         If costotValue > 0 Then
-          valpforcent1 = pvent1 / Val("1." & Replace(Format(CDbl(ivax), "00.00"), ",", ""))
+          valpforcent1 = pvent1 / Val("1." & Replace(Replace(Format(CDbl(ivax), "00.00"), ",", ""), ".", ""))
           pcent1 = DevPorcent(pagominada, valpforcent1)
         Else
           pcent1 = 0
         End If
 
         If totalvaluecen2 > 0 Then
-          valpforcent2 = pvent2 / Val("1." & Replace(Format(CDbl(ivax), "00.00"), ",", ""))
+          valpforcent2 = pvent2 / Val("1." & Replace(Replace(Format(CDbl(ivax), "00.00"), ",", ""), ".", ""))
           pcent2 = DevPorcent(pagominada, valpforcent2)
         Else
           pcent2 = 0
@@ -507,7 +507,7 @@ Public Class price
           ' Margin mode builds the price from the net cost raised by mFactor, then adds tax and
           ' rounds. The stored margin is then exactly the entered percentage.
           If pagominada > 0 Then
-            costotValue = Math.Round(DevPrecioVal(pagominada, CDbl(mFactor), "+") * Val("1." & Replace(Format(CDbl(ivax), "00.00"), ",", "")), Cdecimales)
+            costotValue = Math.Round(DevPrecioVal(pagominada, CDbl(mFactor), "+") * Val("1." & Replace(Replace(Format(CDbl(ivax), "00.00"), ",", ""), ".", "")), Cdecimales)
             pcent1 = CDbl(mFactor)
           Else
             ' A product with zero net cost keeps its price and is counted as not changed. Its row
@@ -521,7 +521,7 @@ Public Class price
           ' removed, and the margin is recomputed against the net cost.
           costotValue = Math.Round(DevPrecioVal(db1(2, i).Value, CDbl(mFactor), elp), Cdecimales)
           pvent1 = PriceInDifMoneyUP(costotValue, Val(db1(18, i).Value))
-          valdev1 = pvent1 / Val("1." & Replace(Format(CDbl(ivax), "00.00"), ",", ""))
+          valdev1 = pvent1 / Val("1." & Replace(Replace(Format(CDbl(ivax), "00.00"), ",", ""), ".", ""))
 
           pcent1 = DevPorcent(pagominada, valdev1)
           'Estableemos el valor en bolivares con el iva antes establecido PRECIO 1
@@ -533,7 +533,7 @@ Public Class price
         'Coloca el valor de la variable en el precio venta 2
         If rbpor.Checked Then
           If pagominada > 0 Then
-            totalvaluecen2 = Math.Round(DevPrecioVal(pagominada, CDbl(mFactor), "+") * Val("1." & Replace(Format(CDbl(ivax), "00.00"), ",", "")), Cdecimales)
+            totalvaluecen2 = Math.Round(DevPrecioVal(pagominada, CDbl(mFactor), "+") * Val("1." & Replace(Replace(Format(CDbl(ivax), "00.00"), ",", ""), ".", "")), Cdecimales)
             pcent2 = CDbl(mFactor)
           Else
             xefectuado = xefectuado + 1
@@ -542,7 +542,7 @@ Public Class price
           Dim elp As String = "-" : If rbmas.Checked Then elp = "+"
           totalvaluecen2 = Math.Round(DevPrecioVal(db1(4, i).Value, CDbl(mFactor), elp), Cdecimales)
           pvent2 = PriceInDifMoneyUP(totalvaluecen2, Val(db1(18, i).Value))
-          valdev2 = pvent2 / Val("1." & Replace(Format(CDbl(ivax), "00.00"), ",", ""))
+          valdev2 = pvent2 / Val("1." & Replace(Replace(Format(CDbl(ivax), "00.00"), ",", ""), ".", ""))
           pcent2 = DevPorcent(pagominada, valdev2)
           'Estableemos el valor en bolivares con el iva antes establecido PRECIO 2
         End If

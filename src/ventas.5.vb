@@ -207,9 +207,9 @@ Partial Public Class ventas
         If yesIva = True Then
             ' Removes the tax already included in the price. The rate is written as two whole
             ' digits plus two decimals and placed after "1.", so 16 becomes 1.16 and 5 becomes
-            ' 1.05. A price of 116 at 16 gives 100. Removing the comma gives the same divisor
-            ' under a comma decimal culture. The scheme holds only for rates below 100.
-            nuprecio = Math.Round(nuprecio / Val("1." + Replace(Format(dimp, "00.00"), ",", "")), decRen)
+            ' 1.05. A price of 116 at 16 gives 100. Removing the comma or dot gives the same
+            ' divisor under either decimal mark. The scheme holds only for rates below 100.
+            nuprecio = Math.Round(nuprecio / Val("1." + Replace(Replace(Format(dimp, "00.00"), ",", ""), ".", "")), decRen)
         End If
 
         totprecio = Math.Round((nuprecio * CDbl(cuantos)), decRen)
@@ -316,7 +316,7 @@ Partial Public Class ventas
         Dim nuprecio, totprecio, totcosto As Double
         nuprecio = Math.Round(f5precio, decRen)
         If yesIva = True Then
-            nuprecio = Math.Round(nuprecio / Val("1." + Replace(Format(dimp, "00.00"), ",", "")), decRen)
+            nuprecio = Math.Round(nuprecio / Val("1." + Replace(Replace(Format(dimp, "00.00"), ",", ""), ".", "")), decRen)
         End If
 
         totprecio = My_Formati(nuprecio * cuantos, decRen, 0)

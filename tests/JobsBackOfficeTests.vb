@@ -159,6 +159,50 @@ Public Class JobsBackOfficeTests
     End Sub
 
     <Fact>
+    Public Sub J43_ModificarCodigoDeProducto_ConEspaciosAlrededor()
+        Empezar("d3restaurant_bo43b")
+        Producto("P1", "PAN", 1, "PANADERIA", 5)
+        Dim inv As invent = Inventario()
+        inv.FindProduct("P1")
+        Responder(Sub() inv.ModificarCódigoDeProductoToolStripMenuItem.PerformClick(), " P9 ")
+        Assert.Equal("PAN", TestDb.Valor("select pdescribe from productos where pcode = 'P9'"))
+        ' The form shows the product under the code that was stored.
+        Assert.Equal("P9", inv.txtcode.Text)
+        Assert.Equal("PAN", inv.txtdescribe.Text)
+    End Sub
+
+    <Fact>
+    Public Sub CostoFull_SinCostoDeFactura_PasaALaFacturaYSeConserva()
+        Empezar("d3restaurant_bo43c")
+        Producto("P1", "PAN", 1, "PANADERIA", 5)
+        Dim inv As invent = Inventario()
+        inv.FindProduct("P1")
+        inv.txtcostfact.Text = "0" : inv.lblelcostofull.Text = "230"
+        Llamar(inv, "calcularElCosto", True)
+        Assert.Equal("230", inv.txtcostfact.Text)
+        Assert.Equal("230,00", inv.lblelcostofull.Text)
+    End Sub
+
+    <Fact>
+    Public Sub GraficoDelPrecio_ConImpuestoIncluido_SacaElImpuestoDelPrecio()
+        Empezar("d3restaurant_bo43d")
+        Producto("P1", "PAN", 1, "PANADERIA", 5)
+        Dim inv As invent = Inventario()
+        inv.FindProduct("P1")
+        Dim antes As Boolean = yesIva
+        yesIva = True
+        Try
+            ' Price 116 holds 16 % tax on 100; the full cost is 60.
+            inv.txtprecio1.Text = "116" : inv.lblpreciop1.Text = "116" : inv.txteiva1.Text = "16" : inv.lblelcostofull.Text = "60"
+            Manejar(inv, "LinkLabel5_LinkClicked", New LinkLabelLinkClickedEventArgs(inv.LinkLabel5.Links(0)))
+            Assert.Equal("16,00", inv.llt4.Text)
+            Assert.Equal("40,00", inv.llt3.Text)
+        Finally
+            yesIva = antes
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub J44_EntradaDeProductos_SumaExistenciaYHistorial()
         Empezar("d3restaurant_bo44")
         Producto("P1", "PAN", 1, "PANADERIA", 5)
@@ -636,6 +680,21 @@ Public Class JobsBackOfficeTests
         Manejar(et, "Button1_Click")
         Responder(Sub() et.ImprimirToolStripMenuItem.PerformClick())
         Assert.True(PdfImpreso(desde, "GALLETA PRUEBA"))
+        et.Close()
+    End Sub
+
+    <Fact>
+    Public Sub J90_Etiquetas_UnGrupoNuevoDejaElTotalEnCero()
+        Empezar("d3restaurant_bo90b")
+        Formas.main.mnuetiquetas22.PerformClick()
+        Dim et As etiquet = Formas.etiquet
+        et.db1.Rows.Clear()
+        et.txtcode.Text = "7591001" : et.txtdescribe.Text = "Galleta prueba" : et.txtprecio.Text = "2,50"
+        et.txtcant.Text = "3" : et.cmbiva.Text = "EXENTO"
+        Manejar(et, "Button1_Click")
+        Assert.Equal("3", et.lbltotalA.Text)
+        et.AgregarClienteToolStripMenuItem.PerformClick()
+        Assert.Equal("0", et.lbltotalA.Text)
         et.Close()
     End Sub
 

@@ -113,7 +113,7 @@ Partial Public Class Presupuestos
                     TxtPagina.Append("<font face=""Arial Narrow"" size=""2"">" & db1(2, a).Value & "</font></td>")
                     TxtPagina.Append("<td width=""15%"" style=""border-style: none; border-width: medium"" align=""right"">")
                     ' Price and total go through CDbl, so an empty or non-numeric cell throws. The
-                    ' Catch swallows it and nothing is printed, which leaves the file empty as
+                    ' Catch reports it and nothing is printed, which leaves the file empty as
                     ' FileOpen created it. "#,##0.00" groups thousands and keeps two decimals:
                     ' 1234.5 becomes 1,234.50 under a culture that uses comma and point.
                     TxtPagina.Append("<font face=""Arial Narrow"" size=""2"">" & Format(CDbl(db1(3, a).Value), "#,##0.00") & "</font></td>")
@@ -174,6 +174,7 @@ Partial Public Class Presupuestos
                 FileClose(1) 'CIERRO EL ARCHIVO ABIERTO
             Catch ex As Exception
                 FileClose(1)
+                MsgBox("¡Imposible exportar información!" + vbCrLf + ex.Message, MsgBoxStyle.Exclamation, "Exportar")
             End Try
         End If
 

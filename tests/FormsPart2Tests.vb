@@ -251,6 +251,79 @@ Public Class FormsPart2Tests
     End Sub
 
     <Fact>
+    Public Sub Nomina_RecargosDeHorasExtrasYFeriadosEnPorcentaje()
+        Preparar("d3restaurant_t7recargo")
+        ' 3000 a month: 100 a day, 12.5 an hour, 6 days of 8 hours make 48 hours a week.
+        Valor("insert into emprofile (emprid, emprdet, emprtotals, emprdiasxsemanas, emprhorasxdia, emprbono1, emprbono2) values (1, 'COCINERO', 3000, 6, 8, 0, 0)")
+        Dim em As empleados = Formas.empleados
+        Cerrando(Sub()
+                     em.txtrif.Text = "V-1" : em.cmbperiodo.Text = "Semanal" : em.txtquincena.Text = "750"
+                     em.cmbsueldo.Text = "1-COCINERO"
+                     ' 44 hours a week before overtime; overtime 100 % more, holidays 5 % more.
+                     em.numax1.Value = 44 : em.numax2.Value = 100 : em.numax3.Value = 5
+                     em.chkdiasfer.CheckState = CheckState.Checked : em.ndiasferi.Value = 1
+                     em.lblestado.Text = "Preparando Recibo"
+                     em.SumarReciboE()
+                 End Sub)
+        Assert.Equal(4D, em.nhorasextrasf.Value)
+        Assert.Equal(100.0, CDbl(em.lbltothorasestrasf.Text), 2)
+        Assert.Equal(105.0, CDbl(em.lbltotdiasfer.Text), 2)
+        em.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub Nomina_PerfilConSueldoNegativoNoSeGuarda()
+        Preparar("d3restaurant_t7perneg")
+        Dim em As empleados = Formas.empleados
+        em.tlmodifperfil.PerformClick()
+        em.SueldoToolStripMenuItem.PerformClick()
+        em.txtdetallesueldo.Text = "Ayudante" : em.txtsueldobase.Text = "-300" : em.txbono1.Text = "0" : em.txbono2i.Text = "0"
+        Responder(Sub() Manejar(em, "btnadd_Click"))
+        Assert.Equal(0L, CLng(Valor("select count(*) from emprofile where emprdet = 'AYUDANTE'")))
+        em.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub Nomina_PerfilRecalculaAlCambiarDiasYHorasEnSuCasilla()
+        Preparar("d3restaurant_t7perfoco")
+        Dim em As empleados = Formas.empleados
+        AlMostrar(em, Sub()
+                          em.TabControl1.SelectedTab = em.TabPage3
+                          em.tlmodifperfil.PerformClick()
+                          em.SueldoToolStripMenuItem.PerformClick()
+                          em.txtsueldobase.Focus() : em.txtsueldobase.Text = "3000"
+                          ' 5 days of 8 hours.
+                          Assert.Equal("40", em.lblhorasporsemana.Text)
+                          em.ndiasxsemana.Focus() : em.ndiasxsemana.Value = 6
+                          Assert.Equal("48", em.lblhorasporsemana.Text)
+                          em.nhorasxdia.Focus() : em.nhorasxdia.Value = 10
+                          Assert.Equal("60", em.lblhorasporsemana.Text)
+                      End Sub, Sub() em.Show())
+    End Sub
+
+    <Fact>
+    Public Sub Presupuestos_ConElDeposito1MuestraSuExistencia()
+        Preparar("d3restaurant_t7presdep")
+        Valor("insert into productos (pcode, pdescribe, pdepartamento, pventa1, piva, pexiste, pdeposito1, pmedida) values ('A1', 'ARROZ BLANCO', 'COCINA', 5, 'IVA1', 3, 7, 'UNI')")
+        Dim p As Presupuestos = Formas.Presupuestos
+        ' As the location toggle leaves it for deposit 1.
+        p.lblubica.Text = "1"
+        Assert.True(p.BuscarPorProductos("A1"))
+        Assert.Equal("ARROZ BLANCO", p.px1.Text)
+        Assert.Equal(7.0, CDbl(p.pxexist.Text))
+        p.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub Produce_EstimadoDe60DiasDaLaFecha()
+        Preparar("d3restaurant_t7prod60")
+        ' Code 6 is the formula's "60 días".
+        Dim f As New Produce()
+        Assert.Equal(#2/12/2027#, CDate(f.DevFechaEstime("14/12/2026", 6)))
+        f.Dispose()
+    End Sub
+
+    <Fact>
     Public Sub Mesoneros_GuardaAlMesoneroYNoRepiteSuClave()
         Preparar("d3restaurant_t7meson")
         Dim m As mesoneros = Formas.mesoneros

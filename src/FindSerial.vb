@@ -253,6 +253,7 @@ Public Class FindSerial
         ev.Graphics.DrawString("Listados de " & lblquien.Text & " (" & Txtpedidito.Text & ") en Rango ", Font, Brushes.Blue, ffingre, sf1compleft)
         y += Font.GetHeight(ev.Graphics) + 10
 
+        Font1.Dispose()
         Font1 = New Font("Arial", 6, FontStyle.Bold)
         ev.Graphics.DrawString(db1.Columns.Item(0).HeaderText, Font1, Brushes.Black, x, y)
         x += 50
@@ -267,9 +268,9 @@ Public Class FindSerial
         ev.Graphics.DrawString(db1.Columns.Item(5).HeaderText, Font1, Brushes.Black, x, y)
         x += 70
         If lblquien.Text = "Seriales" Then
-            ev.Graphics.DrawString(db1.Columns.Item(6).HeaderText, Font1, Brushes.Black, x, y)
-            x += 50
             ev.Graphics.DrawString(db1.Columns.Item(7).HeaderText, Font1, Brushes.Black, x, y)
+            x += 50
+            ev.Graphics.DrawString(db1.Columns.Item(6).HeaderText, Font1, Brushes.Black, x, y)
             x += 50
         Else
             ev.Graphics.DrawString(db1.Columns.Item(6).HeaderText, Font1, Brushes.Black, x, y)
@@ -281,37 +282,38 @@ Public Class FindSerial
             ev.Graphics.DrawString(db1.Columns.Item(9).HeaderText, Font1, Brushes.Black, ev.MarginBounds.Width + 80, y, objFormat)
         End If
 
+        Font1.Dispose()
         Font1 = New Font("Arial", 6, FontStyle.Regular)
         y += Font1.GetHeight(ev.Graphics) + 2
         ' A row is drawn before the bound is tested, so every page gets at least one row.
         Do
             x = ev.MarginBounds.Left - 70
-            ev.Graphics.DrawString(db1.Item(0, ItemsImpresos).Value, New Font("Arial", 6, FontStyle.Regular), Brushes.Black, x, y)
+            ev.Graphics.DrawString(db1.Item(0, ItemsImpresos).Value, Font1, Brushes.Black, x, y)
             x += 50
-            ev.Graphics.DrawString(db1.Item(1, ItemsImpresos).Value, New Font("Arial", 6, FontStyle.Regular), Brushes.Black, x, y)
+            ev.Graphics.DrawString(db1.Item(1, ItemsImpresos).Value, Font1, Brushes.Black, x, y)
             x += 30
-            ev.Graphics.DrawString(db1.Item(2, ItemsImpresos).Value, New Font("Arial", 6, FontStyle.Regular), Brushes.Black, x, y)
+            ev.Graphics.DrawString(db1.Item(2, ItemsImpresos).Value, Font1, Brushes.Black, x, y)
             x += 50
-            ev.Graphics.DrawString(db1.Item(3, ItemsImpresos).Value, New Font("Arial", 6, FontStyle.Regular), Brushes.Black, x, y)
+            ev.Graphics.DrawString(db1.Item(3, ItemsImpresos).Value, Font1, Brushes.Black, x, y)
             x += 50
             Dim ffingre1 As New Rectangle(x, y, 100, Font1.GetHeight(ev.Graphics))
             ev.Graphics.DrawString(db1.Item(4, ItemsImpresos).Value, Font1, Brushes.Black, ffingre1, sf1compleft2)
             x += 110
-            ev.Graphics.DrawString(db1.Item(5, ItemsImpresos).Value, New Font("Arial", 6, FontStyle.Regular), Brushes.Black, x, y)
+            ev.Graphics.DrawString(db1.Item(5, ItemsImpresos).Value, Font1, Brushes.Black, x, y)
             x += 70
 
             If lblquien.Text = "Seriales" Then
-                ev.Graphics.DrawString(db1.Item(7, ItemsImpresos).Value, New Font("Arial", 6, FontStyle.Regular), Brushes.Black, x, y)
+                ev.Graphics.DrawString(db1.Item(7, ItemsImpresos).Value, Font1, Brushes.Black, x, y)
                 x += 50
-                ev.Graphics.DrawString(db1.Item(6, ItemsImpresos).Value, New Font("Arial", 6, FontStyle.Regular), Brushes.Black, x, y)
+                ev.Graphics.DrawString(db1.Item(6, ItemsImpresos).Value, Font1, Brushes.Black, x, y)
                 x += 50
             Else
-                ev.Graphics.DrawString(db1.Item(6, ItemsImpresos).Value, New Font("Arial", 6, FontStyle.Regular), Brushes.Black, x, y)
+                ev.Graphics.DrawString(db1.Item(6, ItemsImpresos).Value, Font1, Brushes.Black, x, y)
                 x += 50
                 Dim ffingre2 As New Rectangle(x, y, 100, Font1.GetHeight(ev.Graphics))
                 ev.Graphics.DrawString(db1.Item(7, ItemsImpresos).Value, Font1, Brushes.Black, ffingre2, sf1compleft2)
-                ev.Graphics.DrawString(db1.Item(8, ItemsImpresos).Value, New Font("Arial", 6, FontStyle.Regular), Brushes.Black, ev.MarginBounds.Width, y, objFormat)
-                ev.Graphics.DrawString(db1.Item(9, ItemsImpresos).Value, New Font("Arial", 6, FontStyle.Regular), Brushes.Black, ev.MarginBounds.Width + 80, y, objFormat)
+                ev.Graphics.DrawString(db1.Item(8, ItemsImpresos).Value, Font1, Brushes.Black, ev.MarginBounds.Width, y, objFormat)
+                ev.Graphics.DrawString(db1.Item(9, ItemsImpresos).Value, Font1, Brushes.Black, ev.MarginBounds.Width + 80, y, objFormat)
             End If
 
             ItemsImpresos += 1
@@ -328,7 +330,7 @@ Public Class FindSerial
             y += Font1.GetHeight(ev.Graphics) + 5
             ev.Graphics.DrawLine(Pens.Gray, x, y, ev.MarginBounds.Width + 160, y)
             y += Font1.GetHeight(ev.Graphics)
-            ev.Graphics.DrawString("Sistemas DordaBex - Restaurant  Versión 1.0.49 - 23MR20 Soluciones Profesionales en Software Administrativo Comercial y Especializado.  Visitenos en www.dordabex.example", New Font("Arial", 6, FontStyle.Regular), Brushes.Black, x, ev.MarginBounds.Bottom + 20)
+            ev.Graphics.DrawString("Sistemas DordaBex - Restaurant  Versión 1.0.49 - 23MR20 Soluciones Profesionales en Software Administrativo Comercial y Especializado.  Visitenos en www.dordabex.example", Font1, Brushes.Black, x, ev.MarginBounds.Bottom + 20)
 
             PAGE1 = 1
             ItemsImpresos = 0
@@ -337,10 +339,12 @@ Public Class FindSerial
             y += Font1.GetHeight(ev.Graphics)
             ev.Graphics.DrawString("Continua en la siguiente pagina ... ", Font1, Brushes.Black, x, y)
             y += Font1.GetHeight(ev.Graphics)
-            ev.Graphics.DrawString("Sistemas DordaBex - Restaurant  Versión 1.0.49 - 23MR20 Soluciones Profesionales en Software Administrativo Comercial y Especializado.  Visitenos en www.dordabex.example", New Font("Arial", 6, FontStyle.Regular), Brushes.Black, x, ev.MarginBounds.Bottom + 20)
+            ev.Graphics.DrawString("Sistemas DordaBex - Restaurant  Versión 1.0.49 - 23MR20 Soluciones Profesionales en Software Administrativo Comercial y Especializado.  Visitenos en www.dordabex.example", Font1, Brushes.Black, x, ev.MarginBounds.Bottom + 20)
             PAGE1 = PAGE1 + 1
             ev.HasMorePages = True
         End If
+        Font.Dispose()
+        Font1.Dispose()
     End Sub
 
     Private Sub FindSerial_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
@@ -381,7 +385,8 @@ Public Class FindSerial
                 End If
                 If mipdf.PDFListadosFiles(False, rutapdf, db1, "Listados de " & lblquien.Text & " (" & Txtpedidito.Text & ") en Rango ", "", 8, 7, encabe, dats, alineatabla, anchos) = True Then
                     MsgBox("¡Creado Satisfactoriamente!" & vbNewLine & "Ruta:" & rutapdf, MsgBoxStyle.Information, "Exportado en PDF")
-
+                Else
+                    MsgBox("Imposible crear el PDF", MsgBoxStyle.Exclamation, "Exportar en PDF")
                 End If
             End If
         Catch ex As Exception

@@ -136,8 +136,7 @@ Partial Public Class Reportes
 
         '#------------------------------------------------------------------------------------------------
         If key1 = 9 Then
-            ' This date has no separators, so 5 March 2024 becomes "05032024". Keys 11 and 56 pass
-            ' the same shape.
+            ' This date has no separators, so 5 March 2024 becomes "05032024".
             If Inf_VendedoresDiario(Format(fecha1.Day, "00") + Format(fecha1.Month, "00") & fecha1.Year) = True Then
                 Lreports.lbltitulor.Text = lbltitulo.Text
                 Lreports.Label1.Text = "01"
@@ -181,7 +180,7 @@ Partial Public Class Reportes
         End If
 
         If key1 = 11 Then
-            If Inf_ProdDevueltosporDia(Format(fecha1.Day, "00") + Format(fecha1.Month, "00") & fecha1.Year) = True Then
+            If Inf_ProdDevueltosporDia(Format(fecha1.Day, "00") + "-" + Format(fecha1.Month, "00") + "-" & fecha1.Year) = True Then
                 Lreports.lbltitulor.Text = lbltitulo.Text
                 Lreports.Label1.Text = "01"
                 Lreports.Show()
@@ -775,7 +774,7 @@ Partial Public Class Reportes
                 Return False
             End If
         ElseIf key1 = 56 Then
-            If Inf_ServiciosDevueltosporDia(Format(fecha1.Day, "00") + Format(fecha1.Month, "00") & fecha1.Year) = True Then
+            If Inf_ServiciosDevueltosporDia(Format(fecha1.Day, "00") + "-" + Format(fecha1.Month, "00") + "-" & fecha1.Year) = True Then
                 Lreports.lbltitulor.Text = lbltitulo.Text
                 Lreports.Label1.Text = "01"
                 Lreports.Show()
@@ -795,10 +794,6 @@ Partial Public Class Reportes
         ElseIf key1 = 58 Then
             If Inf_EspecialesAll(Format(fecha1.Month, "00") + "-" & fecha1.Year, "+", "") = True Then
                 Lreports.lbltitulor.Text = lbltitulo.Text
-                ' MdiParent is set only for keys 58 to 61, which opens Lreports inside main.
-                ' Nothing here clears it, so later keys that show Lreports without resetting it
-                ' also open it there. WinForms throws if main is not an MDI container.
-                Lreports.MdiParent = main
                 Lreports.Label1.Text = "12"
                 Lreports.Show()
                 Return True
@@ -809,7 +804,6 @@ Partial Public Class Reportes
         ElseIf key1 = 59 Then
             If Inf_EspecialesAll(Format(fecha1.Month, "00") + "-" & fecha1.Year, "-", "") = True Then
                 Lreports.lbltitulor.Text = lbltitulo.Text
-                Lreports.MdiParent = main
                 Lreports.Label1.Text = "12"
                 Lreports.Show()
                 Return True
@@ -820,7 +814,6 @@ Partial Public Class Reportes
         ElseIf key1 = 60 Then
             If Inf_EspecialesAll(Format(fecha1.Month, "00") + "-" & fecha1.Year, "+", Format(fecha1.Day, "00") + "/" + Format(fecha1.Month, "00") + "/" & fecha1.Year) = True Then
                 Lreports.lbltitulor.Text = lbltitulo.Text
-                Lreports.MdiParent = main
                 Lreports.Label1.Text = "12"
                 Lreports.Show()
                 Return True
@@ -830,7 +823,6 @@ Partial Public Class Reportes
         ElseIf key1 = 61 Then
             If Inf_EspecialesAll(Format(fecha1.Month, "00") + "-" & fecha1.Year, "-", Format(fecha1.Day, "00") + "/" + Format(fecha1.Month, "00") + "/" & fecha1.Year) = True Then
                 Lreports.lbltitulor.Text = lbltitulo.Text
-                Lreports.MdiParent = main
                 Lreports.Label1.Text = "12"
                 Lreports.Show()
                 Return True

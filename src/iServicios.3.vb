@@ -118,7 +118,9 @@ Partial Public Class iServicios
         ev.Graphics.DrawString(NombreEmpresa.ToString, New Font("Arial", 12, FontStyle.Bold), System.Drawing.Brushes.Blue, 20, cory)
 
         If My.Computer.FileSystem.FileExists(RGlobaL & Empfolder & "Servicios\logo.jpg") Then
-            ev.Graphics.DrawImage(Image.FromFile(RGlobaL & Empfolder & "Servicios\logo.jpg"), 700, cory, 100, 100)
+            Using logo As Image = Image.FromFile(RGlobaL & Empfolder & "Servicios\logo.jpg")
+                ev.Graphics.DrawImage(logo, 700, cory, 100, 100)
+            End Using
         End If
 
         cory += 20
@@ -144,6 +146,8 @@ Partial Public Class iServicios
         ev.Graphics.DrawString("IVA", New Font("Arial", 7, FontStyle.Bold), System.Drawing.Brushes.Black, 750, cory)
         cory += 13
 
+        Dim letra6 As New Font("Arial", 6, FontStyle.Regular)
+        Dim letra7 As New Font("Arial", 7, FontStyle.Regular)
         ' ItemsImpresos is the row index into myData and carries over between pages, while
         ' itemsActuales counts rows on the current page only. A page ends when itemsActuales
         ' reaches maxItems or every row up to maximoTotal is printed. For example, if maxItems
@@ -154,23 +158,25 @@ Partial Public Class iServicios
 
             ' Left() cuts each field to a fixed length so a long code or description cannot run
             ' into the next column.
-            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(myData.Rows(ItemsImpresos).Item("scode").ToString, 15), New Font("Arial", 6, FontStyle.Regular), System.Drawing.Brushes.Black, 10, cory)
-            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(myData.Rows(ItemsImpresos).Item("sdescribe").ToString, 60), New Font("Arial", 7, FontStyle.Regular), System.Drawing.Brushes.Black, 100, cory)
+            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(myData.Rows(ItemsImpresos).Item("scode").ToString, 15), letra6, System.Drawing.Brushes.Black, 10, cory)
+            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(myData.Rows(ItemsImpresos).Item("sdescribe").ToString, 60), letra7, System.Drawing.Brushes.Black, 100, cory)
 
-            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(myData.Rows(ItemsImpresos).Item("sextras").ToString, 10), New Font("Arial", 6, FontStyle.Regular), System.Drawing.Brushes.Black, 350, cory)
+            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(myData.Rows(ItemsImpresos).Item("sextras").ToString, 10), letra6, System.Drawing.Brushes.Black, 350, cory)
 
-            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(myData.Rows(ItemsImpresos).Item("sgarantia").ToString, 12), New Font("Arial", 7, FontStyle.Regular), System.Drawing.Brushes.Black, 450, cory)
+            ev.Graphics.DrawString(Microsoft.VisualBasic.Left(myData.Rows(ItemsImpresos).Item("sgarantia").ToString, 12), letra7, System.Drawing.Brushes.Black, 450, cory)
 
-            ev.Graphics.DrawString(Reemplazardecimales(myData.Rows(ItemsImpresos).Item("sventa1").ToString), New Font("Arial", 7, FontStyle.Regular), System.Drawing.Brushes.Black, 600, cory, fimpresor)
-            ev.Graphics.DrawString(Reemplazardecimales(myData.Rows(ItemsImpresos).Item("sventa2").ToString), New Font("Arial", 7, FontStyle.Regular), System.Drawing.Brushes.Black, 700, cory, fimpresor)
-            ev.Graphics.DrawString(Reemplazardecimales(myData.Rows(ItemsImpresos).Item("smedida").ToString), New Font("Arial", 7, FontStyle.Regular), System.Drawing.Brushes.Black, 720, cory)
-            ev.Graphics.DrawString(Reemplazardecimales(Microsoft.VisualBasic.Left(myData.Rows(ItemsImpresos).Item("siva").ToString, 10)), New Font("Arial", 6, FontStyle.Regular), System.Drawing.Brushes.Black, 750, cory)
+            ev.Graphics.DrawString(Reemplazardecimales(myData.Rows(ItemsImpresos).Item("sventa1").ToString), letra7, System.Drawing.Brushes.Black, 600, cory, fimpresor)
+            ev.Graphics.DrawString(Reemplazardecimales(myData.Rows(ItemsImpresos).Item("sventa2").ToString), letra7, System.Drawing.Brushes.Black, 700, cory, fimpresor)
+            ev.Graphics.DrawString(Reemplazardecimales(myData.Rows(ItemsImpresos).Item("smedida").ToString), letra7, System.Drawing.Brushes.Black, 720, cory)
+            ev.Graphics.DrawString(Reemplazardecimales(Microsoft.VisualBasic.Left(myData.Rows(ItemsImpresos).Item("siva").ToString, 10)), letra6, System.Drawing.Brushes.Black, 750, cory)
 
             ItemsImpresos += 1
             itemsActuales += 1
             cory += 15
 
         End While
+        letra6.Dispose()
+        letra7.Dispose()
 
         ' On the last page both counters go back to 0, so the next print run starts again at row
         ' 0. Otherwise only the per-page counter resets and HasMorePages = True makes PrintPage
@@ -235,9 +241,7 @@ Partial Public Class iServicios
                 Dim verif As String = MsgBox("¡El Código de Servicio (" & bfind.ToUpper & ") solicitado no existe!" & vbNewLine & _
                                       "¿Desea crear este producto?", vbYesNo + vbQuestion, "Crear Producto")
                 If verif = vbYes Then
-                    ' This check runs on txtsearch.Text as typed, not on bfind after quote
-                    ' removal.
-                    If FindInvalidCharacters(txtsearch.Text) > 0 Then
+                    If FindInvalidCharacters(bfind) > 0 Then
                         MsgBox("No estan Permitidos los Siguientes Caracteres especiales /\*""¿?:<>|", MsgBoxStyle.Exclamation, "Código Incorrecto")
                         txtsearch.Focus()
                         Exit Sub

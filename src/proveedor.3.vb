@@ -256,7 +256,9 @@ Partial Public Class proveedor
 
         '' Cabecera del Papel
         If My.Computer.FileSystem.FileExists(RGlobaL & Empfolder & "Servicios\logo.jpg") Then
-            ev.Graphics.DrawImage(Image.FromFile(RGlobaL & Empfolder & "Servicios\logo.jpg"), ev.MarginBounds.Width + 70, yy, 100, 100)
+            Using logo As Image = Image.FromFile(RGlobaL & Empfolder & "Servicios\logo.jpg")
+                ev.Graphics.DrawImage(logo, ev.MarginBounds.Width + 70, yy, 100, 100)
+            End Using
         End If
 
         ev.Graphics.DrawString(NombreEmpresa.ToString, Pfont10, Brushes.DarkBlue, xx, yy)
@@ -288,20 +290,24 @@ Partial Public Class proveedor
 
         yy += 15
 
+        Dim letra6 As New Font("Arial", 6, FontStyle.Regular)
+        Dim letra7 As New Font("Arial", 7, FontStyle.Regular)
         ' The body runs before the condition, so every page prints at least one row.
         Do
             ' Each field is cut to a fixed number of characters so it stays inside its x column.
             ' Column 6 (email) is printed before column 4 (address).
-            ev.Graphics.DrawString(Strings.Left(db1.Item(0, ItemsImpresos).Value, 12), New Font("Arial", 6, FontStyle.Regular), Brushes.Black, 20, yy) ' ID
-            ev.Graphics.DrawString(Strings.Left(db1.Item(1, ItemsImpresos).Value, 50), New Font("Arial", 6, FontStyle.Regular), Brushes.Black, 70, yy) ' proveedor
-            ev.Graphics.DrawString(Strings.Left(db1.Item(2, ItemsImpresos).Value, 15), New Font("Arial", 7, FontStyle.Regular), Brushes.Black, 310, yy) ' RIF
-            ev.Graphics.DrawString(Strings.Left(db1.Item(3, ItemsImpresos).Value, 22), New Font("Arial", 6, FontStyle.Regular), Brushes.Black, 400, yy) ' TELEFONO
-            ev.Graphics.DrawString(Strings.Left(db1.Item(6, ItemsImpresos).Value, 30), New Font("Arial", 6, FontStyle.Regular), Brushes.Black, 530, yy) ' CORREO 
-            ev.Graphics.DrawString(Strings.Left(db1.Item(4, ItemsImpresos).Value, 120), New Font("Arial", 6, FontStyle.Regular), Brushes.Black, 700, yy) ' dirección
+            ev.Graphics.DrawString(Strings.Left(db1.Item(0, ItemsImpresos).Value, 12), letra6, Brushes.Black, 20, yy) ' ID
+            ev.Graphics.DrawString(Strings.Left(db1.Item(1, ItemsImpresos).Value, 50), letra6, Brushes.Black, 70, yy) ' proveedor
+            ev.Graphics.DrawString(Strings.Left(db1.Item(2, ItemsImpresos).Value, 15), letra7, Brushes.Black, 310, yy) ' RIF
+            ev.Graphics.DrawString(Strings.Left(db1.Item(3, ItemsImpresos).Value, 22), letra6, Brushes.Black, 400, yy) ' TELEFONO
+            ev.Graphics.DrawString(Strings.Left(db1.Item(6, ItemsImpresos).Value, 30), letra6, Brushes.Black, 530, yy) ' CORREO 
+            ev.Graphics.DrawString(Strings.Left(db1.Item(4, ItemsImpresos).Value, 120), letra6, Brushes.Black, 700, yy) ' dirección
             ItemsImpresos = ItemsImpresos + 1
             ' The row height comes from the 8 pt regular font last assigned to Pfont7.
             yy += Pfont7.GetHeight(ev.Graphics)
         Loop While ((yy < ev.MarginBounds.Bottom) And (ItemsImpresos < maximoTotal + 1))
+        letra6.Dispose()
+        letra7.Dispose()
 
         ' After the last row, ItemsImpresos returns to 0 so a later print starts from the top.
         If ItemsImpresos >= maximoTotal + 1 Then

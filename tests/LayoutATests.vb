@@ -106,6 +106,101 @@ Public Class LayoutATests
         Assert.True(f.IsDisposed)
     End Sub
 
+    ''' <summary>
+    ''' Runs report clave of Reportes for today, as a double-click on the list does, and gives the
+    ''' report window.
+    ''' </summary>
+    Private Shared Function Informe(ByVal clave As Integer) As Lreports
+        Dim r As Reportes = JalvaFen.My.MyProject.Forms.Reportes
+        r.lbltitulo.Text = "Informe " & clave
+        Assert.True(CBool(Llamar(r, "aMake_Process", clave, CShort(0), Today, Today)))
+        Return JalvaFen.My.MyProject.Forms.Lreports
+    End Function
+
+    ''' <summary>
+    ''' The monthly inventory read from the backup R-IN file takes the tax out of the exits total
+    ''' that includes it: 116 at 16% is 100 net and 16 tax.
+    ''' </summary>
+    <Fact>
+    Public Sub InventarioMensualDelRespaldoSacaElImpuestoDelTotal()
+        Empezar("d3restaurant_h7respaldo")
+        yesIva = True : Iva1 = 16
+        File.WriteAllLines(RGlobaL & Empfolder & "Data\R-IN" & Today.ToString("MM-yyyy") & ".Res", {
+            String.Join(vbTab, "P1", "Harina", "1", "VIVERES", "1", "PROV", "IVA1", "0", "0", "0", "0", "1", "0", "0", "0", "116", "0", "0", "0", "0", "0", "0", "0")})
+        Dim l As Lreports = Informe(13)
+        Assert.Equal(100.0, CDbl(l.dbh.Item(15, 0).Value))
+        Assert.Equal(16.0, CDbl(l.dbh.Item(22, 0).Value))
+        l.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ProductosMasVendidosDelDiaSeOrdenanPorSalidas()
+        Empezar("d3restaurant_h7vendidos")
+        File.WriteAllLines(RGlobaL & Empfolder & "Data\fP-IN" & Today.ToString("dd-MM-yyyy") & ".Res", {
+            String.Join(vbTab, "P1", "Harina", "1", "VIVERES", "1", "PROV", "IVA1", "2", "20", "10"),
+            String.Join(vbTab, "P2", "Azucar", "1", "VIVERES", "1", "PROV", "IVA1", "5", "50", "25")})
+        Dim l As Lreports = Informe(50)
+        Assert.Equal({"P2", "P1"}, {CStr(l.dbh.Item(0, 0).Value), CStr(l.dbh.Item(0, 1).Value)})
+        Assert.Equal(5.0, CDbl(l.dbh.Item(7, 0).Value))
+        Assert.Equal(1, Split(l.dbh.Columns(9).HeaderText, Mone.ToString).Length - 1)
+        l.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ChequesEmitidosListaSoloLosEmitidos()
+        Empezar("d3restaurant_h7cheques")
+        File.WriteAllLines(RGlobaL & Empfolder & "Servicios\CHK" & Today.ToString("MM-yyyy") & ".cqs", {
+            String.Join(vbTab, Today.ToString("dd/MM/yyyy"), "1", "R-100", "Banco Uno", "100", "0", "Cobro"),
+            String.Join(vbTab, Today.ToString("dd/MM/yyyy"), "2", "E-200", "Banco Dos", "40", "0", "Pago")})
+        Dim l As Lreports = Informe(48)
+        Assert.Equal(1, l.dbh.RowCount)
+        Assert.Equal("E-200", CStr(l.dbh.Item(1, 0).Value))
+        l.Close()
+    End Sub
+
+    <Fact>
+    Public Sub EntradasEspecialesDelDiaSeMuestran()
+        Empezar("d3restaurant_h7especiales")
+        File.WriteAllLines(RGlobaL & Empfolder & "Servicios\SpDifMoney" & Today.ToString("MM-yyyy") & ".dat", {
+            "{" & String.Join(vbTab, Today.ToString("dd/MM/yyyy"), "+", "USD", "10", "5", "50", "Entrada de divisas", "0")})
+        Dim l As Lreports = Informe(60)
+        Assert.Equal("USD", CStr(l.dbh.Item(1, 0).Value))
+        l.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ServiciosAnuladosDelDiaLeeElArchivoDelDia()
+        Empezar("d3restaurant_h7anulados")
+        File.WriteAllLines(RGlobaL & Empfolder & "Data\fSP-EN" & Today.ToString("dd-MM-yyyy") & ".Res", {
+            String.Join(vbTab, "S1", "Corte", "1", "SERVICIO", "1", "PROV", "IVA1", "1", "10", "5", "0", "0", "", "", "", "", "", "0", "0")})
+        Dim l As Lreports = Informe(56)
+        Assert.Equal("S1", CStr(l.dbh.Item(0, 0).Value))
+        l.Close()
+    End Sub
+
+    ''' <summary>
+    ''' The printed list of serials shows each warranty under the Garantía heading and each serial
+    ''' under the Seriales heading, as the rows are drawn warranty first.
+    ''' </summary>
+    <Fact>
+    Public Sub ListadoDeSerialesImpresoLlevaCadaValorBajoSuTitulo()
+        Empezar("d3restaurant_h7seriales")
+        Dim f As New FindSerial()
+        f.lblquien.Text = "Seriales" : f.Txtpedidito.Text = "SN-H7"
+        f.PrepararLugar()
+        f.db1.Rows.Add(Today.ToString("dd/MM/yyyy"), "FCT", "5", "21", "JUAN", "V-123", "SN-H7-001", "6 MESES")
+        f.Show()
+        Dim desde As Date = Now
+        Responder(Sub() f.btnprint.PerformClick())
+        f.Close()
+        Dim impreso As String = PdfCon(desde, "(SN-H7)")
+        Assert.NotNull(impreso)
+        Dim titulos As String = Split(impreso, vbLf).First(Function(l) l.Contains("Garantía"))
+        Dim fila As String = Split(impreso, vbLf).First(Function(l) l.Contains("SN-H7-001"))
+        Assert.True(titulos.IndexOf("Garantía") < titulos.IndexOf("Seriales"), titulos)
+        Assert.True(fila.IndexOf("6 MESES") < fila.IndexOf("SN-H7-001"), fila)
+    End Sub
+
     <Fact>
     Public Sub ComprasGuardaUnaCompraNuevaConSuProducto()
         Empezar("d3restaurant_layouta4")

@@ -188,6 +188,8 @@ Partial Module modMaster
 
                             If IsNumeric(myData.Rows(i).Item("pcosto").ToString()) Then
                                 elcosto = Math.Round(Reemplazardecimales(myData.Rows(i).Item("phoy").ToString()) * Reemplazardecimales(myData.Rows(i).Item("pcosto").ToString()), decTot)
+                            Else
+                                elcosto = 0
                             End If
 
                             ' Rows with pden = 1 add no cost to the group total.
@@ -266,6 +268,8 @@ Partial Module modMaster
                                 End If
                                 If IsNumeric(myData.Rows(i).Item("stotalhoy").ToString()) Then
                                     eltots = Math.Round(CDbl(Reemplazardecimales(myData.Rows(i).Item("stotalhoy").ToString())), decTot)
+                                Else
+                                    eltots = 0
                                 End If
                                 eltoth += eltots
                                 If IsNumeric(myData.Rows(i).Item("scosto").ToString()) Then

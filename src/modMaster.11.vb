@@ -36,10 +36,8 @@ Partial Module modMaster
         myCommand.Connection = CoN
         myCommand.CommandText = "select scode, sdescribe, sdepartamento, scosto, stotalhoy, shoy, stotalsalidas, stotalsalidas2, siva FROM servicios where shoy > 0 order by sdescribe ASC"
         myAdapter.SelectCommand = myCommand
-        ' Fill runs outside the Try, so a query error reaches the caller instead of
-        ' Errores_locales.
-        myAdapter.Fill(myData)
         Try
+            myAdapter.Fill(myData)
 
             ' With no matching rows, no file is written and the result is False. The caller cannot
             ' tell this from an error.
@@ -118,8 +116,8 @@ Partial Module modMaster
         myCommand.Connection = CoN
         myCommand.CommandText = "select pcode, pdescribe, pdepaid, pdepartamento, pproid, pproveedor, pcosto, pexiste, pdeposito1, pdeposito2, pdeposito3, pcomprometido, pproduce, pehoy, piva, petotalhoy, pden FROM productos where pehoy > 0 order by pdescribe ASC"
         myAdapter.SelectCommand = myCommand
-        myAdapter.Fill(myData)
         Try
+            myAdapter.Fill(myData)
             If myData.Rows.Count > 0 Then
                 FileOpen(1, fic, OpenMode.Output, OpenAccess.Write, OpenShare.Shared)
                 For i As Integer = 0 To myData.Rows.Count() - 1
@@ -185,8 +183,8 @@ Partial Module modMaster
         myCommand.Connection = CoN
         myCommand.CommandText = "select scode, sdescribe, sdepartamento, scosto, setotalhoy, sehoy, stotalsalidas, stotalsalidas2, siva FROM servicios where sehoy > 0 order by sdescribe ASC"
         myAdapter.SelectCommand = myCommand
-        myAdapter.Fill(myData)
         Try
+            myAdapter.Fill(myData)
 
             If myData.Rows.Count > 0 Then
                 FileOpen(1, fic, OpenMode.Output, OpenAccess.Write, OpenShare.Shared)

@@ -170,9 +170,9 @@ Partial Module modMaster
 
         myCommand.Connection = CoN
 
-        ' The output uses file number 1; it is closed on both the success and the error path.
-        FileOpen(1, zgg, OpenMode.Output)
         Try
+            ' The output uses file number 1; it is closed on both the success and the error path.
+            FileOpen(1, zgg, OpenMode.Output)
             For X = 0 To clin
                 If HP1 = 2 Then
                     myCommand.CommandText = "select pproid, pproveedor, psalidasx, ptotalsalidas, pcosto, piva, pden FROM productos where pproid=" _
@@ -240,7 +240,8 @@ Partial Module modMaster
                         infp = 0 : eitot1 = 0 : cosal = 0 : coliv = 0
                     End If
                 Catch ex As Exception
-
+                    myData.Rows.Clear()
+                    infp = 0 : eitot1 = 0 : cosal = 0 : coliv = 0
                 End Try
 
             Next
@@ -268,6 +269,7 @@ Partial Module modMaster
                                 If IsNumeric(myData.Rows(i).Item("ssalidasx").ToString) Then
                                     infp += Reemplazardecimales(myData.Rows(i).Item("ssalidasx").ToString)
                                 End If
+                                prcaserv = 0 : tsal2 = 0
                                 If IsNumeric(myData.Rows(i).Item("stotalsalidas").ToString) Then
                                     prcaserv = CDbl(Reemplazardecimales(myData.Rows(i).Item("stotalsalidas").ToString))
                                 End If

@@ -180,4 +180,26 @@ Public Class SalesFaultsTests
         Dim nuevas = File.ReadAllLines(diario).Skip(antes).Select(Function(l) l.Split("|"c)).Where(Function(c) c(4) = "15150004").ToList()
         Assert.Equal({"avanceRetiro 500 500", "tarjeta 500 ", "tarjeta 1088 "}, nuevas.Select(Function(c) c(1) & " " & c(2) & " " & c(3)).ToArray())
     End Sub
+
+    ''' <summary>
+    ''' Pagos of a table that carries its customer's name, where the waiter is required and the table
+    ''' has one: that waiter stays in the disabled combo, so the sale keeps it.
+    ''' </summary>
+    <Fact>
+    Public Sub Pagos_ConClienteDeLaMesaConservaElMesoneroFijo()
+        Empresa("d3restaurant_pagmesonero")
+        Dim venden As Boolean = LovenDen, obliga As Boolean = ObligaMes
+        LovenDen = True : ObligaMes = True
+        Formas.ventas.lblmesname.Text = "1-JUAN"
+        Dim p As Pagos = Formas.Pagos
+        Try
+            p.Tag = "ANA PEREZ|V12345678"
+            p.Show()
+            Assert.False(p.cmbvende.Enabled)
+            Assert.Equal("1-JUAN", p.cmbvende.Text)
+        Finally
+            p.Dispose()
+            LovenDen = venden : ObligaMes = obliga
+        End Try
+    End Sub
 End Class

@@ -749,6 +749,33 @@ Public Class JobsBackOfficeTests
         pb.Close()
     End Sub
 
+    ''' <summary>
+    ''' The customer screen left on the products' script is closed and opened again: it rotates the
+    ''' script from the start, without Aplicar.
+    ''' </summary>
+    <Fact>
+    Public Sub J92_PantallaDeCliente_ReabiertaRotaElGuion()
+        Empezar("d3restaurant_bo92b")
+        Dim sc As sripfile = Formas.sripfile
+        sc.Show()
+        sc.db1.Rows.Add("P1", "cafe negro", "BEBIDAS", "2,50", "", False)
+        Responder(Sub() sc.VerPanelToolStripMenuItem.PerformClick())
+        sc.Close()
+        Formas.main.PublicidadAleatoriaToolStripMenuItem.PerformClick()
+        Dim pb As Publicidad = Formas.Publicidad
+        pb.rb2.Checked = True
+        pb.Button1.PerformClick()
+        pb.SalirToolStripMenuItem.PerformClick()
+        Formas.main.PublicidadAleatoriaToolStripMenuItem.PerformClick()
+        pb = Formas.Publicidad
+        Dim hasta As Date = Now.AddSeconds(15)
+        Do Until pb.lbldesing.Text.StartsWith("CAFE NEGRO") OrElse Now > hasta
+            Application.DoEvents() : Threading.Thread.Sleep(50)
+        Loop
+        Assert.Equal("CAFE NEGRO BEBIDAS " & Mone.ToString & " 2,50", pb.lbldesing.Text)
+        pb.Close()
+    End Sub
+
     <Fact>
     Public Sub J93_VisorDeCliente_PorLaImpresoraFiscal()
         Empezar("d3restaurant_bo93")

@@ -776,6 +776,22 @@ Public Class JobsBackOfficeTests
         pb.Close()
     End Sub
 
+    ''' <summary>
+    ''' A background colour picked in the customer screen's settings, one with no name of its own,
+    ''' is kept when Aplicar saves and reloads them.
+    ''' </summary>
+    <Fact>
+    Public Sub J92_PantallaDeCliente_ConservaElColorElegido()
+        Empezar("d3restaurant_bo92c")
+        Formas.main.PublicidadAleatoriaToolStripMenuItem.PerformClick()
+        Dim pb As Publicidad = Formas.Publicidad
+        Dim crema As System.Drawing.Color = System.Drawing.Color.FromArgb(250, 240, 200)
+        pb.Label12.BackColor = crema : pb.Label12.Tag = crema.Name
+        pb.Button1.PerformClick()
+        Assert.Equal(crema.ToArgb(), pb.BackColor.ToArgb())
+        pb.Close()
+    End Sub
+
     <Fact>
     Public Sub J93_VisorDeCliente_PorLaImpresoraFiscal()
         Empezar("d3restaurant_bo93")

@@ -181,6 +181,18 @@ Public Class JobsPurchaseTests
         p.Close()
     End Sub
 
+    ''' <summary>
+    ''' Annulling a payment of 100 on an expense of 100 of which 30 stands paid: the expense's lookup
+    ''' (GetDocCompraDBL, as proveedor's Anular Pago asks it) takes back the 30 and leaves 70 to the
+    ''' supplier.
+    ''' </summary>
+    <Fact>
+    Public Sub ProveedorAnularPago_UnGastoDevuelveLoPagado()
+        Empezar("d3restaurant_jp9")
+        Sql("INSERT INTO lista_gastos(gref, gfecha, gidprov, gnumerof, gbtotal, gpagado, gnota) VALUES(20, @p0, 7, 'G', 100, 30, 0);", Today.ToString("dd/MM/yyyy"))
+        Assert.Equal("M|30|70", GetDocCompraDBL("20", 1, 100))
+    End Sub
+
     <Fact>
     Public Sub TrasladosPasaExistenciaDeUnDepositoAOtro()
         Empezar("d3restaurant_jp5")

@@ -52,6 +52,18 @@ Public Class JobsSalesTests
     End Sub
 
     ''' <summary>
+    ''' Asking whether a busy table has its row (SiExiste, as main and ventas do on each visit) lets
+    ''' its connection go.
+    ''' </summary>
+    <Fact>
+    Public Sub MesaOcupada_SiExisteCierraSuConexion()
+        Empresa("d3restaurant_js12")
+        Sql("INSERT INTO npide(nmesa, ntipoi, ncuenta, st) VALUES(3, 0, 1, false);")
+        Assert.True(SiExiste(3, 0))
+        Assert.Equal(System.Data.ConnectionState.Closed, CoN.State)
+    End Sub
+
+    ''' <summary>
     ''' Issue 24 item 2: table 3 with 2 of P1, Facturar, Regresar in Pagos and Salir: the table is
     ''' left "Por Desocuparse" (npide state 2); opened again, a product added and Salir: busy (1).
     ''' </summary>

@@ -120,6 +120,16 @@ Public Class StartPathTests
     End Sub
 
     <Fact>
+    Public Sub UnaConexionNuevaCierraLaQueQuedoAbierta()
+        TestDb.Preparar("d3restaurant_t3conexion")
+        ' A caller that returns with CoN still open leaves it to the next ConectaLe.
+        Assert.True(ConectaLe(Ser_localHost, User_root, Password_root, DBGlobal))
+        Dim abierta As MySql.Data.MySqlClient.MySqlConnection = CoN
+        Assert.True(CrearVarios("DELETE FROM npide;"))
+        Assert.Equal(System.Data.ConnectionState.Closed, abierta.State)
+    End Sub
+
+    <Fact>
     Public Sub UnClienteNuevoSeCopiaAUnaSucursal()
         TestDb.Preparar("d3restaurant_t3clientes")
         Assert.True(CrearClientesNew(0, "V12345678", "ANA PEREZ", "Caracas", "", "", "0212", "ana@correo.example", "", 1, 0, "", "", "0", "150,5", "0", "0", "14/12/2026", "", "", "", "", 0, 0, 0, "0", 0, 0, 0, 0, "", "", 0, 0, 0, "", "", "", "", 0, "", 1, 2, 0))

@@ -169,43 +169,35 @@ Partial Public Class Presupuestos
 
                 ' On no match every product field is blanked, so nothing from a previous item can
                 ' be quoted.
-                lblsearch.Text = ""
-                px1.Text = ""
-                px2.Text = ""
-                pxtipo.Text = ""
-                pxexist.Text = ""
-                pxiva.Text = ""
-                lblelcosto.Text = "0"
-                txtprecio.Items.Clear()
-                txtprecio.Text = ""
-                iprecio2 = 0
-                iprecio1 = 0
-                lblotracambia.Text = 0
-                lblden.Text = 0
-                lblrestringir.Text = ""
+                LimpiarProducto()
                 CN_Close(CoN)
                 Return False
             End If
 
         Catch ex As Exception
 
-            lblsearch.Text = ""
-            px1.Text = ""
-            px2.Text = ""
-            pxtipo.Text = ""
-            pxexist.Text = ""
-            pxiva.Text = ""
-            lblelcosto.Text = "0"
-            txtprecio.Items.Clear()
-            txtprecio.Text = ""
-            iprecio2 = 0
-            iprecio1 = 0
-            lblotracambia.Text = 0
-            lblden.Text = 0
-            lblrestringir.Text = ""
+            LimpiarProducto()
             CN_Close(CoN)
         End Try
     End Function
+    ''' <summary>Blanks every product field of the quote's entry line.</summary>
+    Private Sub LimpiarProducto()
+        lblsearch.Text = ""
+        px1.Text = ""
+        px2.Text = ""
+        pxtipo.Text = ""
+        pxexist.Text = ""
+        pxiva.Text = ""
+        lblelcosto.Text = "0"
+        txtprecio.Items.Clear()
+        txtprecio.Text = ""
+        iprecio2 = 0
+        iprecio1 = 0
+        lblotracambia.Text = 0
+        lblden.Text = 0
+        lblrestringir.Text = ""
+    End Sub
+
     Friend Function BuscarPorServicios(ByVal bfind As String) As Boolean
         If Not (ConectaLe(Ser_localHost, User_root, Password_root, DBGlobal)) Then Return False
         myData = New DataTable
@@ -268,40 +260,14 @@ Partial Public Class Presupuestos
             Else
 
                 ' Same reset as the product lookup.
-                lblsearch.Text = ""
-                px1.Text = ""
-                px2.Text = ""
-                pxtipo.Text = ""
-                pxexist.Text = ""
-                pxiva.Text = ""
-                lblelcosto.Text = "0"
-                txtprecio.Items.Clear()
-                txtprecio.Text = ""
-                iprecio2 = 0
-                iprecio1 = 0
-                lblotracambia.Text = 0
-                lblden.Text = 0
-                lblrestringir.Text = ""
+                LimpiarProducto()
                 CN_Close(CoN)
                 Return False
             End If
 
         Catch ex As Exception
 
-            lblsearch.Text = ""
-            px1.Text = ""
-            px2.Text = ""
-            pxtipo.Text = ""
-            pxexist.Text = ""
-            pxiva.Text = ""
-            lblelcosto.Text = "0"
-            txtprecio.Items.Clear()
-            txtprecio.Text = ""
-            iprecio2 = 0
-            iprecio1 = 0
-            lblotracambia.Text = 0
-            lblden.Text = 0
-            lblrestringir.Text = ""
+            LimpiarProducto()
             CN_Close(CoN)
         End Try
     End Function

@@ -14,6 +14,7 @@ Public Class OpcionPrint
     Dim mtotales() As String
     Dim mcurr_tot() As Integer
     Dim ajustecheque As Boolean = False
+    Dim errorImpresion As Exception = Nothing
     '************************************************************
     '************************************************************
     '************************************************************
@@ -40,6 +41,7 @@ Public Class OpcionPrint
         ' finished or stopped mid-way through a previous one.
         PAGE1 = 1
         ItemsImpresos = 0
+        errorImpresion = Nothing
         Objjt = objtt1
         ititulo = titula
         ititulo1 = titulb
@@ -79,6 +81,8 @@ Public Class OpcionPrint
                 PrintPreview.Document = docToPrint
                 Call PrintPreview.ShowDialog()
             End If
+            PrintPreview.Dispose()
+            If errorImpresion IsNot Nothing Then Throw errorImpresion
 
             MadeReportPrinted = True
         Catch ex As Exception
@@ -125,8 +129,8 @@ Public Class OpcionPrint
         End If
 
         ' Any exception inside this Try ends the job after a partial page, because HasMorePages is
-        ' left False. Examples are a null subtitle, a bad column index or a row past the end of
-        ' the grid.
+        ' left False, and MadeReportPrinted reports it. Examples are a null subtitle or a bad column
+        ' index. An empty grid prints its headings and totals.
         Try
 
             Dim LayoutRectangle0 As New Rectangle(nX, nY, ev.MarginBounds.Width + 160, LargeFont.GetHeight(ev.Graphics))
@@ -174,11 +178,13 @@ Public Class OpcionPrint
             ev.Graphics.DrawLine(Pens.Gray, nX, nY, ev.MarginBounds.Width + 160, nY)
             TextHeading = New Font("Arial", nfontsize1, FontStyle.Regular)  ' Avance Pre Cabecera del Campo Dato
 
-            Do
+            Do While (nY < ev.MarginBounds.Bottom - 20 AndAlso Me.ItemsImpresos < maximoTotal + 1)
                 nX = 20
                 If IC1 = True Then
                     nX = nX + 10
-                    ev.Graphics.DrawString(Me.ItemsImpresos + 1, New Font("Arial", Me.nfontsize1 - 2, FontStyle.Regular), Brushes.Gray, nX, nY + 1, ncentrado)
+                    Using rowFont As New Font("Arial", Me.nfontsize1 - 2, FontStyle.Regular)
+                        ev.Graphics.DrawString(Me.ItemsImpresos + 1, rowFont, Brushes.Gray, nX, nY + 1, ncentrado)
+                    End Using
                 End If
                 For j As Integer = 0 To I1
                     nX = nX + mcurrent(j)
@@ -191,7 +197,7 @@ Public Class OpcionPrint
                 Next
                 ItemsImpresos += 1
                 nY = nY + TextHeading.GetHeight(ev.Graphics) + 1 'avance pre size del campo
-            Loop While (nY < ev.MarginBounds.Bottom - 20 AndAlso Me.ItemsImpresos < maximoTotal + 1)
+            Loop
 
             ' The report ends when the row counter has passed maximoTotal at this page break.
             ' Otherwise another page is requested and the next call resumes drawing at
@@ -242,6 +248,7 @@ Public Class OpcionPrint
 
             ToPrintStaff = True
         Catch ex As Exception
+            errorImpresion = ex
             ToPrintStaff = False
         End Try
 
@@ -265,6 +272,7 @@ Public Class OpcionPrint
         FullSize = Printing.PaperKind.Letter
         LetterLegal = Printing.PaperKind.Legal
         PAGE1 = 1
+        errorImpresion = Nothing
 
         ' MisDatos1 is read by position. Casus 0 to 2 use indices 0 to 11 (7 amount, 5 payee, 9
         ' vertical nudge, 10 and 11 flags printed only when equal to 1). Casus 3 reads only 0 to
@@ -319,6 +327,7 @@ Public Class OpcionPrint
                 PrintPreview.Document = docToPrint
                 Call PrintPreview.ShowDialog()
             End If
+            If errorImpresion IsNot Nothing Then Throw errorImpresion
 
             MadeBankingData = True
         Catch ex As Exception
@@ -330,8 +339,8 @@ Public Class OpcionPrint
 
     ''' <summary>
     ''' This draws only the cheque face text at fixed page positions, ignoring margins, so it lines
-    ''' up with a cheque fed into the printer. Errors are swallowed and leave the page as drawn so
-    ''' far.
+    ''' up with a cheque fed into the printer. Errors leave the page as drawn so far and are
+    ''' passed back to MadeBankingData.
     ''' </summary>
     Private Sub CheckBasic(ByVal sender As Object, ByVal ev As System.Drawing.Printing.PrintPageEventArgs)
         Dim TextTotal As New Font("Arial", 8, FontStyle.Bold) ' Items de Totales
@@ -390,6 +399,7 @@ Public Class OpcionPrint
 
             ev.HasMorePages = False
         Catch ex As Exception
+            errorImpresion = ex
         End Try
 
     End Sub
@@ -609,6 +619,7 @@ Public Class OpcionPrint
             End If
             ev.HasMorePages = False
         Catch ex As Exception
+            errorImpresion = ex
         End Try
 
     End Sub

@@ -256,6 +256,7 @@ Partial Public Class orden
             Return True
         Catch ex As Exception
             FileClose(1)
+            lblruta.Text = ""
             Return False
         Finally
             FileClose(1)

@@ -343,15 +343,18 @@ Partial Public Class orden
         Dim sf As New SaveFileDialog
         sf.Title = "Exportar Orden de Compra"
         sf.Filter = "Archivo PDF(*.pdf) |*.pdf"
-        ' Errors from the dialog or from PDF generation are ignored, and a False result shows no
+        ' Errors from the dialog or from PDF generation, and a False result, are shown in a
         ' message.
         Try
             If sf.ShowDialog() = DialogResult.OK Then
                 If MyPagina_PDF(sf.FileName) = True Then
                     MsgBox("Archivo Exportado Satisfactoriamente", MsgBoxStyle.Information, "Proceso Satisfactorio")
+                Else
+                    MsgBox("No se pudo exportar el archivo", MsgBoxStyle.Exclamation, "Error al exportar")
                 End If
             End If
         Catch ex As Exception
+            MsgBox("No se pudo exportar el archivo: " + ex.Message, MsgBoxStyle.Exclamation, "Error al exportar")
         End Try
     End Sub
 End Class

@@ -352,6 +352,7 @@ Public Class price
       If ComboBox1.Text = "Precio 1" Or ComboBox1.Text = "Todos" Then
         'Coloca el valor de la variable en el precio venta 1
         costotValue = Math.Round(CDbl(mFactor), Cdecimales)
+        pvent1 = PriceInDifMoneyUP(costotValue, Val(db1(18, i).Value))
         'Estableemos el valor en bolivares con el iva antes establecido PRECIO 1
         valpforcent1 = pvent1 / Val("1." & Replace(Replace(Format(CDbl(ivax), "00.00"), ",", ""), ".", ""))
         pcent1 = DevPorcent(pagominada, valpforcent1)
@@ -361,6 +362,7 @@ Public Class price
       If ComboBox1.Text = "Precio 2" Or ComboBox1.Text = "Todos" Then
         'Coloca el valor de la variable en el precio venta 2
         totalvaluecen2 = Math.Round(CDbl(mFactor), Cdecimales)
+        pvent2 = PriceInDifMoneyUP(totalvaluecen2, Val(db1(18, i).Value))
         'Estableemos el valor en bolivares con el iva antes establecido PRECIO 2
         valpforcent2 = pvent2 / Val("1." & Replace(Replace(Format(CDbl(ivax), "00.00"), ",", ""), ".", ""))
         pcent2 = DevPorcent(pagominada, valpforcent2)
@@ -387,7 +389,7 @@ Public Class price
     Dim mnsg As String = ""
     If SucurRed Then
       If ccant > 0 Then
-        mnsg = vbNewLine & "¡Cambios en Sucursales: (" & db1.RowCount - ccant & " de " & db1.RowCount & ") Satisfactoriamente!"
+        mnsg = vbNewLine & "¡Cambios en Sucursales: (" & ccant & " de " & db1.RowCount & ") Satisfactoriamente!"
       End If
     End If
     ' The local success count is total rows minus the rows counted in xefectuado.
@@ -465,8 +467,8 @@ Public Class price
       pvent2 = PriceInDifMoneyUP(db1(4, i).Value, Val(db1(18, i).Value))
 
       If ComboBox1.Text = "Precio de Costo" Or ComboBox1.Text = "Todos" Then
-        ' rbmas raises the cost, and every other mode lowers it. The expenses and desc1 are then
-        ' reapplied to the new cost.
+        ' rbmas raises the cost and rbmenos lowers it; margin mode leaves it. The expenses and
+        ' desc1 are then reapplied to the new cost.
         If rbmas.Checked Then
           costore = Math.Round(DevPrecioVal(costore, CDbl(mFactor), "+"), Cdecimales)
           'Se verifica el costo del producto para establecer el costo implicado
@@ -475,7 +477,7 @@ Public Class price
           pagominada = My_Formati((costore + cospro + utility), decTot, 0)
           'Se cambiara el precio de venta en inventario a costo de producto
           totalivambiado = (pagominada * db1(17, i).Value)
-        Else
+        ElseIf rbmenos.Checked Then
           'Se verifica el costo del producto para establecer el costo implicado
           costore = Math.Round(DevPrecioVal(costore, CDbl(mFactor), "-"), Cdecimales)
           cospro = My_Formati((costore * gastos) / 100, decTot, 0)
@@ -536,7 +538,7 @@ Public Class price
             totalvaluecen2 = Math.Round(DevPrecioVal(pagominada, CDbl(mFactor), "+") * Val("1." & Replace(Replace(Format(CDbl(ivax), "00.00"), ",", ""), ".", "")), Cdecimales)
             pcent2 = CDbl(mFactor)
           Else
-            xefectuado = xefectuado + 1
+            If ComboBox1.Text <> "Todos" Then xefectuado = xefectuado + 1
           End If
         Else
           Dim elp As String = "-" : If rbmas.Checked Then elp = "+"
@@ -552,8 +554,8 @@ Public Class price
       'AQUI ESTA LA DECLARACION DEL REGISTRO DE BD
       If CrearVarios("UPDATE productos SET pcosto=" & Replace(pagominada, ",", ".") & ", pventa1=" & Replace(costotValue, ",", ".") & ", pporc1=" & Replace(pcent1, ",", ".") & ", pventa2=" & Replace(totalvaluecen2, ",", ".") & ", pporc2=" & Replace(pcent2, ",", ".") & ", pcostoreal=" & Replace(costore, ",", ".") & ", pgastos=" & Replace(gastos, ",", ".") & ", pdesc1=" & Replace(desc1, ",", ".") & "  where pcode ='" & MySqlHelper.EscapeString(CStr(db1(0, i).Value)) & "';", 1) Then
 
-        If Me.chksucursalhere.CheckState = CheckState.Checked Then EntornoSucursalPrepara(2, db1(0, i).Value, "UPDATE productos SET pcosto=" & Replace(pagominada, ",", ".") & ", pventa1=" & Replace(costotValue, ",", ".") & ", pporc1=" & Replace(pcent1, ",", ".") & ", pventa2=" & Replace(totalvaluecen2, ",", ".") & ", pporc2=" & Replace(pcent2, ",", ".") & ", pcostoreal=" & Replace(costore, ",", ".") & ", pgastos=" & Replace(gastos, ",", ".") & ", pdesc1=" & Replace(desc1, ",", ".") & "  where pcode ='" & MySqlHelper.EscapeString(CStr(db1(0, i).Value)) & "';", 0, False)
-      Else
+        If Me.chksucursalhere.CheckState = CheckState.Checked Then EntornoSucursalPrepara(2, db1(0, i).Value, "UPDATE productos SET pcosto=" & Replace(pagominada, ",", ".") & ", pventa1=" & Replace(costotValue, ",", ".") & ", pporc1=" & Replace(pcent1, ",", ".") & ", pventa2=" & Replace(totalvaluecen2, ",", ".") & ", pporc2=" & Replace(pcent2, ",", ".") & ", pcostoreal=" & Replace(costore, ",", ".") & ", pgastos=" & Replace(gastos, ",", ".") & ", pdesc1=" & Replace(desc1, ",", ".") & "  where pcode ='" & MySqlHelper.EscapeString(CStr(db1(0, i).Value)) & "';", 0, False) : ccant = ccant + 1
+      ElseIf Not (rbpor.Checked And pagominada <= 0) Then
         xefectuado = xefectuado + 1
       End If
       pb1.Value = i
@@ -562,7 +564,7 @@ Public Class price
     Dim mnsg As String = ""
     If SucurRed Then
       If ccant > 0 Then
-        mnsg = vbNewLine & "¡Cambios en Sucursales: (" & db1.RowCount - ccant & " de " & db1.RowCount & ") Satisfactoriamente!"
+        mnsg = vbNewLine & "¡Cambios en Sucursales: (" & ccant & " de " & db1.RowCount & ") Satisfactoriamente!"
       End If
     End If
     MsgBox("¡Cambios Locales: (" & Val(db1.RowCount) - xefectuado & " de " & Val(db1.RowCount) & ") Satisfactoriamente!" & mnsg, MsgBoxStyle.Information, "Cambio de Precios")

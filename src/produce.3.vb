@@ -230,7 +230,7 @@ Partial Public Class Produce
             End If
             ' Quantities go through CDbl and then commas become dots, so MySQL always gets a
             ' decimal point, e.g. "2,5" becomes 2.5. New rows start with plstatus 1 (not started).
-            If CrearVarios("INSERT INTO produce_list(plnombre,plformula,plfinalprod,plfinaluni,plfinalqty,pldateini,pldatefin,plnrolote,pldatevence,plcostoinicia,plcostofinal,pltotqtyused,plstatus,pllocaladd,plinforma) VALUES('" & Strings.Left(Replace(txtnameproduce.Text.ToUpper, "'", ""), 150) & "'," & Val(lblidreceta.Text) & ",'" & MySqlHelper.EscapeString(Strings.Left(lblcodprodfinal.Text, 15)) & "',0," & Replace(CDbl(txtcant.Text), ",", ".") & ",'" & main.lblfecaja.Text & "','" & lblfechafin.Text & "','" & Replace(txtlote.Text, "'", "") & "','" & MySqlHelper.EscapeString(txtfechavence.Text) & "',0," & DevMedidaINT(lbltipounidad.Text) & ",0,1," & DevUbicaInt(cmbubicaini.Text) & ",'" & MySqlHelper.EscapeString(Strings.Left(lbldescribefinal.Text, 100)) & "');") = True Then
+            If CrearVarios("INSERT INTO produce_list(plnombre,plformula,plfinalprod,plfinaluni,plfinalqty,pldateini,pldatefin,plnrolote,pldatevence,plcostoinicia,plcostofinal,pltotqtyused,plstatus,pllocaladd,plinforma) VALUES('" & MySqlHelper.EscapeString(Strings.Left(Replace(txtnameproduce.Text.ToUpper, "'", ""), 150)) & "'," & Val(lblidreceta.Text) & ",'" & MySqlHelper.EscapeString(Strings.Left(lblcodprodfinal.Text, 15)) & "'," & DevUbicaInt(cmbubicafin.Text) & "," & Replace(CDbl(txtcant.Text), ",", ".") & ",'" & main.lblfecaja.Text & "','" & lblfechafin.Text & "','" & MySqlHelper.EscapeString(Replace(txtlote.Text, "'", "")) & "','" & MySqlHelper.EscapeString(txtfechavence.Text) & "',0," & DevMedidaINT(lbltipounidad.Text) & ",0,1," & DevUbicaInt(cmbubicaini.Text) & ",'" & MySqlHelper.EscapeString(Strings.Left(lbldescribefinal.Text, 100)) & "');") = True Then
                 ' The new id is read back through the same product, formula and lot lookup used
                 ' for the duplicate check.
                 lblidproduce.Text = ObtieneIDProduce()
@@ -271,7 +271,7 @@ Partial Public Class Produce
         If ConectaLe(Ser_localHost, User_root, Password_root, DBGlobal) = False Then Return 0
         myData = New DataTable
         myCommand.Connection = CoN
-        myCommand.CommandText = "select plid from produce_list where plfinalprod='" & MySqlHelper.EscapeString(lblcodprodfinal.Text) & "' and plformula=" & Val(lblidreceta.Text) & " and plnrolote='" & MySqlHelper.EscapeString(txtlote.Text) & "';"
+        myCommand.CommandText = "select plid from produce_list where plfinalprod='" & MySqlHelper.EscapeString(lblcodprodfinal.Text) & "' and plformula=" & Val(lblidreceta.Text) & " and plnrolote='" & MySqlHelper.EscapeString(Replace(txtlote.Text, "'", "")) & "';"
         myAdapter.SelectCommand = myCommand
 
         Try

@@ -17,7 +17,7 @@ Partial Public Class proveedor
 
     Private Sub SalirToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalirToolStripMenuItem.Click
         Me.Close()
-        Me.Dispose()
+        If cmdsaLVAR.Enabled = False Then Me.Dispose()
     End Sub
     ''' <summary>
     ''' While cmdsaLVAR is enabled an edit or new entry is pending, and every close request is
@@ -173,6 +173,8 @@ Partial Public Class proveedor
             Return True
         Catch ex As Exception
             CN_Close(CoN)
+            CtrlClear(False)
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
             Return False
         End Try
     End Function
@@ -224,9 +226,9 @@ Partial Public Class proveedor
             Dim dTot2 As Double
             For r = 0 To myData.Rows.Count - 1
                 dTot2 = 0
-                ' The dot is swapped for a comma before the numeric test, so "1500.75" is tested
-                ' as "1500,75". Values that still fail the test are shown as 0.
-                If IsNumeric(Replace(myData.Rows(r).Item("ssaldoa").ToString, ".", ",")) = True Then dTot2 = CDbl(Replace(myData.Rows(r).Item("ssaldoa").ToString, ".", ","))
+                ' The decimal separator is adjusted with Reemplazardecimales before the numeric
+                ' test. Values that still fail the test are shown as 0.
+                If IsNumeric(Reemplazardecimales(myData.Rows(r).Item("ssaldoa").ToString)) = True Then dTot2 = CDbl(Reemplazardecimales(myData.Rows(r).Item("ssaldoa").ToString))
                 ' The tax number is shown trimmed, upper-cased and without hyphens, the same form
                 ' that FindProvee matches when opt1 is not 0. The last column always holds the
                 ' text "Consultar", not an amount.

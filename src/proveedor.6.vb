@@ -35,9 +35,8 @@ Partial Public Class proveedor
             rc = 0
 
             For i = LBound(tx1) To xa
-                ' Padding with "***" makes tx2(1) exist even for a bare code. tx2(2) exists only
-                ' if the piece already holds one "***".
-                tx2 = Split(tx1(i) + "***", "***")
+                ' Padding with two "***" makes tx2(1) and tx2(2) exist even for a bare code.
+                tx2 = Split(tx1(i) + "******", "***")
 
                 If tx2(0) <> "" Then
                     codcompra = 0
@@ -103,11 +102,12 @@ Partial Public Class proveedor
         Else
             dbpago.Rows.RemoveAt(slrow1)
         End If
-        ' The supplier reloads only after a successful save, but the success message shows either
-        ' way.
+        ' The supplier reloads and the success message shows only after a successful save.
         If Guardar_PProv(lblid.Text) Then
             FindProvee(lblid.Text, 0)
+            MsgBox("¡Pago Anulado satisfactoriamente!", MsgBoxStyle.Information, "Control de Pagos Previos")
+        Else
+            MsgBox("¡No se pudo guardar la anulación del pago!", MsgBoxStyle.Exclamation, "Control de Pagos Previos")
         End If
-        MsgBox("¡Pago Anulado satisfactoriamente!", MsgBoxStyle.Information, "Control de Pagos Previos")
     End Sub
 End Class

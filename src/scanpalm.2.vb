@@ -102,6 +102,8 @@ Partial Public Class scanpalm
             lblfilesgetis.Text = list1.Items.Count
             lblfuncion.Text = "Encontrados " & lblfilesgetis.Text & " Archivos de Recolección para procesar..... "
         Catch ex As Exception
+            lblfilesgetis.Text = list1.Items.Count
+            lblfuncion.Text = "Error al leer la carpeta de Recolección: " & ex.Message
         End Try
     End Sub
 

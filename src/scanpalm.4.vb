@@ -9,7 +9,7 @@ Partial Public Class scanpalm
     Private Sub AutOreport1()
         Dim tpendT, viva As Double
         For a = 0 To db1.Rows.Count - 1
-            If db1.Item(7, a).Value > 0 And Val(db1.Item(7, a).Value) = 200 Then
+            If db1.Item(7, a).Value > 0 And Val(db1.Item(22, a).Value) = 200 Then
                 tpendT += db1.Item(7, a).Value
                 viva += db1.Item(8, a).Value
             End If
@@ -23,7 +23,10 @@ Partial Public Class scanpalm
         ' The number is taken before anything is written, so the file name Ar<n>.dat and the
         ' trasref column share the same number.
         Dim elnumAut As Integer = AumentarNumbers("m"c)
-        GuardaAutoConsumo(elnumAut)
+        If GuardaAutoConsumo(elnumAut) = False Then
+            MsgBox("Imposible crear el archivo del autoconsumo", 48, "Autoconsumo")
+            Exit Sub
+        End If
         ' Replacing commas with dots keeps the numbers valid in SQL when the regional decimal
         ' separator is a comma, e.g. 12,5 is written as 12.5.
         If CrearVarios("insert into traslado(trasref, tras_fecha, trtipo, trmotivo, trextras, trresponsable, trfirma, trorigen, trdestino, trdpto, trcant, trcosto, trtotal, trcuantos, trestado, trequipo, trvacio) values(" & elnumAut & ", '" & main.lblfecaja.Text & "', 'AUTC', '" & "Ajuste por Recolección" & "', " & "'Realización fisica de Inventario " & "', " & "'" & NombreEmpresa.ToString() & "', '" & UserOnline & "', 'Todas exis.', '" & "Autoconsumo" & "', " & "'Admin', " & Replace(tpendT, ",", ".") & ", " & Replace(viva, ",", ".") & ", " & 0 & ", " & 0 & ", 'Libre', '" & YoSoy & "', '" & "DordaBex Soft" & "');") = True Then

@@ -150,7 +150,7 @@ Partial Public Class scanpalm
     End Sub
 
     Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tlmostrarhis.Click
-        If lblnamehist.Text = "" And lblnamehist.Text = "Sin Archivo" Then Exit Sub
+        If lblnamehist.Text = "" Or lblnamehist.Text = "Sin Archivo" Then Exit Sub
         If AbrirHistoricos(lblnamehist.Text) = True Then
             lblfuncion.Text = "Historico Aplicado del " & dbhistorico.Item(0, slrow).Value
             TabControl1.SelectTab(0)

@@ -288,6 +288,7 @@ Partial Public Class setup
                 Dim I As Integer = 0
                 Dim tipito As String
                 'Para llenar los tipos de contribuyentes segun país
+                cmbuseriva.Items.Clear()
                 For I = 0 To 6
                     tipito = ElTipo_Contribuyente(I, MyCodeCountry)
                     If tipito <> "" Then

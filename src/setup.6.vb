@@ -295,11 +295,11 @@ Partial Public Class setup
     End Sub
     Private Sub mostrarImagen(ByVal rutaimagen As String)
         Try
-            Dim flImagen As New FileStream(rutaimagen, FileMode.Open, FileAccess.Read)
-            ' Any failure to open or read the file leaves the logo box empty.
-            pboxlogo.Image = Nothing
-            pboxlogo.Image = System.Drawing.Image.FromStream(flImagen)
-            flImagen.Close()
+            Using flImagen As New FileStream(rutaimagen, FileMode.Open, FileAccess.Read)
+                ' Any failure to open or read the file leaves the logo box empty.
+                pboxlogo.Image = Nothing
+                pboxlogo.Image = System.Drawing.Image.FromStream(flImagen)
+            End Using
         Catch ex As Exception
             pboxlogo.Image = Nothing
         End Try

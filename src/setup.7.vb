@@ -58,8 +58,12 @@ Partial Public Class setup
         opl1.Filter = "Imagenes (*.Jpg, Png, Gif, Bmp) |*.jpg; *.png; *.Gif; *.bmp"
         Try
             If opl1.ShowDialog = Windows.Forms.DialogResult.OK Then
+                Dim oldLogo As Image = pboxlogo.Image
                 pboxlogo.Image = Nothing
-                pboxlogo.Image = Image.FromFile(opl1.FileName)
+                If oldLogo IsNot Nothing Then oldLogo.Dispose()
+                Using picked As Image = Image.FromFile(opl1.FileName)
+                    pboxlogo.Image = New Bitmap(picked)
+                End Using
                 ' CambiarImagePr stores a 135 x 135 copy as Servicios\logo1.jpg. If it returns
                 ' False, the preview is cleared so it does not show a logo that was not stored.
                 If CambiarImagePr(opl1.FileName, 135, 135, RGlobaL + Empfolder + "Servicios\logo1.jpg") = False Then
@@ -307,7 +311,7 @@ Partial Public Class setup
         If Not IsNumeric(txtpresIfn.Text) Then
             MsgBox("Existe un valor numerico incorrecto" & vbCrLf & "¡Solo numeros enteros!", MsgBoxStyle.Exclamation, "Numero invalido") : Exit Sub
         End If
-        If Not IsNumeric(txtnotafn.Text) Then
+        If Not IsNumeric(txtnumcompras.Text) Then
             MsgBox("Existe un valor numerico incorrecto" & vbCrLf & "¡Solo numeros enteros!", MsgBoxStyle.Exclamation, "Numero invalido") : Exit Sub
         End If
         If Not IsNumeric(txtrecibointerno.Text) Then

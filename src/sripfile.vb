@@ -104,15 +104,16 @@ Public Class sripfile
     Private Sub EliminarListadoActualToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EliminarListadoActualToolStripMenuItem.Click
         Dim res As Short = MsgBox("¿Desea Eliminar el contenido del Scrip?", MsgBoxStyle.Question + vbYesNo, "Eliminar Listado")
         If res = vbNo Then Exit Sub
-        ' The rows are cleared before the file is deleted, and a failed delete shows no message.
-        db1.Rows.Clear()
+        ' The rows are cleared only after the file is deleted, and a failed delete shows a message.
         Try
             If My.Computer.FileSystem.FileExists(RGlobaL & Empfolder & "Servicios\SC1.DAT") Then
                 My.Computer.FileSystem.DeleteFile(RGlobaL & Empfolder & "Servicios\SC1.DAT")
                 MsgBox("¡Scrip Eliminado!", MsgBoxStyle.Information, "Archivo de Scrip")
             End If
+            db1.Rows.Clear()
 
         Catch ex As Exception
+            MsgBox("¡Imposible Eliminar!", MsgBoxStyle.Exclamation, "Archivo de Scrip")
 
         End Try
 

@@ -139,6 +139,7 @@ Public Class stock
                 Next
                 CN_Close(CoN)
             Else
+                CN_Close(CoN)
                 Get_ExisteCombos = 3
                 Exit Function
             End If

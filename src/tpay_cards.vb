@@ -223,7 +223,7 @@ Public Class tpay_cards
         If CerrarsiFalta = 1 Then
             ' A zero total is let through. Only a partial, non-zero total is rejected when
             ' CerrarsiFalta is 1.
-            If CDbl(lbltotalTarjetas.Text) > 0 And CDbl(lbltotalTarjetas.Text) < masmount Then
+            If CDbl(lbltotalTarjetas.Text) > 0 And CDbl(lbltotalTarjetas.Text) + PagadoTot < masmount Then
                 MsgBox("El Valor total debe ser igual a " & My_Formati(masmount, decTot, 1), MsgBoxStyle.Exclamation, "Valor inferior al Total")
                 Exit Sub
             End If
@@ -419,7 +419,7 @@ Public Class tpay_cards
         SifuncVpos = False
         tlvpos.Enabled = False
         txtref.Enabled = True
-        If TipoCard = 0 Then
+        If TipoCard <> 0 Then
             cmbcards.Enabled = True
         End If
         MsgBox("¡Desactivado el enlace de cobro a la plataforma Vpos!", MsgBoxStyle.Information, "Enlace Vpos desactivado")

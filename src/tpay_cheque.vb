@@ -203,7 +203,7 @@ Public Class tpay_cheque
         If CerrarsiFalta = 1 Then
             ' A total of exactly 0 passes this check, so accepting with no cheques is allowed even
             ' when ilo is 1.
-            If CDbl(lbltotalcheq.Text) > 0 And CDbl(lbltotalcheq.Text) < masmount Then MsgBox("El Valor total de Cheques debe ser igual a " & My_Formati(masmount, decTot, 1), MsgBoxStyle.Exclamation, "Valor inferior al Total") : Exit Sub
+            If CDbl(lbltotalcheq.Text) > 0 And CDbl(lbltotalcheq.Text) + pagadotot < masmount Then MsgBox("El Valor total de Cheques debe ser igual a " & My_Formati(masmount - pagadotot, decTot, 1), MsgBoxStyle.Exclamation, "Valor inferior al Total") : Exit Sub
         End If
         Dim procesar As Boolean = True
         ' procesar is False only when ilo is not 0 and the total exceeds masmount, except in mode

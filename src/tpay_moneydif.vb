@@ -226,12 +226,12 @@ Public Class tpay_moneydif
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 
-        ' Worked rules for masmount 100: with CerrarsiFalta 1, a total of 60 is refused, 0 passes
-        ' and 120 is refused; with CerrarsiFalta 0, any total passes.
+        ' Worked rules for masmount 100 and nothing already paid: with CerrarsiFalta 1, a total of
+        ' 60 is refused, 0 passes and 120 is refused; with CerrarsiFalta 0, any total passes.
         If lbltotalotros.Text <= 0 Then lbltotalotros.Text = 0
 
         If CerrarsiFalta = 1 Then
-            If lbltotalotros.Text > 0 And lbltotalotros.Text < masmount Then
+            If lbltotalotros.Text > 0 And lbltotalotros.Text + PagadoTot < masmount Then
                 MsgBox("El Valor total debe ser igual a " & My_Formati(masmount, decTot, 1), MsgBoxStyle.Exclamation, "Valor inferior al Total")
                 Exit Sub
             End If

@@ -330,10 +330,10 @@ Public Class tpay_others
     End Sub
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         If lbltotalotros.Text <= 0 Then lbltotalotros.Text = 0
-        ' With CerrarsiFalta = 1, a total between 0 and the amount due is rejected, but a total of
-        ' 0 still closes.
+        ' With CerrarsiFalta = 1, a total above 0 that, with what was already paid, stays below the
+        ' amount due is rejected, but a total of 0 still closes.
         If CerrarsiFalta = 1 Then
-            If lbltotalotros.Text > 0 And lbltotalotros.Text < masmount Then
+            If lbltotalotros.Text > 0 And lbltotalotros.Text + PagadoTot < masmount Then
                 MsgBox("El Valor total en " & cmbmedio.Text & " debe ser igual a " & My_Formati(masmount, decTot, 1), MsgBoxStyle.Exclamation, "Valor inferior al Total")
                 Exit Sub
             End If
@@ -402,6 +402,9 @@ Public Class tpay_others
         txtc1.Text = 0
         txtref1.Text = ""
         cmbcuenta1.Text = ""
+        lblidbanco1.Text = ""
+        lblbanco1.Text = ""
+        lblcta1.Text = ""
         cmbmedio.Text = ""
         btnagree.Enabled = False
         SumaTrans()

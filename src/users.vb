@@ -5,6 +5,7 @@ Public Class users
     Inherits System.Windows.Forms.Form
 
     Dim crear1 As Short
+    Dim listaLeida As Boolean
     Private Sub User1_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 
         Label4.BackColor = MyColorDordaBex
@@ -22,6 +23,7 @@ Public Class users
         Dim contraseña As String
 
         Dim midescriptor As Correo
+        listaLeida = False
         Dim elegido As Boolean = ConectaLe(Ser_localHost, User_root, Password_root, DBGlobal)
         If elegido = False Then
             Exit Sub
@@ -56,9 +58,11 @@ Public Class users
                 LVw1.Items(i).SubItems.Add(contraseña)
                 LVw1.Items(i).SubItems.Add(myData.Rows(i).Item("permisos").ToString)
             Next i
+            listaLeida = True
             Call CN_Close(CoN)
         Catch ex As Exception
             Call CN_Close(CoN)
+            MsgBox("No se pudo cargar la lista de usuarios" & vbCrLf & ex.Message, MsgBoxStyle.Critical, "Usuarios")
         End Try
     End Sub
     Private Function DevPermiso(ByVal ncodem As Integer) As String
@@ -84,6 +88,11 @@ Public Class users
     Private Sub user1_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         If cmdsave.Enabled = True Then
             e.Cancel = True
+            Exit Sub
+        End If
+        ' A list that could not be read says nothing about the users, so it does not hold the form.
+        If Not listaLeida Then
+            Me.Dispose()
             Exit Sub
         End If
         Dim permi As Boolean

@@ -245,6 +245,8 @@ Partial Public Class ventas
                 Return False
             End If
         Catch ex As Exception
+            lblfind.Text = ""
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
             CN_Close(CoN) : Return False
         End Try
     End Function
@@ -258,7 +260,7 @@ Partial Public Class ventas
         myData = New DataTable
         myCommand.Connection = CoN
         myCommand.CommandText = "select scode, sdescribe, sdepartamento, scosto, sventa1, sporc1, sventa2, sporc2, sventa3, sporc3, sventa4, " & _
-                                "sporc4, smedida, siva, scmd,sserialchk, semptychk, ssalidasx, stotalsalidas, stotalsalidas2, sfechav, sdescuenta, scomision, smoneydif "
+                                "sporc4, smedida, siva, scmd,sserialchk, semptychk, ssalidasx, stotalsalidas, stotalsalidas2, sfechav, sdescuenta, scomision, smoneydif, sambito "
         myCommand.CommandText &= "FROM servicios where scode =@bfind "
         myCommand.Parameters.Clear()
         myCommand.Parameters.AddWithValue("@bfind", bfind)
@@ -282,7 +284,7 @@ Partial Public Class ventas
                 lblfindDen.Text = 5
                 lblambitoservicio.Text = Val(myData.Rows(0).Item("sambito").ToString)
                 If lblfindDen.Text = "1" Then lblfindexiste.Text = "~"
-                lblfindtipo.Text = myData.Rows(0).Item("pmedida").ToString
+                lblfindtipo.Text = myData.Rows(0).Item("smedida").ToString
                 If CDbl(myData.Rows(0).Item("sventa1").ToString) > 0 Then iPrecio1 = CDbl(Reemplazardecimales(myData.Rows(0).Item("sventa1").ToString)) Else iPrecio1 = 0
                 If CDbl(myData.Rows(0).Item("sventa2").ToString) > 0 Then iPrecio2 = CDbl(Reemplazardecimales(myData.Rows(0).Item("sventa2").ToString)) Else iPrecio2 = 0
                 lblotracambia.Text = Val(myData.Rows(0).Item("smoneydif").ToString)
@@ -294,12 +296,9 @@ Partial Public Class ventas
                 cmbprecio.Text = iPrecio1
                 If PredBs2 And iPrecio2 > 0 Then cmbprecio.Text = iPrecio2
 
-                ct1.Text = myData.Rows(0).Item("pncombo").ToString
-                ct1.Tag = Val(myData.Rows(0).Item("pcont1").ToString)
-                ct2.Text = myData.Rows(0).Item("pncombo1").ToString
-                ct2.Tag = Val(myData.Rows(0).Item("pcont2").ToString)
-                ct3.Text = myData.Rows(0).Item("pncombo2").ToString
-                ct3.Tag = Val(myData.Rows(0).Item("pcont3").ToString)
+                ct1.Text = "" : ct1.Tag = ""
+                ct2.Text = "" : ct2.Tag = ""
+                ct3.Text = "" : ct3.Tag = ""
 
                 DisplayLCD(lblfind.Text.ToUpper, Mone.ToString & " " & cmbprecio.Text)
                 Try

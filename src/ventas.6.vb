@@ -24,10 +24,15 @@ Partial Public Class ventas
         ' still points at it.
         AutosumaFac()
 
-        ' GkillMesa and EN_Uso read lbltipo and lbltable, so they must run before those labels are
+        ' The delete and EN_Uso read lbltipo and lbltable, so they must run before those labels are
         ' switched to the target table.
-        GkillMesa(Val(lbltable.Text))
-        main.EN_Uso(Strings.Left(lbltipo.Text, 1), Val(lbltable.Text), 0, "", "")
+        GuardarDatosMesas(Val(lbltable.Text), Val(lblcuenta.Text) - 1)
+        ' The source stays in use while its other accounts hold lines, as VSalir leaves it.
+        If lbllaotra.Text > 0 Then
+            main.EN_Uso(Strings.Left(lbltipo.Text, 1), Val(lbltable.Text), 1, CStr(lblmesname.Tag), lblmesname.Text)
+        Else
+            main.EN_Uso(Strings.Left(lbltipo.Text, 1), Val(lbltable.Text), 0, "", "")
+        End If
         lbltipo.Text = chepa
         lbltable.Text = chepa1
         ' Loads the target account's own lines first; the buffered lines are then appended after
@@ -60,7 +65,7 @@ Partial Public Class ventas
 
         For x = 0 To dbcuenta.Rows.Count - 1 Step 1
 
-            If IsNumeric(dbcuenta.Item(4, x).Value) Then dtTotal = dbcuenta.Item(4, x).Value
+            If IsNumeric(dbcuenta.Item(4, x).Value) Then dtTotal = dbcuenta.Item(4, x).Value Else dtTotal = 0
 
             ' Any code other than IVA1 to IVA3, including an empty cell, is counted as zero-rate.
             If dbcuenta.Item(5, x).Value = "IVA1" Then
@@ -105,12 +110,10 @@ Partial Public Class ventas
 
         Dim i_18, i_28, i_38 As Double
 
-        ' This works with either decimal separator. With a rate of 16, "16.00" gives "0.16.00",
-        ' and Val stops at the second dot, giving 0.16. "16,00" gives "0.1600", which is also
-        ' 0.16.
-        i_18 = i18 * Val("0." & Replace(Format(Iva1, "00.00"), ",", ""))
-        i_28 = i28 * Val("0." & Replace(Format(Iva2, "00.00"), ",", ""))
-        i_38 = i38 * Val("0." & Replace(Format(Iva3, "00.00"), ",", ""))
+        ' The rate is a percent, so a rate of 16 gives 0.16 and a rate of 12.5 gives 0.125.
+        i_18 = i18 * CDbl(Iva1) / 100
+        i_28 = i28 * CDbl(Iva2) / 100
+        i_38 = i38 * CDbl(Iva3) / 100
 
         SumPExe = My_Formati(i18 + i28 + i38, decRen)
 

@@ -224,8 +224,8 @@ Partial Public Class ventas
                 If btndeparta.Text = "ODepart" Then BuscaFacil.lbladd.BackColor = Color.Black
             Case Color.Black
                 lbladd.BackColor = Color.Blue
-                If btntabla.Text = "OTable" Then Htabla.lblerror.BackColor = Color.Black
-                If btndeparta.Text = "ODepart" Then BuscaFacil.lbladd.BackColor = Color.Black
+                If btntabla.Text = "OTable" Then Htabla.lblerror.BackColor = Color.Blue
+                If btndeparta.Text = "ODepart" Then BuscaFacil.lbladd.BackColor = Color.Blue
             Case Color.Blue
                 lbladd.BackColor = Color.Green
                 If btntabla.Text = "OTable" Then Htabla.lblerror.BackColor = Color.Green

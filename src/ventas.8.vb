@@ -99,6 +99,7 @@ Partial Public Class ventas
             Next
             Return True
         Catch ex As Exception
+            MsgBox("¡No se pudo guardar el archivo del autoconsumo! " & ex.Message, MsgBoxStyle.Exclamation, "Autoconsumo")
             Return False
         Finally
             FileClose(1)

@@ -272,6 +272,30 @@ Public Class JobsBackOfficeTests
         Assert.Equal(5.0, Num("select pventa1 from productos where pcode = 'P2'"))
     End Sub
 
+    ''' <summary>
+    ''' A 50 % margin on all prices sets them from the cost (1 becomes 1.5) and leaves the cost as it
+    ''' was.
+    ''' </summary>
+    <Fact>
+    Public Sub J46_MargenEnTodos_NoCambiaElCosto()
+        Empezar("d3restaurant_bo46m")
+        Producto("P1", "CAFE", 1, "BEBIDAS", 10, venta1:=2)
+        ltrue = True
+        Dim inv As invent = Inventario()
+        Dim p As price = Formas.price
+        AlMostrar(p, Sub()
+                         p.RadioButton2.Checked = True
+                         p.txtcriterio.Text = "BEBIDAS"
+                         p.ComboBox1.Text = "Todos"
+                         p.rbpor.Checked = True
+                         p.txtporcentchange.Text = "50"
+                         p.cmdsalvar.PerformClick()
+                     End Sub, Sub() inv.AumentarODisminuirPreciosToolStripMenuItem.PerformClick())
+        Assert.Contains("Cambio de Precios", Avisos)
+        Assert.Equal(1.0, Num("select pcosto from productos where pcode = 'P1'"))
+        Assert.Equal(1.5, Num("select pventa1 from productos where pcode = 'P1'"))
+    End Sub
+
     <Fact>
     Public Sub J47_CambiarEquivalenciaDeMoneda_YAgotadoACero()
         Empezar("d3restaurant_bo47")

@@ -79,6 +79,31 @@ Public Class LayoutATests
         f.Close()
     End Sub
 
+    ''' <summary>
+    ''' A new batch keeps the final location picked for it: Deposito 2 is stored as 2 and shown again
+    ''' when the saved batch is reloaded.
+    ''' </summary>
+    <Fact>
+    Public Sub ProduceGuardaLaUbicacionFinalElegida()
+        Empezar("d3restaurant_layouta2u")
+        Sql("INSERT INTO productos(pcode, pdescribe, pmedida, pden, piva) VALUES('PF', 'Pan', 'UNI', 0, 'IVA1');")
+        Sql("INSERT INTO formula_list(flid, flnombre, fltime, flfinalqty) VALUES(7, 'Pan de harina', 2, 1);")
+        Sql("INSERT INTO formula_prd(fpidlist, fpcode, fpproducto, fpqty, fpunidad, fptipoprod, fpcheck) VALUES(7, 'P1', 'Harina', 1, 0, 0, 0);")
+        Dim f As New Produce()
+        f.Show()
+        f.TabControl1.SelectedIndex = 1
+        ResponderSi(Sub() f.btnnew.PerformClick(), Sub(d)
+                                                        f.lblidreceta.Text = "7" : f.lblcodprodfinal.Text = "PF"
+                                                        d.Close()
+                                                    End Sub)
+        f.txtnameproduce.Text = "Pan del dia" : f.txtcant.Text = "2" : f.txtlote.Text = "L-1"
+        f.cmbubicafin.Text = "Deposito 2"
+        ResponderSi(Sub() f.cmdsalvar.PerformClick())
+        Assert.Equal(2L, CLng(TestDb.Valor("select plfinaluni from produce_list where plnrolote='L-1'")))
+        Assert.Equal("Deposito 2", f.cmbubicafin.Text)
+        f.Close()
+    End Sub
+
     <Fact>
     Public Sub TrasladosProcesaUnAutoconsumo()
         Empezar("d3restaurant_layouta3")

@@ -109,8 +109,8 @@ Partial Public Class proveedor
                         dbfact(0, dbfact.RowCount - 1).Style.ForeColor = Color.Black
                     End If
                 Next
-                CN_Close(CoN)
             End If
+            CN_Close(CoN)
             ' Debt is total minus paid over both lists. For example, 1500 billed and 400 paid
             ' shows 1100.
             lbldeuda.Text = My_Formati(TotalDebe - TotalPagado, decTot, 1)
@@ -124,6 +124,7 @@ Partial Public Class proveedor
             Abrir_PProv(lblid.Text)
         Catch ex As Exception
             CN_Close(CoN)
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     ''' <summary>

@@ -103,7 +103,7 @@ Partial Public Class proveedor
             ' so 1234,5 under a comma-decimal culture is written to SQL as 1234.5.
             If CrearVarios("INSERT INTO proveedores(snombre, srif, sobserva, stelefono, sdireccion, scorreo, " & _
                            " svendedor, scorreo1, spaginaweb, scuenta1, sbanco1, otros, svarios, ssaldo , ssaldoa) " & _
-                           "VALUES('" & MySqlHelper.EscapeString(txtdescribe.Text.ToUpper) & " ', " & _
+                           "VALUES('" & MySqlHelper.EscapeString(txtdescribe.Text.ToUpper) & "', " & _
                            "'" & MySqlHelper.EscapeString(Replace(Trim(txtrif.Text.ToUpper), "-", "")) & "', " & _
                            "'" & MySqlHelper.EscapeString(txtobserva.Text) & "', " & _
                            "'" & MySqlHelper.EscapeString(txttel.Text) & "', " & _
@@ -124,7 +124,7 @@ Partial Public Class proveedor
                     ' INSERT, and it is keyed by the same normalised RIF.
                     EntornoSucursalPrepara(2, Replace(Trim(txtrif.Text.ToUpper), "-", ""), "INSERT INTO proveedores(snombre, srif, sobserva, stelefono, sdireccion, scorreo, " & _
                    " svendedor, scorreo1, spaginaweb, scuenta1, sbanco1, otros, svarios, ssaldo, ssaldoa) " & _
-                   "VALUES('" & MySqlHelper.EscapeString(txtdescribe.Text.ToUpper) & " ', " & _
+                   "VALUES('" & MySqlHelper.EscapeString(txtdescribe.Text.ToUpper) & "', " & _
                    "'" & MySqlHelper.EscapeString(Replace(Trim(txtrif.Text.ToUpper), "-", "")) & "', " & _
                    "'" & MySqlHelper.EscapeString(txtobserva.Text) & "', " & _
                    "'" & MySqlHelper.EscapeString(txttel.Text) & "', " & _

@@ -131,6 +131,12 @@ Public Class retener
                         txtaplica.Text = Trim(myData.Rows(0).Item("fdatea").ToString)
                     End If
                     btndel.Enabled = True
+                Else
+                    txtctrl.Text = ""
+                    txtmonto.Text = ""
+                    date1.Text = Trim(main.lblfecaja.Text)
+                    txtaplica.Text = Trim(main.lblfecaja.Text)
+                    btndel.Enabled = False
                 End If
                 gp4.Enabled = True
                 btnaplic.Enabled = True
@@ -154,6 +160,10 @@ Public Class retener
             CN_Close(CoN)
         Catch myerror As Exception
             CN_Close(CoN)
+            gp4.Enabled = False
+            btnaplic.Enabled = False
+            btndel.Enabled = False
+            MsgBox(myerror.Message, MsgBoxStyle.Critical, "Buscar documentos")
         End Try
     End Sub
 
@@ -349,7 +359,7 @@ Public Class retener
                 End If
                 ' Cancelling sets the amount to 0 and empties number and dates. A later search
                 ' then finds fnumret empty and leaves the cancel button disabled.
-                If CrearVarios("UPDATE VENTAS set fretiva = 0, fretisrl ='', fnumret ='', fdatea =''  where Ftipo ='" & MySqlHelper.EscapeString(lbltipo.Text) & "' and fnumero = '" & MySqlHelper.EscapeString(lbldoc.Text) & "' and fdate = '" & MySqlHelper.EscapeString(lblfecha.Text) & "'; ") = True Then
+                If CrearVarios("UPDATE VENTAS set fretiva = 0, fretisrl ='', fnumret ='', fdatea =''  where Ftipo ='" & MySqlHelper.EscapeString(lbltipo.Text) & "' and fnumero = '" & MySqlHelper.EscapeString(lbldoc.Text) & "' and fpedid ='" & MySqlHelper.EscapeString(lblpedido.Text) & "' and ffctcontrol ='" & MySqlHelper.EscapeString(lblctrl.Text) & "' and fdate = '" & MySqlHelper.EscapeString(lblfecha.Text) & "'; ") = True Then
                     MsgBox("¡Retención Eliminada Satisfactoriamente!", MsgBoxStyle.Information, "Retención Aplicada")
                     clearTx()
                     txtnum.Text = ""

@@ -42,6 +42,44 @@ Public Class BackOfficeFaultsTests
     End Sub
 
     <Fact>
+    Public Sub Proveedor_SalirConUnProveedorSinGuardarLoConserva()
+        Empezar("provsalir")
+        Dim p As New proveedor
+        p.lblaccion.Text = "0"
+        Responder(Sub()
+                      p.Show()
+                      p.ToolStripButton1.PerformClick()
+                      p.txtdescribe.Text = "DISTRIBUIDORA SOL"
+                      p.SalirToolStripMenuItem.PerformClick()
+                  End Sub)
+        ' The close is refused while the new supplier is unsaved, so the form and its data stay.
+        Assert.False(p.IsDisposed)
+        Assert.Equal("DISTRIBUIDORA SOL", p.txtdescribe.Text)
+        p.cmdcancel.PerformClick()
+        p.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub Proveedor_ListaElSaldoAFavorConPuntoDecimal()
+        Empezar("provsaldo")
+        Sql("INSERT INTO proveedores(sproid, snombre, srif, ssaldoa) VALUES(7, 'DISTRIBUIDORA', 'J70', 1500.75);")
+        ' A country with the decimal point (Panamá, República Dominicana) on a machine set to it.
+        Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Dim punto As Globalization.CultureInfo = CType(cultura.Clone(), Globalization.CultureInfo)
+        punto.NumberFormat.NumberDecimalSeparator = "." : punto.NumberFormat.NumberGroupSeparator = ","
+        Dim antes As Boolean = eDec
+        Threading.Thread.CurrentThread.CurrentCulture = punto : eDec = True
+        Dim p As New proveedor
+        Try
+            Responder(Sub() p.Show())
+            Assert.Equal(My_Formati(1500.75, decTot, 1), p.db1.Item(5, 0).Value)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = cultura : eDec = antes
+            p.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Servicios_ListadoCompletoSeImprime()
         Empezar("serv")
         Sql("INSERT INTO servicios(scode, sdescribe, sextras, sgarantia, sventa1, smedida, siva) VALUES('S9', 'LAVADO', 'CERA', '30 DIAS', 5, 'UNI', 'EXENTO');")

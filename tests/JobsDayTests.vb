@@ -460,6 +460,48 @@ Public Class JobsDayTests
     End Sub
 
     <Fact>
+    Public Sub Retener_UnaFacturaSinComprobanteNoTomaElDeLaAnterior()
+        Empresa("d3restaurant_jd21b")
+        Sql("INSERT INTO ventas(fpedid, ftipo, fnumero, fdate, fclienterif, fclienten, ffctcontrol, fbase1, fiva1, ftotal) VALUES (7, 'FCT', '100', @p0, 'J-1', 'CLIENTE', 'Z1B', 100, 16, 116), (8, 'FCT', '101', @p0, 'J-2', 'OTRO', 'Z1B', 100, 16, 116)", Hoy())
+        Dim r As retener = Formas.retener
+        Responder(Sub() Seguridad(63, ""))
+        r.cmboperacion.Text = "01 Factura" : r.txtnum.Text = "100" : r.datefecha1.Value = Today : r.txtserial.Text = "Z1B"
+        Responder(Sub() r.Button4.PerformClick())
+        r.txtctrl.Text = "RET-55" : r.txtmonto.Text = "12"
+        Responder(Sub() r.btnaplic.PerformClick())
+        r.cmboperacion.Text = "01 Factura" : r.txtnum.Text = "100" : r.txtserial.Text = "Z1B"
+        Responder(Sub() r.Button4.PerformClick())
+        Assert.True(r.btndel.Enabled)
+        ' Invoice 101 has no receipt: the one of invoice 100 is not left there to apply or cancel.
+        r.cmboperacion.Text = "01 Factura" : r.txtnum.Text = "101" : r.txtserial.Text = "Z1B"
+        Responder(Sub() r.Button4.PerformClick())
+        Assert.Equal("", r.txtctrl.Text)
+        Assert.False(r.btndel.Enabled)
+        r.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Retener_AnularQuitaSoloLaRetencionDelDocumentoHallado()
+        Empresa("d3restaurant_jd21c")
+        ' Two fiscal printers gave invoice 100 on the same day.
+        Sql("INSERT INTO ventas(fpedid, ftipo, fnumero, fdate, fclienterif, fclienten, ffctcontrol, fbase1, fiva1, ftotal) VALUES (7, 'FCT', '100', @p0, 'J-1', 'CLIENTE', 'Z1B', 100, 16, 116), (8, 'FCT', '100', @p0, 'J-2', 'OTRO', 'Z2C', 100, 16, 116)", Hoy())
+        Dim r As retener = Formas.retener
+        Responder(Sub() Seguridad(63, ""))
+        For Each ret As String() In {New String() {"Z1B", "RET-55", "12"}, New String() {"Z2C", "RET-56", "10"}}
+            r.cmboperacion.Text = "01 Factura" : r.txtnum.Text = "100" : r.datefecha1.Value = Today : r.txtserial.Text = ret(0)
+            Responder(Sub() r.Button4.PerformClick())
+            r.txtctrl.Text = ret(1) : r.txtmonto.Text = ret(2)
+            Responder(Sub() r.btnaplic.PerformClick())
+        Next
+        r.cmboperacion.Text = "01 Factura" : r.txtnum.Text = "100" : r.txtserial.Text = "Z1B"
+        Responder(Sub() r.Button4.PerformClick())
+        Responder(Sub() r.btndel.PerformClick())
+        Assert.Equal("0|", TestDb.Valor("select concat(fretiva, '|', fnumret) from ventas where fpedid = 7"))
+        Assert.Equal("10|RET-56", TestDb.Valor("select concat(fretiva, '|', fnumret) from ventas where fpedid = 8"))
+        r.Close()
+    End Sub
+
+    <Fact>
     Public Sub Cupon_SeCreaConSuImagenSeEditaYSeElimina()
         Empresa("d3restaurant_jd22")
         Dim c As CuponOferta = Formas.CuponOferta

@@ -362,8 +362,8 @@ Partial Public Class proveedor
         Dim Exportar_Reporte As New SaveFileDialog
         Exportar_Reporte.Title = "Exportar Listado de Proveedores"
         Exportar_Reporte.Filter = "Archivo de Excel (*.xls) |*.xls| Archivo de texto delimitado por tabulaciones (*.txt) |*.txt"
-        ' Any error from the dialog or the export is swallowed, so a failed export shows no
-        ' message.
+        ' A failed export is reported by ExportarReporte; an error from the dialog itself is
+        ' swallowed.
         Try
             If Exportar_Reporte.ShowDialog = Windows.Forms.DialogResult.OK Then
                 ExportarReporte(Exportar_Reporte.FileName)

@@ -38,9 +38,10 @@ Partial Public Class proveedor
             FileClose(1)
             MsgBox("¡Exportado satisfactoriamente!", vbInformation, "Exportar")
         Catch ex As Exception
-            ' Export errors are reported through Errores_locales with the VB error number and the
-            ' exception text.
+            ' Export errors are logged through Errores_locales with the VB error number and the
+            ' exception text, and the user is told the file was not exported.
             Errores_locales(Err.Number, ex.Message, "Exportar Listado de Proveedores")
+            MsgBox("Imposible Exportar archivo", MsgBoxStyle.Exclamation, "Exportar")
         Finally
             ' File number 1 is closed here as well, so a failure partway through writing still
             ' releases the file.

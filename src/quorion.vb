@@ -544,7 +544,7 @@ Public Class quorion
                            Return False
                        End If
                    Else
-                       cmd = "F2" & ";" & 3 & ";" & """" & Left(grid.Item(2, fila).Value, 25) & """" & ";" & strPrecio & ";" & nIVA & ";" & strCantidad
+                       cmd = "F2" & ";" & 3 & ";" & """" & Left(Reemp(grid.Item(2, fila).Value.ToString), 25) & """" & ";" & strPrecio & ";" & nIVA & ";" & strCantidad
                        result = SendCommand(cmd, vout)
                        If result <> 0 Then
                            QUO_ReadStatus()

@@ -339,6 +339,12 @@ Public Class quorion
                nIVA = "4"
                cmd = "F2" & ";" & 3 & ";""" & "SERVICIO (" & prrecs & " %)" & """" & ";" & Tot_Recargos & ";" & nIVA & ";" & r2
                result = SendCommand(cmd, vout)
+               If result <> 0 Then
+                   QUO_StatusErroR(result)
+                   QUO_CancelTR()
+                   PFNerror = True
+                   Return False
+               End If
            End If
            If prdes > 0 Then
                prdesc = Format(prdes, "00.00")
@@ -346,6 +352,12 @@ Public Class quorion
                ' comma-decimal culture 10 becomes "10,00" and then "1000".
                cmd = "F2" & ";" & 6 & ";" & ";" & 1 & ";""" & "Descuento %" & """" & ";" & Replace(prdesc, ",", "") & ";" & ";" & 356
                result = SendCommand(cmd, vout)
+               If result <> 0 Then
+                   QUO_StatusErroR(result)
+                   QUO_CancelTR()
+                   PFNerror = True
+                   Return False
+               End If
            End If
            PFNerror = False
            Dim modoP, mpagos1 As String

@@ -582,12 +582,24 @@ Public Class quorion
                nIVA = "4"
                cmd = "F2" & ";" & 3 & ";" & """" & "SERVICIO (" & prrecs & " %)" & """" & ";" & Tot_Recargos & ";" & nIVA & ";" & r2
                result = SendCommand(cmd, vout)
+               If result <> 0 Then
+                   QUO_ReadStatus()
+                   QUO_CancelTR()
+                   PFNerror = True
+                   Return False
+               End If
            End If
            If prdes > 0 Then
                Dim prdesc As String
                prdesc = Format(prdes, "00.00")
                cmd = "F2" & ";" & 6 & ";" & ";" & 1 & ";""" & "Descuento %" & """" & ";" & Replace(prdesc, ",", "") & ";" & ";" & 356
                result = SendCommand(cmd, vout)
+               If result <> 0 Then
+                   QUO_ReadStatus()
+                   QUO_CancelTR()
+                   PFNerror = True
+                   Return False
+               End If
            End If
            cmd = "U5;1"
            result = SendCommand(cmd, vout)

@@ -423,7 +423,7 @@ Public Class quorion
            ' Rows from the next free one up to 9 are written blank, so only this receipt's lines
            ' fill the footer.
            If fila2 < 9 Then
-               For f = fila2 To 9
+               For f = fila2 + 1 To 9
                    cmd = "U9;" & f & ";0;" & """" & """"
                    result = SendCommand(cmd, vout)
                Next
@@ -632,7 +632,7 @@ Public Class quorion
            ' Unlike QUO_Legal, no FisMsgDynamic rows are added, so fila2 reaches at most 4 before
            ' the blank fill.
            If fila2 < 9 Then
-               For f = fila2 To 9
+               For f = fila2 + 1 To 9
                    cmd = "U9;" & f & ";0;" & """" & """"
                    result = SendCommand(cmd, vout)
                Next

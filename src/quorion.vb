@@ -463,8 +463,9 @@ Public Class quorion
            End If
        Catch ex As Exception
            ' Exceptions here, for example from a grid cell that CDbl cannot convert, show the
-           ' printer status first and then the generic failure message.
+           ' printer status first, cancel the open invoice and then show the generic failure message.
            QUO_ReadStatus()
+           QUO_CancelTR()
            MsgBox("Ocurrió un Error durante la facturación, ¡Se cancelará la Impresión!", MsgBoxStyle.Critical, "Error al facturar")
            Return False
        End Try
@@ -663,6 +664,7 @@ Public Class quorion
                Return False
            End If
        Catch ex As Exception
+           QUO_CancelTR()
            MsgBox("Ocurrió un Error durante la facturación, ¡Se cancelará la Impresión!", MsgBoxStyle.Critical, "Error al facturar")
            Return False
        End Try

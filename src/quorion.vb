@@ -773,7 +773,7 @@ ByVal PedNum As String, ByVal b1 As Double, ByVal b2 As Double, ByVal b3 As Doub
            Next
            cmd = "F1" & ";" & 3 & ";" & """" & StrDup(40, "-") & """"
            result = SendCommand(cmd, vout)
-           cmd = "F1" & ";" & 3 & ";" & """" & Left("SUBTTL   " & Space(27), 27) & "  " & Right(Space(11) & Mone.ToString & Math.Round(Tot_Desc, 3), 11) & """"
+           cmd = "F1" & ";" & 3 & ";" & """" & Left("SUBTTL   " & Space(27), 27) & "  " & Right(Space(11) & Mone.ToString & Math.Round(SubTotal, 3), 11) & """"
            result = SendCommand(cmd, vout)
            cmd = "F1" & ";" & 3 & ";" & """" & StrDup(40, "-") & """"
            result = SendCommand(cmd, vout)
@@ -944,7 +944,7 @@ ByVal PedNum As String, ByVal b1 As Double, ByVal b2 As Double, ByVal b3 As Doub
            Next
            cmd = "F1" & ";" & 3 & ";" & """" & StrDup(40, "-") & """"
            result = SendCommand(cmd, vout)
-           cmd = "F1" & ";" & 3 & ";" & """" & Left("SUBTTL   " & Space(27), 27) & "  " & Right(Space(11) & Mone.ToString & Math.Round(Tot_Desc, 3), 11) & """"
+           cmd = "F1" & ";" & 3 & ";" & """" & Left("SUBTTL   " & Space(27), 27) & "  " & Right(Space(11) & Mone.ToString & Math.Round(SubTotal, 3), 11) & """"
            result = SendCommand(cmd, vout)
            cmd = "F1" & ";" & 3 & ";" & """" & StrDup(40, "-") & """"
            result = SendCommand(cmd, vout)

@@ -1247,8 +1247,8 @@ ByVal PedNum As String, ByVal b1 As Double, ByVal b2 As Double, ByVal b3 As Doub
                args = "F1" & ";" & 3 & ";" & """" & Left("CLIENTE: " & Left(clinti, 31), 40) & """"
                result = SendCommand(args, vout)
            End If
-           If clinti <> Nothing And clinti.Length > 32 Then
-               args = "F1" & ";" & 3 & ";" & """" & Mid(UCase(clinti), 34, 40) & """"
+           If clinti <> Nothing And clinti.Length > 31 Then
+               args = "F1" & ";" & 3 & ";" & """" & Mid(UCase(clinti), 32, 40) & """"
                result = SendCommand(args, vout)
            End If
            If cii <> Nothing Then

@@ -693,7 +693,7 @@ ByVal PedNum As String, ByVal b1 As Double, ByVal b2 As Double, ByVal b3 As Doub
                cmd = "F1" & ";" & 3 & ";" & """" & Left("CLIENTE: " & Left(clinti, 33), 38) & """"
                result = SendCommand(cmd, vout)
            End If
-           If clinti <> Nothing And clinti.Length > 33 Then
+           If clinti <> Nothing AndAlso clinti.Length > 33 Then
                cmd = "F1" & ";" & 3 & ";" & """" & Mid(UCase(clinti), 34, 38) & """"
                result = SendCommand(cmd, vout)
            End If
@@ -705,7 +705,7 @@ ByVal PedNum As String, ByVal b1 As Double, ByVal b2 As Double, ByVal b3 As Doub
                cmd = "F1" & ";" & 3 & ";" & """" & Left(diri, 38) & """"
                result = SendCommand(cmd, vout)
            End If
-           If diri <> Nothing And diri.Length > 38 Then
+           If diri <> Nothing AndAlso diri.Length > 38 Then
                cmd = "F1" & ";" & 3 & ";" & """" & Mid(diri, 39, 38) & """"
                result = SendCommand(cmd, vout)
            End If
@@ -865,7 +865,7 @@ ByVal PedNum As String, ByVal b1 As Double, ByVal b2 As Double, ByVal b3 As Doub
                cmd = "F1" & ";" & 3 & ";" & """" & Left("CLIENTE: " & Left(clinti, 33), 38) & """"
                result = SendCommand(cmd, vout)
            End If
-           If clinti <> Nothing And clinti.Length > 33 Then
+           If clinti <> Nothing AndAlso clinti.Length > 33 Then
                cmd = "F1" & ";" & 3 & ";" & """" & Mid(UCase(clinti), 34, 38) & """"
                result = SendCommand(cmd, vout)
            End If
@@ -877,7 +877,7 @@ ByVal PedNum As String, ByVal b1 As Double, ByVal b2 As Double, ByVal b3 As Doub
                cmd = "F1" & ";" & 3 & ";" & """" & Left(diri, 38) & """"
                result = SendCommand(cmd, vout)
            End If
-           If diri <> Nothing And diri.Length > 38 Then
+           If diri <> Nothing AndAlso diri.Length > 38 Then
                cmd = "F1" & ";" & 3 & ";" & """" & Mid(diri, 39, 38) & """"
                result = SendCommand(cmd, vout)
            End If
@@ -1247,7 +1247,7 @@ ByVal PedNum As String, ByVal b1 As Double, ByVal b2 As Double, ByVal b3 As Doub
                args = "F1" & ";" & 3 & ";" & """" & Left("CLIENTE: " & Left(clinti, 31), 40) & """"
                result = SendCommand(args, vout)
            End If
-           If clinti <> Nothing And clinti.Length > 31 Then
+           If clinti <> Nothing AndAlso clinti.Length > 31 Then
                args = "F1" & ";" & 3 & ";" & """" & Mid(UCase(clinti), 32, 40) & """"
                result = SendCommand(args, vout)
            End If

@@ -42,11 +42,11 @@ Public Class panama_fiscal
         BtRta = tfhkt.CheckFprinter()
         If BtRta = True Then
             Call tfhkt.getS1PrinterData()
-            ' The shape of the printer date string depends on the culture. The check on the first
+            ' The shape of the printer date string depends on the culture. The check on the fourth
             ' character of these five decides whether 10 or 8 characters are kept before the
             ' slashes are removed.
             Hoy = Right(Left(tfhkt.S1Estado1.getCurrentPrinterDateTime.ToString, 10), 5)
-            If Not Left(Hoy, 1) = "/" Then
+            If Not Mid(Hoy, 4, 1) = " " Then
                 Pfdate.Length = 0
                 Pfdate.Append(Replace(Trim(Left(tfhkt.S1Estado1.getCurrentPrinterDateTime.ToString, 10)), "/", ""))
             Else

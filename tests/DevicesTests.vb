@@ -53,6 +53,19 @@ Public Class DevicesTests
         Assert.Contains("X REPORT", l(x + 1))
     End Sub
 
+    ''' <summary>
+    ''' The Panama printer's date, read as the start reads it, matches today's till date as the start
+    ''' writes it, so invoicing is allowed.
+    ''' </summary>
+    <Fact>
+    Public Sub Panama_LaFechaDeLaImpresoraCoincideConLaDeCaja()
+        ReporteX("Impresora Fiscal BIXOLON SRP 350", "TFHKADIR")
+        Formas.main.lblfecaja.Text = CStr(Today)
+        Dim coincide As Boolean
+        Cerrando(Sub() coincide = New fiscales().Get_fechayhoraPF("Impresora Fiscal BIXOLON SRP 350"))
+        Assert.True(coincide)
+    End Sub
+
     ''' <summary>The three Epson classes share the control; the Chilean one asks for the X with 08 05.</summary>
     <Theory>
     <InlineData("Impresora Fiscal Epson TM-T88IV Fi", "08 02 | 00 00")>

@@ -187,7 +187,7 @@ Public Class panama_fiscal
                 ' both fields.
                 MiH4r.Append("jR" & Left(UCase("        "), 20) & vbNewLine)
                 MiH4r.Append("jS" & Left(UCase("        "), 40) & vbNewLine)
-                If clinti.Length > 40 Then
+                If Len(clinti) > 40 Then
                     veceLe = veceLe + 1
                     MiH4r.Append("j" & veceLe & Mid(UCase(LTrim(clinti)), 41, 40) & vbNewLine)
                 End If

@@ -263,7 +263,7 @@ Public Class panama_fiscal
                 Dim rec3 As String = Format(CDbl(prRec), "00.00")
                 Dim rec2 As String = Format(Tot_Recargo, "00000000.00")
                 Dim rec1 As String = Format(1, "00000.000")
-                MiH4r.Append(" " & Replace(rec2, ",", "") & Replace(rec1, ",", "") & "SERVICIO (" & rec3 & " %)" & vbNewLine)
+                MiH4r.Append(" " & Replace(Replace(rec2, ",", ""), ".", "") & Replace(Replace(rec1, ",", ""), ".", "") & "SERVICIO (" & rec3 & " %)" & vbNewLine)
             End If
             ' The "3" line separates the items from the percentage adjustments and the payments.
             ' The "p" lines and the payment codes must follow it in this order.

@@ -466,7 +466,7 @@ Public Class panama_fiscal
                 Dim rec1 As String = Format(1, "00000.000")
                 ' The service charge item takes the same "d" prefix as the other credit-note
                 ' items.
-                MiH4r.Append("d " & Replace(rec2, ",", "") & Replace(rec1, ",", "") & "SERVICIO (" & rec3 & " %)" & vbNewLine)
+                MiH4r.Append("d " & Replace(Replace(rec2, ",", ""), ".", "") & Replace(Replace(rec1, ",", ""), ".", "") & "SERVICIO (" & rec3 & " %)" & vbNewLine)
             End If
             MiH4r.Append("3" & vbNewLine)
             If prdes > 0.0 Then
@@ -636,7 +636,7 @@ Public Class panama_fiscal
                 Dim rec3 As String = Format(CDbl(prRec), "00.00")
                 Dim rec2 As String = Format(Tot_Recargo, "00000000.00")
                 Dim rec1 As String = Format(1, "00000.000")
-                MiH4r.Append("` " & Replace(rec2, ",", "") & Replace(rec1, ",", "") & "SERVICIO (" & rec3 & " %)" & vbNewLine)
+                MiH4r.Append("` " & Replace(Replace(rec2, ",", ""), ".", "") & Replace(Replace(rec1, ",", ""), ".", "") & "SERVICIO (" & rec3 & " %)" & vbNewLine)
             End If
             MiH4r.Append("3" & vbNewLine)
             If prdes > 0.0 Then

@@ -628,7 +628,7 @@ Public Class panama_fiscal
                     End If
                     'garantiaReporte
                     If fis2 = True And MidgvL(7, lerDB).Value <> Nothing Then
-                        MiH4r.Append("@ Garantia: " & Left(MidgvL(7, lerDB).Value, 35) & vbNewLine)
+                        MiH4r.Append("b Garantia: " & Left(MidgvL(7, lerDB).Value, 35) & vbNewLine)
                     End If
                 End If
             Next

@@ -720,7 +720,7 @@ Public Class panama_fiscal
                 ' the rest starts at 32.
                 tfhkt.SendCmd("800CLIENTE: " & Left(clinti, isizes - 9))
             End If
-            If Not clinti = Nothing And clinti.Length > isizes - 9 Then
+            If Not clinti = Nothing AndAlso clinti.Length > isizes - 9 Then
                 tfhkt.SendCmd("800" & Mid(UCase(clinti), isizes - 9 + 1, isizes))
             End If
             'VERIFICA SI HAY RIF O CEDULA para imprimir
@@ -731,7 +731,7 @@ Public Class panama_fiscal
             If Not diri = Nothing Then
                 tfhkt.SendCmd("800" & Left(diri, isizes))
             End If
-            If Not diri = Nothing And diri.Length > isizes Then
+            If Not diri = Nothing AndAlso diri.Length > isizes Then
                 tfhkt.SendCmd("800" & Mid(diri, isizes + 1, isizes))
             End If
             'VERIFICA SI HAY TELEFONO para imprimir

@@ -1545,6 +1545,7 @@ Public Class panama_fiscal
                     Else
                         Milinea = "(E)"
                     End If
+                    vlDes = 0.0
                     If IsNumeric(MidgvL(16, lerDB).Value) Then
                         vlDes = CDbl(MidgvL(16, lerDB).Value)
                     End If

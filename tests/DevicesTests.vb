@@ -66,6 +66,21 @@ Public Class DevicesTests
         Assert.True(coincide)
     End Sub
 
+    ''' <summary>
+    ''' A Panama order slip whose first plate has a 10% discount and whose second has none prints
+    ''' the second at its full price, with one discount line.
+    ''' </summary>
+    <Fact>
+    Public Sub Panama_ElPedidoSoloDescuentaElPlatoConDescuento()
+        ReporteX("Impresora Fiscal BIXOLON SRP 350", "TFHKADIR")
+        Dim grilla As New System.Windows.Forms.DataGridView With {.ColumnCount = 17, .AllowUserToAddRows = False}
+        grilla.Rows.Add(1, "P1", "PLATO", 10, 10, "IVA1", "UNI", "", "", "", "", "", "", "", "", "", 10)
+        grilla.Rows.Add(1, "P2", "SOPA", 20, 20, "IVA1", "UNI", "", "", "", "", "", "", "", "", "", "")
+        Dim l As List(Of String) = LineasDelDiario("TFHKADIR", Sub() Cerrando(Sub() Assert.True(New fiscales().Set_Pedidos("Impresora Fiscal BIXOLON SRP 350", "7", grilla, "V1", "CLIENTE", "", "", "", 0, 0, 0, 0, 29, 29, 0, 0, 0, 0, 0, 0, 0))))
+        Assert.Single(l.FindAll(Function(x) x.Contains("Descuento en Producto")))
+        Assert.Contains(l, Function(x) x.Contains("SOPA") AndAlso x.Contains("20,00"))
+    End Sub
+
     ''' <summary>The three Epson classes share the control; the Chilean one asks for the X with 08 05.</summary>
     <Theory>
     <InlineData("Impresora Fiscal Epson TM-T88IV Fi", "08 02 | 00 00")>

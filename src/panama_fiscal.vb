@@ -1631,11 +1631,11 @@ Public Class panama_fiscal
     'cambiar tasas de iva
     Friend Function Pam_BIO_CambiarTasasIva(ByVal t1 As Double, ByVal t2 As Double, ByVal t3 As Double) As Boolean
 
-        ' Each rate is formatted to two decimals and then its comma is removed. The command puts a
-        ' 0 before each of the three rates.
-        Dim strt1 As String = Replace(Format(t1, "00.00"), ",", "")
-        Dim strt2 As String = Replace(Format(t2, "00.00"), ",", "")
-        Dim strt3 As String = Replace(Format(t3, "00.00"), ",", "")
+        ' Each rate is formatted to two decimals and then its decimal separator is removed. The
+        ' command puts a 0 before each of the three rates.
+        Dim strt1 As String = Replace(Replace(Format(t1, "00.00"), ",", ""), ".", "")
+        Dim strt2 As String = Replace(Replace(Format(t2, "00.00"), ",", ""), ".", "")
+        Dim strt3 As String = Replace(Replace(Format(t3, "00.00"), ",", ""), ".", "")
 
         Dim PFNrcion As Boolean = tfhkt.SendCmd("PT" & 0 & strt1 & 0 & strt2 & 0 & strt3)
         If PFNrcion = True Then

@@ -1785,7 +1785,7 @@ Public Class panama_fiscal
                     respuesta = "201" & Replace(Format(Mipago, "0000000000.00"), ",", "")
             End Select
             micadena.Append(respuesta)
-            Return micadena.ToString
+            Return Replace(micadena.ToString, ".", "")
         Else
             ' The sum is rounded to 2 decimals before the comparison, so a shortfall below half a
             ' cent is not topped up.
@@ -1853,7 +1853,7 @@ Public Class panama_fiscal
                 micadena.Append(respuesta)
             End If
 
-            Return micadena.ToString
+            Return Replace(micadena.ToString, ".", "")
         End If
     End Function
 
@@ -1891,7 +1891,7 @@ Public Class panama_fiscal
             Case Else
                 respuesta = "101" & Replace(Format(Mipago, "0000000000.00"), ",", "")
         End Select
-        Return respuesta
+        Return Replace(respuesta, ".", "")
     End Function
 
     ''' <summary>

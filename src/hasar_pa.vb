@@ -1276,10 +1276,10 @@ Public Class hasar_pa
                 Return False
             End If
             If Not clinti = Nothing Then HAS_TextoNF("CLIENTE: " & Left(clinti, isizes - 9))
-            If Not clinti = Nothing And clinti.Length > isizes - 9 Then HAS_TextoNF(Mid(UCase(clinti), isizes - 9 + 1, isizes))
+            If Not clinti = Nothing AndAlso clinti.Length > isizes - 9 Then HAS_TextoNF(Mid(UCase(clinti), isizes - 9 + 1, isizes))
             If Not cii = Nothing Then HAS_TextoNF(Left(IDpais.ToString & ": " & cii, isizes))
             If Not diri = Nothing Then HAS_TextoNF(Left(diri, isizes))
-            If Not diri = Nothing And diri.Length > isizes Then HAS_TextoNF(Mid(diri, isizes + 1, isizes))
+            If Not diri = Nothing AndAlso diri.Length > isizes Then HAS_TextoNF(Mid(diri, isizes + 1, isizes))
             If Not tili = Nothing Then HAS_TextoNF(Left("Tlf: " & tili, isizes))
 
             Forma_Pagos1 = ""

@@ -1007,11 +1007,11 @@ Public Class Pnp
 
             'los primeros se dejan simplmente texto
             If clinti <> Nothing Then main.EpTM.TextoDNF("CLIENTE: " & Strings.Left(clinti, isizes - 9))
-            If clinti <> Nothing And clinti.Length > isizes - 9 Then main.EpTM.TextoDNF(Strings.Mid(UCase(clinti), isizes - 9 + 1, isizes))
+            If clinti <> Nothing AndAlso clinti.Length > isizes - 9 Then main.EpTM.TextoDNF(Strings.Mid(UCase(clinti), isizes - 9 + 1, isizes))
 
             If cii <> Nothing Then main.EpTM.TextoDNF(Strings.Left(IDpais.ToString & ": " & cii, isizes))
             If diri <> Nothing Then main.EpTM.TextoDNF(Strings.Left(diri, isizes))
-            If diri <> Nothing And diri.Length > isizes Then main.EpTM.TextoDNF(Strings.Mid(diri, isizes + 1, isizes))
+            If diri <> Nothing AndAlso diri.Length > isizes Then main.EpTM.TextoDNF(Strings.Mid(diri, isizes + 1, isizes))
 
             If tili <> Nothing Then main.EpTM.TextoDNF(Strings.Left("Tlf: " & tili, isizes))
 

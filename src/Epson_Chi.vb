@@ -1803,7 +1803,7 @@ repline:
                         FI_ItemDNF(0, "CLIENTE: " & Left(clinti, isizes - 9))
                     End If
                     ' A customer name longer than isizes - 9 gets a second line, in upper case.
-                    If Not clinti = Nothing And clinti.Length > isizes - 9 Then FI_ItemDNF(0, Mid(UCase(clinti), (isizes) - 8, isizes))
+                    If Not clinti = Nothing AndAlso clinti.Length > isizes - 9 Then FI_ItemDNF(0, Mid(UCase(clinti), (isizes) - 8, isizes))
                     If Not cii = Nothing Then
                         FI_ItemDNF(0, Left(IDpais.ToString & ": " & cii, isizes))
                     End If
@@ -1812,7 +1812,7 @@ repline:
                     End If
                     ' An address longer than isizes continues on one more line, from character
                     ' isizes + 1.
-                    If Not diri = Nothing And diri.Length > isizes Then FI_ItemDNF(0, Mid(diri, (isizes) + 1, isizes))
+                    If Not diri = Nothing AndAlso diri.Length > isizes Then FI_ItemDNF(0, Mid(diri, (isizes) + 1, isizes))
                     If Not tili = Nothing Then
                         FI_ItemDNF(0, Left("Tlf: " & tili, isizes))
                     End If

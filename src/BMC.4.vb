@@ -129,7 +129,7 @@ Partial Public Class BMC
                 PrintLine(1, "i" & Format(NumLin, "00") & " " & Microsoft.VisualBasic.Left("CLIENTE: " & Microsoft.VisualBasic.Left(UCase(clinti), 21), 30))
             End If
 
-            If clinti <> Nothing And clinti.Length > 21 Then
+            If clinti <> Nothing AndAlso clinti.Length > 21 Then
                 NumLin = NumLin + 1
                 ' Prints client name characters 22 to 51, continuing after the 21 shown on the
                 ' first line.
@@ -146,7 +146,7 @@ Partial Public Class BMC
                 PrintLine(1, "i" & Format(NumLin, "00") & " " & Microsoft.VisualBasic.Left(diri, 30))
             End If
 
-            If diri <> Nothing And diri.Length > 30 Then
+            If diri <> Nothing AndAlso diri.Length > 30 Then
                 NumLin = NumLin + 1
                 PrintLine(1, "i" & Format(NumLin, "00") & " " & Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Mid(diri, 31, 30), 30))
             End If
@@ -283,7 +283,7 @@ Partial Public Class BMC
                 PrintLine(1, "i" & Format(NumLin, "00") & " " & Microsoft.VisualBasic.Left("CLIENTE: " & Microsoft.VisualBasic.Left(UCase(clinti), 21), 30))
             End If
 
-            If clinti <> Nothing And clinti.Length > 21 Then
+            If clinti <> Nothing AndAlso clinti.Length > 21 Then
                 NumLin = NumLin + 1
                 PrintLine(1, "i" & Format(NumLin, "00") & " " & Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Mid(UCase(clinti), 22, 30), 30))
             End If
@@ -298,7 +298,7 @@ Partial Public Class BMC
                 PrintLine(1, "i" & Format(NumLin, "00") & " " & Microsoft.VisualBasic.Left(diri, 30))
             End If
 
-            If diri <> Nothing And diri.Length > 30 Then
+            If diri <> Nothing AndAlso diri.Length > 30 Then
                 NumLin = NumLin + 1
                 PrintLine(1, "i" & Format(NumLin, "00") & " " & Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Mid(diri, 31, 30), 30))
             End If

@@ -191,7 +191,7 @@ Partial Public Class BMC
             End If
             ' And evaluates both sides, so clinti must not be Nothing here. A name longer than 21
             ' characters continues on a second line from character 22.
-            If clinti <> Nothing And clinti.Length > 21 Then
+            If clinti <> Nothing AndAlso clinti.Length > 21 Then
                 indiceCmd += 1
                 PrintLine(1, "i" & Format(indiceCmd, "00") & " " & VB.Left(Mid(UCase(clinti), 22, 30), 30))
             End If
@@ -205,7 +205,7 @@ Partial Public Class BMC
             End If
             ' For the same reason, diri must not be Nothing here. The second address line starts
             ' at character 31.
-            If diri <> Nothing And diri.Length > 30 Then
+            If diri <> Nothing AndAlso diri.Length > 30 Then
                 indiceCmd += 1
                 PrintLine(1, "i" & Format(indiceCmd, "00") & " " & VB.Left(Mid(diri, 31, 30), 30))
             End If
@@ -411,7 +411,7 @@ Partial Public Class BMC
                 IndiceCmd += 1
                 PrintLine(1, "i" & Format(IndiceCmd, "00") & " " & VB.Left("CLIENTE: " & VB.Left(UCase(clinti), 21), 30))
             End If
-            If clinti <> Nothing And clinti.Length > 21 Then
+            If clinti <> Nothing AndAlso clinti.Length > 21 Then
                 IndiceCmd += 1
                 PrintLine(1, "i" & Format(IndiceCmd, "00") & " " & VB.Left(Mid(UCase(clinti), 22, 30), 30))
             End If
@@ -423,7 +423,7 @@ Partial Public Class BMC
                 IndiceCmd += 1
                 PrintLine(1, "i" & Format(IndiceCmd, "00") & " " & VB.Left(diri, 30))
             End If
-            If diri <> Nothing And diri.Length > 30 Then
+            If diri <> Nothing AndAlso diri.Length > 30 Then
                 IndiceCmd += 1
                 PrintLine(1, "i" & Format(IndiceCmd, "00") & " " & VB.Left(Mid(diri, 31, 30), 30))
             End If

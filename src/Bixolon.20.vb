@@ -24,11 +24,11 @@ Partial Public Class Bixolon
 
     Friend Function BIO_CambiarTasasIva(ByVal t1 As Double, ByVal t2 As Double, ByVal t3 As Double) As Boolean
         Dim resp As Boolean
-        ' Format uses the current culture. Removing the comma turns 16 into "1600" under a
-        ' comma-decimal culture, but a dot separator is left in place.
-        Dim tasa1 As String = Replace(Format(t1, "00.00"), ",", "")
-        Dim tasa2 As String = Replace(Format(t2, "00.00"), ",", "")
-        Dim tasa3 As String = Replace(Format(t3, "00.00"), ",", "")
+        ' Format uses the current culture. Removing the comma or the dot turns 16 into "1600"
+        ' whatever the decimal separator.
+        Dim tasa1 As String = Replace(Replace(Format(t1, "00.00"), ",", ""), ".", "")
+        Dim tasa2 As String = Replace(Replace(Format(t2, "00.00"), ",", ""), ".", "")
+        Dim tasa3 As String = Replace(Replace(Format(t3, "00.00"), ",", ""), ".", "")
 
         ' Each rate is preceded by a literal 0. Rates 16, 8 and 22 under a comma culture give
         ' "PT016000080002200".

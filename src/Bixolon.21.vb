@@ -135,7 +135,7 @@ Partial Public Class Bixolon
                 Case Else
                     strMedio = "201" & Replace(Format(Mipago, "0000000000.00"), ",", "")
             End Select
-            Respuesta = Impr_thfka.SendCmd(strMedio)
+            Respuesta = Impr_thfka.SendCmd(Replace(strMedio, ".", ""))
             Threading.Thread.Sleep(150)
             Return Respuesta
         End If
@@ -153,7 +153,7 @@ Partial Public Class Bixolon
         ' 22→205, 10→206, 14→207, 16→208, 18→209.
         If PM(0) > 0 Then
             strMedio = "201" & Replace(Format(CDbl(PM(0)), "0000000000.00"), ",", "")
-            Respuesta = Impr_thfka.SendCmd(strMedio)
+            Respuesta = Impr_thfka.SendCmd(Replace(strMedio, ".", ""))
             Threading.Thread.Sleep(150)
             ' contpagos counts the commands sent, Acumpagos counts the ones that failed, and
             ' acumpagosmixtos sums the failed amounts.
@@ -165,7 +165,7 @@ Partial Public Class Bixolon
         End If
         If PM(2) > 0 Then
             strMedio = "202" & Replace(Format(CDbl(PM(2)), "0000000000.00"), ",", "")
-            Respuesta = Impr_thfka.SendCmd(strMedio)
+            Respuesta = Impr_thfka.SendCmd(Replace(strMedio, ".", ""))
             Threading.Thread.Sleep(150)
             contpagos += 1
             If Respuesta = False Then
@@ -175,7 +175,7 @@ Partial Public Class Bixolon
         End If
         If PM(4) > 0 Then
             strMedio = "203" & Replace(Format(CDbl(PM(4)), "0000000000.00"), ",", "")
-            Respuesta = Impr_thfka.SendCmd(strMedio)
+            Respuesta = Impr_thfka.SendCmd(Replace(strMedio, ".", ""))
             Threading.Thread.Sleep(150)
             contpagos += 1
             If Respuesta = False Then
@@ -186,7 +186,7 @@ Partial Public Class Bixolon
         'CxC
         If PM(12) > 0 Then
             strMedio = "204" & Replace(Format(CDbl(PM(12)), "0000000000.00"), ",", "")
-            Respuesta = Impr_thfka.SendCmd(strMedio)
+            Respuesta = Impr_thfka.SendCmd(Replace(strMedio, ".", ""))
             Threading.Thread.Sleep(150)
             contpagos += 1
             If Respuesta = False Then
@@ -196,7 +196,7 @@ Partial Public Class Bixolon
         End If
         If PM(22) > 0 Then
             strMedio = "205" & Replace(Format(CDbl(PM(22)), "0000000000.00"), ",", "")
-            Respuesta = Impr_thfka.SendCmd(strMedio)
+            Respuesta = Impr_thfka.SendCmd(Replace(strMedio, ".", ""))
             Threading.Thread.Sleep(150)
             contpagos += 1
             If Respuesta = False Then
@@ -208,7 +208,7 @@ Partial Public Class Bixolon
         'crEd
         If PM(10) > 0 Then
             strMedio = "206" & Replace(Format(CDbl(PM(10)), "0000000000.00"), ",", "")
-            Respuesta = Impr_thfka.SendCmd(strMedio)
+            Respuesta = Impr_thfka.SendCmd(Replace(strMedio, ".", ""))
             Threading.Thread.Sleep(150)
             contpagos += 1
             If Respuesta = False Then
@@ -219,7 +219,7 @@ Partial Public Class Bixolon
         End If
         If PM(14) > 0 Then
             strMedio = "207" & Replace(Format(CDbl(PM(14)), "0000000000.00"), ",", "")
-            Respuesta = Impr_thfka.SendCmd(strMedio)
+            Respuesta = Impr_thfka.SendCmd(Replace(strMedio, ".", ""))
             Threading.Thread.Sleep(150)
             contpagos += 1
             If Respuesta = False Then
@@ -231,7 +231,7 @@ Partial Public Class Bixolon
 
         If PM(16) > 0 Then
             strMedio = "208" & Replace(Format(CDbl(PM(16)), "0000000000.00"), ",", "")
-            Respuesta = Impr_thfka.SendCmd(strMedio)
+            Respuesta = Impr_thfka.SendCmd(Replace(strMedio, ".", ""))
             Threading.Thread.Sleep(150)
             contpagos += 1
             If Respuesta = False Then
@@ -243,7 +243,7 @@ Partial Public Class Bixolon
 
         If PM(18) > 0 Then
             strMedio = "209" & Replace(Format(CDbl(PM(18)), "0000000000.00"), ",", "")
-            Respuesta = Impr_thfka.SendCmd(strMedio)
+            Respuesta = Impr_thfka.SendCmd(Replace(strMedio, ".", ""))
             Threading.Thread.Sleep(150)
             contpagos += 1
             If Respuesta = False Then
@@ -257,7 +257,7 @@ Partial Public Class Bixolon
         ' already covered the total are those the printer gives once it has closed the document.
         If Acumpagos > 0 And acumpagosmixtos > 0 And Math.Round(Math.Max(Pagosmixtos, MontoPagado) - acumpagosmixtos, 2) < MontoPagado Then
             strMedio = "204" & Replace(Format(acumpagosmixtos, "0000000000.00"), ",", "")
-            Respuesta = Impr_thfka.SendCmd(strMedio)
+            Respuesta = Impr_thfka.SendCmd(Replace(strMedio, ".", ""))
             Threading.Thread.Sleep(150)
             If Respuesta Then
                 Return True

@@ -353,7 +353,10 @@ Partial Public Class AjLista
         ' The number is reserved and GuardaAutoConsumo runs before the insert. If the insert
         ' fails, both have already happened.
         Dim numb As Integer = AumentarNumbers("m"c)
-        GuardaAutoConsumo(numb)
+        If GuardaAutoConsumo(numb) = False Then
+            MsgBox("Imposible crear el archivo del autoconsumo", 48, "Autoconsumo")
+            Exit Sub
+        End If
         ' Replace turns a decimal comma into a point so the SQL numeric literal parses under
         ' comma-decimal cultures. For example, 12,5 becomes 12.5. The message appears only when
         ' CrearVarios returns True.

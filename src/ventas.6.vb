@@ -35,9 +35,13 @@ Partial Public Class ventas
         End If
         lbltipo.Text = chepa
         lbltable.Text = chepa1
+        ' The target is opened on its first account, so the lines are saved to that one, and its
+        ' other accounts are read as the target's.
+        lblcuenta.Text = 1
         ' Loads the target account's own lines first; the buffered lines are then appended after
         ' them.
         AbrirCuentaV(True, Strings.Left(lbltipo.Text, 1), Val(lbltable.Text), 0)
+        GetTotCuentasV(Strings.Left(lbltipo.Text, 1), Val(lbltable.Text))
 
         'Second Double Row Capture:
         For z = 0 To dtp.Rows.Count - 2 Step 1

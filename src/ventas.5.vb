@@ -351,7 +351,7 @@ Partial Public Class ventas
 
             DisplayLCD("> " & cuantos & "x" & nuprecio & " C/U", "Total: " & lbltotalVenta.Text)
             If visorisopen <> 0 Then
-                My.Forms.Publicidad.DisplayII(0, lbltipo.Text & " " & lbltable.Text, "Cuenta: " & lblcuenta.Text, lbltotalVenta.Text, Strings.Left(CStr(cuantos) & Space(8), 8) & "  " & Strings.Left(lblfind.Text & Space(25), 25) & "  " & Strings.Right(Space(11) & CStr(totprecio), 11), Me.lbltotalarticulos.Text)
+                My.Forms.Publicidad.DisplayII(0, lbltipo.Text & " " & lbltable.Text, "Cuenta: " & lblcuenta.Text, lbltotalVenta.Text, Strings.Left(CStr(cuantos) & Space(8), 8) & "  " & Strings.Left(f5describe & Space(25), 25) & "  " & Strings.Right(Space(11) & CStr(totprecio), 11), Me.lbltotalarticulos.Text)
             End If
             Timer1.Enabled = True
 

@@ -329,6 +329,8 @@ Partial Public Class ventas
                 Return False
             End If
         Catch ex As Exception
+            lblfind.Text = ""
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
             CN_Close(CoN) : Return False
         End Try
     End Function

@@ -106,12 +106,10 @@ Partial Public Class Presupuestos
         Else
             lbliva.Text = "Var. %"
         End If
-        ' Turns the rate into a fraction through text. 16 formats as "16.00" or "16,00" and
-        ' the comma is dropped, so Val reads "0.16.00" or "0.1600" as 0.16. 8 gives "08.00"
-        ' and 0.08. This holds only for rates below 100.
-        impot1 = (sumabruto1 * (Val("0." & Replace(Format(Iva1, "00.00"), ",", ""))))
-        impot2 = sumabruto2 * (Val("0." & Replace(Format(Iva2, "00.00"), ",", "")))
-        impot3 = sumabruto3 * (Val("0." & Replace(Format(Iva3, "00.00"), ",", "")))
+        ' The rate is a percent, so a rate of 16 gives 0.16 and a rate of 12.5 gives 0.125.
+        impot1 = sumabruto1 * Iva1 / 100
+        impot2 = sumabruto2 * Iva2 / 100
+        impot3 = sumabruto3 * Iva3 / 100
         lblb1.Text = sumabruto1
         lblb2.Text = sumabruto2
         lblb3.Text = sumabruto3

@@ -101,12 +101,10 @@ Partial Public Class Emisiones
         Bas3 = My_Formati((Bas3 - iva_sobrante(2)), decRen, 0)
         exento = My_Formati((exento - iva_sobrante(3)), decRen, 0)
 
-        ' Turns a percentage into a fraction whether Format gives "16.00" or "16,00": both end as
-        ' Val("0.16...") = 0.16, and Iva1 = 8 gives "08.00", which is 0.08. This only works for
-        ' rates below 100.
-        bases1 = bas1 * Val("0." & Replace(Format(Iva1, "00.00"), ",", ""))
-        bases2 = Bas2 * Val("0." & Replace(Format(Iva2, "00.00"), ",", ""))
-        bases3 = Bas3 * Val("0." & Replace(Format(Iva3, "00.00"), ",", ""))
+        ' The rate is a percent, so a rate of 16 gives 0.16 and a rate of 12.5 gives 0.125.
+        bases1 = bas1 * Iva1 / 100
+        bases2 = Bas2 * Iva2 / 100
+        bases3 = Bas3 * Iva3 / 100
         _Bases = My_Formati((bas1 + Bas2 + Bas3), decRen, 0)
         _Iva = My_Formati((bases1 + bases2 + bases3), decRen, 0)
         basesExento = My_Formati((_Bases + exento), decRen, 0)

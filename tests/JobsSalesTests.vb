@@ -95,6 +95,35 @@ Public Class JobsSalesTests
     End Sub
 
     ''' <summary>
+    ''' Table 1 holds P1 in account 1 and 2 of P1 in account 2; table 2 holds 3 of P1. Account 2 of
+    ''' table 1 is joined to table 2: account 1 of table 1 stays, with the table in use, and table 2
+    ''' gets the moved line in its first account only.
+    ''' </summary>
+    <Fact>
+    Public Sub UnirMesa_LasOtrasCuentasQuedan()
+        Empresa("d3restaurant_jsunir")
+        AddProdenPlaces(1, 0, 0, 1, "P1", "PLATO", 10, 10, "IVA1", "UNI", "COCINA", 0, 4, 0, "0", "", "", "", YoSoy, "", 0, 0)
+        AddProdenPlaces(1, 0, 1, 2, "P1", "PLATO", 10, 20, "IVA1", "UNI", "COCINA", 0, 8, 0, "0", "", "", "", YoSoy, "", 0, 0)
+        AddProdenPlaces(2, 0, 0, 3, "P1", "PLATO", 10, 30, "IVA1", "UNI", "COCINA", 0, 12, 0, "0", "", "", "", YoSoy, "", 0, 0)
+        Sql("INSERT INTO npide(nmesa, ntipoi, ncuenta, st) VALUES(1, 0, 1, true);")
+        Mesas()
+        Dim v As ventas = Formas.ventas
+        v.lblmesname.Text = "" : v.lbltipo.Text = "Mesa" : v.lbltable.Text = "1" : v.lblcuenta.Text = "2"
+        Assert.True(AbrirCuentaV(True, "M", 1, 1))
+        v.GetTotCuentasV("M", 1)
+        Try
+            Assert.Equal({"Unir / Fusionar"}, Responder(Sub() v.Fuscionar("Mesa", "2")).ToArray())
+        Finally
+            v.Dispose()
+        End Try
+
+        Assert.Equal(1.0, Num("select ifnull(sum(lcant), 0) from npedido where lmesa = 1 and ltipoi = 0 and lcuenta = 0"))
+        Assert.Equal(1L, CLng(TestDb.Valor("select ncuenta from npide where nmesa = 1 and ntipoi = 0")))
+        Assert.Equal(5.0, Num("select ifnull(sum(lcant), 0) from npedido where lmesa = 2 and ltipoi = 0 and lcuenta = 0"))
+        Assert.Equal(0L, CLng(TestDb.Valor("select count(*) from npedido where lmesa = 2 and ltipoi = 0 and lcuenta <> 0")))
+    End Sub
+
+    ''' <summary>
     ''' J12: a quick-sale account with 2 of P1 taken as own consumption: the stock leaves the
     ''' shelf, an own-consumption transfer (AUTC) is recorded and the account is
     ''' emptied.

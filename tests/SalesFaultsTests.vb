@@ -147,6 +147,24 @@ Public Class SalesFaultsTests
     End Sub
 
     ''' <summary>
+    ''' Service S1 looked up by its code on the quick sale, as a quote's service line is when the
+    ''' quote becomes a sale: it is found, with its description and price.
+    ''' </summary>
+    <Fact>
+    Public Sub BusquedaDeServicio_EncuentraElServicio()
+        Empresa("d3restaurant_vservicio")
+        TestDb.Valor("insert into servicios (scode, sdescribe, sdepartamento, siva, scosto, sventa1, smedida) values ('S1', 'ENVIO', 'SERVICIOS', 'IVA1', 0, 5, 'UNI')")
+        Dim v As ventas = Formas.ventas
+        v.lblmesname.Text = "" : v.lbltipo.Text = "Rapida" : v.lbltable.Text = "0"
+        AbrirCuentaV(True, "R", 0, 0)
+        Dim hallado As Boolean
+        Assert.Empty(Responder(Sub() hallado = v.BuscaporinServicios("S1")))
+        Assert.True(hallado)
+        Assert.Equal("ENVIO", v.lblfind.Text)
+        Assert.Equal(5.0, CDbl(v.cmbprecio.Text))
+    End Sub
+
+    ''' <summary>
     ''' Item 3: Avanzados › Configuración saved on a station with no station file keeps every
     ''' payment medium on.
     ''' </summary>

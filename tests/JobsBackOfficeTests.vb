@@ -455,22 +455,7 @@ Public Class JobsBackOfficeTests
         Assert.Contains("Ajustes aplicados Satisfactoriamente", Avisos)
         Assert.Equal(7.0, Num("select pdeposito1 from productos where pcode = 'P1'"))
         Assert.Equal("6|2", TestDb.Valor("select concat(pdeposito1, '|', pentradasx) from productos where pcode = 'P2'"))
-        s.Close()
-    End Sub
-
-    <Fact>
-    Public Sub J53_DatosRecolectados_LoFaltanteQuedaEnElAutoconsumo()
-        Empezar("d3restaurant_bo53b")
-        Producto("P1", "CAFE", 1, "BEBIDAS", 0, deposito1:=10)
-        Dim carpeta As String = RGlobaL & Empfolder & "Servicios\DTColect\"
-        Directory.CreateDirectory(carpeta)
-        File.WriteAllLines(carpeta & "ProDCTA0114122026100.csa", {"P1;CAFE;7;1;0;1;;"})
-        File.Copy(carpeta & "ProDCTA0114122026100.csa", Path.Combine(carpeta, "ProDCTA0114122026100.csa"))
-        Seguridad(57, "")
-        Dim s As scanpalm = Formas.scanpalm
-        Responder(Sub() s.tlstar.PerformClick())
-        Responder(Sub() s.tlaplicar.PerformClick())
-        ' The 3 units counted short leave the deposit as a self-use at their cost of 1 each.
+        ' The 3 units of P1 counted short leave the deposit as a self-use at their cost of 1 each.
         Assert.Equal("3|3", TestDb.Valor("select concat(trcant, '|', trcosto) from traslado where trtipo = 'AUTC'"))
         s.Close()
     End Sub

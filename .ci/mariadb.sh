@@ -1,5 +1,5 @@
 #!/bin/bash
-# Starts MariaDB on 127.0.0.1:3306 as shared/PLAN.md says (lower_case_table_names=1, sql_mode='')
+# Starts MariaDB on 127.0.0.1:3306 (lower_case_table_names=1, sql_mode='')
 # and creates the accounts that the code names (modMaster.vb): User_root/Password_root for the
 # company database, and root with Password_Global over TCP for Module1.ConectaLe's error-0 branch.
 # The databases themselves are created by the program (CrearDBase).

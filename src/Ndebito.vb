@@ -121,7 +121,7 @@ Public Class Ndebito
                 myCommand.CommandText = "INSERT INTO lugarprod (ljid, ljdoc, ljfecha, ljfechavence, ljclave, ljtotal, ljafavor, ljequipo, ljstatus, ljvendeid, ljncliente, ljrec, ljdebe, ljotros, ljbool, lyo) " & _
                                         "VALUES (@id, @doc, @fecha, @vence, 'NDB', @total, 0, @equipo, 'Pendiente', '', @nombre, 0, @total, @concepto, 0, @lyo);"
                 myCommand.Parameters.AddWithValue("@id", CInt(Val(lblidcl.Text)))
-                myCommand.Parameters.AddWithValue("@doc", CStr(NDebitogeneral))
+                myCommand.Parameters.AddWithValue("@doc", NDebitogeneral)
                 myCommand.Parameters.AddWithValue("@fecha", fecha)
                 myCommand.Parameters.AddWithValue("@vence", vence)
                 myCommand.Parameters.AddWithValue("@total", total)

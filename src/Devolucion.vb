@@ -110,7 +110,7 @@ Public Class Devolucion
     End Sub
 
     Private Sub txtnumero_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtnumero.KeyPress
-        If e.KeyChar = Chr(13) Then btnbuscar.PerformClick()
+        If e.KeyChar = ControlChars.Cr Then btnbuscar.PerformClick()
     End Sub
 
     Private Sub dtfecha_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtfecha.ValueChanged

@@ -176,7 +176,7 @@ Public Class Ndebito
     End Sub
 
     Private Sub txtconcepto_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtconcepto.KeyPress
-        If e.KeyChar = Chr(13) Then txtmonto.Focus()
+        If e.KeyChar = ControlChars.Cr Then txtmonto.Focus()
     End Sub
 
     Private Sub txtmonto_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtmonto.KeyPress

@@ -56,7 +56,7 @@ Partial Public Class compras
     End Sub
 
     Private Sub cmbunidas_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbunidas.KeyPress
-        If e.KeyChar <> Chr(13) Then e.KeyChar = Chr(0) Else txtcosto.Focus()
+        If e.KeyChar <> ControlChars.Cr Then e.KeyChar = ControlChars.NullChar Else txtcosto.Focus()
     End Sub
 
     Private Sub cmbunidas_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbunidas.SelectedIndexChanged
@@ -86,8 +86,8 @@ Partial Public Class compras
 
     Private Sub txtflt_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtflt.KeyPress, txtfl1.KeyPress, txtfl2.KeyPress, txtprobase.KeyPress, txtindirec.KeyPress, txtfobi.KeyPress, txtfletei.KeyPress, txtseguroi.KeyPress, txtajusti.KeyPress, txtderi.KeyPress, txtnaci.KeyPress, txtajus2i.KeyPress, TextBox4.KeyPress, txtotr1.KeyPress
         If e.KeyChar = "." Or e.KeyChar = "," Then e.KeyChar = Chr(Cambiadecimales(e.KeyChar))
-        If InStr("0123456789" + Chr(8) + Chr(13) + "," + ".", e.KeyChar) = 0 Then e.KeyChar = ""
-        If e.KeyChar = Chr(13) Then Me.SelectNextControl(sender, True, True, True, True)
+        If InStr("0123456789" + ControlChars.Back + ControlChars.Cr + "," + ".", e.KeyChar) = 0 Then e.KeyChar = ""
+        If e.KeyChar = ControlChars.Cr Then Me.SelectNextControl(sender, True, True, True, True)
     End Sub
 
     Private Sub txtflt_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtflt.TextChanged, txtotr.TextChanged, txtfl1.TextChanged, txtfl2.TextChanged, txtprobase.TextChanged, txtindirec.TextChanged

@@ -226,7 +226,7 @@ Public Class frmcombo
     End Sub
 
     Private Sub txtbuscar_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtbuscar.KeyPress
-        If e.KeyChar = Chr(13) Then btnsearch.PerformClick()
+        If e.KeyChar = ControlChars.Cr Then btnsearch.PerformClick()
     End Sub
 
     Private Sub btnagregar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnagregar.Click

@@ -85,7 +85,7 @@ Public Class listaClientes
     End Sub
 
     Private Sub TextBox1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox1.KeyPress
-        If e.KeyChar = Chr(13) And db1.Rows.Count > 0 Then db1.Focus()
+        If e.KeyChar = ControlChars.Cr And db1.Rows.Count > 0 Then db1.Focus()
     End Sub
 
     Private Sub db1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles db1.DoubleClick

@@ -111,7 +111,7 @@ Partial Module modMaster
         If destino = "" Or nbase = "" Then Return False
         If Not My.Computer.FileSystem.FileExists(RserverDBmysql & "mysqldump.exe") Then Return False
         Try
-            Dim carpeta As String = destino & "Respaldo (" & Mid(SoftName.ToUpper, 17, 5) & "..) " & Replace(Replace(erif, Chr(34), ""), "'", "") & " " & _
+            Dim carpeta As String = destino & "Respaldo (" & Mid(SoftName.ToUpper, 17, 5) & "..) " & Replace(Replace(erif, ControlChars.Quote, ""), "'", "") & " " & _
                 Today.Day & "-" & Month(Today) & "-" & Year(Today)
             If Not My.Computer.FileSystem.DirectoryExists(carpeta) Then My.Computer.FileSystem.CreateDirectory(carpeta)
             Dim ezStartInfo As New ProcessStartInfo(RserverDBmysql & "mysqldump.exe", _

@@ -7,7 +7,7 @@ Public Class about
     Private Sub about_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Label3.BackColor = MyColorDordaBex
         lblprograma.Text = SoftName
-        lblversion.Text = "Versión 1.0.49 - 23MR20"
+        lblversion.Text = "Versión " & localVert
         lblempresa.Text = NombreEmpresa.ToString
         lblrif.Text = RifEmpresa.ToString
         lblequipo.Text = YoSoy

@@ -84,33 +84,33 @@ Partial Public Class Traslados
     ''' green, so a retry skips them.
     ''' </summary>
     Private Function prepararAuto() As Boolean
-        Dim Stoka As New stock() : Dim conteN As Integer = 0
+        Dim inventario As New stock() : Dim fallidos As Integer = 0
         Dim deposit As String = DepositoDe(lblorigen.Text)
-        Dim cc1 As Integer
+        Dim existe As Integer
         For rr As Integer = 0 To dbajuste.Rows.Count - 1
-            If Val(dbajuste.Item(15, rr).Value) = 1 Then cc1 = Stoka.Get_ExisteCombos(dbajuste.Item(0, rr).Value, dbajuste.Item(5, rr).Value, deposit) Else cc1 = Stoka.Get_ExisteProducts(dbajuste.Item(0, rr).Value, dbajuste.Item(5, rr).Value, deposit)
-            If cc1 <> 1 And dbajuste.Item(0, rr).Style.ForeColor <> Color.Green Then
-                conteN += 1 : dbajuste.Item(0, rr).Style.ForeColor = Color.Red
+            If Val(dbajuste.Item(15, rr).Value) = 1 Then existe = inventario.Get_ExisteCombos(dbajuste.Item(0, rr).Value, dbajuste.Item(5, rr).Value, deposit) Else existe = inventario.Get_ExisteProducts(dbajuste.Item(0, rr).Value, dbajuste.Item(5, rr).Value, deposit)
+            If existe <> 1 And dbajuste.Item(0, rr).Style.ForeColor <> Color.Green Then
+                fallidos += 1 : dbajuste.Item(0, rr).Style.ForeColor = Color.Red
             End If
         Next
-        If conteN > 0 Then
+        If fallidos > 0 Then
             MsgBox("¡Se detectaron algunas existencias incorrectas en el inventario mientras se realizaba la comprobación inicial!", vbExclamation, "No se realizó ningún Cambio") : Return False
         End If
         For rr As Integer = 0 To dbajuste.Rows.Count - 1
             If dbajuste.Item(0, rr).Style.ForeColor <> Color.Green Then
-                Dim dd As Integer
-                If Val(dbajuste.Item(15, rr).Value) = 1 Then dd = Stoka.Set_AutoconsumoCombos(dbajuste.Item(0, rr).Value, dbajuste.Item(5, rr).Value, dbajuste.Item(3, rr).Value, deposit) Else dd = Stoka.Set_AutoconsumoProducts(dbajuste.Item(0, rr).Value, dbajuste.Item(5, rr).Value, dbajuste.Item(3, rr).Value, deposit)
-                If dd = 1 Then
+                Dim hecho As Integer
+                If Val(dbajuste.Item(15, rr).Value) = 1 Then hecho = inventario.Set_AutoconsumoCombos(dbajuste.Item(0, rr).Value, dbajuste.Item(5, rr).Value, dbajuste.Item(3, rr).Value, deposit) Else hecho = inventario.Set_AutoconsumoProducts(dbajuste.Item(0, rr).Value, dbajuste.Item(5, rr).Value, dbajuste.Item(3, rr).Value, deposit)
+                If hecho = 1 Then
                     dbajuste.Item(0, rr).Style.ForeColor = Color.Green
                     modMaster.Hist_comprasSave(main.lblfecaja.Text, "", "Autoconsumo ", 0, 0, dbajuste.Item(5, rr).Value, dbajuste.Item(2, rr).Value, dbajuste.Item(0, rr).Value)
                     modMaster.Modifica_inventarioTodos(main.lblfecaja.Text, 2, dbajuste.Item(0, rr).Value, dbajuste.Item(1, rr).Value, dbajuste.Item(5, rr).Value, dbajuste.Item(6, rr).Value, dbajuste.Item(2, rr).Value, main.lblfecaja.Text, main.lblhora.Text, "Autoconsumo: " & cmbmotivo.Text, modMaster.UserOnline, modMaster.YoSoy, False)
                 Else
-                    conteN += 1 : dbajuste.Item(0, rr).Style.ForeColor = Color.Red
+                    fallidos += 1 : dbajuste.Item(0, rr).Style.ForeColor = Color.Red
                 End If
             End If
         Next
-        If conteN > 0 Then
-            MsgBox("¡No se pudieron Ajustar (" & conteN & ") Productos por Errores en el autoconsumo!", vbExclamation + vbOKOnly, "Errores en Autoconsumo") : suma_autoconsumo() : Return False
+        If fallidos > 0 Then
+            MsgBox("¡No se pudieron Ajustar (" & fallidos & ") Productos por Errores en el autoconsumo!", vbExclamation + vbOKOnly, "Errores en Autoconsumo") : suma_autoconsumo() : Return False
         End If
         Return True
     End Function
@@ -122,16 +122,16 @@ Partial Public Class Traslados
     ''' </summary>
     Private Function prepararAuto1() As Boolean
         If lbldest.Text = "Sucursales" Then Return prepararAuto2()
-        Dim Stoka As New stock() : Dim conteN As Integer = 0
-        Dim cc1 As Integer
+        Dim inventario As New stock() : Dim fallidos As Integer = 0
+        Dim existe As Integer
         For rr As Integer = 0 To dbtrl.Rows.Count - 1
             Dim origen As String = DepositoDe(dbtrl.Item(4, rr).Value)
-            If Val(dbtrl.Item(16, rr).Value) = 1 Then cc1 = Stoka.Get_ExisteCombos(dbtrl.Item(0, rr).Value, dbtrl.Item(6, rr).Value, origen) Else cc1 = Stoka.Get_ExisteProducts(dbtrl.Item(0, rr).Value, dbtrl.Item(6, rr).Value, origen)
-            If cc1 <> 1 And dbtrl.Item(0, rr).Style.ForeColor <> Color.Green Then
-                conteN += 1 : dbtrl.Item(0, rr).Style.ForeColor = Color.Red
+            If Val(dbtrl.Item(16, rr).Value) = 1 Then existe = inventario.Get_ExisteCombos(dbtrl.Item(0, rr).Value, dbtrl.Item(6, rr).Value, origen) Else existe = inventario.Get_ExisteProducts(dbtrl.Item(0, rr).Value, dbtrl.Item(6, rr).Value, origen)
+            If existe <> 1 And dbtrl.Item(0, rr).Style.ForeColor <> Color.Green Then
+                fallidos += 1 : dbtrl.Item(0, rr).Style.ForeColor = Color.Red
             End If
         Next
-        If conteN > 0 Then
+        If fallidos > 0 Then
             MsgBox("¡Se detectaron algunas existencias incorrectas en el inventario mientras se realizaba la comprobación inicial!", vbExclamation, "No se realizó ningún Cambio") : Return False
         End If
         For rr As Integer = 0 To dbtrl.Rows.Count - 1
@@ -140,21 +140,21 @@ Partial Public Class Traslados
                 Dim destino As String = DepositoDe(dbtrl.Item(5, rr).Value)
                 Dim sale, entra As Integer
                 If Val(dbtrl.Item(16, rr).Value) = 1 Then
-                    sale = Stoka.Set_TRasladosE_Combos(dbtrl.Item(0, rr).Value, dbtrl.Item(6, rr).Value, origen)
-                    If sale = 1 Then entra = Stoka.Set_TRasladosR_Combos(dbtrl.Item(0, rr).Value, dbtrl.Item(6, rr).Value, destino)
+                    sale = inventario.Set_TRasladosE_Combos(dbtrl.Item(0, rr).Value, dbtrl.Item(6, rr).Value, origen)
+                    If sale = 1 Then entra = inventario.Set_TRasladosR_Combos(dbtrl.Item(0, rr).Value, dbtrl.Item(6, rr).Value, destino)
                 Else
-                    sale = Stoka.Set_TRasladosE(dbtrl.Item(0, rr).Value, dbtrl.Item(6, rr).Value, origen)
-                    If sale = 1 Then entra = Stoka.Set_TRasladosR(dbtrl.Item(0, rr).Value, dbtrl.Item(6, rr).Value, destino)
+                    sale = inventario.Set_TRasladosE(dbtrl.Item(0, rr).Value, dbtrl.Item(6, rr).Value, origen)
+                    If sale = 1 Then entra = inventario.Set_TRasladosR(dbtrl.Item(0, rr).Value, dbtrl.Item(6, rr).Value, destino)
                 End If
                 If sale = 1 And entra = 1 Then
                     dbtrl.Item(0, rr).Style.ForeColor = Color.Green
                 Else
-                    conteN += 1 : dbtrl.Item(0, rr).Style.ForeColor = Color.Red
+                    fallidos += 1 : dbtrl.Item(0, rr).Style.ForeColor = Color.Red
                 End If
             End If
         Next
-        If conteN > 0 Then
-            MsgBox("¡No se pudieron Trasladar (" & conteN & ") Productos por Errores en traslado", vbExclamation + vbOKOnly, "Errores al trasladar") : suma_traslado() : Return False
+        If fallidos > 0 Then
+            MsgBox("¡No se pudieron Trasladar (" & fallidos & ") Productos por Errores en traslado", vbExclamation + vbOKOnly, "Errores al trasladar") : suma_traslado() : Return False
         End If
         Return True
     End Function

@@ -349,9 +349,9 @@ Partial Public Class ventas
             If Strings.Len(det_tdebit) > 5 And tdebito > 0 Then ADD_CashReport(det_tdebit, "+", CDbl(My_Formati(tdebito, decTot, 0)), clave, 2)
             If Strings.Len(det_tcredit) > 5 And tcredito > 0 Then ADD_CashReport(det_tcredit, "+", CDbl(My_Formati(tcredito, decTot, 0)), clave, 2)
             If Strings.Len(det_especial) > 5 And especial > 0 Then ADD_CashReport(det_especial, "+", especial, clave, 1)
-            Dim MontLR As Double() = {0, efectivo, tdebito, tcredito, otros, especial, cheque, saldofav, reteniva, retenislr}
-            Dim Dtall() As String = {"", "", det_tdebit, det_tcredit, det_otros, det_especial, det_cheques, "", "", ""}
-            PayProtocolDetails_save(0, MontLR, Dtall, idfac, ftipo, Strings.Right(main.lblfecaja.Text, 4) & "\")
+            Dim montos As Double() = {0, efectivo, tdebito, tcredito, otros, especial, cheque, saldofav, reteniva, retenislr}
+            Dim detalles() As String = {"", "", det_tdebit, det_tcredit, det_otros, det_especial, det_cheques, "", "", ""}
+            PayProtocolDetails_save(0, montos, detalles, idfac, ftipo, Strings.Right(main.lblfecaja.Text, 4) & "\")
         Else
             MsgBox("¡No se pudo registrar la venta!", MsgBoxStyle.Critical, "Ventas")
         End If

@@ -5,8 +5,8 @@ Partial Public Class Emisiones
     ''' Covers the form while the document prints, so that it cannot be issued twice; tipo 1 tells
     ''' that a credit note is being printed.
     ''' </summary>
-    Private Sub BloquearPantalla(ByVal truep As Boolean, Optional ByVal tipo As Integer = 0)
-        If truep = True Then
+    Private Sub BloquearPantalla(ByVal bloquear As Boolean, Optional ByVal tipo As Integer = 0)
+        If bloquear = True Then
             If tipo = 1 Then
                 lbllinka.Text = "Espere mientras se Imprime la Nota de Crédito"
             Else

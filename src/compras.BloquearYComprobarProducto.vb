@@ -5,19 +5,19 @@ Partial Public Class compras
     ''' True locks the product entry of the purchase (search, quantities, cost and the add button),
     ''' as for an applied or closed purchase; False opens it for entering products.
     ''' </summary>
-    Private Sub BloquearProdts(ByVal truep As Boolean)
-        txtsearch.Enabled = Not truep
-        Button2.Enabled = Not truep
-        btnagregaprod.Enabled = Not truep
-        cmbunidas.Enabled = Not truep
-        cmbmelocambia.Enabled = Not truep
-        chktipoprod.Enabled = Not truep
-        txtdescproducto.ReadOnly = truep
-        txtcosto.ReadOnly = truep
-        txtexistencia.ReadOnly = truep
-        txtdeposito1.ReadOnly = truep
-        txtdeposito2.ReadOnly = truep
-        txtdeposito3.ReadOnly = truep
+    Private Sub BloquearProdts(ByVal bloquear As Boolean)
+        txtsearch.Enabled = Not bloquear
+        Button2.Enabled = Not bloquear
+        btnagregaprod.Enabled = Not bloquear
+        cmbunidas.Enabled = Not bloquear
+        cmbmelocambia.Enabled = Not bloquear
+        chktipoprod.Enabled = Not bloquear
+        txtdescproducto.ReadOnly = bloquear
+        txtcosto.ReadOnly = bloquear
+        txtexistencia.ReadOnly = bloquear
+        txtdeposito1.ReadOnly = bloquear
+        txtdeposito2.ReadOnly = bloquear
+        txtdeposito3.ReadOnly = bloquear
     End Sub
 
     ''' <summary>

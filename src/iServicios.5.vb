@@ -237,10 +237,10 @@ Partial Public Class iServicios
 
         ' Digits, Backspace, Enter, ',' and '.' pass through. Every other key is blanked.
         Select Case e.KeyChar
-            Case "0" To "9" : Case vbBack : Case vbReturn : Case "," : Case "." :
+            Case "0" To "9" : Case vbBack : Case vbCr : Case "," : Case "." :
             Case Else : e.KeyChar = ""
         End Select
-        If e.KeyChar = vbReturn Then txtprcosto1.Focus()
+        If e.KeyChar = vbCr Then txtprcosto1.Focus()
     End Sub
 
     Private Sub txtcostfact_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtcostfact.MouseHover
@@ -266,10 +266,10 @@ Partial Public Class iServicios
         End If
 
         Select Case e.KeyChar
-            Case "0" To "9" : Case vbBack : Case vbReturn : Case "," : Case "." :
+            Case "0" To "9" : Case vbBack : Case vbCr : Case "," : Case "." :
             Case Else : e.KeyChar = ""
         End Select
-        If e.KeyChar = vbReturn Then txtprcosto2.Focus()
+        If e.KeyChar = vbCr Then txtprcosto2.Focus()
     End Sub
 
     Private Sub txtprcosto2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtprcosto2.KeyPress
@@ -278,11 +278,11 @@ Partial Public Class iServicios
         End If
 
         Select Case e.KeyChar
-            Case "0" To "9" : Case vbBack : Case vbReturn : Case "," : Case "." :
+            Case "0" To "9" : Case vbBack : Case vbCr : Case "," : Case "." :
             Case Else : e.KeyChar = ""
         End Select
         ' Enter moves on to the currency box when it is enabled, otherwise to price 1.
-        If e.KeyChar = vbReturn Then If cmbmonedappal.Enabled = True Then cmbmonedappal.Focus() Else txtprecio1.Focus()
+        If e.KeyChar = vbCr Then If cmbmonedappal.Enabled = True Then cmbmonedappal.Focus() Else txtprecio1.Focus()
     End Sub
 
     Private Sub txtprcosto1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtprcosto1.TextChanged

@@ -1,11 +1,6 @@
 Partial Module modMaster
 
     ''' <summary>
-    ''' Key code of the VB6 Return key, compared with KeyPressEventArgs.KeyChar.
-    ''' </summary>
-    Friend Const vbReturn As Char = ChrW(13)
-
-    ''' <summary>
     ''' Name of the month 1 to 12; the callers take its first three letters for the monthly files
     ''' ("ENE-2024") or show it whole. Any other number gives "".
     ''' </summary>

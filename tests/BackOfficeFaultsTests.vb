@@ -2,7 +2,7 @@ Imports System.Linq
 Imports System.Windows.Forms
 
 ''' <summary>
-''' Issue 16, items 5 to 8: a supplier deleted straight after it is saved, the full list of
+''' A supplier deleted straight after it is saved, the full list of
 ''' services printed, the receiver of a transfer stored, and the VAT books asking the rate of the
 ''' month's sales that have none.
 ''' </summary>

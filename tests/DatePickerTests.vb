@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 
 ''' <summary>
-''' Issue 14: a date picker set from a Date takes the bare date, which Mono's picker reads in its
+''' A date picker set from a Date takes the bare date, which Mono's picker reads in its
 ''' own format (dd/MM/yyyy); a date with its time made it throw. Each window is opened as its menu
 ''' opens it, on the cash date 15/12/2026, and its period choice or reopened row is run.
 ''' </summary>

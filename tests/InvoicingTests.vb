@@ -2,10 +2,10 @@ Imports System.Linq
 Imports System.Windows.Forms
 
 ''' <summary>
-''' J13 invoicing in each output mode that setup › Facturación stores (ImpFact), run as a user runs
-''' it: ventas › Facturar opens Pagos, the customer is typed, cash pays, Facturar. Also J14 (cash
-''' withdrawal in the payment summary), J15 (file kept for the digital invoice) and J74 (tip slip,
-''' credit and debit notes, delivery note and cheque slip on the fiscal printer; the notes also as
+''' Invoicing in each output mode that setup › Facturación stores (ImpFact), run as a user runs
+''' it: ventas › Facturar opens Pagos, the customer is typed, cash pays, Facturar. Also the cash
+''' withdrawal in the payment summary, the file kept for the digital invoice, and the tip slip,
+''' credit and debit notes, delivery note and cheque slip on the fiscal printer (the notes also as
 ''' digital documents).
 ''' </summary>
 <Collection("Base de datos")>
@@ -225,7 +225,7 @@ Public Class InvoicingTests
     End Sub
 
     ''' <summary>
-    ''' J74: on the fiscal printer the invoice goes out through Set_FacturarPF, and a tip given in
+    ''' On the fiscal printer the invoice goes out through Set_FacturarPF, and a tip given in
     ''' Pagos prints its slip after it.
     ''' </summary>
     <Fact>
@@ -245,7 +245,7 @@ Public Class InvoicingTests
     End Sub
 
     ''' <summary>
-    ''' J74: a customer address of 41 characters on a fiscal invoice: the first header line holds
+    ''' A customer address of 41 characters on a fiscal invoice: the first header line holds
     ''' 40 and the 41st goes on the next numbered line.
     ''' </summary>
     <Theory>
@@ -265,7 +265,7 @@ Public Class InvoicingTests
     End Sub
 
     ''' <summary>
-    ''' J13 on the fiscal printer, paid with cash for the whole total and 5 more in Especiales, the
+    ''' Invoicing on the fiscal printer, paid with cash for the whole total and 5 more in Especiales, the
     ''' change given back: the cash closes the document, the printer refuses the Especiales line,
     ''' and the invoice is still issued and saved.
     ''' </summary>
@@ -287,7 +287,7 @@ Public Class InvoicingTests
 
     ''' <summary>
     ''' Factura Digital (Colombia): the document goes to the e-invoice service, and the file chosen
-    ''' with Adjuntar (J15) follows it.
+    ''' with Adjuntar follows it.
     ''' </summary>
     <Fact>
     Public Sub Facturar_FacturaDigital_LlegaAlServicioConSuAdjunto()
@@ -343,7 +343,7 @@ Public Class InvoicingTests
     End Sub
 
     ''' <summary>
-    ''' J14: Retiro de Efectivo adds the withdrawal to the amount to collect, and the invoice
+    ''' Retiro de Efectivo adds the withdrawal to the amount to collect, and the invoice
     ''' refuses it when no card pays.
     ''' </summary>
     <Fact>
@@ -408,7 +408,7 @@ Public Class InvoicingTests
     End Function
 
     ''' <summary>
-    ''' J74: both notes on the fiscal printer, each naming the invoice it affects.
+    ''' Both notes on the fiscal printer, each naming the invoice it affects.
     ''' </summary>
     <Fact>
     Public Sub NotasFiscales_LleganALaImpresoraConSuFactura()
@@ -494,7 +494,7 @@ Public Class InvoicingTests
     End Sub
 
     ''' <summary>
-    ''' J74: with the fiscal printer as pre-invoice printer, Delivery › Imprimir prints the delivery
+    ''' With the fiscal printer as pre-invoice printer, Delivery › Imprimir prints the delivery
     ''' note of the order on screen, and Cheques › Slip Impresora Fiscal prints the cheque.
     ''' </summary>
     <Fact>
@@ -526,7 +526,7 @@ Public Class InvoicingTests
     End Sub
 
     ''' <summary>
-    ''' J74: the card-terminal voucher. A debit row as tpay_cards leaves it is charged at the agent
+    ''' The card-terminal voucher. A debit row as tpay_cards leaves it is charged at the agent
     ''' (the provider setup stores as 1), and Medios de Pago › Recibo de Transacción prints the
     ''' voucher the agent laid, on the fiscal printer. The agent lays it in the folder start.sh
     ''' gives it by default, where the program runs.

@@ -127,7 +127,7 @@ Public Class JobsBackOfficeTests
         Return False
     End Function
 
-    ' ---------------------------------------------------------------- Inventory (J42-J50)
+    ' ---------------------------------------------------------------- Inventory
 
     <Fact>
     Public Sub J42_EliminarProducto_SoloSinExistenciaComprometida()
@@ -385,7 +385,7 @@ Public Class JobsBackOfficeTests
         Assert.Equal(0L, CLng(TestDb.Valor("select count(*) from servicios")))
     End Sub
 
-    ' ---------------------------------------------------------------- Adjustments and counts (J52-J54)
+    ' ---------------------------------------------------------------- Adjustments and counts
 
     <Fact>
     Public Sub J52_AjusteMedianteListado_AplicaElConteo()
@@ -479,7 +479,7 @@ Public Class JobsBackOfficeTests
         Assert.Equal({"P1", "CAFE", "2", "1", "0", "1"}, Split(linea, ";").Take(6).ToArray())
     End Sub
 
-    ' ---------------------------------------------------------------- Payroll (J57)
+    ' ---------------------------------------------------------------- Payroll
 
     <Fact>
     Public Sub J57_Nomina_PerfilEmpleadoYRecibo()
@@ -507,7 +507,7 @@ Public Class JobsBackOfficeTests
         Assert.True(PdfImpreso(desde, "LUIS ROJAS"))
     End Sub
 
-    ' ---------------------------------------------------------------- Fiscal printers (J71-J75)
+    ' ---------------------------------------------------------------- Fiscal printers
 
     <Fact>
     Public Sub J71_ConsolaFiscal_CierreZReportesYAuditoria()
@@ -564,7 +564,7 @@ Public Class JobsBackOfficeTests
         r.Dispose()
     End Sub
 
-    ' ---------------------------------------------------------------- Setup (J76-J79)
+    ' ---------------------------------------------------------------- Setup
 
     <Fact>
     Public Sub J76_Configuracion_GuardaEmpresaMesasYImpresoraFiscal()
@@ -659,7 +659,7 @@ Public Class JobsBackOfficeTests
         Assert.Equal("#PATH6=", lineas(Array.IndexOf(lineas, "#DBASE=d3restaurant_bo79x") + 8))
     End Sub
 
-    ' ---------------------------------------------------------------- Support (J84)
+    ' ---------------------------------------------------------------- Support
 
     <Fact>
     Public Sub J84_Soporte_ReiniciaLasClavesA0000()
@@ -689,7 +689,7 @@ Public Class JobsBackOfficeTests
         Assert.Equal(120L, CLng(TestDb.Valor("select corre1 from correlos")))
     End Sub
 
-    ' ---------------------------------------------------------------- Labels, scales, displays (J90-J93)
+    ' ---------------------------------------------------------------- Labels, scales, displays
 
     <Fact>
     Public Sub J90_Etiquetas_SeImprimenEnLaColaPDF()
@@ -828,7 +828,7 @@ Public Class JobsBackOfficeTests
         Assert.Contains(lineas, Function(l) l.Contains("Pago: 10,00"))
     End Sub
 
-    ' ---------------------------------------------------------------- Help and calculator (J95-J96)
+    ' ---------------------------------------------------------------- Help and calculator
 
     <Fact>
     Public Sub J95_AyudaSinPagina_LoAvisa()

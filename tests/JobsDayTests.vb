@@ -51,7 +51,7 @@ Public Class JobsDayTests
         Assert.True(New Correo().Save_Correo("caja@empresa.test¦127.0.0.1¦25¦caja@empresa.test¦clave¦" & destino & "¦0¦0¦0"))
     End Sub
 
-    '------------------------------------------------------------------------------ J1, J2, J70
+    '--------------------------------------------------------- Start and end of the day, daily mail
 
     <Fact>
     Public Sub IniciarDia_PreparaElMesRespaldaYLimpiaLaPantallaDeCocina()
@@ -145,7 +145,7 @@ Public Class JobsDayTests
         Assert.Contains("Total ENTRADAS <strong>" & Mone.ToString & " 62,00</strong>", cuerpo)
     End Sub
 
-    '------------------------------------------------------------------------------ J5, J6, J7
+    '--------------------------------------------------------------- Cash drawer, reminder, support
 
     <Fact>
     Public Sub AbrirCajon_LaImpresoraFiscalAbreLaGaveta()
@@ -203,7 +203,7 @@ Public Class JobsDayTests
         s.Close()
     End Sub
 
-    '------------------------------------------------------------------------------ J9, J10, J16
+    '---------------------------------------------------------- Kitchen orders and screen, delivery
 
     <Fact>
     Public Sub Comanda_VaALaImpresoraDeCocinaYALaPantalla()
@@ -357,7 +357,7 @@ Public Class JobsDayTests
         v.Dispose()
     End Sub
 
-    '------------------------------------------------------------------------------ J17
+    '--------------------------------------------------------------------------------------- Quotes
 
     <Fact>
     Public Sub Presupuesto_SeGuardaSeAbreSeExportaYSeConvierteEnVenta()
@@ -431,7 +431,7 @@ Public Class JobsDayTests
         Assert.Contains("PLATILLO11", impreso)
     End Sub
 
-    '------------------------------------------------------------------------------ J21, J22
+    '----------------------------------------------------------------------- VAT retention, coupons
 
     <Fact>
     Public Sub Retener_AplicaYAnulaLaRetencionDeUnaFactura()
@@ -529,7 +529,7 @@ Public Class JobsDayTests
         c.Close()
     End Sub
 
-    '------------------------------------------------------------------------------ J25
+    '------------------------------------------------------------------------------- Customer lists
 
     <Fact>
     Public Sub Clientes_ListadoImpresoYExportado()
@@ -570,7 +570,7 @@ Public Class JobsDayTests
         c.Close()
     End Sub
 
-    '------------------------------------------------------------------------------ J38, J39, J40
+    '------------------------------------------------------------------ Expenses and their accounts
 
     <Fact>
     Public Sub Gastos_ElGastoGuardadoEntraAlLibroDeCompras()
@@ -623,7 +623,7 @@ Public Class JobsDayTests
         g.Close()
     End Sub
 
-    '------------------------------------------------------------------------------ J59, J60
+    '---------------------------------------------------------------------------- Banks and cheques
 
     <Fact>
     Public Sub Bancos_CuentaNuevaYSuMovimiento()
@@ -693,7 +693,7 @@ Public Class JobsDayTests
         b.Close()
     End Sub
 
-    '------------------------------------------------------------------------------ J61, J63
+    '-------------------------------------------------- Administrative balance, VAT-rate adjustment
 
     <Fact>
     Public Sub Balance_SumaCajaBancosYCuentas()
@@ -737,7 +737,7 @@ Public Class JobsDayTests
         Assert.True(IsDBNull(TestDb.Valor("select fvaliv1 from ventas where fpedid = 2")))
     End Sub
 
-    '------------------------------------------------------------------------------ J67, J68, J87
+    '-------------------------------------------------------------------------- Activity log report
 
     <Fact>
     Public Sub InformeDeSeguridad_MuestraLoRegistradoYSeImprime()
@@ -775,7 +775,7 @@ Public Class JobsDayTests
         l.Close() : r.Close()
     End Sub
 
-    '------------------------------------------------------------------------------ J85, J86
+    '------------------------------------------------------------------------------ Users and login
 
     <Fact>
     Public Sub Usuarios_ElUsuarioNuevoEntraConSuClave()
@@ -828,7 +828,7 @@ Public Class JobsDayTests
         Assert.Contains("Intento fallido", File.ReadAllText(RGlobaL & "Cuentas\LogfechaActual.log"))
     End Sub
 
-    '------------------------------------------------------------------------------ J88, J89
+    '--------------------------------------------------------------------------------------- Backup
 
     <Fact>
     Public Sub CopiaDeSeguridad_VuelcaLaBaseEnLaCarpetaElegida()

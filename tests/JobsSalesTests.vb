@@ -2,8 +2,8 @@ Imports System.Linq
 Imports System.Windows.Forms
 
 ''' <summary>
-''' The sale-screen and customer jobs that the other files leave: J11 reserve a place, J12 own
-''' consumption of an open account, J20 view an issued document, J26 customer history and debts,
+''' The sale-screen and customer jobs that the other files leave: reserve a place, own
+''' consumption of an open account, view an issued document, customer history and debts,
 ''' each run through the menu item or grid that the user clicks.
 ''' </summary>
 <Collection("Base de datos")>
@@ -35,7 +35,7 @@ Public Class JobsSalesTests
     End Function
 
     ''' <summary>
-    ''' J11: table 3 is clicked in the main window, the sale screen opens on it empty and Reservar
+    ''' Table 3 is clicked in the main window, the sale screen opens on it empty and Reservar
     ''' closes it: the place is kept as reserved (npide state 3), the state that main's ARojos paints.
     ''' </summary>
     <Fact>
@@ -64,7 +64,7 @@ Public Class JobsSalesTests
     End Sub
 
     ''' <summary>
-    ''' Issue 24 item 2: table 3 with 2 of P1, Facturar, Regresar in Pagos and Salir: the table is
+    ''' Table 3 with 2 of P1, Facturar, Regresar in Pagos and Salir: the table is
     ''' left "Por Desocuparse" (npide state 2); opened again, a product added and Salir: busy (1).
     ''' </summary>
     <Fact>
@@ -124,7 +124,7 @@ Public Class JobsSalesTests
     End Sub
 
     ''' <summary>
-    ''' J12: a quick-sale account with 2 of P1 taken as own consumption: the stock leaves the
+    ''' A quick-sale account with 2 of P1 taken as own consumption: the stock leaves the
     ''' shelf, an own-consumption transfer (AUTC) is recorded and the account is
     ''' emptied.
     ''' </summary>
@@ -198,7 +198,7 @@ Public Class JobsSalesTests
     End Function
 
     ''' <summary>
-    ''' J20: a double click on the invoice in the customer's history shows it in Emisiones, with
+    ''' A double click on the invoice in the customer's history shows it in Emisiones, with
     ''' its number, customer, total and lines.
     ''' </summary>
     <Fact>
@@ -230,7 +230,7 @@ Public Class JobsSalesTests
     End Sub
 
     ''' <summary>
-    ''' J26: the consult shows the customer's history and debts; a debt that no sale reflects (doc
+    ''' The consult shows the customer's history and debts; a debt that no sale reflects (doc
     ''' X9) is chosen in the debts grid and deleted through Modificación Avanzada, which lowers the
     ''' customer's debt by it and leaves the invoice's debt.
     ''' </summary>

@@ -2,8 +2,8 @@ Imports System.Windows.Forms
 
 ''' <summary>
 ''' The sale, payment, customer and supplier forms, each opened as the program opens it, filled as
-''' a user fills it, and its main action run: J8 take an order, J13 invoice it, J24 customer file,
-''' J35 supplier file.
+''' a user fills it, and its main action run: take an order, invoice it, customer file,
+''' supplier file.
 ''' </summary>
 <Collection("Base de datos")>
 Public Class LayoutBTests
@@ -38,7 +38,7 @@ Public Class LayoutBTests
     End Function
 
     ''' <summary>
-    ''' J8: a quick sale; the code typed and confirmed with Intro, the price taken and the quantity
+    ''' A quick sale; the code typed and confirmed with Intro, the price taken and the quantity
     ''' given. The line is in the account, saved as an order and its stock committed.
     ''' </summary>
     <Fact>
@@ -68,7 +68,7 @@ Public Class LayoutBTests
     End Sub
 
     ''' <summary>
-    ''' J13: the account is invoiced: Facturar opens Pagos, the customer is typed, cash pays the
+    ''' The account is invoiced: Facturar opens Pagos, the customer is typed, cash pays the
     ''' exact total, and Facturar in Pagos prints and posts the sale.
     ''' </summary>
     <Fact>
@@ -100,7 +100,7 @@ Public Class LayoutBTests
     End Sub
 
     ''' <summary>
-    ''' J24: Nuevo Cliente, the data typed, Guardar.
+    ''' Nuevo Cliente, the data typed, Guardar.
     ''' </summary>
     <Fact>
     Public Sub Clientes_NuevoClienteSeGuarda()
@@ -126,7 +126,7 @@ Public Class LayoutBTests
     End Sub
 
     ''' <summary>
-    ''' J35: Nuevo Proveedor, the data typed, Guardar; the list shows it.
+    ''' Nuevo Proveedor, the data typed, Guardar; the list shows it.
     ''' </summary>
     <Fact>
     Public Sub Proveedor_NuevoProveedorSeGuarda()

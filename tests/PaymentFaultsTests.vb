@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 
 ''' <summary>
-''' Issue 15, items 5 and 6: the ISLR retention among a document's payment media (Emisiones ›
+''' The ISLR retention among a document's payment media (Emisiones ›
 ''' Medios), and Ventas › Devoluciones retried and on two invoices of one number and date.
 ''' </summary>
 <Collection("Base de datos")>
@@ -25,7 +25,7 @@ Public Class PaymentFaultsTests
     End Sub
 
     ''' <summary>
-    ''' Item 5: a quick sale paid with a retention of ISLR of 2 and cash is invoiced from ventas ›
+    ''' A quick sale paid with a retention of ISLR of 2 and cash is invoiced from ventas ›
     ''' Facturar; Emisiones › Ver Medios (RepFPagos) then lists the retention.
     ''' </summary>
     <Fact>
@@ -65,7 +65,7 @@ Public Class PaymentFaultsTests
     End Sub
 
     ''' <summary>
-    ''' Item 6: Procesar with nothing to return is refused; Procesar again, with one unit to return,
+    ''' Procesar with nothing to return is refused; Procesar again, with one unit to return,
     ''' takes that unit to the credit note in Emisiones.
     ''' </summary>
     <Fact>
@@ -90,7 +90,7 @@ Public Class PaymentFaultsTests
     End Sub
 
     ''' <summary>
-    ''' Item 6: a fiscal and a free-form invoice share number 1 and the date; the second one, picked
+    ''' A fiscal and a free-form invoice share number 1 and the date; the second one, picked
     ''' in Devoluciones, gets the credit note.
     ''' </summary>
     <Fact>

@@ -2,8 +2,8 @@ Imports System.Linq
 Imports System.Windows.Forms
 
 ''' <summary>
-''' Issue 15, items 1 to 4: the delivery note, the sale's list search, the first save of the
-''' station settings and a cash withdrawal paid with several card lines. Issue 24, item 1: the lock
+''' The delivery note, the sale's list search, the first save of the
+''' station settings and a cash withdrawal paid with several card lines. The lock
 ''' of an invoiced delivery until its dispatch is confirmed.
 ''' </summary>
 <Collection("Base de datos")>
@@ -28,7 +28,7 @@ Public Class SalesFaultsTests
     End Sub
 
     ''' <summary>
-    ''' Item 1: delivery 1 with P1 x1 and P2 x2, printed from the Delivery window on the PDF queue:
+    ''' Delivery 1 with P1 x1 and P2 x2, printed from the Delivery window on the PDF queue:
     ''' the note lists both lines.
     ''' </summary>
     <Fact>
@@ -71,7 +71,7 @@ Public Class SalesFaultsTests
     End Sub
 
     ''' <summary>
-    ''' Issue 24 item 1: delivery 1 with P1, invoiced from ventas › Facturar and paid cash, keeps its
+    ''' Delivery 1 with P1, invoiced from ventas › Facturar and paid cash, keeps its
     ''' line and Salir records it dispatched (npide 5); reopened, Facturar and a product are refused and
     ''' Quitar Todo leaves the line, until its Delivery button › Despachado › Sí, after which Salir
     ''' frees the place.
@@ -122,7 +122,7 @@ Public Class SalesFaultsTests
     End Sub
 
     ''' <summary>
-    ''' Item 2: the sale's list search (Buscar), P2 picked with a quantity of 2 and Agregar: the
+    ''' The sale's list search (Buscar), P2 picked with a quantity of 2 and Agregar: the
     ''' sale gets the line.
     ''' </summary>
     <Fact>
@@ -165,7 +165,7 @@ Public Class SalesFaultsTests
     End Sub
 
     ''' <summary>
-    ''' Item 3: Avanzados › Configuración saved on a station with no station file keeps every
+    ''' Avanzados › Configuración saved on a station with no station file keeps every
     ''' payment medium on.
     ''' </summary>
     <Fact>
@@ -182,7 +182,7 @@ Public Class SalesFaultsTests
     End Sub
 
     ''' <summary>
-    ''' Item 4: a withdrawal of 5 paid with three debit lines (10, 5 and 10,88) at the card
+    ''' A withdrawal of 5 paid with three debit lines (10, 5 and 10,88) at the card
     ''' terminal: one line carries the withdrawal, the other two are purchases.
     ''' </summary>
     <Fact>

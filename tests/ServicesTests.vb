@@ -22,7 +22,7 @@ Public Class ServicesTests
         Empfolder = "mBase\"
     End Sub
 
-    ''' <summary>J77: setup › Facturación › Fact_digi_config, "Obtener Folios Restantes".</summary>
+    ''' <summary>Setup › Facturación › Fact_digi_config, "Obtener Folios Restantes".</summary>
     <Fact>
     Public Sub ObtenerFoliosRestantes_LosDaElServicio()
         Dim conf As New Fact_digi_config
@@ -42,7 +42,7 @@ Public Class ServicesTests
     End Sub
 
     ''' <summary>
-    ''' J83: Ayuda › Activar Programa, online activation. The licence server refuses it and the
+    ''' Ayuda › Activar Programa, online activation. The licence server refuses it and the
     ''' station stays unlicensed.
     ''' </summary>
     <Fact>
@@ -75,7 +75,7 @@ Public Class ServicesTests
     End Sub
 
     ''' <summary>
-    ''' J76: setup's check of the card-terminal service (MchSePotocols.ChecK_Status_RunN) for both
+    ''' Setup's check of the card-terminal service (MchSePotocols.ChecK_Status_RunN) for both
     ''' providers; with nothing listening on the port the service counts as down.
     ''' </summary>
     <Fact>

@@ -130,7 +130,7 @@ Public Class JobsBackOfficeTests
     ' ---------------------------------------------------------------- Inventory
 
     <Fact>
-    Public Sub J42_EliminarProducto_SoloSinExistenciaComprometida()
+    Public Sub EliminarProducto_SoloSinExistenciaComprometida()
         Empezar("d3restaurant_bo42")
         Producto("P1", "PAN", 1, "PANADERIA", 5)
         Producto("P2", "LECHE", 1, "PANADERIA", 5, 2)
@@ -147,7 +147,7 @@ Public Class JobsBackOfficeTests
     End Sub
 
     <Fact>
-    Public Sub J43_ModificarCodigoDeProducto()
+    Public Sub ModificarCodigoDeProducto()
         Empezar("d3restaurant_bo43")
         Producto("P1", "PAN", 1, "PANADERIA", 5)
         Dim inv As invent = Inventario()
@@ -159,7 +159,7 @@ Public Class JobsBackOfficeTests
     End Sub
 
     <Fact>
-    Public Sub J43_ModificarCodigoDeProducto_ConEspaciosAlrededor()
+    Public Sub ModificarCodigoDeProducto_ConEspaciosAlrededor()
         Empezar("d3restaurant_bo43b")
         Producto("P1", "PAN", 1, "PANADERIA", 5)
         Dim inv As invent = Inventario()
@@ -203,7 +203,7 @@ Public Class JobsBackOfficeTests
     End Sub
 
     <Fact>
-    Public Sub J44_EntradaDeProductos_SumaExistenciaYHistorial()
+    Public Sub EntradaDeProductos_SumaExistenciaYHistorial()
         Empezar("d3restaurant_bo44")
         Producto("P1", "PAN", 1, "PANADERIA", 5)
         Dim inv As invent = Inventario()
@@ -235,7 +235,7 @@ Public Class JobsBackOfficeTests
     End Sub
 
     <Fact>
-    Public Sub J45_DescomprometerExistencias_SalvoSiUnPedidoLaTiene()
+    Public Sub DescomprometerExistencias_SalvoSiUnPedidoLaTiene()
         Empezar("d3restaurant_bo45")
         Producto("P1", "CAFE", 1, "BEBIDAS", 10, 3)
         Producto("P2", "TE", 1, "BEBIDAS", 10, 2)
@@ -252,7 +252,7 @@ Public Class JobsBackOfficeTests
     End Sub
 
     <Fact>
-    Public Sub J46_AumentarPrecios_DeUnDepartamento()
+    Public Sub AumentarPrecios_DeUnDepartamento()
         Empezar("d3restaurant_bo46")
         Producto("P1", "CAFE", 1, "BEBIDAS", 10, venta1:=2)
         Producto("P2", "ARROZ", 2, "COCINA", 10, venta1:=5)
@@ -277,7 +277,7 @@ Public Class JobsBackOfficeTests
     ''' was.
     ''' </summary>
     <Fact>
-    Public Sub J46_MargenEnTodos_NoCambiaElCosto()
+    Public Sub MargenEnTodos_NoCambiaElCosto()
         Empezar("d3restaurant_bo46m")
         Producto("P1", "CAFE", 1, "BEBIDAS", 10, venta1:=2)
         ltrue = True
@@ -297,7 +297,7 @@ Public Class JobsBackOfficeTests
     End Sub
 
     <Fact>
-    Public Sub J47_CambiarEquivalenciaDeMoneda_YAgotadoACero()
+    Public Sub CambiarEquivalenciaDeMoneda_YAgotadoACero()
         Empezar("d3restaurant_bo47")
         Sql("UPDATE fijos SET hinv22 = '1', hfmone2 = 'USD', hvmone2 = '40';")
         Assert.True(CargarSetupValues())
@@ -314,7 +314,7 @@ Public Class JobsBackOfficeTests
     End Sub
 
     <Fact>
-    Public Sub J48_MovimientosDelProductoDelAnioElegido()
+    Public Sub MovimientosDelProductoDelAnioElegido()
         Empezar("d3restaurant_bo48")
         Producto("P1", "PAN", 1, "PANADERIA", 5)
         Hist_comprasSave("10/12/2026", "F-1", "Compra a: MOLINO", 5, 1.5, 0, 0, "P1")
@@ -336,7 +336,7 @@ Public Class JobsBackOfficeTests
     End Sub
 
     <Fact>
-    Public Sub J49_Departamentos_CrearRenombrarYEliminar()
+    Public Sub Departamentos_CrearRenombrarYEliminar()
         Empezar("d3restaurant_bo49")
         Dim inv As invent = Inventario()
         Dim d As departa = Formas.departa
@@ -370,7 +370,7 @@ Public Class JobsBackOfficeTests
     End Sub
 
     <Fact>
-    Public Sub J50_Servicios_CrearYEliminar()
+    Public Sub Servicios_CrearYEliminar()
         Empezar("d3restaurant_bo50")
         Seguridad(34, "")
         Dim s As iServicios = Formas.iServicios
@@ -388,7 +388,7 @@ Public Class JobsBackOfficeTests
     ' ---------------------------------------------------------------- Adjustments and counts
 
     <Fact>
-    Public Sub J52_AjusteMedianteListado_AplicaElConteo()
+    Public Sub AjusteMedianteListado_AplicaElConteo()
         Empezar("d3restaurant_bo52")
         Producto("P1", "CAFE", 1, "BEBIDAS", 10)
         Producto("P2", "TE", 1, "BEBIDAS", 4)
@@ -413,7 +413,7 @@ Public Class JobsBackOfficeTests
     End Sub
 
     <Fact>
-    Public Sub J52_AjusteMedianteListado_ElAutoconsumoGuardaLosCentimos()
+    Public Sub AjusteMedianteListado_ElAutoconsumoGuardaLosCentimos()
         Empezar("d3restaurant_m1aj52")
         Producto("P1", "CAFE", 1, "BEBIDAS", 10)
         Sql("UPDATE productos SET pcosto = 2.35, pcostosalen = 2.35 WHERE pcode = 'P1'")
@@ -437,7 +437,7 @@ Public Class JobsBackOfficeTests
     End Sub
 
     <Fact>
-    Public Sub J53_DatosRecolectados_AjustanElDeposito()
+    Public Sub DatosRecolectados_AjustanElDeposito()
         Dim raiz As String = Empezar("d3restaurant_bo53")
         Producto("P1", "CAFE", 1, "BEBIDAS", 0, deposito1:=10)
         Producto("P2", "TE", 1, "BEBIDAS", 0, deposito1:=4)
@@ -461,7 +461,7 @@ Public Class JobsBackOfficeTests
     End Sub
 
     <Fact>
-    Public Sub J54_Recolector_GuardaLaUbicacionDelConteo()
+    Public Sub Recolector_GuardaLaUbicacionDelConteo()
         Empezar("d3restaurant_bo54")
         Producto("P1", "CAFE", 1, "BEBIDAS", 2, deposito1:=10)
         Dim c As SelfdataColect = Formas.SelfdataColect
@@ -482,7 +482,7 @@ Public Class JobsBackOfficeTests
     ' ---------------------------------------------------------------- Payroll
 
     <Fact>
-    Public Sub J57_Nomina_PerfilEmpleadoYRecibo()
+    Public Sub Nomina_PerfilEmpleadoYRecibo()
         Empezar("d3restaurant_bo57")
         ltrue = True
         Dim desde As Date = Now
@@ -510,7 +510,7 @@ Public Class JobsBackOfficeTests
     ' ---------------------------------------------------------------- Fiscal printers
 
     <Fact>
-    Public Sub J71_ConsolaFiscal_CierreZReportesYAuditoria()
+    Public Sub ConsolaFiscal_CierreZReportesYAuditoria()
         Empezar("d3restaurant_bo71")
         Bixolon()
         ltrue = True
@@ -530,7 +530,7 @@ Public Class JobsBackOfficeTests
     End Sub
 
     <Fact>
-    Public Sub J73_ConfiguracionFiscal_ConservaLasOpciones()
+    Public Sub ConfiguracionFiscal_ConservaLasOpciones()
         Dim raiz As String = Empezar("d3restaurant_bo73")
         Bixolon()
         Directory.CreateDirectory(RLocaL)
@@ -550,7 +550,7 @@ Public Class JobsBackOfficeTests
     End Sub
 
     <Fact>
-    Public Sub J75_MediosDePago_ListanElDetalleDeTarjetas()
+    Public Sub MediosDePago_ListanElDetalleDeTarjetas()
         Empezar("d3restaurant_bo75")
         Dim r As RepFPagos = Formas.RepFPagos
         Dim montos() As Double = {0, 60, 40, 0, 0, 0, 0, 0, 0, 0}
@@ -567,7 +567,7 @@ Public Class JobsBackOfficeTests
     ' ---------------------------------------------------------------- Setup
 
     <Fact>
-    Public Sub J76_Configuracion_GuardaEmpresaMesasYImpresoraFiscal()
+    Public Sub Configuracion_GuardaEmpresaMesasYImpresoraFiscal()
         Empezar("d3restaurant_bo76")
         Dim lineas As List(Of String) = LineasDelDiario("TfhkaNet",
             Sub()
@@ -590,7 +590,7 @@ Public Class JobsBackOfficeTests
     End Sub
 
     <Fact>
-    Public Sub J77_FacturaDigital_GuardaYReabreLaConfiguracion()
+    Public Sub FacturaDigital_GuardaYReabreLaConfiguracion()
         Empezar("d3restaurant_bo77")
         Dim s As setup = Formas.setup
         s.cmfacturaaqui.Text = "Factura Digital Dfacture"
@@ -622,7 +622,7 @@ Public Class JobsBackOfficeTests
     End Sub
 
     <Fact>
-    Public Sub J78_SeleccionDeEmpresa_AbreLaOtraBase()
+    Public Sub SeleccionDeEmpresa_AbreLaOtraBase()
         Dim raiz As String = Empezar("d3restaurant_bo78")
         Sql("UPDATE fijos SET hempresaf = 'SEGUNDA';")
         Dim primera As String = DBGlobal
@@ -641,7 +641,7 @@ Public Class JobsBackOfficeTests
     End Sub
 
     <Fact>
-    Public Sub J79_DatosDelServidor_EditanLaEmpresaActual()
+    Public Sub DatosDelServidor_EditanLaEmpresaActual()
         Dim raiz As String = Empezar("d3restaurant_bo79")
         DosEmpresas(raiz, "d3restaurant_bo79x", DBGlobal)
         Dim c As ConfRut = Formas.ConfRut
@@ -662,7 +662,7 @@ Public Class JobsBackOfficeTests
     ' ---------------------------------------------------------------- Support
 
     <Fact>
-    Public Sub J84_Soporte_ReiniciaLasClavesA0000()
+    Public Sub Soporte_ReiniciaLasClavesA0000()
         Empezar("d3restaurant_bo84")
         Sql("INSERT INTO usuarios(user, password, logsg, permisos, logsr) VALUES('ana', @p0, 24, '1111111111111111111111111', 24);", New Correo().EncriptarCadena("clave9"))
         Responder(Sub() GetType(soporteDordaBex).GetMethod("Solutionar", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Formas.soporteDordaBex, {"10C"}))
@@ -679,7 +679,7 @@ Public Class JobsBackOfficeTests
     End Sub
 
     <Fact>
-    Public Sub J84_Soporte_ModificaLosCorrelativos()
+    Public Sub Soporte_ModificaLosCorrelativos()
         Empezar("d3restaurant_bo84b")
         Dim s As setup = Formas.setup
         AlMostrar(s, Sub()
@@ -692,7 +692,7 @@ Public Class JobsBackOfficeTests
     ' ---------------------------------------------------------------- Labels, scales, displays
 
     <Fact>
-    Public Sub J90_Etiquetas_SeImprimenEnLaColaPDF()
+    Public Sub Etiquetas_SeImprimenEnLaColaPDF()
         Empezar("d3restaurant_bo90")
         Dim desde As Date = Now
         Formas.main.mnuetiquetas22.PerformClick()
@@ -710,7 +710,7 @@ Public Class JobsBackOfficeTests
     End Sub
 
     <Fact>
-    Public Sub J90_Etiquetas_UnGrupoNuevoDejaElTotalEnCero()
+    Public Sub Etiquetas_UnGrupoNuevoDejaElTotalEnCero()
         Empezar("d3restaurant_bo90b")
         Formas.main.mnuetiquetas22.PerformClick()
         Dim et As etiquet = Formas.etiquet
@@ -725,7 +725,7 @@ Public Class JobsBackOfficeTests
     End Sub
 
     <Fact>
-    Public Sub J91_BalanzaDeEtiquetas_LlegaAPBusDrv()
+    Public Sub BalanzaDeEtiquetas_LlegaAPBusDrv()
         Empezar("d3restaurant_bo91")
         Producto("A1", "QUESO", 1, "CHARCUTERIA", 3, medida:="KG")
         Producto("B2", "REFRESCO", 2, "BEBIDAS", 3)
@@ -753,7 +753,7 @@ Public Class JobsBackOfficeTests
     End Sub
 
     <Fact>
-    Public Sub J92_PantallaDeCliente_RotaElGuionYMuestraLaVenta()
+    Public Sub PantallaDeCliente_RotaElGuionYMuestraLaVenta()
         Empezar("d3restaurant_bo92")
         Dim sc As sripfile = Formas.sripfile
         sc.Show()
@@ -780,7 +780,7 @@ Public Class JobsBackOfficeTests
     ''' script from the start, without Aplicar.
     ''' </summary>
     <Fact>
-    Public Sub J92_PantallaDeCliente_ReabiertaRotaElGuion()
+    Public Sub PantallaDeCliente_ReabiertaRotaElGuion()
         Empezar("d3restaurant_bo92b")
         Dim sc As sripfile = Formas.sripfile
         sc.Show()
@@ -807,7 +807,7 @@ Public Class JobsBackOfficeTests
     ''' is kept when Aplicar saves and reloads them.
     ''' </summary>
     <Fact>
-    Public Sub J92_PantallaDeCliente_ConservaElColorElegido()
+    Public Sub PantallaDeCliente_ConservaElColorElegido()
         Empezar("d3restaurant_bo92c")
         Formas.main.PublicidadAleatoriaToolStripMenuItem.PerformClick()
         Dim pb As Publicidad = Formas.Publicidad
@@ -819,7 +819,7 @@ Public Class JobsBackOfficeTests
     End Sub
 
     <Fact>
-    Public Sub J93_VisorDeCliente_PorLaImpresoraFiscal()
+    Public Sub VisorDeCliente_PorLaImpresoraFiscal()
         Empezar("d3restaurant_bo93")
         Bixolon()
         hDisvBool = True
@@ -831,7 +831,7 @@ Public Class JobsBackOfficeTests
     ' ---------------------------------------------------------------- Help and calculator
 
     <Fact>
-    Public Sub J95_AyudaSinPagina_LoAvisa()
+    Public Sub AyudaSinPagina_LoAvisa()
         Empezar("d3restaurant_bo95")
         Dim inv As invent = Inventario()
         Responder(Sub() inv.ToolStripButton1.PerformClick())
@@ -839,7 +839,7 @@ Public Class JobsBackOfficeTests
     End Sub
 
     <Fact>
-    Public Sub J96_Calculadora_SeEjecutaCalcExe()
+    Public Sub Calculadora_SeEjecutaCalcExe()
         Dim carpeta As String = Path.Combine(Path.GetTempPath(), "jf_calc") & "/"
         Directory.CreateDirectory(carpeta)
         Dim marca As String = carpeta & "abierta"

@@ -2,12 +2,12 @@ Imports System.Linq
 Imports System.Windows.Forms
 
 ''' <summary>
-''' The third part of the missing forms, each opened by the code that opens it in the program and
+''' Accounting forms that were missing, each opened by the code that opens it in the program and
 ''' driven as a user drives it: the sales report, the VAT books with their summary, ISLR
 ''' retentions received, fixed assets and production formulas.
 ''' </summary>
 <Collection("Base de datos")>
-Public Class FormsPart3Tests
+Public Class AccountingFormsTests
 
     Private Shared ReadOnly Formas As Global.JalvaFen.My.MyProject.MyForms = Global.JalvaFen.My.MyProject.Forms
 

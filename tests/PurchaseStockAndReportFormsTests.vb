@@ -5,7 +5,7 @@ Imports System.Windows.Forms
 ''' The forms whose layout was missing (orden, Produce, Traslados, compras): each is opened as the
 ''' program opens it, filled as a user fills it, and its main action is run.
 ''' </summary>
-Public Class LayoutATests
+Public Class PurchaseStockAndReportFormsTests
 
     Private Shared Function Empezar(ByVal nbase As String) As String
         Dim raiz As String = TestDb.Preparar(nbase)

@@ -1,12 +1,12 @@
 Imports System.Windows.Forms
 
 ''' <summary>
-''' The second part of the missing forms, each driven the way the code that opens it drives it:
+''' Sale, account and staff forms that were missing, each driven the way the code that opens it drives it:
 ''' product, service and customer searches, side dishes, combos, returns, debit notes, payments,
 ''' accounts, customer groups, e-mail and waiters.
 ''' </summary>
 <Collection("Base de datos")>
-Public Class FormsPart2Tests
+Public Class SaleAccountAndStaffFormsTests
 
     Private Shared ReadOnly Formas As Global.JalvaFen.My.MyProject.MyForms = Global.JalvaFen.My.MyProject.Forms
 

@@ -6,7 +6,7 @@ Imports System.Windows.Forms
 ''' supplier file.
 ''' </summary>
 <Collection("Base de datos")>
-Public Class LayoutBTests
+Public Class SalePaymentCustomerSupplierFormsTests
 
     Private Shared ReadOnly Formas As Global.JalvaFen.My.MyProject.MyForms = Global.JalvaFen.My.MyProject.Forms
 

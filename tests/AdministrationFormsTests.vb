@@ -2,13 +2,13 @@ Imports System.Linq
 Imports System.Windows.Forms
 
 ''' <summary>
-''' The first part of the missing forms, each opened by the code that opens it in the program and
+''' Administration forms that were missing, each opened by the code that opens it in the program and
 ''' driven as a user drives it: operator shift, document layout, advanced database functions,
 ''' branches, consolidated report, inventory export, menu board, about, payment control and the
 ''' licence notice.
 ''' </summary>
 <Collection("Base de datos")>
-Public Class FormsPart1Tests
+Public Class AdministrationFormsTests
 
     Private Shared ReadOnly Formas As Global.JalvaFen.My.MyProject.MyForms = Global.JalvaFen.My.MyProject.Forms
 

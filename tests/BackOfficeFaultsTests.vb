@@ -116,6 +116,6 @@ Public Class BackOfficeFaultsTests
         ' The rates are asked before the books are made; the dialog is applied as it opens, with the company's rates.
         Dim avisos As List(Of String) = Responder(Sub() Formas.main.LibroResumenDeIvaToolStripMenuItem.PerformClick())
         Assert.Contains("Tasas de " & IVApais.ToString & " No detectadas", avisos)
-        Assert.Equal(CDbl(Iva1), CDbl(Valor("select fvaliv1 from ventas where fpedid = 1")))
+        Assert.Equal(Iva1, CDbl(Valor("select fvaliv1 from ventas where fpedid = 1")))
     End Sub
 End Class

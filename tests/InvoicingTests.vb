@@ -96,8 +96,7 @@ Public Class InvoicingTests
     Public Sub Facturar_EnPdf_DejaElDocumentoEnClientes()
         Dim avisos As List(Of String) = Facturar("d3restaurant_invpdf", "Documento Virtual en PDF")
         Assert.Contains("Documento satisfactorio", avisos)
-        Dim n As String = Split(Fct(), "|")(0)
-        Dim pdf As String = RGlobaL & Empfolder & "Clientes\FCT" & n & ".pdf"
+        Dim pdf As String = RGlobaL & Empfolder & "Clientes\FCT" & Split(Fct(), "|")(0) & ".pdf"
         Assert.True(File.Exists(pdf), pdf)
         Dim t As String = Texto(pdf)
         Assert.Contains("ANA PEREZ", t)
@@ -108,8 +107,7 @@ Public Class InvoicingTests
     Public Sub Facturar_EnXml_DejaElDocumentoEnClientes()
         Dim avisos As List(Of String) = Facturar("d3restaurant_invxml", "Documento Virtual en XML")
         Assert.Contains("Documento satisfactorio", avisos)
-        Dim n As String = Split(Fct(), "|")(0)
-        Dim xml As String = RGlobaL & Empfolder & "Clientes\FCT" & n & ".xml"
+        Dim xml As String = RGlobaL & Empfolder & "Clientes\FCT" & Split(Fct(), "|")(0) & ".xml"
         Assert.True(File.Exists(xml), xml)
         Dim t As String = File.ReadAllText(xml)
         Assert.Contains("ANA PEREZ", t)

@@ -222,8 +222,7 @@ Public Class JobsBackOfficeTests
     Public Sub EntradaDeProductos_UnProductoEnKgAdmiteDecimalesEnLosDepositos()
         Empezar("d3restaurant_m6entradakg")
         Producto("P1", "QUESO", 1, "CHARCUTERIA", 5, medida:="KG")
-        Dim inv As invent = Inventario()
-        inv.FindProduct("P1")
+        Inventario().FindProduct("P1")
         Dim e As New Entradasinv
         ' The separator typed in each deposit stays for a product weighed in kilos.
         For Each caja As String In {"txtdeposito1", "txtdeposito2", "txtdeposito3"}

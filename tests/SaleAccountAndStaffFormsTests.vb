@@ -222,8 +222,7 @@ Public Class SaleAccountAndStaffFormsTests
     Public Sub Grupos_AlEliminarUnGrupoSusClientesQuedanSinGrupo()
         Preparar("d3restaurant_t7grupos")
         Dim g As grupos = Formas.grupos
-        Dim id As Integer = g.GuardarGrupo("mayoristas", 0)
-        Assert.Equal(1, id)
+        Assert.Equal(1, g.GuardarGrupo("mayoristas", 0))
         Valor("insert into clientes (cid, cnombre, cigrupo) values (1, 'ANA', 1)")
         g.CargarGrupos()
         Assert.Equal("MAYORISTAS", g.db1.Item(1, 0).Value)

@@ -82,8 +82,7 @@ Public Class SalePaymentCustomerSupplierFormsTests
         Dim avisos As List(Of String) = Respondiendo(
             Sub()
                 v.Show()
-                Dim total As Double = CDbl(v.lbltotalVenta.Text)
-                Assert.True(total >= 20)
+                Assert.True(CDbl(v.lbltotalVenta.Text) >= 20)
                 v.FacturarToolStripMenuItem.PerformClick()
             End Sub)
 

@@ -2,7 +2,7 @@ Imports System.Linq
 Imports System.Windows.Forms
 
 ''' <summary>
-''' The main actions of forms whose controls had no handler: saving a product in invent, issuing
+''' The main actions of forms: saving a product in invent, issuing
 ''' a credit note from Emisiones, importing a text file in ImportarBasetxt; each driven from its
 ''' control as a user drives it.
 ''' </summary>

@@ -1,9 +1,9 @@
 ''' <summary>
-''' The program's own missing classes and members: posting a sale, the barcodes, the lists by
+''' Posting a sale, the barcodes, the lists by
 ''' country and the transfer history.
 ''' </summary>
 <Collection("Base de datos")>
-Public Class OwnClassesTests
+Public Class SalePostingBarcodesListsAndTransfersTests
 
     Private Shared ReadOnly Formas As Global.JalvaFen.My.MyProject.MyForms = Global.JalvaFen.My.MyProject.Forms
 

@@ -2,11 +2,11 @@ Imports System.Linq
 Imports System.Windows.Forms
 
 ''' <summary>
-''' Parts of the program that a user now reaches: the digital menu board from Misceláneos, the
-''' serial and product finder from the sales report, and the fiscal printer's footer lines.
+''' The digital menu board from Misceláneos, the serial and product finder
+''' from the sales report, and the fiscal printer's footer lines.
 ''' </summary>
 <Collection("Base de datos")>
-Public Class UnreachedPartsTests
+Public Class MenuBoardSerialFinderAndFooterTests
 
     Private Shared ReadOnly Formas As Global.JalvaFen.My.MyProject.MyForms = Global.JalvaFen.My.MyProject.Forms
 

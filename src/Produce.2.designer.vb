@@ -1,4 +1,0 @@
-Partial Class Produce
-    Inherits System.Windows.Forms.Form
-
-End Class

@@ -15,7 +15,7 @@ Partial Public Class Clientes
 
         Resp = MsgBox("¿Desea eliminar este Documento?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "¡Eliminar Registro!")
         ' 7 is the No result of MsgBox.
-        If Resp = 7 Then
+        If Resp = vbNo Then
             Exit Sub
         End If
 
@@ -29,7 +29,7 @@ Partial Public Class Clientes
 
         Resp = MsgBox("Datos de Documento:" & vbCrLf & "Tipo: " & db1.Item(4, slrow).Value & ",  Numero: " & db1.Item(1, slrow).Value & ", Por " & Mone.ToString & " " & db1.Item(8, slrow).Value & vbCrLf & "¿Desea continuar?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "¡Eliminar Registro!")
 
-        If Resp = 7 Then
+        If Resp = vbNo Then
             Exit Sub
         End If
 

@@ -182,7 +182,7 @@ Partial Public Class Produce
         Dim resp As Integer
         ' 36 is Yes/No with a question icon; 7 is the No answer.
         resp = MsgBox("¿Desea Eliminar esta producción (" & Val(lblidproduce.Text) & ")?", 36, "Eliminar Producción")
-        If resp = 7 Then
+        If resp = vbNo Then
             Exit Sub
         End If
         btnkill.Enabled = False

@@ -238,7 +238,7 @@ Partial Public Class Traslados
             ' Style 36 is a Yes/No question box, and a result of 6 means Yes.
             Number = MsgBox("Codigo # " & dbajuste.Item(0, slrow1).Value & " - " & dbajuste.Item(1, slrow1).Value & vbCrLf _
                             & "¿Confirme que desea eliminar este Item?", 36, "Autoconsumo")
-            If Number = 6 Then
+            If Number = vbYes Then
                 dbajuste.Rows.RemoveAt(slrow1)
                 suma_autoconsumo()
                 ' When the list is emptied, the header controls are re-enabled so origin and other
@@ -248,7 +248,7 @@ Partial Public Class Traslados
         Else
             Number = MsgBox("Codigo # " & dbtrl.Item(0, slrow2).Value & " - " & dbtrl.Item(1, slrow2).Value & vbCrLf _
                             & "¿Confirme que desea eliminar este Item?", 36, "Traslados")
-            If Number = 6 Then
+            If Number = vbYes Then
                 dbtrl.Rows.RemoveAt(slrow2)
                 suma_traslado()
                 If dbtrl.Rows.Count = 0 Then AutoprotecT(True)

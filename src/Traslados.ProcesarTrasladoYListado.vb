@@ -30,8 +30,7 @@ Partial Public Class Traslados
 
         Dim a As Short
         a = MsgBox("¿Desea ejecutar este traslado desde (" & lblori.Text & "), hasta (" & lbldest.Text & ")", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Trasladar productos")
-        ' 7 is MsgBoxResult.No.
-        If a = 7 Then Exit Sub
+        If a = vbNo Then Exit Sub
         ' A branch destination needs nx2 filled. Otherwise the user is sent to tab 3 and nothing
         ' is saved.
         If lbldest.Text = "Sucursales" And nx2.Text = Nothing Then

@@ -204,7 +204,7 @@ Partial Public Class iServicios
                             resp = MsgBox("¿Desea crear este Servicio en las sucursales vinculadas?", vbYesNo + vbQuestion, "Crear Servicio en Sucursales")
                             ' 6 is the Yes answer. The same SQL text is passed on with action 3
                             ' for create, and 4 is used for modify.
-                            If resp = 6 Then EntornoSucursalPrepara(3, txtcode.Text, cadenaesta, 0, False)
+                            If resp = vbYes Then EntornoSucursalPrepara(3, txtcode.Text, cadenaesta, 0, False)
                         Else : MsgBox("Nuevo Servicio (" & txtcode.Text & ") Creado Satisfactoriamente", vbInformation, "Servicio Nuevo")
                         End If
                         Inv_bloqCotroles(1)
@@ -225,7 +225,7 @@ Partial Public Class iServicios
                         imagenfiles.Append(txtdescribe.Text & "|" & lblelcostofull.Text & "|" & txtprecio1.Text & "|" & txtpr1.Text & "|" & txtprecio2.Text & "|" & txtpr2.Text & "|" & cmbiva.Text & "|" & cmbimpresion.Text & "|" & cmbambito.Text)
                         If SucurRed = True Then '*****ENTORNO DE SUCURSALES
                             resp = MsgBox("¿Desea Modificar este Servicio en las sucursales vinculadas?", vbYesNo + vbQuestion, "Modificar Producto en Sucursales")
-                            If resp = 6 Then EntornoSucursalPrepara(4, txtcode.Text, cadenaesta, 0, False)
+                            If resp = vbYes Then EntornoSucursalPrepara(4, txtcode.Text, cadenaesta, 0, False)
                         End If
                         Inv_bloqCotroles(1)
                         toton = 0

@@ -198,7 +198,11 @@ Public Class Publicidad
             Try
                 Dim fs As New System.IO.FileStream(lblruta.Text & nfile1, IO.FileMode.Open, IO.FileAccess.Read)
                 Try
-                    pb1.Image = System.Drawing.Image.FromStream(New System.IO.MemoryStream(My.Computer.FileSystem.ReadAllBytes(lblruta.Text & nfile1)))
+                    ' The image is decoded from a copy in memory, so it stays valid once fs is closed.
+                    Dim copia As New System.IO.MemoryStream()
+                    fs.CopyTo(copia)
+                    copia.Position = 0
+                    pb1.Image = System.Drawing.Image.FromStream(copia)
                     fs.Close()
                     fs.Dispose()
                 Catch ex As Exception

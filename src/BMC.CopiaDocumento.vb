@@ -165,6 +165,7 @@ Partial Public Class BMC
                     Else
                         tipoIVA = "(E)"
                     End If
+                    preci = CDbl(Obj.Item(3, i).Value)
                     xTot = preci * CDbl(Obj.Item(0, i).Value)
                     co2 = Obj.Item(2, i).Value
                     ' When fis1 is set, the item code from column 1 goes before the description.

@@ -208,8 +208,7 @@ Partial Public Class BMC
 #Region "Notas de Credito"
     ''' <summary>
     ''' Same flow as the invoice, with these differences: items start with "d" and a digit tax code,
-    ''' prices include the service percentage, and the header adds the returned invoice number and
-    ''' date instead of a cash or credit line.
+    ''' and the header adds the returned invoice number and date instead of a cash or credit line.
     ''' </summary>
     Friend Function BMC_Legnotacr(det_Pago As String, Obji As Object, MontoApagar As Double, prdes As Double, Tot_Desc As Double, _
                              prRec As Double, Tot_Recargo As Double, Cond_pago As Boolean, clinti As String, cii As String, _
@@ -247,9 +246,8 @@ Partial Public Class BMC
                     Iva = "0"
                 End If
 
-                ' The service percentage is built into each item price here. With a price of 100
-                ' and prRec of 10, the line is sent at 110.
-                Precio = CDbl(Obj(3, x).Value + (CDbl(Obj(3, x).Value) * prRec / 100))
+                ' The service goes out once, as its own item after the lines, as on the invoice.
+                Precio = CDbl(Obj(3, x).Value)
                 Totalizar = Precio * CDbl(Obj(0, x).Value)
 
                 If CDbl(Obj(0, x).Value) <= 0 Then

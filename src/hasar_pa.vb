@@ -59,6 +59,7 @@ Public Class hasar_pa
             ret = OpenComFiscal(Nuerto, MODE_ANSI)
             Threading.Thread.Sleep(50)
             If ret >= 0 Then
+                Handleri = ret
                 Return True
             Else
                 Return False
@@ -85,6 +86,7 @@ Public Class hasar_pa
             Dim ret = ReOpenComFiscal(Nuerto)
             Threading.Thread.Sleep(50)
             If ret >= 0 Then
+                Handleri = ret
                 Return True
             Else
                 Return False

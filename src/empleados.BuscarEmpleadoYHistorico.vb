@@ -143,8 +143,9 @@ Partial Public Class empleados
                                                   Val(myData.Rows(lafila).Item("emprhorasxdia").ToString),
                                                   My_Formati(Reemplazardecimales(myData.Rows(lafila).Item("emprbono1").ToString), decTot, 1),
                                                   My_Formati(Reemplazardecimales(myData.Rows(lafila).Item("emprbono2").ToString), decTot, 1),
-                                                  My_Formati(Reemplazardecimales(myData.Rows(lafila).Item("emprbono3").ToString), decTot, 1),
-                                                  Val(myData.Rows(lafila).Item("emprcount").ToString))
+                                                  My_Formati(CDbl(Reemplazardecimales(myData.Rows(lafila).Item("emprtotals").ToString)) / 30, decTot, 1),
+                                                  My_Formati(Math.Round(CDbl(Reemplazardecimales(myData.Rows(lafila).Item("emprtotals").ToString)) / 30, decTot) / Val(myData.Rows(lafila).Item("emprhorasxdia").ToString), decTot, 1),
+                                                  Val(myData.Rows(lafila).Item("emprhorasxdia").ToString) * Val(myData.Rows(lafila).Item("emprdiasxsemanas").ToString))
                     cuantos = cuantos + 1
 
                 Next

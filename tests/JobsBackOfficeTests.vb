@@ -493,6 +493,8 @@ Public Class JobsBackOfficeTests
         Responder(Sub() Manejar(em, "btnadd_Click"))
         Responder(Sub() em.cmdsavelo.PerformClick())
         Assert.Equal(3000.0, Num("select emprtotals from emprofile where emprdet = 'COCINERO'"))
+        ' The list shows the cost of a day and of an hour and the hours of a week: 8 hours, 5 days.
+        Assert.Equal({100.0, 12.5, 40.0}, Enumerable.Range(7, 3).Select(Function(c) CDbl(em.dbsueldoslist(c, 0).Value)).ToArray())
 
         em.tlnuevoemp.PerformClick()
         em.txtnombre.Text = "Luis Rojas" : em.txtrif.Text = "V-12.345" : em.txtdir.Text = "Caracas"

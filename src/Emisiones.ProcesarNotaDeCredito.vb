@@ -78,10 +78,9 @@ Partial Public Class Emisiones
                         If totalfact = 0 Then
                             Call CrearVarios("delete from lugarprod where ljid =" & Val(lblidcliente.Text) & " and ljdoc ='" & ldoc.Text & "' and ljclave ='" & ltipo.Text & "';")
                         Else
-                            saldoFav = totalpag
                             Call CrearVarios("Update lugarprod Set ljtotal = " & Strings.Replace(totalfact, ",", ".") & _
-                                             ", ljrec = " & Strings.Replace(saldoFav, ",", ".") & _
-                                             ", ljdebe = ljtotal - " & Strings.Replace(saldoFav, ",", ".") & _
+                                             ", ljrec = " & Strings.Replace(totalpag, ",", ".") & _
+                                             ", ljdebe = ljtotal - " & Strings.Replace(totalpag, ",", ".") & _
                                                     "  where ljid =" & Val(lblidcliente.Text) & " and ljdoc ='" & ldoc.Text & "' and ljclave ='" & ltipo.Text & "';")
                         End If
                     End If

@@ -508,6 +508,34 @@ Public Class JobsBackOfficeTests
         Assert.True(PdfImpreso(desde, "LUIS ROJAS"))
     End Sub
 
+    ' ---------------------------------------------------------------- Credit notes
+
+    ''' <summary>
+    ''' A credit invoice of 46,40 with 20 paid gets back one of its three plates (11,60) in
+    ''' Ventas › Devoluciones: the debt falls by 11,60 and no balance in favour is given.
+    ''' </summary>
+    <Fact>
+    Public Sub NotaDeCredito_FacturaACreditoAbonada_BajaLaDeuda()
+        Empezar("d3restaurant_bo_ncred")
+        Sql("INSERT INTO clientes(cid, crif, cnombre, cdeuda, ciafavor) VALUES (4, '40', 'COMERCIAL SOL', 26.4, 0);")
+        Sql("INSERT INTO ventas(fpedid, fnumero, fdate, fhora, ftipo, fclienteid, fclienten, fclienterif, ftotal, fcondicion, fcheckpos) VALUES (5, '21', '14/12/2026', '09:00', 'FCT', 4, 'COMERCIAL SOL', '40', 46.4, 'CREDITO', 0);")
+        Sql("INSERT INTO lugarprod(ljid, ljdoc, ljfecha, ljfechavence, ljclave, ljtotal, ljrec, ljdebe) VALUES (4, '21', '14/12/2026', '14/12/2026', 'FCT', 46.4, 20, 26.4);")
+        Dim lineas As New DataGridView With {.AllowUserToAddRows = False}
+        eLocal_inicia(lineas)
+        lineas.Rows.Add(3, "P1", "PLATO", 10, 30, "IVA1", "UNI", "COCINA", 0, 12, 0, "", "", "", "", "", "")
+        lineas.Rows.Add(1, "R1", "REFRESCO", 10, 10, "IVA1", "UNI", "BEBIDAS", 0, 4, 0, "", "", "", "", "", "")
+        Assert.True(GuardModfactV(lineas, 5, "FCT", "2026\"))
+        Dim d As Devolucion = Formas.Devolucion
+        Assert.True(d.ListarDocumentos("21", ""))
+        Assert.True(d.AbrirDocumento(0))
+        d.dblineas(4, 0).Value = 1 : d.dblineas(4, 1).Value = 0
+        Assert.True(d.PrepararNota())
+        d.Dispose()
+        Dim em As Emisiones = Formas.Emisiones
+        AlMostrar(em, Sub() em.btnnota.PerformClick(), Sub() em.ShowDialog())
+        Assert.Equal("14.80|0.00", TestDb.Valor("select concat(round(cdeuda, 2), '|', round(ciafavor, 2)) from clientes where cid = 4"))
+    End Sub
+
     ' ---------------------------------------------------------------- Fiscal printers
 
     <Fact>

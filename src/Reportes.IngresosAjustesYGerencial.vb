@@ -118,7 +118,7 @@ Partial Public Class Reportes
                     .dbh.Rows.Add("Total GENERAL de ventas CONTADO + CREDITO " & Mone.ToString, rventas.e15.Text, "")
                     .dbh.Rows.Add("Total Ingreso por Cobros DEUDAS " & Mone.ToString, rventas.e3.Text, "")
                     .dbh.Rows.Add("Total Ingresos por Abonos APARTADOS " & Mone.ToString, rventas.e4.Text, "")
-                    .dbh.Rows.Add("Total Egresos " & Mone.ToString, rventas.e4.Text, "")
+                    .dbh.Rows.Add("Total Egresos " & Mone.ToString, rventas.e5.Text, "")
                     .dbh.Rows.Add("Total VENTAS + INGRESOS - EGRESOS " & Mone.ToString, rventas.letot1.Text, "")
                     .dbh.Rows.Add("Costo de productos y servicios vendidos " & Mone.ToString, rventas.e1.Text, "")
                     ' Profit is total sales minus tax and cost, for example 1500 - (180 + 600) =

@@ -52,6 +52,10 @@ Public Class AccountingFormsTests
         Assert.Equal(350.0, v("e9"))
         Assert.Equal(56.0, v("e12"))
         Assert.Equal(406.0, v("e15"))
+        ' The management report of the month gives the cash paid back as its expenses.
+        Assert.True(Formas.Reportes.Inf_PreparaGerenAdmin("14-12-2026"))
+        Assert.Equal(58.0, CDbl(Formas.Lreports.dbh(1, 6).Value))
+        Formas.Reportes.Dispose() : Formas.Lreports.Dispose()
     End Sub
 
     <Fact>

@@ -3,8 +3,8 @@ Imports System.Windows.Forms
 
 ''' <summary>
 ''' A supplier deleted straight after it is saved, the full list of
-''' services printed, the receiver of a transfer stored, and the VAT books asking the rate of the
-''' month's sales that have none.
+''' services printed, the receiver of a transfer stored, the VAT books asking the rate of the
+''' month's sales that have none, and the company settings saved with an apostrophe.
 ''' </summary>
 <Collection("Base de datos")>
 Public Class BackOfficeFaultsTests
@@ -117,5 +117,18 @@ Public Class BackOfficeFaultsTests
         Dim avisos As List(Of String) = Responder(Sub() Formas.main.LibroResumenDeIvaToolStripMenuItem.PerformClick())
         Assert.Contains("Tasas de " & IVApais.ToString & " No detectadas", avisos)
         Assert.Equal(Iva1, CDbl(Valor("select fvaliv1 from ventas where fpedid = 1")))
+    End Sub
+
+    <Fact>
+    Public Sub Configuracion_GuardaUnaMonedaConApostrofo()
+        Empezar("conf")
+        Dim s As setup = Formas.setup
+        AlMostrar(s, Sub()
+                         s.tlmodif.PerformClick()
+                         s.txtnameenpresa.Text = "DEMO" : s.txtrifempresa.Text = "DEMO"
+                         s.cmbmoneda2.Text = "D'OLAR"
+                         s.tlsave.PerformClick()
+                     End Sub, Sub() Seguridad(1, ""))
+        Assert.Equal("D'OLAR", CStr(Valor("select hfmone2 from fijos")))
     End Sub
 End Class

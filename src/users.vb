@@ -53,7 +53,7 @@ Public Class users
                     midescriptor = New Correo
                     contraseña = midescriptor.DesEncriptarCadena(myData.Rows(i).Item("password").ToString.Substring(1))
                 Else
-                    contraseña = myData.Rows(i).Item("password").ToString
+                    contraseña = New Correo().DesEncriptarCadena(myData.Rows(i).Item("password").ToString)
                 End If
                 LVw1.Items(i).SubItems.Add(contraseña)
                 LVw1.Items(i).SubItems.Add(myData.Rows(i).Item("permisos").ToString)

@@ -4,7 +4,8 @@ Imports System.Windows.Forms
 ''' <summary>
 ''' A supplier deleted straight after it is saved, the full list of
 ''' services printed, the receiver of a transfer stored, the VAT books asking the rate of the
-''' month's sales that have none, and the company settings saved with an apostrophe.
+''' month's sales that have none, the company settings saved with an apostrophe, and a user
+''' edited without retyping the password.
 ''' </summary>
 <Collection("Base de datos")>
 Public Class BackOfficeFaultsTests
@@ -130,5 +131,18 @@ Public Class BackOfficeFaultsTests
                          s.tlsave.PerformClick()
                      End Sub, Sub() Seguridad(1, ""))
         Assert.Equal("D'OLAR", CStr(Valor("select hfmone2 from fijos")))
+    End Sub
+
+    <Fact>
+    Public Sub Usuarios_ModificarSinTeclearLaClaveLaConserva()
+        Empezar("usr")
+        Sql("INSERT INTO usuarios(user, password, logsg, permisos, logsr) VALUES('ana', @p0, 25, '1111111111111111111111111', 0);", New Correo().EncriptarCadena("clave9"))
+        Dim u As users = Formas.users
+        u.Show()
+        u.LVw1.Items(0).Focused = True
+        Manejar(u, "LVw1_Click")
+        u.mnudmo.PerformClick()
+        Responder(Sub() u.cmdsave.PerformClick())
+        Assert.Equal(New Correo().EncriptarCadena("clave9"), CStr(Valor("select password from usuarios where user = 'ana'")))
     End Sub
 End Class

@@ -473,8 +473,9 @@ Partial Public Class main
         ' touching the database.
         If rps = 0 Then Return True
         Dim tipom As Integer
-        ' Only "M" maps to ntipoi 0. "B", "D" and any other letter all map to 1 in npide.
-        If ris = "M" Then tipom = 0 Else tipom = 1
+        ' "M" maps to ntipoi 0 and "D" to 3, as EN_Uso_delivery keys it. "B" and any other
+        ' letter map to 1 in npide.
+        If ris = "M" Then tipom = 0 Else If ris = "D" Then tipom = 3 Else tipom = 1
         Dim nname As String = ""
         Dim nici As String = ""
         ' A non-empty DatosSave must have the form "name|nici". Without a "|", sdato(1) raises an

@@ -4,8 +4,8 @@ Imports System.Windows.Forms
 ''' <summary>
 ''' A supplier deleted straight after it is saved, the full list of
 ''' services printed, the receiver of a transfer stored, the VAT books asking the rate of the
-''' month's sales that have none, the company settings saved with an apostrophe, and a user
-''' edited without retyping the password.
+''' month's sales that have none, the company settings saved with an apostrophe, a user edited
+''' without retyping the password, and a delivery freed beside a bar of the same number.
 ''' </summary>
 <Collection("Base de datos")>
 Public Class BackOfficeFaultsTests
@@ -144,5 +144,14 @@ Public Class BackOfficeFaultsTests
         u.mnudmo.PerformClick()
         Responder(Sub() u.cmdsave.PerformClick())
         Assert.Equal(New Correo().EncriptarCadena("clave9"), CStr(Valor("select password from usuarios where user = 'ana'")))
+    End Sub
+
+    <Fact>
+    Public Sub Delivery_LiberarloNoLiberaLaBarraDelMismoNumero()
+        Empezar("deliv")
+        Sql("INSERT INTO npide(nmesa, ntipoi, ncuenta, st) VALUES(5, 1, 1, false);")
+        Formas.main.CrearMesasYBarras()
+        Assert.True(Formas.main.EN_Uso("D"c, 5, 0, "", ""))
+        Assert.Equal(1L, CLng(Valor("select count(*) from npide where nmesa = 5 and ntipoi = 1")))
     End Sub
 End Class

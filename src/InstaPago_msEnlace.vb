@@ -305,7 +305,9 @@ Public Class InstaPago_msEnlace
                 ' row amount minus the advance goes out as montoTransaccion and the advance as
                 ' montoAvanceRetiro. A row of 150 with an advance of 100 sends 50 and 100.
                 If LavanceEfe > 0 And cerror = 0 Then agamt = CDbl(vec1(1)) - LavanceEfe : formaterror = 0 : gsres = Me.Retiro_Efectivo(agamt, LavanceEfe, lacedul) Else gsres = Compra_Tarjetas(CDbl(vec1(1)), lacedul)
-                sotresp = Split(gsres, "|")
+                ' Two "|" are appended so fields 2 and 3 exist for a local rejection such as
+                ' "197|Monto Incorrecto" or an empty "199|".
+                sotresp = Split(gsres & "||", "|")
                 If sotresp(0) = "200" Then
                     ' cerror counts rows that end up approved, both those approved now and those
                     ' already marked "Aprobado".

@@ -500,7 +500,9 @@ Public Class Vpos_msEnlace
                 End If
 
 
-                varline = Split(isRdo, "|")
+                ' Two "|" are appended so fields 2 and 3 exist for a local rejection such as
+                ' "197|Monto Incorrecto" or an empty "199|".
+                varline = Split(isRdo & "||", "|")
                 If varline(0) = "200" Then
                     Lextpg += 1
                     ' Positions in varline follow the reply's field order; the value after the

@@ -2,7 +2,8 @@ Imports System.Windows.Forms
 
 ''' <summary>
 ''' The ISLR retention among a document's payment media (Emisiones ›
-''' Medios), and Ventas › Devoluciones retried and on two invoices of one number and date.
+''' Medios), Ventas › Devoluciones retried and on two invoices of one number and date, and
+''' card lines at the card terminal.
 ''' </summary>
 <Collection("Base de datos")>
 Public Class PaymentFaultsTests
@@ -106,6 +107,21 @@ Public Class PaymentFaultsTests
                          d.btnprocesar.PerformClick()
                      End Sub, Sub() d.ShowDialog())
         Assert.Equal("5:0 6:1", TestDb.Valor("select group_concat(fpedid, ':', fcheckpos order by fpedid separator ' ') from ventas where ftipo = 'FCT'"))
+    End Sub
+
+    ''' <summary>
+    ''' A debit line of 0,50 at either card terminal (InstaPago 1, Vpos 2) is refused before it is
+    ''' sent: the charge fails and the line stays to be approved.
+    ''' </summary>
+    <Fact>
+    Public Sub TarjetaBajoElMinimo_QuedaPorAprobar()
+        For Each protocolo As Short In {1, 2}
+            Dim tarjeta As New Label With {.Text = "Débito*0,50**Por Aprobar*|"}
+            Dim cobro As Boolean = True
+            Responder(Sub() cobro = New MchSePotocols().LeerCardsVposN(protocolo, tarjeta, 0, "12345678", 0))
+            Assert.False(cobro)
+            Assert.StartsWith("Débito*0,50**Por Aprobar*", tarjeta.Text)
+        Next
     End Sub
 
 End Class

@@ -99,7 +99,7 @@ Module modMaster
             End Try
         ElseIf BalModelo.ToString = "XACTA KSP-30" Then
             Try
-                Dim pos As Integer = InStr(ra, "S")
+                Dim pos As Integer = InStr(Trim(ra), "S")
                 ra = Trim(Replace(ra, "", ""))
                 ra = Mid(ra, pos, 10)
                 ra = Replace(Mid(ra, 2, 7), ".", ",")

@@ -487,10 +487,10 @@ Public Class Vpos_msEnlace
                     MsgBox(retsrc & lpos + 1 & "/" & itAps & " Tarjetas " & stipo, MsgBoxStyle.Information, "Operación en Proceso")
                 End If
                 Dim isRdo As String = ""
-                If LavanceEfe > 0 Then
+                If LavanceEfe > 0 And Lextpg = 0 Then
                     ' The entry amount less the cash amount goes as the transaction amount, and
                     ' LavanceEfe as the withdrawal. For an entry of 150 and LavanceEfe 50, 100 and
-                    ' 50 are sent. Every pending entry uses the same LavanceEfe.
+                    ' 50 are sent. Only the first entry sent while none is approved carries it.
                     lsMCommon = arlpgs(1) - LavanceEfe
                     MontoCobrar = 0
                     isRdo = Retiro_Efectivo(lsMCommon, LavanceEfe, lacedul)

@@ -327,6 +327,7 @@ Public Class Epson_Ve
         main.ComEPA.AddDataField(mipago(3))
         main.ComEPA.AddDataField(mipago(0))
         main.ComEPA.AddDataField(Replace(epagado, ",", ""))
+        main.ComEPA.SendCommand()
 
         DelayMax()
         If FI_CHECK_RETORNO() = True Then
@@ -1281,11 +1282,6 @@ Public Class Epson_Ve
                 End If
             End If
 
-            If Not FI_CierreTotal() Then
-                FI_CancelDoc()
-                PFNerror = True
-                Return False
-            End If
             If Not FI_CierreTotal() Then
                 FI_CancelDoc()
                 PFNerror = True

@@ -284,6 +284,22 @@ Public Class InvoicingTests
     End Sub
 
     ''' <summary>
+    ''' The Epson of Venezuela: the cash payment goes to the printer as its own command, and the
+    ''' invoice closes once and is issued.
+    ''' </summary>
+    <Fact>
+    Public Sub Facturar_ImpresoraFiscal_EpsonEnviaElPagoYCierraUnaVez()
+        Dim antes As Integer = Diario("EpsonFPHostControlX").Length
+        Dim avisos As List(Of String) = Facturar("d3restaurant_invepson", "Impresora Fiscal Epson TM-T88IV Fi")
+        Dim nuevo As String = Diario("EpsonFPHostControlX").Substring(antes)
+        Assert.DoesNotContain("Error al facturar", avisos)
+        Dim lineas() As String = nuevo.Split(CChar(vbLf))
+        Assert.Single(lineas, Function(l) l.Contains("  0A 05 | 00 00 |") AndAlso l.TrimEnd().EndsWith("| EFECTIVO | 2320"))
+        Assert.Single(lineas, Function(l) l.Contains("  0A 06 | "))
+        Assert.DoesNotContain("return code", nuevo)
+    End Sub
+
+    ''' <summary>
     ''' Factura Digital (Colombia): the document goes to the e-invoice service, and the file chosen
     ''' with Adjuntar follows it.
     ''' </summary>

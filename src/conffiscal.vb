@@ -93,8 +93,8 @@ Public Class conffiscal
         If i = MsgBoxResult.Yes Then
 
             Dim xClass As New fiscales()
-            ' "hh" is the 12-hour clock, so 14:05:09 is sent as "02:05:09".
-            If xClass.SET_CambiarFechaHora(Label2.Text, Today.Date, Format(TimeOfDay, "hh:mm:ss")) = True Then
+            ' "HH" is the 24-hour clock, so 14:05:09 is sent as "14:05:09".
+            If xClass.SET_CambiarFechaHora(Label2.Text, Today.Date, Format(TimeOfDay, "HH:mm:ss")) = True Then
                 MsgBox("¡Cambio realizado satisfactoriamente!", MsgBoxStyle.Information, "Parametro Establecido")
             Else
                 MsgBox("¡No se pudo ejecutar la solicitud!", MsgBoxStyle.Exclamation, "Parametro No Establecido")

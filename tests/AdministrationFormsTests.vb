@@ -230,4 +230,29 @@ Public Class AdministrationFormsTests
         Assert.False(ltrue)
         Assert.Equal("Activar Programa", Formas.main.mnuactivarSofware.Text)
     End Sub
+
+    ''' <summary>
+    ''' The fiscal printer's Establecer Fecha y Hora, in a zone where it is now 14:00: the printer gets
+    ''' the hour on the 24-hour clock.
+    ''' </summary>
+    <Fact>
+    Public Sub ConfFiscal_FechaYHoraDeLaTardeLlegaALaImpresora()
+        Empezar("d3restaurant_p1hora")
+        ImpresoraFiscal()
+        Dim zona As String = Environment.GetEnvironmentVariable("TZ")
+        Environment.SetEnvironmentVariable("TZ", "Etc/GMT" & (Date.UtcNow.Hour - 14).ToString("+0;-0"))
+        TimeZoneInfo.ClearCachedData()
+        Try
+            Dim hora As String = Now.ToString("HH")
+            Dim s As setup = Formas.setup
+            s.cmfacturaaqui.Text = "Impresora Fiscal BIXOLON SRP-350" : s.Txtpuertoprinter.Text = "COM1"
+            Dim c As conffiscal = Formas.conffiscal
+            Dim lineas As List(Of String) = LineasDelDiario("TfhkaNet", Sub() AlMostrar(c, Sub() c.EstablecerFechaYHoraToolStripMenuItem.PerformClick(), Sub() Manejar(s, "Button6_Click")))
+            s.Dispose()
+            Assert.Contains(lineas, Function(l) l.Contains("  PF" & hora))
+        Finally
+            Environment.SetEnvironmentVariable("TZ", zona)
+            TimeZoneInfo.ClearCachedData()
+        End Try
+    End Sub
 End Class

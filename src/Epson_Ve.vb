@@ -100,7 +100,7 @@ Public Class Epson_Ve
         If ltasa > 0 Then
             id += 1
             montoiva = ltasa * eporcenta / 100
-            res = FI_EnviaDes(tipa, montoiva, edescribe, "0")
+            res = FI_EnviaDes(tipa, Format(montoiva, "0.00"), edescribe, "0")
             If res = True Then
                 x += 1
             End If

@@ -300,6 +300,20 @@ Public Class InvoicingTests
     End Sub
 
     ''' <summary>
+    ''' The same Epson with a 10 % discount on an exempt line of 20.00: the printer gets 2.00 off.
+    ''' </summary>
+    <Fact>
+    Public Sub Facturar_ImpresoraFiscal_EpsonDescuentaLaBaseExenta()
+        Dim antes As Integer = Diario("EpsonFPHostControlX").Length
+        Facturar("d3restaurant_invepsondesc", "Impresora Fiscal Epson TM-T88IV Fi",
+            Sub(p)
+                Formas.ventas.dbcuenta.Rows(0).Cells(5).Value = "EXENTO"
+                p.lblprd.Text = "10" : p.lbldesc1.Text = "2"
+            End Sub)
+        Assert.Contains("| Descuento 10 %  | 200 | 0" & vbLf, Diario("EpsonFPHostControlX").Substring(antes).Replace(vbCrLf, vbLf))
+    End Sub
+
+    ''' <summary>
     ''' Factura Digital (Colombia): the document goes to the e-invoice service, and the file chosen
     ''' with Adjuntar follows it.
     ''' </summary>

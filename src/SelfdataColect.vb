@@ -394,6 +394,7 @@ Public Class SelfdataColect
         If siguardaduto = False Then
             If Not GuardarDatta(lblfilenam.Text) Then
                 MsgBox("¡Error al almacenar el archivo, verifique los medios!", MsgBoxStyle.Exclamation, "Almacenando datos")
+                Exit Sub
             End If
         End If
         Dim WothFile As String = RGlobaL & Empfolder & "Servicios\DTColect\" & lblfilenam.Text & ".csv"
@@ -475,10 +476,10 @@ Public Class SelfdataColect
         respuest = MsgBox("¿Desea remover el producto: " & db1.Item(2, slrow).Value & "?", MsgBoxStyle.Question + vbYesNo, "Remover producto ya contabilizado")
         If respuest = vbNo Then Exit Sub
 
-        ' The last row is removed through Clear so the total is recomputed and the location can be
-        ' chosen again.
+        ' The last row is removed through Clear so the location can be chosen again.
         If db1.Rows.Count > 1 Then
             db1.Rows.RemoveAt(slrow)
+            Suma_TotalProds()
         Else
             db1.Rows.Clear()
             Suma_TotalProds()
@@ -486,6 +487,7 @@ Public Class SelfdataColect
 
         End If
         btndevol1.Enabled = False
+        siguardaduto = False
     End Sub
 
     Private Sub Suma_TotalProds()

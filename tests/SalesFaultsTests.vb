@@ -220,4 +220,37 @@ Public Class SalesFaultsTests
             LovenDen = venden : ObligaMes = obliga
         End Try
     End Sub
+
+    ''' <summary>
+    ''' The collector's count of P1 and P2, saved once: P1 removed leaves one item, and closing
+    ''' keeps only P2. Reopened, P1 counted again and Terminar while the working file is held open
+    ''' elsewhere: the save fails, so the count stays listed under its working file.
+    ''' </summary>
+    <Fact>
+    Public Sub Recolector_QuitarYTerminarSinGuardarNoPierdenElConteo()
+        Empresa("d3restaurant_colect")
+        Dim archivo As String = RGlobaL & Empfolder & "Servicios\DTColect\DCT" & YoSoy & "01.csv"
+        Dim c As SelfdataColect = Formas.SelfdataColect
+        c.Show()
+        c.tlnuevo.PerformClick()
+        c.Deposito1ToolStripMenuItem.PerformClick()
+        For Each codigo As String In {"P1", "P2"}
+            c.txtsearch.Text = codigo : Teclea(c.txtsearch, ChrW(13))
+        Next
+        Llamar(c, "GuardarDatta", c.lblfilenam.Text)
+        c.db1.CurrentCell = c.db1.Item(0, 0)
+        Llamar(c, "hacer")
+        Responder(Sub() c.btndevol1.PerformClick())
+        Assert.Equal("1", c.lblitemmax.Text)
+        c.Close()
+        Assert.Equal("P2", Split(Assert.Single(File.ReadAllLines(archivo)), ";")(0))
+        c = Formas.SelfdataColect
+        c.Show()
+        c.txtsearch.Text = "P1" : Teclea(c.txtsearch, ChrW(13))
+        Using abierto As New FileStream(archivo, FileMode.Open, FileAccess.Read, FileShare.Read Or FileShare.Delete)
+            Assert.Contains("Almacenando datos", Responder(Sub() c.tlterminar.PerformClick()))
+        End Using
+        Assert.Equal(2, c.db1.RowCount)
+        Assert.True(File.Exists(archivo))
+    End Sub
 End Class

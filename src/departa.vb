@@ -98,6 +98,8 @@ Public Class departa
         If LVw1.Items.Count = 0 Then Exit Sub
         txdes.Text = LVw1.FocusedItem.Text.ToUpper
         txid1.Text = LVw1.FocusedItem.SubItems(1).Text
+        ' The shown picture's path is no longer the selected row's; a click sets that row's again.
+        pcategory.Tag = Nothing
         ' While a new or edit is in progress (save enabled), selecting a row must not re-enable
         ' the other actions.
         If btnsave.Enabled = False Then
@@ -192,6 +194,7 @@ Public Class departa
         btnsave.Enabled = True
         btncancel.Enabled = True
         pcategory.Image = Nothing
+        pcategory.Tag = Nothing
         btnedit.Enabled = False
         btnkill.Enabled = False
         btnerase.Enabled = False
@@ -226,6 +229,8 @@ Public Class departa
                 MSG = "Update productos Set pdepartamento='" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(txdes.Text.ToUpper) & "' where pdepaid='" & txid1.Text & "';"
                 CrearVarios(MSG)
             End If
+            ' A new department's picture goes under the id that the insert gave it.
+            If aCtionTo = 0 Then txid1.Text = LeerSql("select max(llinid) from linea where llinea = @p0;", txdes.Text.ToUpper).Rows(0)(0).ToString
             
             ' The chosen picture (path kept in pcategory.Tag) is written as a 67x65 file named
             ' after the id, e.g. id 12 gives ...RCust\Icount\dep12.jpg, the same path the list

@@ -123,4 +123,43 @@ Public Class CustomerPurchaseFaultsTests
         Assert.Equal(50 * Iva1 / 100, Num("select lbiva1 from lbcompras where lbnfac='I-1'"), 2)
     End Sub
 
+    ''' <summary>
+    ''' BEBIDAS (with a red picture) and POSTRES (without one). BEBIDAS viewed, then Nuevo with a
+    ''' blue picture: the new department gets it and BEBIDAS keeps its own. BEBIDAS viewed, then
+    ''' POSTRES picked with the keys and renamed: it gets no picture of another.
+    ''' </summary>
+    <Fact>
+    Public Sub Departamentos_CadaImagenQuedaConSuDepartamento()
+        Empresa("d3restaurant_deptoimg")
+        Sql("INSERT INTO linea(llinea) VALUES ('BEBIDAS'), ('POSTRES')")
+        Dim dep As String = RGlobaL & Empfolder & "RCust\Icount\dep"
+        For Each img In {Tuple.Create(dep & "1.jpg", Drawing.Color.Red), Tuple.Create(RGlobaL & "azul.jpg", Drawing.Color.Blue)}
+            Using b As New Drawing.Bitmap(67, 65)
+                Drawing.Graphics.FromImage(b).Clear(img.Item2)
+                b.Save(img.Item1, Drawing.Imaging.ImageFormat.Jpeg)
+            End Using
+        Next
+        Dim d As departa = Formas.departa
+        d.Show()
+        Dim elegir = Sub(fila As Integer)
+                         d.LVw1.Items(fila).Focused = True : d.LVw1.Items(fila).Selected = True
+                     End Sub
+        elegir(0) : Manejar(d, "LVw1_Click")
+        d.btnnew.PerformClick()
+        d.txdes.Text = "CAFES"
+        Llamar(d, "mostrarImagen", RGlobaL & "azul.jpg")
+        Responder(Sub() d.btnsave.PerformClick())
+        Dim id As Integer = CInt(TestDb.Valor("select llinid from linea where llinea = 'CAFES'"))
+        Using roja As New Drawing.Bitmap(dep & "1.jpg")
+            Assert.True(roja.GetPixel(30, 30).R > 200)
+        End Using
+        Assert.True(File.Exists(dep & id & ".jpg"))
+        elegir(0) : Manejar(d, "LVw1_Click")
+        elegir(2)
+        d.btnedit.PerformClick()
+        d.txdes.Text = "DULCES"
+        Responder(Sub() d.btnsave.PerformClick())
+        Assert.False(File.Exists(dep & "2.jpg"))
+    End Sub
+
 End Class

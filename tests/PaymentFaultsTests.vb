@@ -130,7 +130,7 @@ Public Class PaymentFaultsTests
     ''' </summary>
     <Fact>
     Public Sub RetiroVposConDosTarjetas_LlegaUnaVez()
-        Empresa("d3restaurant_i35retiro")
+        Empresa("d3restaurant_retirovpos")
         Dim diario As String = "/tmp/jalvafen-servers/vpos/transacciones.txt"
         Dim antes As Integer = If(File.Exists(diario), File.ReadAllLines(diario).Length, 0)
         Dim tarjetas As New Label With {.Text = "Débito*10,00**Por Aprobar*|Débito*5,00**Por Aprobar*|"}

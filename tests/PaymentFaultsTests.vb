@@ -124,25 +124,4 @@ Public Class PaymentFaultsTests
         Next
     End Sub
 
-    ''' <summary>
-    ''' A withdrawal of 5 paid with two debit lines (10 and 5) at the Vpos terminal: the first line
-    ''' carries the withdrawal, the second is a purchase.
-    ''' </summary>
-    <Fact>
-    Public Sub RetiroVposConDosTarjetas_LlegaUnaVez()
-        Empresa("d3restaurant_retirovpos")
-        Dim diario As String = "/tmp/jalvafen-servers/vpos/transacciones.txt"
-        Dim antes As Integer = If(File.Exists(diario), File.ReadAllLines(diario).Length, 0)
-        Dim tarjetas As New Label With {.Text = "Débito*10,00**Por Aprobar*|Débito*5,00**Por Aprobar*|"}
-        Dim cobro As Boolean
-        Responder(Sub() cobro = New MchSePotocols().LeerCardsVposN(2, tarjetas, 0, "15150035", 5))
-        Assert.True(cobro)
-        Dim lineas() As String = File.ReadAllLines(diario), nuevas As New List(Of String)
-        For i As Integer = antes To lineas.Length - 1
-            Dim c() As String = lineas(i).Split("|"c)
-            If c(4) = "15150035" Then nuevas.Add(c(1) & " " & c(2) & " " & c(3))
-        Next
-        Assert.Equal({"avanceRetiro 500 500", "tarjeta 500 "}, nuevas)
-    End Sub
-
 End Class

@@ -182,21 +182,23 @@ Public Class SalesFaultsTests
     End Sub
 
     ''' <summary>
-    ''' A withdrawal of 5 paid with three debit lines (10, 5 and 10,88) at the card
-    ''' terminal: one line carries the withdrawal, the other two are purchases.
+    ''' A withdrawal of 5 paid with three debit lines (10, 5 and 10,88) at either card terminal
+    ''' (InstaPago 1, Vpos 2): one line carries the withdrawal, the other two are purchases.
     ''' </summary>
     <Fact>
     Public Sub RetiroConTresTarjetas_LlegaUnaVezAlTerminal()
         Empresa("d3restaurant_i15a_4")
-        YesVpos = 1
         Dim diario As String = "/tmp/jalvafen-servers/vpos/transacciones.txt"
-        Dim antes As Integer = If(File.Exists(diario), File.ReadAllLines(diario).Length, 0)
-        Dim tarjetas As New Label With {.Text = "Débito*10,00**Por Aprobar*|Débito*5,00**Por Aprobar*|Débito*10,88**Por Aprobar*|"}
-        Dim cobro As Boolean
-        Responder(Sub() cobro = New MchSePotocols().LeerCardsVposN(YesVpos, tarjetas, 0, "15150004", 5))
-        Assert.True(cobro)
-        Dim nuevas = File.ReadAllLines(diario).Skip(antes).Select(Function(l) l.Split("|"c)).Where(Function(c) c(4) = "15150004").ToList()
-        Assert.Equal({"avanceRetiro 500 500", "tarjeta 500 ", "tarjeta 1088 "}, nuevas.Select(Function(c) c(1) & " " & c(2) & " " & c(3)).ToArray())
+        For Each protocolo As Short In {1, 2}
+            YesVpos = protocolo
+            Dim antes As Integer = If(File.Exists(diario), File.ReadAllLines(diario).Length, 0)
+            Dim tarjetas As New Label With {.Text = "Débito*10,00**Por Aprobar*|Débito*5,00**Por Aprobar*|Débito*10,88**Por Aprobar*|"}
+            Dim cobro As Boolean
+            Responder(Sub() cobro = New MchSePotocols().LeerCardsVposN(YesVpos, tarjetas, 0, "15150004", 5))
+            Assert.True(cobro)
+            Dim nuevas = File.ReadAllLines(diario).Skip(antes).Select(Function(l) l.Split("|"c)).Where(Function(c) c(4) = "15150004").ToList()
+            Assert.Equal({"avanceRetiro 500 500", "tarjeta 500 ", "tarjeta 1088 "}, nuevas.Select(Function(c) c(1) & " " & c(2) & " " & c(3)).ToArray())
+        Next
     End Sub
 
     ''' <summary>

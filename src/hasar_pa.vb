@@ -122,6 +122,7 @@ Public Class hasar_pa
             retval = HasSendComand("Ç")
             If retval = 0 Then
                 Dim _A() As String
+                Answer = Space(1024)
                 retval = UltimaRespuesta(Handleri, Answer)
                 If retval < 0 Then Return False
                 _A = Split(Answer, Chr(28))
@@ -330,6 +331,7 @@ Public Class hasar_pa
             retval = HasSendComand("Y")
             If retval = 0 Then
                 Dim _A() As String = New String(13) {}
+                Answer = Space(1024)
                 retval = UltimaRespuesta(Handleri, Answer)
                 If retval < 0 Then Return False
                 _A = Split(Answer, Chr(28))
@@ -342,6 +344,7 @@ Public Class hasar_pa
 
                 retval = HasSendComand("*")
                 If retval < 0 Then Return False
+                Answer = Space(1024)
                 retval = UltimaRespuesta(Handleri, Answer)
                 If retval < 0 Then Return False
                 _A = New String(13) {}

@@ -523,6 +523,7 @@ Public Class hasar_pa
             Return False
         Catch ex As Exception
             MsgBox("Ocurrió un Error durante la facturación, ¡Se cancelará la Impresión!", MsgBoxStyle.Critical, "Error al facturar")
+            HAS_CancelDoc()
             Return False
         End Try
 
@@ -690,6 +691,7 @@ Public Class hasar_pa
             Return False
         Catch ex As Exception
             MsgBox("Ocurrió un Error durante la facturación, ¡Se cancelará la Impresión!", MsgBoxStyle.Critical, "Error al facturar")
+            HAS_CancelDoc()
             Return False
         End Try
 
@@ -859,6 +861,7 @@ Public Class hasar_pa
             Return False
         Catch ex As Exception
             MsgBox("Ocurrió un Error durante la facturación, ¡Se cancelará la Impresión!", MsgBoxStyle.Critical, "Error al facturar")
+            HAS_CancelDoc()
             Return False
         End Try
 

@@ -308,10 +308,11 @@ Public Class SelfdataColect
                 FileOpen(1, nfule, OpenMode.Input)
 
                 ' Each line yields eight fields because of the trailing ";". A line with fewer
-                ' than seven fields raises, and loading stops with the rows read so far kept.
+                ' than seven fields is skipped, and loading goes on with the next line.
                 Do While Not EOF(1)
                     ReDim tsv(8)
                     tsv = Split(LineInput(1), ";")
+                    If UBound(tsv) < 6 Then Continue Do
                     ' The location label is taken from column 5 of the first row only.
                     If lblubicaci.Text = "Sin Ubicación" Then DevUbica(Val(tsv(5)))
                     ' Values go in as text. Suma_TotalProds still adds them because it tests with

@@ -226,7 +226,8 @@ Public Class SalesFaultsTests
     ''' <summary>
     ''' The collector's count of P1 and P2, saved once: P1 removed leaves one item, and closing
     ''' keeps only P2. Reopened, P1 counted again and Terminar while the working file is held open
-    ''' elsewhere: the save fails, so the count stays listed under its working file.
+    ''' elsewhere: the save fails, so the count stays listed under its working file. A working
+    ''' file with a short line between two rows loads and keeps both rows.
     ''' </summary>
     <Fact>
     Public Sub Recolector_QuitarYTerminarSinGuardarNoPierdenElConteo()
@@ -254,5 +255,9 @@ Public Class SalesFaultsTests
         End Using
         Assert.Equal(2, c.db1.RowCount)
         Assert.True(File.Exists(archivo))
+        c.Close()
+        File.WriteAllLines(archivo, {"P1;PAN;1;0;0;1;;", "P3;2", "P2;TE;2;0;0;1;;"})
+        c = Formas.SelfdataColect : c.Show() : c.Close()
+        Assert.Equal("P2", Split(File.ReadAllLines(archivo).Last(), ";")(0))
     End Sub
 End Class

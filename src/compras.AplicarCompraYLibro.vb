@@ -104,19 +104,22 @@ Partial Public Class compras
                     ' A combined import always uses rate 1.
                     Save_RETENCIÓN_line(RIF_COMPRADOR, txtemite.Text & vbTab & "C" & vbTab & TipoNC & vbTab & txtrifprov.Text & vbTab & txtnumfac.Text & vbTab & txtcontrol.Text & vbTab & txtna.Text & vbTab & Format(CDbl(Label81.Text), "0.00") & vbTab & Format(CDbl(lbltotalgravemnes.Tag), "0.00") & vbTab & Format(CDbl(TextBox4.Text), "0.00") & vbTab & Iva1 & vbTab & Format(CDbl(TextBox5.Text), "0.00") & vbTab & RifEmpresa.ToString & vbTab & 0)
                 Else
-                    ' Only the first rate with VAT above zero produces a line, so a purchase taxed
-                    ' at several rates records just that one. When every rate has zero VAT, no
+                    ' Each rate with VAT above zero produces its own line, so a purchase taxed at
+                    ' several rates records one line per rate. When every rate has zero VAT, no
                     ' line is saved.
                     If lbli1.Text > 0 Then
                         Dim RIF_COMPRADOR As String = Trim(Replace(RifEmpresa.ToString, "-", ""))
                         Save_RETENCIÓN_line(RIF_COMPRADOR, txtemite.Text & vbTab & "C" & vbTab & TipoNC & vbTab & txtrifprov.Text & vbTab & txtnumfac.Text & vbTab & txtcontrol.Text & vbTab & txtna.Text & vbTab & Format(CDbl(label47.Text), "0.00") & vbTab & Format(CDbl(lblex.Text), "0.00") & vbTab & Format(CDbl(lbl1.Text), "0.00") & vbTab & Iva1 & vbTab & Format(CDbl(lbli1.Text), "0.00") & vbTab & RifEmpresa.ToString & vbTab & 0)
-                    ElseIf lbli2.Text > 0 Then
+                    End If
+                    If lbli2.Text > 0 Then
                         Dim RIF_COMPRADOR As String = Trim(Replace(RifEmpresa.ToString, "-", ""))
                         Save_RETENCIÓN_line(RIF_COMPRADOR, txtemite.Text & vbTab & "C" & vbTab & TipoNC & vbTab & txtrifprov.Text & vbTab & txtnumfac.Text & vbTab & txtcontrol.Text & vbTab & txtna.Text & vbTab & Format(CDbl(label47.Text), "0.00") & vbTab & Format(CDbl(lblex.Text), "0.00") & vbTab & Format(CDbl(lbl2.Text), "0.00") & vbTab & Iva2 & vbTab & Format(CDbl(lbli2.Text), "0.00") & vbTab & RifEmpresa.ToString & vbTab & 0)
-                    ElseIf lbli3.Text > 0 Then
+                    End If
+                    If lbli3.Text > 0 Then
                         Dim RIF_COMPRADOR As String = Trim(Replace(RifEmpresa.ToString, "-", ""))
                         Save_RETENCIÓN_line(RIF_COMPRADOR, txtemite.Text & vbTab & "C" & vbTab & TipoNC & vbTab & txtrifprov.Text & vbTab & txtnumfac.Text & vbTab & txtcontrol.Text & vbTab & txtna.Text & vbTab & Format(CDbl(label47.Text), "0.00") & vbTab & Format(CDbl(lblex.Text), "0.00") & vbTab & Format(CDbl(lbl3.Text), "0.00") & vbTab & Iva3 & vbTab & Format(CDbl(lbli3.Text), "0.00") & vbTab & RifEmpresa.ToString & vbTab & 0)
-                    ElseIf lbli4.Text > 0 Then
+                    End If
+                    If lbli4.Text > 0 Then
                         Dim RIF_COMPRADOR As String = Trim(Replace(RifEmpresa.ToString, "-", ""))
                         Save_RETENCIÓN_line(RIF_COMPRADOR, txtemite.Text & vbTab & "C" & vbTab & TipoNC & vbTab & txtrifprov.Text & vbTab & txtnumfac.Text & vbTab & txtcontrol.Text & vbTab & txtna.Text & vbTab & Format(CDbl(label47.Text), "0.00") & vbTab & Format(CDbl(lblex.Text), "0.00") & vbTab & Format(CDbl(lbl4.Text), "0.00") & vbTab & Iva4 & vbTab & Format(CDbl(lbli4.Text), "0.00") & vbTab & RifEmpresa.ToString & vbTab & 0)
                     End If

@@ -258,17 +258,20 @@ Partial Public Class gastos
                                             docnume = Replace(RifEmpresa.ToString, "-", "")
                                             docnume = Trim(Replace(docnume, "-", ""))
                                             Save_RETENCIÓN_line(docnume, txtemite.Text & vbTab & "C" & vbTab & tipoDoc & vbTab & txtrifprov.Text & vbTab & txtnumfac.Text & vbTab & txtcontrol.Text & vbTab & txtna.Text & vbTab & Format(CDbl(lbltotal1.Text), "0.00") & vbTab & Format(CDbl(txtexento.Text), "0.00") & vbTab & Format(CDbl(txtbase1.Text), "0.00") & vbTab & localIva(0) & vbTab & Format(CDbl(lbli1.Text), "0.00") & vbTab & RifEmpresa.ToString & vbTab & 0)
-                                        ElseIf lbli2.Text > 0 Then
+                                        End If
+                                        If lbli2.Text > 0 Then
                                             Dim docnume As String
                                             docnume = Replace(RifEmpresa.ToString, "-", "")
                                             docnume = Trim(Replace(docnume, "-", ""))
                                             Save_RETENCIÓN_line(docnume, txtemite.Text & vbTab & "C" & vbTab & tipoDoc & vbTab & txtrifprov.Text & vbTab & txtnumfac.Text & vbTab & txtcontrol.Text & vbTab & txtna.Text & vbTab & Format(CDbl(lbltotal1.Text), "0.00") & vbTab & Format(CDbl(txtexento.Text), "0.00") & vbTab & Format(CDbl(txtbase2.Text), "0.00") & vbTab & localIva(1) & vbTab & Format(CDbl(lbli2.Text), "0.00") & vbTab & RifEmpresa.ToString & vbTab & 0)
-                                        ElseIf lbli3.Text > 0 Then
+                                        End If
+                                        If lbli3.Text > 0 Then
                                             Dim docnume As String
                                             docnume = Replace(RifEmpresa.ToString, "-", "")
                                             docnume = Trim(Replace(docnume, "-", ""))
                                             Save_RETENCIÓN_line(docnume, txtemite.Text & vbTab & "C" & vbTab & tipoDoc & vbTab & txtrifprov.Text & vbTab & txtnumfac.Text & vbTab & txtcontrol.Text & vbTab & txtna.Text & vbTab & Format(CDbl(lbltotal1.Text), "0.00") & vbTab & Format(CDbl(txtexento.Text), "0.00") & vbTab & Format(CDbl(txtbase3.Text), "0.00") & vbTab & localIva(2) & vbTab & Format(CDbl(lbli3.Text), "0.00") & vbTab & RifEmpresa.ToString & vbTab & 0)
-                                        ElseIf lbli4.Text > 0 Then
+                                        End If
+                                        If lbli4.Text > 0 Then
                                             Dim docnume As String
                                             docnume = Replace(RifEmpresa.ToString, "-", "")
                                             docnume = Trim(Replace(docnume, "-", ""))
@@ -326,17 +329,20 @@ Partial Public Class gastos
                                             docnume = Replace(RifEmpresa.ToString, "-", "")
                                             docnume = Trim(Replace(docnume, "-", ""))
                                             Save_RETENCIÓN_line(docnume, txtemite.Text & vbTab & "C" & vbTab & tipoDoc & vbTab & txtrifprov.Text & vbTab & txtnumfac.Text & vbTab & txtcontrol.Text & vbTab & txtna.Text & vbTab & Format(CDbl(lbltotal1.Text), "0.00") & vbTab & Format(CDbl(txtexento.Text), "0.00") & vbTab & Format(CDbl(txtbase1.Text), "0.00") & vbTab & localIva(0) & vbTab & Format(CDbl(lbli1.Text), "0.00") & vbTab & RifEmpresa.ToString & vbTab & 0)
-                                        ElseIf lbli2.Text > 0 Then
+                                        End If
+                                        If lbli2.Text > 0 Then
                                             Dim docnume As String
                                             docnume = Replace(RifEmpresa.ToString, "-", "")
                                             docnume = Trim(Replace(docnume, "-", ""))
                                             Save_RETENCIÓN_line(docnume, txtemite.Text & vbTab & "C" & vbTab & tipoDoc & vbTab & txtrifprov.Text & vbTab & txtnumfac.Text & vbTab & txtcontrol.Text & vbTab & txtna.Text & vbTab & Format(CDbl(lbltotal1.Text), "0.00") & vbTab & Format(CDbl(txtexento.Text), "0.00") & vbTab & Format(CDbl(txtbase2.Text), "0.00") & vbTab & localIva(1) & vbTab & Format(CDbl(lbli2.Text), "0.00") & vbTab & RifEmpresa.ToString & vbTab & 0)
-                                        ElseIf lbli3.Text > 0 Then
+                                        End If
+                                        If lbli3.Text > 0 Then
                                             Dim docnume As String
                                             docnume = Replace(RifEmpresa.ToString, "-", "")
                                             docnume = Trim(Replace(docnume, "-", ""))
                                             Save_RETENCIÓN_line(docnume, txtemite.Text & vbTab & "C" & vbTab & tipoDoc & vbTab & txtrifprov.Text & vbTab & txtnumfac.Text & vbTab & txtcontrol.Text & vbTab & txtna.Text & vbTab & Format(CDbl(lbltotal1.Text), "0.00") & vbTab & Format(CDbl(txtexento.Text), "0.00") & vbTab & Format(CDbl(txtbase3.Text), "0.00") & vbTab & localIva(2) & vbTab & Format(CDbl(lbli3.Text), "0.00") & vbTab & RifEmpresa.ToString & vbTab & 0)
-                                        ElseIf lbli4.Text > 0 Then
+                                        End If
+                                        If lbli4.Text > 0 Then
                                             Dim docnume As String
                                             docnume = Replace(RifEmpresa.ToString, "-", "")
                                             docnume = Trim(Replace(docnume, "-", ""))

@@ -240,4 +240,22 @@ Public Class JobsPurchaseTests
         Assert.Equal("J-999", linea(12))
         f.Close()
     End Sub
+    ''' <summary>An expense taxed at two rates gives the withholding agent one line for each rate.</summary>
+    <Fact>
+    Public Sub GastosAnotaUnaLineaDeRetencionPorAlicuota()
+        Empezar("d3restaurant_jp10")
+        IsAgenteIva = True : RifEmpresa.Length = 0 : RifEmpresa.Append("J-999")
+        Dim g As gastos = JalvaFen.My.MyProject.Forms.gastos
+        Responder(Sub() JalvaFen.My.MyProject.Forms.main.mnugastos.PerformClick())
+        g.NuevaCompraToolStripMenuItem.PerformClick()
+        g.CheckBox1.CheckState = CheckState.Unchecked
+        g.txtrifprov.Text = "J-30000001" : g.txtprov.Text = "SERVICIOS ELECTRICOS CA"
+        g.cmbgastos.SelectedItem = g.cmbgastos.Items.Cast(Of String)().First(Function(i) i.EndsWith("GASTOS DEL LOCAL"))
+        g.txtdescribo.Text = "Luz" : g.txtnumfac.Text = "F-100" : g.txtcontrol.Text = "00-200"
+        g.txtbase1.Text = "100" : g.txtbase2.Text = "50"
+        Responder(Sub() g.btnaplica.PerformClick())
+        Dim lineas() As String = File.ReadAllLines(RGlobaL & Empfolder & "Data\RetencionesJ999.res")
+        Assert.Equal({"16|16,00", "8|4,00"}, lineas.Select(Function(l) Split(l, vbTab)(10) & "|" & Split(l, vbTab)(11)).ToArray())
+        g.Close()
+    End Sub
 End Class

@@ -330,9 +330,9 @@ Partial Public Class compras
         lblf2.Text = Format(CDbl(txtprobase.Text) * CDbl(txtindirec.Text) / 100, "0.00")
         lblpr2.Text = Format(CDbl(txtindirec.Text), "0.00")
 
-        ' Adds lblf3, lblf2 and lblt1 after each has been formatted to two decimals and read back
-        ' in the same culture.
-        lbltotalr.Text = Format(CDbl(lblf3.Text) + CDbl(lblf2.Text) + CDbl(lblt1.Text), "0.00")
+        ' Adds lblf2 and lblt1 (which already holds lblf3) after each has been formatted to two
+        ' decimals and read back in the same culture.
+        lbltotalr.Text = Format(CDbl(lblf2.Text) + CDbl(lblt1.Text), "0.00")
 
     End Sub
 End Class

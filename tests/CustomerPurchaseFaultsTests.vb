@@ -109,6 +109,8 @@ Public Class CustomerPurchaseFaultsTests
     Public Sub CompraDeImportacionReabierta_SeAplicaConSuLibro()
         Empresa("d3restaurant_i16a_importa")
         Dim f As compras = Compra("I-1", "12", "10", True)
+        ' The import costs (lblf3) are among the direct costs, and the total counts them once.
+        Assert.Equal("50,00|50,00|50,00", f.lblf3.Text & "|" & f.lblt1.Text & "|" & f.lbltotalr.Text)
         Responder(Sub() f.tlcancel.PerformClick())
         ' The window closed and opened again, the purchase picked in its list.
         Responder(Sub() f.Close())

@@ -258,4 +258,21 @@ Public Class JobsPurchaseTests
         Assert.Equal({"16|16,00", "8|4,00"}, lineas.Select(Function(l) Split(l, vbTab)(10) & "|" & Split(l, vbTab)(11)).ToArray())
         g.Close()
     End Sub
+    ''' <summary>An expense debit note adds to the purchase book, its amounts positive.</summary>
+    <Fact>
+    Public Sub GastosNotaDeDebitoSumaEnElLibroDeCompras()
+        Empezar("d3restaurant_jp11")
+        Dim g As gastos = JalvaFen.My.MyProject.Forms.gastos
+        Responder(Sub() JalvaFen.My.MyProject.Forms.main.mnugastos.PerformClick())
+        g.NuevaCompraToolStripMenuItem.PerformClick()
+        g.CheckBox1.CheckState = CheckState.Unchecked
+        g.cmbtipodoc.SelectedItem = "Nota de Débito"
+        g.txtrifprov.Text = "J-30000001" : g.txtprov.Text = "SERVICIOS ELECTRICOS CA"
+        g.cmbgastos.SelectedItem = g.cmbgastos.Items.Cast(Of String)().First(Function(i) i.EndsWith("GASTOS DEL LOCAL"))
+        g.txtdescribo.Text = "Recargo" : g.txtnumfac.Text = "D-7" : g.txtcontrol.Text = "00-201" : g.txtna.Text = "F-100"
+        g.txtbase1.Text = "100"
+        Responder(Sub() g.btnaplica.PerformClick())
+        Assert.Equal("116|100|16", TestDb.Valor("select concat(round(lbtotal), '|', round(lbbase1), '|', round(lbiva1)) from lbcompras where lbtipo = 4"))
+        g.Close()
+    End Sub
 End Class

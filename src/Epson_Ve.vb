@@ -932,8 +932,9 @@ Public Class Epson_Ve
             Return False
         End If
         ' Keeps requesting audit blocks with 9,112 until a reply sets errorRetorno to 2 (code
-        ' 80A). Code 809 sets 1 and the loop goes on. The report is then ended with 9,113.
-        Do While errorRetorno < 2 Or b2 = 20
+        ' 80A), for at most 20 blocks. Code 809 sets 1 and the loop goes on. The report is then
+        ' ended with 9,113.
+        Do While errorRetorno < 2 And b2 < 20
             main.ComEPA.AddDataField(ChrW(9) & ChrW(112))
             main.ComEPA.AddDataField(ChrW(0) & ChrW(0))
             rAU = main.ComEPA.SendCommand

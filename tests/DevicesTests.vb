@@ -95,6 +95,18 @@ Public Class DevicesTests
         Assert.Contains("X REPORT", l(x + 1))
     End Sub
 
+    ''' <summary>
+    ''' The copy of an Epson invoice is its audit by number. The stand-in never sends the end code
+    ''' (80A), so the copy asks for 20 blocks, ends the report and is done.
+    ''' </summary>
+    <Fact>
+    Public Sub Epson_LaCopiaDeFacturaTermina()
+        ReporteX("Impresora Fiscal Epson TM-T88IV Fi", "EpsonFPHostControlX")
+        Dim l As List(Of String) = LineasDelDiario("EpsonFPHostControlX", Sub() Assert.True(New Epson_Ve().EPA_Auditoria("1", "1", 0)))
+        Assert.Equal(20, l.FindAll(Function(x) x.Contains("09 70 | 00 00")).Count)
+        Assert.Contains(l, Function(x) x.Contains("09 71 | 00 00"))
+    End Sub
+
     <Fact>
     Public Sub Pnp_ElReporteXLlegaALaImpresora()
         Dim l As List(Of String) = ReporteX("Impresora Fiscal PNP PF 220", "TM_FISCAL")

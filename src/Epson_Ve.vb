@@ -93,7 +93,7 @@ Public Class Epson_Ve
         Dim id As Short ''total id
         Dim res As Boolean
         'Prorrateo
-        Call FI_TotalBasesIva_()
+        If Not FI_TotalBasesIva_() Then Return False
         ' Prorates the percentage over each non-zero tax base and sends one line per rate. A base
         ' of 250.00 at 10 % gives 25.00 on rate "0". The amounts come from the bases read back
         ' from the printer, not from emonto.
@@ -183,7 +183,7 @@ Public Class Epson_Ve
             main.ComEPA.AddDataField(ChrW(0) & ChrW(0))
             resR = main.ComEPA.SendCommand
             ' The four bases are zeroed before the reply is checked, so after a failed query they
-            ' all read zero. FI_DescRec then sends no discount line and still reports success.
+            ' all read zero. FI_DescRec then sends no discount line and reports failure.
             ltasa = 0
             ltasa1 = 0
             ltasa2 = 0

@@ -1899,12 +1899,14 @@ Public Class Epson_Ve
                 End If
                 If Not IsNumeric(reci(7)) Then
                     danumPago = 0
+                Else
+                    danumPago = CDbl(reci(7))
                 End If
-                danumPago = CDbl(reci(7))
                 If Not IsNumeric(reci(8)) Then
                     ElPago = 0
+                Else
+                    ElPago = (CDbl(reci(8)))
                 End If
-                ElPago = (CDbl(reci(8)))
 
                 ' The debt is reci(7) minus reci(8), rounded to decTot places: 150 less 40 prints
                 ' 110.

@@ -140,6 +140,18 @@ Public Class DevicesTests
         Assert.True(fiscal.Set_RecibodePago(modelo, detalle))
     End Sub
 
+    ''' <summary>
+    ''' The Epson payment receipt as PagoCtrl sends it, with no debt amount (field 7 empty), prints
+    ''' and closes.
+    ''' </summary>
+    <Fact>
+    Public Sub Epson_ReciboDePagoSinDeudaSeImprime()
+        ReporteX("Impresora Fiscal Epson TM-T88IV Fi", "EpsonFPHostControlX")
+        Dim detalle As String = String.Join(vbTab, {"ABONO", "", "CLIENTE UNO", "V12345678", "15", "100,00", "01/12/2026", "", "40,00", "EFECTIVO"})
+        Dim l As List(Of String) = LineasDelDiario("EpsonFPHostControlX", Sub() Assert.True(New fiscales().Set_RecibodePago("Impresora Fiscal Epson TM-T88IV Fi", detalle)))
+        Assert.Contains(l, Function(x) x.Contains("0E 06 | "))
+    End Sub
+
     ''' <summary>A budget slip of one plate on a 40-column printer: no line is wider than the paper.</summary>
     <Theory>
     <InlineData("Impresora Fiscal Vmax 221/222", "VMAXOCX")>

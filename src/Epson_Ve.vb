@@ -2135,12 +2135,14 @@ Public Class Epson_Ve
                 End If
                 If Not IsNumeric(reci(7)) Then
                     danumPago = 0
+                Else
+                    danumPago = CDbl(reci(7))
                 End If
-                danumPago = CDbl(reci(7))
                 If Not IsNumeric(reci(8)) Then
                     ElPago = 0
+                Else
+                    ElPago = (CDbl(reci(8)))
                 End If
-                ElPago = (CDbl(reci(8)))
 
                 If Not FI_ItemDNF(1, Left("Deuda Actual " & Mone.ToString & " " & Math.Round(danumPago - ElPago, decTot), 40)) Then
                     my += 1

@@ -245,10 +245,11 @@ Public Class Epson_Ve
             Dim mensa() As String
             mensa = New String(24) {}
             mensa = Split(emedios, "|")
-            ' emedios must split into at least 13 parts, because indexes 10 and 12 are read before
-            ' the payment type is checked. "Pago Multiple" reads up to index 22.
-            mt1 = Reemp(mensa(10))
-            mt2 = Reemp(mensa(12))
+            ' emedios must split into at least 14 parts, because the other payment's and the
+            ' cheque's detail texts at indexes 13 and 11 are read before the payment type is
+            ' checked. "Pago Multiple" reads up to index 22.
+            mt1 = Reemp(mensa(13))
+            mt2 = Reemp(mensa(11))
 
 
             Select Case edescribe

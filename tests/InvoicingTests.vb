@@ -300,6 +300,21 @@ Public Class InvoicingTests
     End Sub
 
     ''' <summary>
+    ''' The same Epson paid in Otros Pagos: the payment line carries that payment's detail text.
+    ''' </summary>
+    <Fact>
+    Public Sub Facturar_ImpresoraFiscal_EpsonImprimeElDetalleDeOtrosPagos()
+        Dim antes As Integer = Diario("EpsonFPHostControlX").Length
+        Facturar("d3restaurant_invepsonotros", "Impresora Fiscal Epson TM-T88IV Fi",
+            Sub(p)
+                p.lblotros.Text = p.lblfinal.Text : p.lblotros.Tag = "TRANS 1234 BAN/"
+                p.SumaPagos()
+                p.Button1.PerformClick()
+            End Sub)
+        Assert.Contains("| TRANS 1234 BAN/ |  |  | OTROS PAGOS | 2320", Diario("EpsonFPHostControlX").Substring(antes))
+    End Sub
+
+    ''' <summary>
     ''' The same Epson with a 10 % discount on an exempt line of 20.00: the printer gets 2.00 off.
     ''' </summary>
     <Fact>

@@ -114,11 +114,12 @@ Partial Public Class Epson_Arg
             lmedio(1) = emedios
         Else
             Dim vmedio(24) As String
-            ' For other payments emedios must have at least 13 "|" separated parts, because
-            ' indexes 10 and 12 are read. Fewer parts throws IndexOutOfRangeException.
+            ' For other payments emedios must have at least 14 "|" separated parts, because the
+            ' other payment's and the cheque's detail texts at indexes 13 and 11 are read. Fewer
+            ' parts throws IndexOutOfRangeException.
             vmedio = Split(emedios, "|")
-            Dim edTarjeta As String = Reemp(vmedio(10))
-            Dim edBanco As String = Reemp(vmedio(12))
+            Dim edTarjeta As String = Reemp(vmedio(13))
+            Dim edBanco As String = Reemp(vmedio(11))
             Select Case edescribe
                 Case "Cheque"
                     lmedio(0) = edescribe.ToUpper

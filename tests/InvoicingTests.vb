@@ -300,18 +300,21 @@ Public Class InvoicingTests
     End Sub
 
     ''' <summary>
-    ''' The same Epson paid in Otros Pagos: the payment line carries that payment's detail text.
+    ''' The Epsons of Venezuela and Argentina paid in Otros Pagos: the payment line carries that
+    ''' payment's detail text.
     ''' </summary>
-    <Fact>
-    Public Sub Facturar_ImpresoraFiscal_EpsonImprimeElDetalleDeOtrosPagos()
+    <Theory>
+    <InlineData("Impresora Fiscal Epson TM-T88IV Fi", "| TRANS 1234 BAN/ |  |  | OTROS PAGOS | 2320")>
+    <InlineData("Impresora Fiscal Epson TM-U220AFii ARG", "| TRANS 1234 BAN/ | OTROS PAGOS | 2320")>
+    Public Sub Facturar_ImpresoraFiscal_EpsonImprimeElDetalleDeOtrosPagos(ByVal modelo As String, ByVal pago As String)
         Dim antes As Integer = Diario("EpsonFPHostControlX").Length
-        Facturar("d3restaurant_invepsonotros", "Impresora Fiscal Epson TM-T88IV Fi",
+        Facturar("d3restaurant_invepsonotros", modelo,
             Sub(p)
                 p.lblotros.Text = p.lblfinal.Text : p.lblotros.Tag = "TRANS 1234 BAN/"
                 p.SumaPagos()
                 p.Button1.PerformClick()
             End Sub)
-        Assert.Contains("| TRANS 1234 BAN/ |  |  | OTROS PAGOS | 2320", Diario("EpsonFPHostControlX").Substring(antes))
+        Assert.Contains(pago, Diario("EpsonFPHostControlX").Substring(antes))
     End Sub
 
     ''' <summary>

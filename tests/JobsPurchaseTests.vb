@@ -233,46 +233,44 @@ Public Class JobsPurchaseTests
     Public Sub ComprasAnotaLaLineaDeRetencionDelAgente()
         Empezar("d3restaurant_jp6")
         IsAgenteIva = True : RifEmpresa.Length = 0 : RifEmpresa.Append("J-999")
+        Sql("INSERT INTO productos(pcode, pdescribe, pmedida, pden, piva, pexiste, pcosto, pventa1, pdeposito1, pdeposito2, pdeposito3) VALUES('P2', 'Leche', 'UNI', 0, 'IVA2', 10, 5, 8, 0, 0, 0);")
         Dim f As compras = NuevaCompra("F-400")
+        f.Buscar_producto_enCompras("P2")
+        f.txtcosto.Text = "5" : f.txtprecio1.Text = "9" : f.txtexistencia.Text = "2"
+        Responder(Sub() f.btnagregaprod.PerformClick())
         Responder(Sub() f.button8.PerformClick())
-        Dim linea() As String = Split(File.ReadAllLines(RGlobaL & Empfolder & "Data\RetencionesJ999.res")(0), vbTab)
+        ' One line for each rate: 15 at 16 % and 10 at 8 %.
+        Dim lineas() As String = File.ReadAllLines(RGlobaL & Empfolder & "Data\RetencionesJ999.res")
+        Assert.Equal({"16|2,40", "8|0,80"}, lineas.Select(Function(l) Split(l, vbTab)(10) & "|" & Split(l, vbTab)(11)).ToArray())
+        Dim linea() As String = Split(lineas(0), vbTab)
         Assert.Equal({"C", "01 Factura", "J-123", "F-400", "C-F-400"}, linea.Skip(1).Take(5).ToArray())
         Assert.Equal("J-999", linea(12))
         f.Close()
     End Sub
-    ''' <summary>An expense taxed at two rates gives the withholding agent one line for each rate.</summary>
+    ''' <summary>
+    ''' Expenses in the purchase book: an invoice taxed at two rates gives the withholding agent
+    ''' one line for each rate, and a debit note adds to the book, its amounts positive.
+    ''' </summary>
     <Fact>
-    Public Sub GastosAnotaUnaLineaDeRetencionPorAlicuota()
+    Public Sub Gastos_RetencionPorAlicuotaYNotaDeDebitoEnElLibro()
         Empezar("d3restaurant_jp10")
         IsAgenteIva = True : RifEmpresa.Length = 0 : RifEmpresa.Append("J-999")
         Dim g As gastos = JalvaFen.My.MyProject.Forms.gastos
         Responder(Sub() JalvaFen.My.MyProject.Forms.main.mnugastos.PerformClick())
-        g.NuevaCompraToolStripMenuItem.PerformClick()
-        g.CheckBox1.CheckState = CheckState.Unchecked
-        g.txtrifprov.Text = "J-30000001" : g.txtprov.Text = "SERVICIOS ELECTRICOS CA"
-        g.cmbgastos.SelectedItem = g.cmbgastos.Items.Cast(Of String)().First(Function(i) i.EndsWith("GASTOS DEL LOCAL"))
-        g.txtdescribo.Text = "Luz" : g.txtnumfac.Text = "F-100" : g.txtcontrol.Text = "00-200"
-        g.txtbase1.Text = "100" : g.txtbase2.Text = "50"
-        Responder(Sub() g.btnaplica.PerformClick())
+        For Each documento As String In {"Factura", "Nota de Débito"}
+            g.NuevaCompraToolStripMenuItem.PerformClick()
+            g.CheckBox1.CheckState = CheckState.Unchecked
+            g.cmbtipodoc.SelectedItem = documento
+            g.txtrifprov.Text = "J-30000001" : g.txtprov.Text = "SERVICIOS ELECTRICOS CA"
+            g.cmbgastos.SelectedItem = g.cmbgastos.Items.Cast(Of String)().First(Function(i) i.EndsWith("GASTOS DEL LOCAL"))
+            g.txtdescribo.Text = "Luz" : g.txtnumfac.Text = Left(documento, 1) & "-100" : g.txtcontrol.Text = "00-200"
+            If documento <> "Factura" Then g.txtna.Text = "F-100"
+            g.txtbase1.Text = "100" : g.txtbase2.Text = "50"
+            Responder(Sub() g.btnaplica.PerformClick())
+        Next
         Dim lineas() As String = File.ReadAllLines(RGlobaL & Empfolder & "Data\RetencionesJ999.res")
-        Assert.Equal({"16|16,00", "8|4,00"}, lineas.Select(Function(l) Split(l, vbTab)(10) & "|" & Split(l, vbTab)(11)).ToArray())
-        g.Close()
-    End Sub
-    ''' <summary>An expense debit note adds to the purchase book, its amounts positive.</summary>
-    <Fact>
-    Public Sub GastosNotaDeDebitoSumaEnElLibroDeCompras()
-        Empezar("d3restaurant_jp11")
-        Dim g As gastos = JalvaFen.My.MyProject.Forms.gastos
-        Responder(Sub() JalvaFen.My.MyProject.Forms.main.mnugastos.PerformClick())
-        g.NuevaCompraToolStripMenuItem.PerformClick()
-        g.CheckBox1.CheckState = CheckState.Unchecked
-        g.cmbtipodoc.SelectedItem = "Nota de Débito"
-        g.txtrifprov.Text = "J-30000001" : g.txtprov.Text = "SERVICIOS ELECTRICOS CA"
-        g.cmbgastos.SelectedItem = g.cmbgastos.Items.Cast(Of String)().First(Function(i) i.EndsWith("GASTOS DEL LOCAL"))
-        g.txtdescribo.Text = "Recargo" : g.txtnumfac.Text = "D-7" : g.txtcontrol.Text = "00-201" : g.txtna.Text = "F-100"
-        g.txtbase1.Text = "100"
-        Responder(Sub() g.btnaplica.PerformClick())
-        Assert.Equal("116|100|16", TestDb.Valor("select concat(round(lbtotal), '|', round(lbbase1), '|', round(lbiva1)) from lbcompras where lbtipo = 4"))
+        Assert.Equal({"16|16,00", "8|4,00"}, lineas.Take(2).Select(Function(l) Split(l, vbTab)(10) & "|" & Split(l, vbTab)(11)).ToArray())
+        Assert.Equal("170|100|16", TestDb.Valor("select concat(round(lbtotal), '|', round(lbbase1), '|', round(lbiva1)) from lbcompras where lbtipo = 4"))
         g.Close()
     End Sub
 End Class

@@ -136,6 +136,8 @@ Partial Public Class empleados
             Dim cuantos As Integer = 0
             If myData.Rows.Count > 0 Then
                 For lafila As Integer = 0 To myData.Rows.Count - 1
+                    Dim diario As Double = CDbl(Reemplazardecimales(myData.Rows(lafila).Item("emprtotals").ToString)) / 30
+                    Dim horas As Double = Val(myData.Rows(lafila).Item("emprhorasxdia").ToString)
                     dbsueldoslist.Rows.Add(myData.Rows(lafila).Item("emprid").ToString,
                                            myData.Rows(lafila).Item("emprdet").ToString.ToUpper,
                                            My_Formati(Reemplazardecimales(myData.Rows(lafila).Item("emprtotals").ToString), decTot, 1),
@@ -143,9 +145,9 @@ Partial Public Class empleados
                                                   Val(myData.Rows(lafila).Item("emprhorasxdia").ToString),
                                                   My_Formati(Reemplazardecimales(myData.Rows(lafila).Item("emprbono1").ToString), decTot, 1),
                                                   My_Formati(Reemplazardecimales(myData.Rows(lafila).Item("emprbono2").ToString), decTot, 1),
-                                                  My_Formati(CDbl(Reemplazardecimales(myData.Rows(lafila).Item("emprtotals").ToString)) / 30, decTot, 1),
-                                                  My_Formati(Math.Round(CDbl(Reemplazardecimales(myData.Rows(lafila).Item("emprtotals").ToString)) / 30, decTot) / Val(myData.Rows(lafila).Item("emprhorasxdia").ToString), decTot, 1),
-                                                  Val(myData.Rows(lafila).Item("emprhorasxdia").ToString) * Val(myData.Rows(lafila).Item("emprdiasxsemanas").ToString))
+                                                  My_Formati(diario, decTot, 1),
+                                                  My_Formati(Math.Round(diario, decTot) / horas, decTot, 1),
+                                                  horas * Val(myData.Rows(lafila).Item("emprdiasxsemanas").ToString))
                     cuantos = cuantos + 1
 
                 Next
